@@ -1,0 +1,2 @@
+Partial Class DataSetLohnsteuerbericht
+End Class

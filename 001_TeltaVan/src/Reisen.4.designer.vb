@@ -1,0 +1,65 @@
+Partial Class Reisen
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents GroupControl5 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GroupControl6 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents TätigkeitsberichtGrid As DevExpress.XtraGrid.GridControl
+    Friend WithEvents Status As DevExpress.XtraBars.BarStaticItem
+    Friend WithEvents MitfahrerGroup As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GroupControl9 As DevExpress.XtraEditors.GroupControl
+    Public WithEvents WarnungDienstfahrzeug As System.Windows.Forms.Label
+    Public WithEvents Label6 As System.Windows.Forms.Label
+    Public WithEvents Label13 As System.Windows.Forms.Label
+    Public WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Fahrzeugart As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents GroupControl10 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents MitfahrerGrid As DevExpress.XtraGrid.GridControl
+    Public WithEvents Label2 As System.Windows.Forms.Label
+    Public WithEvents Label16 As System.Windows.Forms.Label
+    Public WithEvents Label15 As System.Windows.Forms.Label
+    Public WithEvents Label14 As System.Windows.Forms.Label
+    Public WithEvents Label9 As System.Windows.Forms.Label
+    Public WithEvents Label10 As System.Windows.Forms.Label
+    Public WithEvents Line4 As System.Windows.Forms.Label
+    Public WithEvents Line5 As System.Windows.Forms.Label
+    Friend WithEvents kmDienstlich As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents kmPrivat As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Tachoanfang As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents Tachoende As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents kmGesamt As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents GroupControl11 As DevExpress.XtraEditors.GroupControl
+    Public WithEvents Label28 As System.Windows.Forms.Label
+    Public WithEvents Picture1 As System.Windows.Forms.PictureBox
+    Public WithEvents Label21 As System.Windows.Forms.Label
+    Public WithEvents Label50 As System.Windows.Forms.Label
+    Friend WithEvents PauschalenGrid As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GroupControl13 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents BeköstigungGrid As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GroupControl14 As DevExpress.XtraEditors.GroupControl
+    Public WithEvents Label44 As System.Windows.Forms.Label
+    Public WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents SummeFrühstückSachbezug As DevExpress.XtraEditors.TextEdit
+    Public WithEvents Label46 As System.Windows.Forms.Label
+    Public WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents SummeFrühstück As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents SummeMittagessenSachbezug As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents SummeMittagessen As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents SummeAbendessenSachbezug As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents SummeAbendessen As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents GesamtSachbezüge As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents GesamtZuVerrechnen As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents gcBelegeTB As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents gcBelegeGrid As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents BelegeGrid As DevExpress.XtraGrid.GridControl
+    Friend WithEvents Belegfelder As DevExpress.XtraEditors.GroupControl
+    Public WithEvents Label27 As System.Windows.Forms.Label
+    Public WithEvents Label26 As System.Windows.Forms.Label
+    Public WithEvents Label25 As System.Windows.Forms.Label
+    Public WithEvents Label24 As System.Windows.Forms.Label
+    Public WithEvents LabelBrutto As System.Windows.Forms.Label
+    Public WithEvents Label23 As System.Windows.Forms.Label
+    Public WithEvents Label20 As System.Windows.Forms.Label
+    Public WithEvents Label17 As System.Windows.Forms.Label
+    Public WithEvents Label19 As System.Windows.Forms.Label
+
+End Class

@@ -1,0 +1,53 @@
+Partial Class Reisen
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents Belegdatum As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents Brutto As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents FrühstückBerechnen As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Zwischensumme As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents VorsteuerProzent As DevExpress.XtraEditors.ComboBoxEdit
+    Public WithEvents Label43 As System.Windows.Forms.Label
+    Public WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents VorsteuerBetrag As DevExpress.XtraEditors.TextEdit
+    Public WithEvents Label51 As System.Windows.Forms.Label
+    Friend WithEvents Bemerkung As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents Netto As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents GroupControl17 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents VorschüsseGrid As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GroupControl18 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents colDatum As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colStunden As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colLandID As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colVerpflegung As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colÜbernachtung As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colAktiv As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colVerpflegbest As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colÜbernachtoffiz As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colVerpflegungdirekt As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colID As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents PauschalenLandLookUp1 As DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit
+    Friend WithEvents PauschalenGridView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents BeginnDatum As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents EndeDatum As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents PauschalenDateEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents btn_psch_neu As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btn_psch_alleneu As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btn_psch_delete As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btn_psch_deletealle As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents AuswahlLand As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents colReiseID As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents PauschalenCheckEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents Weiter As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btn_ok_pauschalen As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents Reisender As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents PauschalenGroup As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents FahrtkostenFahrzeugGroup As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents Kennzeichen As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents MitfahrerGridview As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents colAnzahl As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colNamen As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colKM As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colReiseIDMF As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents btn_mitfahrer_deleteall As DevExpress.XtraEditors.SimpleButton
+End Class

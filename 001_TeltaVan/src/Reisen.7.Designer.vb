@@ -1,0 +1,49 @@
+Partial Class Reisen
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents GridColumn28 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn29 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn30 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents VorschussBemerkungMemo As DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
+    Friend WithEvents VorschüsseGridView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents btn_save_vorschüsse As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btn_ttb_deleteall As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btn_ttb_delete As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btn_ttb_alleneu As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btn_ttb_neu As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btn_save_ttb As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents GridColumn31 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn32 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn33 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn34 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn35 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents TätigkeitMemo As DevExpress.XtraEditors.Repository.RepositoryItemMemoEdit
+    Friend WithEvents TätigkeitsberichtGridView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents TTB_VonTimeEdit As DevExpress.XtraEditors.Repository.RepositoryItemTimeEdit
+    Friend WithEvents TTB_BisTimeEdit As DevExpress.XtraEditors.Repository.RepositoryItemTimeEdit
+    Friend WithEvents GridColumn36 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn37 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Bar_exit As DevExpress.XtraBars.BarLargeButtonItem
+    Friend WithEvents PanelControl4 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents btn_save_ttb_ret As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btn_fahrtkosten_ret As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btn_ok_pauschalen_ret As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btn_ok_beköst_ret As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btn_belege_ret As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btn_belege_weiter As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents BarLarge_save As DevExpress.XtraBars.BarLargeButtonItem
+    Friend WithEvents btn_weiter1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents ZielortLookUp As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents _Zielort As DevExpress.XtraEditors.ComboBoxEdit
+    Friend WithEvents BelegSpeichernSchließen As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btn_save_vorschüsse1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btn_beköst_save As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btn_save_pauschalen As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btn_save_fahrtkosten As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btn_save_ttb1 As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents TTB_DateEdit As DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents BeköstDateEdit As DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents BelegeDateEdit As DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents VorschussDateEdit As DevExpress.XtraEditors.Repository.RepositoryItemDateEdit
+    Friend WithEvents RepBelegNr As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+End Class

@@ -1,0 +1,4 @@
+Partial Class ReportAbrechnung
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class
