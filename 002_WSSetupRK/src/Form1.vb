@@ -115,7 +115,7 @@ Public Class Form1
         Dim encStr, myString As String
         Dim myReg As New CReg
         Dim defaultValue As Object = Nothing
-        myString = Application.StartupPath.Substring(0, Application.StartupPath.LastIndexOf("\"))
+        myString = Application.StartupPath.Substring(0, Application.StartupPath.LastIndexOf(Path.DirectorySeparatorChar))
         encStr = Encrypt(myString)
         myReg.WriteValue(myReg.HKeyCurrentUser, REGISTRY_EINTRAG, "LanPath", encStr)
         myReg.WriteValue(myReg.HKeyCurrentUser, REGISTRY_EINTRAG, "AppVers", Encrypt("1"))

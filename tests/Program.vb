@@ -1,0 +1,73 @@
+' Test helpers: a program of the build, run by the test driver (tests/Driver) as its user would run it,
+' in a folder of its own with its own registry (HOME), and the local HTTP server that stands for the
+' update server updates.example (mapped to 127.0.0.1 in /etc/hosts by tests/run.sh).
+Public Class Program
+
+    Public ReadOnly Folder As String
+    Public ReadOnly Home As String
+
+    Public Sub New(ByVal ParamArray files() As String)
+        Dim root As String = Path.Combine(Path.GetTempPath(), "tv-" & Guid.NewGuid().ToString("N"))
+        Folder = Path.Combine(root, "app")
+        Home = Path.Combine(root, "home")
+        Directory.CreateDirectory(Folder)
+        Directory.CreateDirectory(Home)
+        For Each f As String In files.Concat({"Driver.exe"})
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, f), Path.Combine(Folder, f))
+        Next
+    End Sub
+
+    ' Runs exe through the driver with the user's actions; returns what the driver saw (message boxes, clicks).
+    Public Function Run(ByVal exe As String, ByVal actions As String, ByRef exitCode As Integer) As String
+        Dim info As New ProcessStartInfo("mono", "Driver.exe " & exe & " """ & actions & """")
+        info.WorkingDirectory = Folder
+        info.UseShellExecute = False
+        info.RedirectStandardOutput = True
+        info.EnvironmentVariables("HOME") = Home
+        info.EnvironmentVariables("MONO_IOMAP") = "all"
+        Dim p As Process = Process.Start(info)
+        Dim output As String = p.StandardOutput.ReadToEnd()
+        If Not p.WaitForExit(180000) Then p.Kill()
+        exitCode = p.ExitCode
+        Return output
+    End Function
+
+    ' A value the program wrote to its registry (Mono keeps HKEY_CURRENT_USER in files under HOME).
+    Public Function RegistryValue(ByVal name As String) As String
+        If Not Directory.Exists(Path.Combine(Home, ".mono")) Then Return Nothing
+        For Each f As String In Directory.GetFiles(Path.Combine(Home, ".mono"), "values.xml", SearchOption.AllDirectories)
+            Dim v = XDocument.Load(f).Descendants("value").FirstOrDefault(Function(x) String.Equals(x.@name, name, StringComparison.OrdinalIgnoreCase))
+            If v IsNot Nothing Then Return v.Value
+        Next
+        Return Nothing
+    End Function
+
+End Class
+
+Public Class UpdateServer
+    Implements IDisposable
+
+    Public ReadOnly Downloads As String
+    Private ReadOnly server As Process
+
+    Public Sub New()
+        Dim root As String = Path.Combine(Path.GetTempPath(), "srv-" & Guid.NewGuid().ToString("N"))
+        Downloads = Path.Combine(root, "downloads")
+        Directory.CreateDirectory(Downloads)
+        server = Process.Start(New ProcessStartInfo("python3", "-m http.server 80 --bind 127.0.0.1 --directory " & root) With {.UseShellExecute = False, .RedirectStandardError = True})
+        For i As Integer = 1 To 50
+            Try
+                Using c As New System.Net.Sockets.TcpClient("127.0.0.1", 80)
+                    Exit For
+                End Using
+            Catch
+                Threading.Thread.Sleep(100)
+            End Try
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        server.Kill()
+    End Sub
+
+End Class
