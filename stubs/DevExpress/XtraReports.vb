@@ -354,6 +354,7 @@ Namespace DevExpress.XtraReports.UI
     Public Class DetailBand
         Inherits Band
         Public ReadOnly Property SortFields As New GroupFieldCollection
+        Public Property PrintOnEmptyDataSource As Boolean = True
     End Class
 
     Public Class GroupHeaderBand

@@ -100,7 +100,7 @@ Namespace DevExpress.XtraReports.UI
                 For Each lbl As XRLabel In scope.Summaries
                     lbl.Summary.AddValue(Resolve(lbl.DataBindings("Text"), scope))
                 Next
-                RenderBand(detail, scope)
+                If scope.Source IsNot Nothing OrElse detail Is Nothing OrElse detail.PrintOnEmptyDataSource Then RenderBand(detail, scope)
                 For Each dr As DetailReportBand In rb.Bands.OfType(Of DetailReportBand)().OrderBy(Function(d) d.Level).ToList()
                     RenderReport(dr, scope)
                 Next
