@@ -464,8 +464,7 @@ Namespace DevExpress.XtraReports.UI
         End Sub
 
         Private Function PreviewForm() As DevExpress.XtraPrinting.Preview.PrintPreviewFormEx
-            Dim f As New DevExpress.XtraPrinting.Preview.PrintPreviewFormEx()
-            f.PrintingSystem = PrintingSystem
+            Dim f As DevExpress.XtraPrinting.Preview.PrintPreviewFormEx = PrintingSystem.PreviewFormEx
             f.Text = DocumentName()
             f.DocumentText = DocumentText()
             Return f
