@@ -61,7 +61,6 @@ Namespace DevExpress.XtraReports.UI
         Public Property UseBorderColor As Boolean = True
         Public Property UseBorderWidth As Boolean = True
         Public Property UseTextAlignment As Boolean = True
-        Public Property UsePadding As Boolean = True
     End Class
 
     Public Class XRControlStyle
@@ -72,14 +71,9 @@ Namespace DevExpress.XtraReports.UI
         Public Property BorderColor As Color
         Public Property BorderWidth As Single
         Public Property Borders As BorderSide
-        Public Property Padding As PaddingInfo
-        Public Property TextAlignment As TextAlignment
     End Class
 
     Public Class XRBinding
-        Public Sub New(propertyName As String, dataSource As Object, dataMember As String)
-            Me.New(propertyName, dataSource, dataMember, "")
-        End Sub
         Public Sub New(propertyName As String, dataSource As Object, dataMember As String, formatString As String)
             Me.PropertyName = propertyName
             Me.DataSource = dataSource
@@ -94,9 +88,6 @@ Namespace DevExpress.XtraReports.UI
 
     Public Class XRBindingCollection
         Inherits List(Of XRBinding)
-        Public Overloads Function Add(propertyName As String, dataSource As Object, dataMember As String) As XRBinding
-            Return Add(propertyName, dataSource, dataMember, "")
-        End Function
         Public Overloads Function Add(propertyName As String, dataSource As Object, dataMember As String, formatString As String) As XRBinding
             Dim b As New XRBinding(propertyName, dataSource, dataMember, formatString)
             Add(b)
@@ -177,7 +168,6 @@ Namespace DevExpress.XtraReports.UI
         Public Property StyleName As String = ""
         Public Property OddStyleName As String = ""
         Public Property EvenStyleName As String = ""
-        Public Property Tag As Object
         Public ReadOnly Property ParentStyleUsing As New StyleUsing
         Public ReadOnly Property StylePriority As New StyleUsing
         Public ReadOnly Property DataBindings As New XRBindingCollection
@@ -250,7 +240,6 @@ Namespace DevExpress.XtraReports.UI
         Inherits XRControl
         Public Property Summary As XRSummary
         Public Property Multiline As Boolean
-        Public Property AutoWidth As Boolean
     End Class
 
     Public Class XRTableCell
@@ -284,7 +273,6 @@ Namespace DevExpress.XtraReports.UI
     Public Class XRLine
         Inherits XRControl
         Public Property LineStyle As System.Drawing.Drawing2D.DashStyle
-        Public Property LineWidth As Integer = 1
     End Class
 
     Public Class XRPictureBox
@@ -410,7 +398,6 @@ Namespace DevExpress.XtraReports.UI
         Public Property PageColor As Color = Color.White
         Public Property Version As String = ""
         Public Property ScriptLanguage As ScriptLanguage
-        Public Property DisplayName As String = ""
         Public ReadOnly Property StyleSheet As New XRControlStyleCollection
         Public ReadOnly Property Watermark As New DevExpress.XtraPrinting.Drawing.Watermark
 
@@ -422,7 +409,6 @@ Namespace DevExpress.XtraReports.UI
         End Property
 
         Friend Function DocumentName() As String
-            If Not String.IsNullOrEmpty(DisplayName) Then Return DisplayName
             If Not String.IsNullOrEmpty(Name) Then Return Name
             Return Me.GetType().Name
         End Function
