@@ -99,6 +99,7 @@ Namespace DevExpress.XtraBars
         Private ReadOnly _item As BarItem
         Friend Owner As BarItemLinkCollection
         Public Property BeginGroup As Boolean
+        Public Property Visible As Boolean = True
         Public Sub New(item As BarItem, beginGroup As Boolean)
             _item = item : Me.BeginGroup = beginGroup
         End Sub
@@ -137,7 +138,10 @@ Namespace DevExpress.XtraBars
             Return Add(item, False)
         End Function
         Public Overloads Function Add(item As BarItem, beginGroup As Boolean) As BarItemLink
-            Dim l As New BarItemLink(item, beginGroup)
+            Return Add(item, beginGroup, "", "", True)
+        End Function
+        Public Overloads Function Add(item As BarItem, beginGroup As Boolean, keyTip As String, dropDownKeyTip As String, visible As Boolean) As BarItemLink
+            Dim l As New BarItemLink(item, beginGroup) With {.Visible = visible}
             MyBase.Add(l)
             Return l
         End Function
@@ -338,6 +342,10 @@ Namespace DevExpress.XtraBars
             RaiseEvent ItemClick(If(CObj(m), Me), New ItemClickEventArgs(Me, link))
         End Sub
 
+        Friend Function IsShown(link As BarItemLink) As Boolean
+            Return (_vis = BarItemVisibility.Always OrElse _vis = BarItemVisibility.OnlyInRuntime) AndAlso (link Is Nothing OrElse link.Visible)
+        End Function
+
         Friend Sub UpdateViews()
             If _update > 0 Then Return
             For Each v In Views.ToArray()
@@ -388,7 +396,7 @@ Namespace DevExpress.XtraBars
             End If
             ti.ToolTipText = If(_hint <> "", _hint, _caption)
             ti.Enabled = _enabled
-            ti.Available = _vis = BarItemVisibility.Always OrElse _vis = BarItemVisibility.OnlyInRuntime
+            ti.Available = IsShown(link)
             ti.Alignment = If(Alignment = BarItemLinkAlignment.Right AndAlso Not inMenu, ToolStripItemAlignment.Right, ToolStripItemAlignment.Left)
             Dim mi = TryCast(ti, ToolStripMenuItem)
             If mi IsNot Nothing AndAlso ItemShortcut IsNot Nothing Then mi.ShortcutKeyDisplayString = If(ShortcutKeyDisplayString, New KeysConverter().ConvertToString(ItemShortcut.Key))
@@ -569,7 +577,7 @@ Namespace DevExpress.XtraBars
         Friend Overrides Sub ApplyTo(ti As ToolStripItem, link As BarItemLink)
             Dim c = DirectCast(ti, ToolStripControlHost).Control
             c.Enabled = Enabled
-            ti.Available = Visibility = BarItemVisibility.Always OrElse Visibility = BarItemVisibility.OnlyInRuntime
+            ti.Available = IsShown(link)
             ti.ToolTipText = If(Hint <> "", Hint, Caption)
             ti.Alignment = If(Alignment = BarItemLinkAlignment.Right, ToolStripItemAlignment.Right, ToolStripItemAlignment.Left)
             If Edit IsNot Nothing Then
