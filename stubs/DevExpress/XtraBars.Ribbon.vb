@@ -57,7 +57,7 @@ Namespace DevExpress.XtraBars.Ribbon
         Private ReadOnly _links As BarItemLinkCollection
         Private _text As String = "", _visible As Boolean = True, _showButton As Boolean = True
         Friend Page As RibbonPage
-        Friend Panel As FlowLayoutPanel, Strip As ToolStrip, CaptionLabel As Label, CaptionButton As Button
+        Friend Panel As FlowLayoutPanel, Strip As ToolStrip, CaptionLabel As Label, CaptionButton As Label
         Public Event CaptionButtonClick As RibbonPageGroupEventHandler
         Public Property Name As String = ""
         Public Property SuperTip As DevExpress.Utils.SuperToolTip
@@ -106,9 +106,9 @@ Namespace DevExpress.XtraBars.Ribbon
 
         Friend Function Build() As Control
             Panel = New FlowLayoutPanel() With {.FlowDirection = FlowDirection.TopDown, .WrapContents = False, .AutoSize = True, .AutoSizeMode = AutoSizeMode.GrowAndShrink, .BorderStyle = BorderStyle.FixedSingle, .Margin = New Padding(2), .Visible = _visible}
-            Strip = New ToolStrip() With {.GripStyle = ToolStripGripStyle.Hidden, .Dock = DockStyle.None, .AutoSize = True, .CanOverflow = False}
+            Strip = New ToolStrip() With {.GripStyle = ToolStripGripStyle.Hidden, .Dock = DockStyle.None, .AutoSize = True, .CanOverflow = False, .ImageScalingSize = New Size(32, 32), .MinimumSize = New Size(0, 70)}
             CaptionLabel = New Label() With {.Text = _text, .AutoSize = True, .ForeColor = SystemColors.GrayText}
-            CaptionButton = New Button() With {.Text = "↘", .FlatStyle = FlatStyle.Flat, .Size = New Size(18, 16), .Visible = _showButton, .Margin = New Padding(0)}
+            CaptionButton = New Label() With {.Text = "»", .AutoSize = True, .BorderStyle = BorderStyle.FixedSingle, .Cursor = Cursors.Hand, .Visible = _showButton}
             AddHandler CaptionButton.Click, Sub() OnCaptionButtonClick()
             Dim bottom As New FlowLayoutPanel() With {.AutoSize = True, .AutoSizeMode = AutoSizeMode.GrowAndShrink, .WrapContents = False, .Margin = New Padding(0)}
             bottom.Controls.Add(CaptionLabel)
@@ -209,7 +209,9 @@ Namespace DevExpress.XtraBars.Ribbon
             End Get
         End Property
         Friend Sub LinksChanged() Implements ILinkHost.LinksChanged
-            If Strip IsNot Nothing Then FillNew(Strip.Items, _links, LinkKind.Bar)
+            If Strip Is Nothing Then Return
+            FillNew(Strip.Items, _links, LinkKind.Bar)
+            Strip.Visible = _links.Count > 0
         End Sub
         Private ReadOnly Property HostManager As BarManager Implements ILinkHost.HostManager
             Get

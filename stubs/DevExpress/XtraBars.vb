@@ -214,15 +214,18 @@ Namespace DevExpress.XtraBars
             While tmp.Items.Count > 0
                 items.Add(tmp.Items(0))
             End While
+            tmp.Dispose()
         End Sub
         Friend Sub Clear(items As ToolStripItemCollection)
-            For Each ti As ToolStripItem In items
+            Dim old = items.Cast(Of ToolStripItem)().ToList()
+            items.Clear()
+            For Each ti In old
                 Dim l = TryCast(ti.Tag, BarItemLink)
                 If l IsNot Nothing Then l.Item.Views.Remove(ti)
                 Dim dd = TryCast(ti, ToolStripDropDownItem)
                 If dd IsNot Nothing AndAlso dd.HasDropDownItems Then Clear(dd.DropDownItems)
+                ti.Dispose()
             Next
-            items.Clear()
         End Sub
         ' A dropdown that shows the current links each time it opens.
         Friend Sub Attach(dd As ToolStripDropDownItem, getLinks As Func(Of IEnumerable(Of BarItemLink)))
@@ -358,10 +361,9 @@ Namespace DevExpress.XtraBars
             Dim ti = CreateStripItem(kind)
             ti.Tag = link
             ti.Name = Name
-            If kind = LinkKind.Large Then
-                ti.TextImageRelation = TextImageRelation.ImageAboveText
-                ti.ImageScaling = ToolStripItemImageScaling.None
-            End If
+            If kind = LinkKind.Large Then ti.TextImageRelation = TextImageRelation.ImageAboveText
+            ' Large items scale to their strip's 32-pixel image size, the others keep their own size.
+            ti.ImageScaling = If(kind = LinkKind.Large, ToolStripItemImageScaling.SizeToFit, ToolStripItemImageScaling.None)
             Views.Add(ti)
             ApplyTo(ti, link)
             Return ti
@@ -398,6 +400,11 @@ Namespace DevExpress.XtraBars
             ti.Enabled = _enabled
             ti.Available = IsShown(link)
             ti.Alignment = If(Alignment = BarItemLinkAlignment.Right AndAlso Not inMenu, ToolStripItemAlignment.Right, ToolStripItemAlignment.Left)
+            If large AndAlso img IsNot Nothing AndAlso Not inMenu Then
+                ' Mono's ToolStrip leaves the image out of the size of large items, so size them here.
+                ti.AutoSize = False
+                ti.Size = New Size(Math.Max(TextRenderer.MeasureText(ti.Text, ti.Font).Width, 32) + If(TypeOf ti Is ToolStripDropDownItem, 22, 12), 66)
+            End If
             Dim mi = TryCast(ti, ToolStripMenuItem)
             If mi IsNot Nothing AndAlso ItemShortcut IsNot Nothing Then mi.ShortcutKeyDisplayString = If(ShortcutKeyDisplayString, New KeysConverter().ConvertToString(ItemShortcut.Key))
         End Sub
@@ -512,6 +519,8 @@ Namespace DevExpress.XtraBars
         Inherits BarItem
         Public Property TextAlignment As StringAlignment = StringAlignment.Near
         Public Property Width As Integer
+        Public Property LeftIndent As Integer
+        Public Property RightIndent As Integer
 
         Friend Overrides Function CreateStripItem(kind As LinkKind) As ToolStripItem
             Dim ti As ToolStripItem = If(kind = LinkKind.Status, New ToolStripStatusLabel(), New ToolStripLabel())
@@ -522,6 +531,7 @@ Namespace DevExpress.XtraBars
         Friend Overrides Sub ApplyTo(ti As ToolStripItem, link As BarItemLink)
             MyBase.ApplyTo(ti, link)
             ti.TextAlign = If(TextAlignment = StringAlignment.Far, ContentAlignment.MiddleRight, If(TextAlignment = StringAlignment.Center, ContentAlignment.MiddleCenter, ContentAlignment.MiddleLeft))
+            ti.Padding = New Padding(LeftIndent, 0, RightIndent, 0)
             If Width > 0 Then ti.AutoSize = False : ti.Width = Width
         End Sub
     End Class
@@ -561,8 +571,22 @@ Namespace DevExpress.XtraBars
                 AddHandler c.TextChanged, Sub(s, e) FromControl(c)
             End If
             c.Width = Width
-            Return New ToolStripControlHost(c)
+            Return New EditHost(c) With {.AutoSize = False, .Width = Width}
         End Function
+
+        ' Mono's ToolStripControlHost disposes its control from the finalizer too, which fails there.
+        Private Class EditHost
+            Inherits ToolStripControlHost
+            Public Sub New(c As Control)
+                MyBase.New(c)
+            End Sub
+            Protected Overrides Sub Dispose(disposing As Boolean)
+                If disposing Then MyBase.Dispose(disposing)
+            End Sub
+            Public Overrides Function GetPreferredSize(constrainingSize As Size) As Size
+                Return New Size(Width, MyBase.GetPreferredSize(constrainingSize).Height)
+            End Function
+        End Class
 
         Private Sub FromControl(c As Control)
             If _setting Then Return
