@@ -22,17 +22,9 @@ Namespace DevExpress.XtraBars.Ribbon
         ShowOnMultiplePages
     End Enum
 
+    ' The manager of a ribbon's items: the sender of their ItemClick.
     Public Class RibbonBarManager
         Inherits BarManager
-        Private ReadOnly _ribbon As RibbonControl
-        Friend Sub New(ribbon As RibbonControl)
-            _ribbon = ribbon
-        End Sub
-        Public ReadOnly Property Ribbon As RibbonControl
-            Get
-                Return _ribbon
-            End Get
-        End Property
     End Class
 
     Public Delegate Sub RibbonPageGroupEventHandler(sender As Object, e As RibbonPageGroupEventArgs)
@@ -250,7 +242,7 @@ Namespace DevExpress.XtraBars.Ribbon
         Public Property TransparentEditors As Boolean
 
         Public Sub New()
-            _manager = New RibbonBarManager(Me)
+            _manager = New RibbonBarManager()
             _pages = New RibbonPageCollection(Me)
             _toolbar = New RibbonQuickAccessToolbar(Me)
             Dock = DockStyle.Top

@@ -108,11 +108,6 @@ Namespace DevExpress.XtraBars
                 Return _item
             End Get
         End Property
-        Public ReadOnly Property Caption As String
-            Get
-                Return _item.Caption
-            End Get
-        End Property
         Friend ReadOnly Property Manager As BarManager
             Get
                 If _item.Manager IsNot Nothing Then Return _item.Manager
@@ -693,7 +688,6 @@ Namespace DevExpress.XtraBars
         Private ReadOnly _links As BarItemLinkCollection
         Public Property Name As String = ""
         Public Property Ribbon As Ribbon.RibbonControl
-        Public Property Manager As BarManager
         Public Property MenuDrawMode As MenuDrawMode
         Public Sub New()
             _links = New BarItemLinkCollection(Me)
@@ -711,7 +705,6 @@ Namespace DevExpress.XtraBars
         End Sub
         Private ReadOnly Property HostManager As BarManager Implements ILinkHost.HostManager
             Get
-                If Manager IsNot Nothing Then Return Manager
                 Return If(Ribbon Is Nothing, Nothing, Ribbon.Manager)
             End Get
         End Property
@@ -744,11 +737,6 @@ Namespace DevExpress.XtraBars
             _links = New BarItemLinkCollection(Me)
             _info = New LinksInfo(_links)
         End Sub
-        Public ReadOnly Property Manager As BarManager
-            Get
-                Return _manager
-            End Get
-        End Property
         Public ReadOnly Property ItemLinks As BarItemLinkCollection
             Get
                 Return _links
@@ -819,9 +807,7 @@ Namespace DevExpress.XtraBars
         Public Property MaxItemId As Integer
         Public Property AllowCustomization As Boolean = True
         Public Property StatusBar As Bar
-        Public Property MainMenu As Bar
         Public Property LargeImages As Object
-        Public Property Images As Object
         Public Property PressedLink As BarItemLink
 
         Public Sub New()
@@ -857,7 +843,7 @@ Namespace DevExpress.XtraBars
             _built = True
             For Each b In Bars.OrderBy(Function(x) x.DockRow).ThenBy(Function(x) x.DockCol)
                 Dim isStatus = b Is StatusBar
-                b.Strip = If(isStatus, New StatusStrip(), If(b Is MainMenu, New MenuStrip(), New ToolStrip()))
+                b.Strip = If(isStatus, New StatusStrip(), New ToolStrip())
                 b.Strip.Text = b.Text
                 b.Strip.GripStyle = ToolStripGripStyle.Hidden
                 b.LinksChanged()
