@@ -288,7 +288,7 @@ Partial Public Class Form1
                 strDBPasswort = dlg.FileName
                 ' The target database must exist before the SELECT INTO ... IN statements below,
                 ' which create each table inside that file.
-                createNewDatabase(strDBPasswort)
+                ReiseExportFTP.createNewDatabase(strDBPasswort)
 
 
                 ' Only settings rows with these four prefixes are exported. 'Version%' is included

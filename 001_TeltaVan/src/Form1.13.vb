@@ -282,7 +282,7 @@ Partial Public Class Form1
                 End If
 
                 'Einstellung Export VMA
-                If bExportVMA = True Then
+                If Setup.bExportVMA = True Then
                     If CheckZugriff("ExportVMA") = True Then
                         Me.bbiExportVMA.Visibility = BarItemVisibility.Always
                     Else

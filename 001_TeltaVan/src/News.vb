@@ -28,7 +28,7 @@ Public Class News
 	End Sub
 
     Private Sub News_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Me.Text = ProgName & " News"
+        Me.Text = Setup.ProgName & " News"
         Call setHTMLText(cText)
         lbosoft.Text = "www.vendor.example"
         lbosoft.Cursor = Cursors.Hand
@@ -43,7 +43,7 @@ Public Class News
 	Private Sub Homepage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Homepage.Click
 		Try
 			'Link to Online-Shop
-			If LinkBestell <> "" Then System.Diagnostics.Process.Start(LinkBestell & HomepageTrackingID)
+			If Setup.LinkBestell <> "" Then System.Diagnostics.Process.Start(Setup.LinkBestell & Setup.HomepageTrackingID)
 		Catch ex As Exception
 			DevExpress.XtraEditors.XtraMessageBox.Show(Me, ex.ToString, ex.Source)
 		End Try

@@ -32,8 +32,8 @@ Partial Public Class ReiseAntrag
             Try
                 ' A missing or unreadable icon file is ignored, and the form keeps its default
                 ' icon.
-                If File.Exists(ProgIcon) Then
-                    Dim lProgIcon As New Drawing.Icon(ProgIcon)
+                If File.Exists(Setup.ProgIcon) Then
+                    Dim lProgIcon As New Drawing.Icon(Setup.ProgIcon)
                     Me.Icon = lProgIcon
                 End If
             Catch

@@ -255,7 +255,7 @@ Public Class ReiseExport
             ' Every SELECT ... INTO below creates its table inside this new file. Child tables are
             ' joined to Reisen with the same filter, so only rows of exported trips are copied,
             ' and they get " - " names in the target.
-            createNewDatabase(gl_ExportPfad)
+            ReiseExportFTP.createNewDatabase(gl_ExportPfad)
 
             sqlExecute("SELECT * INTO Reisen IN '" & gl_ExportPfad & "' FROM Reisen WHERE " & _select, Daten.ConnReisen)
 

@@ -533,7 +533,7 @@ Public Class ReiseExportFTP
             DevExpress.XtraEditors.XtraMessageBox.Show(Me, ex.ToString, ex.Source)
         End Try
     End Function
-    Public Function createNewDatabase(ByRef dbPfad As Object)
+    Public Shared Function createNewDatabase(ByRef dbPfad As Object)
         Dim cat As New ADOX.Catalog
         Try
             Kill(dbPfad)

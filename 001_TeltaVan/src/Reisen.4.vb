@@ -26,8 +26,8 @@ Partial Public Class Reisen
 
             Try
                 'Icon aus Datei laden
-                If System.IO.File.Exists(ProgIcon) Then
-                    Dim FormIcon As New System.Drawing.Icon(ProgIcon)
+                If System.IO.File.Exists(Setup.ProgIcon) Then
+                    Dim FormIcon As New System.Drawing.Icon(Setup.ProgIcon)
                     Me.Icon = FormIcon
                 End If
             Catch

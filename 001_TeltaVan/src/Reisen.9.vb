@@ -565,7 +565,7 @@ Partial Public Class Reisen
                             xrBuild2.ImageUrl = PrintLogo
                         End If
 
-                        CType(.FindControl("lbVersion", True), XRLabel).Text = ProgName & ", Version " & Application.ProductVersion.ToString
+                        CType(.FindControl("lbVersion", True), XRLabel).Text = Setup.ProgName & ", Version " & Application.ProductVersion.ToString
 
                         ' Every subreport before another one pushes it down by about 32 units: 0,
                         ' then 33, 65 and 97. For example, Abrechnung plus Lohnsteuerbericht puts
