@@ -113,9 +113,11 @@ Public Module Hilfsfunktionen
         Return dt
     End Function
 
-    ' Stellt gelöschte und geänderte Zeilen der Tabelle wieder her (vor erneutem Filtern)
+    ' Holt die (vom Länderfilter) gelöschten Zeilen zurück; neue und geänderte Zeilen bleiben, damit sie gespeichert werden können
     Public Sub ResetDT(ByRef dt As DataTable)
-        dt.RejectChanges()
+        For Each dr As DataRow In dt.Select("", "", DataViewRowState.Deleted)
+            dr.RejectChanges()
+        Next
     End Sub
 
     ' Kopiert ein Verzeichnis samt Unterverzeichnissen (ModuleMain._CopyDirectory)

@@ -40,6 +40,8 @@ Public Module SMTPMailer
                 If _bcc <> "" Then msg.Bcc.Add(Replace(_bcc, ";", ","))
                 msg.Subject = _subject
                 msg.Body = _body
+                msg.SubjectEncoding = System.Text.Encoding.UTF8
+                msg.BodyEncoding = System.Text.Encoding.UTF8
                 If _attach <> "" Then msg.Attachments.Add(New Attachment(_attach))
 
                 Dim client As New SmtpClient(server, port)
