@@ -293,7 +293,7 @@ Partial Public Class Form1
             'AutoCheck auf Updates...
             If Me.BarButton_hilfe_updates_auto.Down Then
                 Dim uu As New CheckUpdate
-                uu.a()
+                uu.StartVersion()
             End If
             InitRecent()
             ReisenFüllen()
