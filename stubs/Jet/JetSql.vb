@@ -384,9 +384,38 @@ Namespace Global.System.Data.OleDb
                     End If
                 End If
             End If
+            AliasColumns(t)
             plan.Sqls.Add(Join(t))
             Return plan
         End Function
+
+        ' t.col in a select list gets "AS col": Jet names the column col, SQLite may make it "col:1".
+        Private Sub AliasColumns(t As List(Of JetTok))
+            For i = 0 To t.Count - 1
+                If Not t(i).Is_("SELECT") Then Continue For
+                Dim k = i + 1, d = 0
+                While k < t.Count AndAlso (t(k).Is_("DISTINCT") OrElse t(k).Is_("ALL")) : k += 1 : End While
+                Dim st = k
+                While k <= t.Count
+                    Dim endItem = k = t.Count
+                    If Not endItem Then
+                        If IsOp(t(k), "(") Then d += 1
+                        If IsOp(t(k), ")") Then d -= 1
+                        endItem = d < 0 OrElse (d = 0 AndAlso (IsOp(t(k), ",") OrElse t(k).Is_("FROM") OrElse t(k).Is_("INTO") OrElse t(k).Is_("UNION")))
+                    End If
+                    If endItem Then
+                        If k - st = 3 AndAlso IsOp(t(st + 1), ".") AndAlso (t(st + 2).Kind = "I"c OrElse t(st + 2).Kind = "Q"c) AndAlso t(st).Kind <> "O"c Then
+                            t.Insert(k, New JetTok(t(st + 2).Kind, t(st + 2).Text))
+                            t.Insert(k, New JetTok("R"c, "AS"))
+                            k += 2
+                        End If
+                        If k >= t.Count OrElse Not IsOp(t(k), ",") Then Exit While
+                        st = k + 1
+                    End If
+                    k += 1
+                End While
+            Next
+        End Sub
 
         Private Function Join(t As List(Of JetTok)) As String
             Dim sb As New StringBuilder

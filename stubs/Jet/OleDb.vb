@@ -485,7 +485,8 @@ Namespace Global.System.Data.OleDb
                         result = New OleDbDataReader(r)
                     End Using
                 Next
-                Return If(result, New OleDbDataReader(Nothing))
+                If plan.IsDdl OrElse result Is Nothing Then Return New OleDbDataReader(Nothing)
+                Return result
             Catch ex As SqliteException
                 Dim msg = ex.Message
                 Dim code = -2147467259
