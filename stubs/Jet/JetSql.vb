@@ -227,6 +227,28 @@ Namespace Global.System.Data.OleDb
             Return """" & name.Replace("""", """""") & """"
         End Function
 
+        ' ORDER BY: Jet sorts text without regard to case, umlauts beside their letters; a UNION sorts by output names.
+        Private Sub OrderBy(t As List(Of JetTok))
+            Dim ob = Depth0(t, "ORDER")
+            If ob <= 0 OrElse ob + 1 >= t.Count OrElse Not t(ob + 1).Is_("BY") Then Return
+            Dim union = Depth0(t, "UNION") >= 0
+            Dim i = ob + 2, d = 0, st = i
+            While i <= t.Count
+                If i = t.Count OrElse (d = 0 AndAlso (IsOp(t(i), ",") OrElse t(i).Is_("ASC") OrElse t(i).Is_("DESC"))) Then
+                    If union AndAlso i - st = 3 AndAlso IsOp(t(st + 1), ".") Then t.RemoveRange(st, 2) : i -= 2
+                    If i = t.Count OrElse Not t(i - 1).Is_("NOCASE") Then t.Insert(i, New JetTok("R"c, "COLLATE NOCASE")) : i += 1
+                    If i < t.Count AndAlso (t(i).Is_("ASC") OrElse t(i).Is_("DESC")) Then i += 1
+                    If i >= t.Count OrElse Not IsOp(t(i), ",") Then Exit While
+                    st = i + 1
+                ElseIf IsOp(t(i), "(") Then
+                    d += 1
+                ElseIf IsOp(t(i), ")") Then
+                    d -= 1
+                End If
+                i += 1
+            End While
+        End Sub
+
         Public Function Translate(sql As String, names As Dictionary(Of String, String)) As JetPlan
             Dim plan As New JetPlan
             Dim t = Tokenize(If(sql, ""))
@@ -317,23 +339,7 @@ Namespace Global.System.Data.OleDb
                     plan.IntoTarget = String.Join("", t.GetRange(into + 1, e - into).ConvertAll(Function(x) If(x.Kind = "I"c, Quote(x.Text), x.Text)))
                     t.RemoveRange(into, e - into + 1)
                 End If
-                Dim ob = Depth0(t, "ORDER")
-                If ob > 0 AndAlso ob + 1 < t.Count AndAlso t(ob + 1).Is_("BY") Then
-                    ' Jet sorts text without regard to case, umlauts beside their letters
-                    Dim i = ob + 2, d = 0
-                    While i <= t.Count
-                        If i = t.Count OrElse (d = 0 AndAlso (IsOp(t(i), ",") OrElse t(i).Is_("ASC") OrElse t(i).Is_("DESC"))) OrElse (d = 0 AndAlso IsOp(t(i), ")")) Then
-                            If i = t.Count OrElse Not t(i - 1).Is_("NOCASE") Then t.Insert(i, New JetTok("R"c, "COLLATE NOCASE")) : i += 1
-                            If i < t.Count AndAlso (t(i).Is_("ASC") OrElse t(i).Is_("DESC")) Then i += 1
-                            If i >= t.Count OrElse Not IsOp(t(i), ",") Then Exit While
-                        ElseIf IsOp(t(i), "(") Then
-                            d += 1
-                        ElseIf IsOp(t(i), ")") Then
-                            d -= 1
-                        End If
-                        i += 1
-                    End While
-                End If
+                OrderBy(t)
                 If limit IsNot Nothing Then t.Add(New JetTok("R"c, "LIMIT " & limit))
             ElseIf verb = "CREATE" OrElse verb = "ALTER" OrElse verb = "DROP" Then
                 plan.IsDdl = True
@@ -344,6 +350,9 @@ Namespace Global.System.Data.OleDb
                     t(1) = New JetTok("I"c, "VIEW")
                     Dim asAt = Depth0(t, "AS")
                     If asAt > 3 Then t.RemoveRange(3, asAt - 3) ' a parameter list is not kept
+                    OrderBy(t)
+                ElseIf verb = "CREATE" AndAlso t.Count > 2 AndAlso t(1).Is_("VIEW") Then
+                    OrderBy(t)
                 ElseIf verb = "CREATE" Then
                     Dim w = Depth0(t, "WITH")
                     If w > 0 AndAlso Depth0(t, "INDEX") > 0 Then t.RemoveRange(w, t.Count - w)

@@ -26,6 +26,7 @@ Namespace Global.System.Data.OleDb
         Private _cs As String = ""
         Friend Sql As SqliteConnection
         Private Shared ReadOnly NameCache As New Dictionary(Of String, KeyValuePair(Of Long, Dictionary(Of String, String)))
+        Private Shared ReadOnly TypeCache As New Dictionary(Of String, Dictionary(Of String, Type))
 
         Public Sub New()
         End Sub
@@ -119,19 +120,36 @@ Namespace Global.System.Data.OleDb
                 If NameCache.TryGetValue(key, hit) AndAlso hit.Key = ver Then Return hit.Value
             End SyncLock
             Dim names As New Dictionary(Of String, String)
-            For Each tbl In Rows("SELECT name FROM sqlite_master WHERE type IN ('table','view') AND name NOT LIKE 'sqlite%'")
+            Dim types As New Dictionary(Of String, Type)
+            For Each tbl In Rows("SELECT name, type FROM sqlite_master WHERE type IN ('table','view') AND name NOT LIKE 'sqlite%'")
                 names(CStr(tbl(0)).ToUpperInvariant()) = CStr(tbl(0))
                 Try
                     For Each col In Rows("PRAGMA table_info(""" & CStr(tbl(0)).Replace("""", """""") & """)")
-                        names(CStr(col(1)).ToUpperInvariant()) = CStr(col(1))
+                        Dim up = CStr(col(1)).ToUpperInvariant()
+                        names(up) = CStr(col(1))
+                        If CStr(tbl(1)) <> "table" Then Continue For
+                        Dim ty = JetSql.ClrType(Convert.ToString(col(2)))
+                        Dim had As Type = Nothing
+                        If types.TryGetValue(up, had) AndAlso had IsNot ty Then ty = Nothing
+                        types(up) = ty
                     Next
                 Catch ex As SqliteException
                 End Try
             Next
             SyncLock NameCache
                 NameCache(key) = New KeyValuePair(Of Long, Dictionary(Of String, String))(ver, names)
+                TypeCache(key) = types
             End SyncLock
             Return names
+        End Function
+
+        ' Declared type of a column name that means the same type in every table of the file (for results without one).
+        Friend Function ColumnTypes() As Dictionary(Of String, Type)
+            SyncLock NameCache
+                Dim d As Dictionary(Of String, Type) = Nothing
+                TypeCache.TryGetValue(JetSql.DataSourceOf(_cs).ToUpperInvariant(), d)
+                Return d
+            End SyncLock
         End Function
 
         Friend Function Scalar(sqlText As String) As Object
@@ -482,7 +500,7 @@ Namespace Global.System.Data.OleDb
                 Dim result As OleDbDataReader = Nothing
                 For Each s In plan.Sqls
                     Using r = Bind(c, s).ExecuteReader()
-                        result = New OleDbDataReader(r)
+                        result = New OleDbDataReader(r, _conn.ColumnTypes())
                     End Using
                 Next
                 If plan.IsDdl OrElse result Is Nothing Then Return New OleDbDataReader(Nothing)
@@ -543,13 +561,15 @@ Namespace Global.System.Data.OleDb
         Private _closed As Boolean
         Private ReadOnly _affected As Integer = -1
 
-        Friend Sub New(r As SqliteDataReader)
+        Friend Sub New(r As SqliteDataReader, Optional known As Dictionary(Of String, Type) = Nothing)
             If r Is Nothing Then _affected = 0 : Return
             If r.FieldCount = 0 Then _affected = r.RecordsAffected : Return
             For i = 0 To r.FieldCount - 1
                 _names.Add(r.GetName(i))
                 _decl.Add(r.GetDataTypeName(i))
-                _types.Add(JetSql.ClrType(_decl(i)))
+                Dim ty = JetSql.ClrType(_decl(i))
+                If ty Is Nothing AndAlso known IsNot Nothing Then known.TryGetValue(_names(i).ToUpperInvariant(), ty)
+                _types.Add(ty)
             Next
             While r.Read()
                 Dim v(r.FieldCount - 1) As Object
@@ -582,6 +602,8 @@ Namespace Global.System.Data.OleDb
                         ty = GetType(Object)
                     End If
                 Next
+                ' text in the stored date form (e.g. Max(Datum)) is a date
+                If ty Is GetType(String) AndAlso _rows.TrueForAll(Function(row) TypeOf row(i) Is DBNull OrElse Regex.IsMatch(CStr(row(i)), "^\d{4}-\d\d-\d\d \d\d:\d\d:\d\d$")) Then ty = GetType(DateTime)
                 If ty Is GetType(Long) AndAlso _rows.TrueForAll(Function(row) TypeOf row(i) Is DBNull OrElse Math.Abs(CLng(row(i))) <= Integer.MaxValue) Then ty = GetType(Integer)
                 _types(i) = If(ty, GetType(Object))
                 If ty IsNot Nothing AndAlso ty IsNot GetType(Object) Then
