@@ -260,6 +260,8 @@ Namespace Global.System.Data.OleDb
                 Dim k = t(i)
                 Select Case k.Kind
                     Case "S"c
+                        ' a date written as text ('01/01/2016') is stored as a date
+                        If Regex.IsMatch(k.Text, "^\d{1,2}[./]\d{1,2}[./]\d{4}( \d{1,2}:\d\d(:\d\d)?)?$") AndAlso ParseDate(k.Text, False) IsNot Nothing Then k.Text = DateText(CDate(ParseDate(k.Text, False)))
                         k.Text = "'" & k.Text.Replace("'", "''") & "'"
                         k.Kind = "L"c
                     Case "D"c
