@@ -8,7 +8,6 @@ Namespace Global.System.Data.OleDb
 
     Public NotInheritable Class OleDbSchemaGuid
         Public Shared ReadOnly Tables As New Guid("c8b52229-5cf3-11ce-ade5-00aa0044773d")
-        Public Shared ReadOnly Columns As New Guid("c8b52214-5cf3-11ce-ade5-00aa0044773d")
     End Class
 
     Public Class OleDbException
@@ -21,7 +20,6 @@ Namespace Global.System.Data.OleDb
 
     Public Class OleDbConnection
         Inherits DbConnection
-        Implements ICloneable
 
         Private _cs As String = ""
         Friend Sql As SqliteConnection
@@ -104,12 +102,6 @@ Namespace Global.System.Data.OleDb
         Protected Overrides Function CreateDbCommand() As DbCommand
             Return New OleDbCommand("", Me)
         End Function
-        Public Shadows Function CreateCommand() As OleDbCommand
-            Return New OleDbCommand("", Me)
-        End Function
-        Public Function Clone() As Object Implements ICloneable.Clone
-            Return New OleDbConnection(_cs)
-        End Function
 
         ' Schema names in upper case → as spelt in the file (kept per file and schema version).
         Friend Function SchemaNames() As Dictionary(Of String, String)
@@ -182,39 +174,26 @@ Namespace Global.System.Data.OleDb
 
         Public Function GetOleDbSchemaTable(schema As Guid, restrictions As Object()) As DataTable
             If Sql Is Nothing Then Throw New InvalidOperationException("Die Verbindung ist geschlossen.")
+            If schema <> OleDbSchemaGuid.Tables Then Throw New NotSupportedException("Nur OleDbSchemaGuid.Tables wird unterstützt.")
             Dim r = If(restrictions, New Object() {})
             Dim want = Function(i As Integer, v As String) i >= r.Length OrElse r(i) Is Nothing OrElse String.Equals(CStr(r(i)), v, StringComparison.OrdinalIgnoreCase)
-            Dim dt As New DataTable(If(schema = OleDbSchemaGuid.Columns, "Columns", "Tables"))
-            If schema = OleDbSchemaGuid.Columns Then
-                For Each c In {"TABLE_CATALOG", "TABLE_SCHEMA", "TABLE_NAME", "COLUMN_NAME", "DATA_TYPE", "IS_NULLABLE"}
-                    dt.Columns.Add(c, If(c = "DATA_TYPE", GetType(String), If(c = "IS_NULLABLE", GetType(Boolean), GetType(String))))
-                Next
-                dt.Columns.Add("ORDINAL_POSITION", GetType(Long))
-                For Each tbl In Rows("SELECT name FROM sqlite_master WHERE type IN ('table','view') AND name NOT LIKE 'sqlite%' ORDER BY name")
-                    If Not want(2, CStr(tbl(0))) Then Continue For
-                    For Each col In Rows("PRAGMA table_info(""" & CStr(tbl(0)).Replace("""", """""") & """)")
-                        If want(3, CStr(col(1))) Then dt.Rows.Add(DBNull.Value, DBNull.Value, tbl(0), col(1), col(2), CLng(col(3)) = 0, CLng(col(0)) + 1)
-                    Next
-                Next
-            Else
-                For Each c In {"TABLE_CATALOG", "TABLE_SCHEMA", "TABLE_NAME", "TABLE_TYPE", "DESCRIPTION"}
-                    dt.Columns.Add(c, GetType(String))
-                Next
-                dt.Columns.Add("TABLE_GUID", GetType(Guid))
-                dt.Columns.Add("TABLE_PROPID", GetType(Long))
-                dt.Columns.Add("DATE_CREATED", GetType(DateTime))
-                dt.Columns.Add("DATE_MODIFIED", GetType(DateTime))
-                For Each tbl In Rows("SELECT name, upper(type) FROM sqlite_master WHERE type IN ('table','view') AND name NOT LIKE 'sqlite%' ORDER BY name")
-                    If want(2, CStr(tbl(0))) AndAlso want(3, CStr(tbl(1))) Then dt.Rows.Add(DBNull.Value, DBNull.Value, tbl(0), tbl(1), DBNull.Value)
-                Next
-            End If
+            Dim dt As New DataTable("Tables")
+            For Each c In {"TABLE_CATALOG", "TABLE_SCHEMA", "TABLE_NAME", "TABLE_TYPE", "DESCRIPTION"}
+                dt.Columns.Add(c, GetType(String))
+            Next
+            dt.Columns.Add("TABLE_GUID", GetType(Guid))
+            dt.Columns.Add("TABLE_PROPID", GetType(Long))
+            dt.Columns.Add("DATE_CREATED", GetType(DateTime))
+            dt.Columns.Add("DATE_MODIFIED", GetType(DateTime))
+            For Each tbl In Rows("SELECT name, upper(type) FROM sqlite_master WHERE type IN ('table','view') AND name NOT LIKE 'sqlite%' ORDER BY name")
+                If want(2, CStr(tbl(0))) AndAlso want(3, CStr(tbl(1))) Then dt.Rows.Add(DBNull.Value, DBNull.Value, tbl(0), tbl(1), DBNull.Value)
+            Next
             Return dt
         End Function
     End Class
 
     Public Class OleDbParameter
         Inherits DbParameter
-        Implements ICloneable
         Private _value As Object
         Private _name As String = ""
         Private _src As String = ""
@@ -256,9 +235,6 @@ Namespace Global.System.Data.OleDb
         Public Overrides Sub ResetDbType()
             DbType = DbType.Object
         End Sub
-        Public Function Clone() As Object Implements ICloneable.Clone
-            Return New OleDbParameter(_name, _value) With {.SourceColumn = _src, .SourceVersion = SourceVersion, .Direction = Direction}
-        End Function
     End Class
 
     Public Class OleDbParameterCollection
@@ -367,7 +343,6 @@ Namespace Global.System.Data.OleDb
 
     Public Class OleDbCommand
         Inherits DbCommand
-        Implements ICloneable
 
         Private _conn As OleDbConnection
         Private ReadOnly _params As New OleDbParameterCollection
@@ -428,14 +403,6 @@ Namespace Global.System.Data.OleDb
         Protected Overrides Function CreateDbParameter() As DbParameter
             Return New OleDbParameter()
         End Function
-        Public Shadows Function CreateParameter() As OleDbParameter
-            Return New OleDbParameter()
-        End Function
-        Public Function Clone() As Object Implements ICloneable.Clone
-            Dim c As New OleDbCommand(_text, _conn) With {.CommandType = CommandType, .UpdatedRowSource = UpdatedRowSource}
-            For Each p As OleDbParameter In _params : c.Parameters.Add(CType(p.Clone(), OleDbParameter)) : Next
-            Return c
-        End Function
 
         Public Overrides Function ExecuteNonQuery() As Integer
             Return Run().RecordsAffected
@@ -446,9 +413,6 @@ Namespace Global.System.Data.OleDb
             Return Nothing
         End Function
         Public Shadows Function ExecuteReader() As OleDbDataReader
-            Return Run()
-        End Function
-        Public Shadows Function ExecuteReader(behavior As CommandBehavior) As OleDbDataReader
             Return Run()
         End Function
         Protected Overrides Function ExecuteDbDataReader(behavior As CommandBehavior) As DbDataReader
@@ -754,7 +718,6 @@ Namespace Global.System.Data.OleDb
 
     Public Class OleDbDataAdapter
         Inherits DbDataAdapter
-        Implements ICloneable
 
         Friend Builder As OleDbCommandBuilder
 
@@ -803,9 +766,6 @@ Namespace Global.System.Data.OleDb
             End Set
         End Property
 
-        Public Function Clone() As Object Implements ICloneable.Clone
-            Return New OleDbDataAdapter(SelectCommand)
-        End Function
 
         Protected Overrides Function Update(dataRows() As DataRow, tableMapping As DataTableMapping) As Integer
             If Builder IsNot Nothing AndAlso dataRows.Length > 0 Then Builder.Prepare(dataRows(0).Table)
@@ -828,8 +788,6 @@ Namespace Global.System.Data.OleDb
         Private _key As String, _keyCol As String, _auto As Boolean
 
         Public Property ConflictOption As ConflictOption = ConflictOption.CompareAllSearchableValues
-        Public Property QuotePrefix As String = "["
-        Public Property QuoteSuffix As String = "]"
 
         Public Sub New()
         End Sub
@@ -848,9 +806,6 @@ Namespace Global.System.Data.OleDb
             End Set
         End Property
 
-        Public Sub RefreshSchema()
-            _made.Clear()
-        End Sub
 
         Private Function Mine(c As OleDbCommand) As Boolean
             Return c Is Nothing OrElse _made.Contains(c)
