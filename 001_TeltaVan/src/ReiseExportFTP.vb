@@ -551,7 +551,7 @@ Public Class ReiseExportFTP
             DevExpress.XtraEditors.XtraMessageBox.Show(excep1.ToString, excep1.Source)
             Return False
         Finally
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(cat)
+            If System.Runtime.InteropServices.Marshal.IsComObject(cat) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(cat)
             cat = Nothing
             GC.Collect()
         End Try
