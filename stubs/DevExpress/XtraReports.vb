@@ -288,8 +288,9 @@ Namespace DevExpress.XtraReports.UI
         Public Property PageInfo As PageInfo = PageInfo.NumberOfTotal
     End Class
 
+    ' A line to the code, which casts page breaks named Umbruch to XRLine (Reisen.9.vb); the renderer breaks the page.
     Public Class XRPageBreak
-        Inherits XRControl
+        Inherits XRLine
     End Class
 
     Public Class Subreport

@@ -51,6 +51,7 @@ Namespace DevExpress.XtraReports.UI
         Private _top As XtraReport
         Private _topScope As DataScope
         Private _inPageBand As Boolean
+        Private _pageBodyStart As Integer
 
         Public Function Render(report As XtraReport) As String
             _top = report
@@ -126,6 +127,7 @@ Namespace DevExpress.XtraReports.UI
             Next
             RenderPageBand(_top.BandOf(Of TopMarginBand)())
             RenderPageBand(_top.BandOf(Of PageHeaderBand)())
+            _pageBodyStart = _lines.Count
         End Sub
 
         Private Sub EndPage()
@@ -165,7 +167,8 @@ Namespace DevExpress.XtraReports.UI
                     If source IsNot Nothing Then RenderReport(source, scope)
                 ElseIf TypeOf c Is XRPageBreak Then
                     Flush(items, prefix)
-                    If Not _inPageBand Then
+                    ' A break on a page that has nothing below its header yet starts no empty page.
+                    If Not _inPageBand AndAlso _lines.Count > _pageBodyStart Then
                         EndPage()
                         StartPage()
                     End If

@@ -1,0 +1,48 @@
+' Report class missing from the first commit: the activity report of one trip, read from the saved query tätigkeitsbericht
+' (Reisen.9.vb sets OleDbSelectCommand1 to the trip's rows, ordered by Datum, von, bis).
+Public Class ReportTätigkeitsbericht
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+    Friend WithEvents OleDbConnection1 As System.Data.OleDb.OleDbConnection
+    Friend WithEvents OleDbSelectCommand1 As System.Data.OleDb.OleDbCommand
+    Friend WithEvents OleDbDataAdapter1 As System.Data.OleDb.OleDbDataAdapter
+    Friend WithEvents DataSetTätigkeitsbericht1 As System.Data.DataSet
+
+    Public Sub New(ByVal Container As System.ComponentModel.IContainer)
+        MyClass.New()
+        Container.Add(Me)
+    End Sub
+
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+        OleDbConnection1.ConnectionString = ConnReisen
+    End Sub
+
+    Private Sub InitializeComponent()
+        Me.OleDbConnection1 = New System.Data.OleDb.OleDbConnection
+        Me.OleDbSelectCommand1 = New System.Data.OleDb.OleDbCommand("SELECT * FROM tätigkeitsbericht ORDER BY Datum, von, bis", Me.OleDbConnection1)
+        Me.OleDbDataAdapter1 = New System.Data.OleDb.OleDbDataAdapter(Me.OleDbSelectCommand1)
+        Me.OleDbDataAdapter1.TableMappings.Add("Table", "Tätigkeitsbericht")
+        Me.DataSetTätigkeitsbericht1 = New System.Data.DataSet("DataSetTätigkeitsbericht")
+
+        ' Reisen.9.vb fills the trip labels through FindControl.
+        Dim ReportHeader As New DevExpress.XtraReports.UI.ReportHeaderBand With {.Name = "ReportHeader", .Height = 180}
+        ReportHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Titel("XrLabel1", " Tätigkeitsbericht", 0),
+            Reiseangaben(25, "Belegnummer", "Beleg:"),
+            Tabelle("XrTable1", 0, 145, 686, Reihe(Zelle("XrTableCell1", "Datum", 0.14, , , True), Zelle("XrTableCell2", "von", 0.09, , , True),
+                Zelle("XrTableCell3", "bis", 0.09, , , True), Zelle("XrTableCell4", "Tätigkeit", 0.68, , , True)))})
+
+        Dim Detail As New DevExpress.XtraReports.UI.DetailBand With {.Name = "Detail", .Height = 19}
+        Detail.Controls.Add(Tabelle("XrTable2", 0, 0, 686, Reihe(Zelle("_Datum", "", 0.14, "Tätigkeitsbericht.Datum", "{0:dd.MM.yyyy}"),
+            Zelle("_von", "", 0.09, "Tätigkeitsbericht.von", "{0:HH:mm}"), Zelle("_bis", "", 0.09, "Tätigkeitsbericht.bis", "{0:HH:mm}"),
+            Zelle("_Tätigkeit", "", 0.68, "Tätigkeitsbericht.Tätigkeit"))))
+
+        Me.Bands.AddRange(New DevExpress.XtraReports.UI.Band() {Detail, ReportHeader})
+        Me.DataAdapter = Me.OleDbDataAdapter1
+        Me.DataMember = "Tätigkeitsbericht"
+        Me.DataSource = Me.DataSetTätigkeitsbericht1
+        Me.Margins = New System.Drawing.Printing.Margins(80, 60, 42, 42)
+    End Sub
+
+End Class
