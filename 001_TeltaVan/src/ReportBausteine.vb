@@ -2,8 +2,8 @@
 ' ReportLohnsteuerbericht, ReportTätigkeitsbericht, ReportZusammenfassung), laid out like ReportAbrechnung.
 Friend Module ReportBausteine
 
-    Friend ReadOnly Normal As New Font("Arial", 8.25!)
-    Friend ReadOnly Fett As New Font("Arial", 8.25!, FontStyle.Bold)
+    Private ReadOnly Normal As New Font("Arial", 8.25!)
+    Private ReadOnly Fett As New Font("Arial", 8.25!, FontStyle.Bold)
 
     Friend Function Lbl(name As String, text As String, x As Integer, y As Integer, w As Integer, Optional bold As Boolean = False, Optional h As Integer = 17) As DevExpress.XtraReports.UI.XRLabel
         Return New DevExpress.XtraReports.UI.XRLabel With {.Name = name, .Text = text, .Location = New Point(x, y), .Size = New Size(w, h), .Font = If(bold, Fett, Normal), .Multiline = h > 17}
