@@ -583,7 +583,7 @@ Partial Public Class Reisen
                                 .EinzelaufstellungSubreport.Location = New Point(0, 33)
                                 ' The Umbruch line is shown in the preceding report only when
                                 ' another report follows it.
-                                CType(rptAbrechnung.FindControl("Umbruch", True), XRLine).Visible = True
+                                CType(rptAbrechnung.FindControl("Umbruch", True), XRPageBreak).Visible = True
                             Else
                                 .EinzelaufstellungSubreport.Location = New Point(0, 0)
                             End If
@@ -615,7 +615,7 @@ Partial Public Class Reisen
                             .LohnsteuerberichtSubreport.Visible = True
                             .LohnsteuerberichtSubreport.ReportSource = rptLohnsteuerbericht
                             If Tätigkeitsbericht Then
-                                CType(rptLohnsteuerbericht.FindControl("Umbruch", True), XRLine).Visible = True
+                                CType(rptLohnsteuerbericht.FindControl("Umbruch", True), XRPageBreak).Visible = True
                             End If
                         Else
                             .LohnsteuerberichtSubreport.Visible = False

@@ -288,9 +288,9 @@ Namespace DevExpress.XtraReports.UI
         Public Property PageInfo As PageInfo = PageInfo.NumberOfTotal
     End Class
 
-    ' A line to the code, which casts page breaks named Umbruch to XRLine (Reisen.9.vb); the renderer breaks the page.
+    ' The renderer starts a new page at a visible page break.
     Public Class XRPageBreak
-        Inherits XRLine
+        Inherits XRControl
     End Class
 
     Public Class Subreport
