@@ -115,6 +115,7 @@ Namespace DevExpress.XtraEditors
         Public ReadOnly Property AppearanceCaption As New AppearanceObject
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
         Public Property ShowCaption As Boolean = True
+        Public Property BorderStyle As BorderStyles
         Public Sub New()
             AppearanceLink.Link(Appearance, Me)
         End Sub
@@ -138,6 +139,8 @@ Namespace DevExpress.XtraEditors
         Inherits Label
         Private _mode As LabelAutoSizeMode
         Public ReadOnly Property Appearance As New AppearanceObject
+        Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
+        Public Property LineColor As Color
         Public Property LineLocation As LineLocation
         Public Property LineVisible As Boolean
         Public Property LineOrientation As LabelLineOrientation
@@ -150,6 +153,14 @@ Namespace DevExpress.XtraEditors
                                                TextAlign = AppearanceLink.ToContent(Appearance.TextOptions.HAlignment, Appearance.TextOptions.VAlignment, ContentAlignment.TopLeft)
                                            End Sub
         End Sub
+        Public Property ToolTip As String
+            Get
+                Return ToolTipController.DefaultController.Tip.GetToolTip(Me)
+            End Get
+            Set(value As String)
+                ToolTipController.DefaultController.SetToolTip(Me, value)
+            End Set
+        End Property
         Public Shadows Property AutoSizeMode As LabelAutoSizeMode
             Get
                 Return _mode

@@ -204,6 +204,9 @@ Namespace DevExpress.XtraEditors
         Public Overridable Sub SelectAll()
         End Sub
 
+        Public Overridable Sub DeselectAll()
+        End Sub
+
         Public Function DoValidate() As Boolean
             Dim a As New CancelEventArgs
             OnValidating(a)
@@ -331,6 +334,10 @@ Namespace DevExpress.XtraEditors
 
         Public Overrides Sub SelectAll()
             Box.SelectAll()
+        End Sub
+
+        Public Overrides Sub DeselectAll()
+            Box.DeselectAll()
         End Sub
 
         Public Property SelectionStart As Integer
@@ -915,6 +922,28 @@ Namespace DevExpress.XtraEditors
                 e.Handled = True
             End If
         End Sub
+    End Class
+
+    ' A one-line box whose popup edits the whole multi-line text.
+    Public Class MemoExEdit
+        Inherits PopupBaseEdit
+        Protected Overrides Function CreateRepositoryItem() As RepositoryItem
+            Return New RepositoryItemMemoExEdit
+        End Function
+        Protected Overrides Function CreatePopupControl() As Control
+            Return New TextBox With {.Multiline = True, .AcceptsReturn = True, .ScrollBars = ScrollBars.Vertical}
+        End Function
+        Protected Overrides Sub FillPopup(c As Control)
+            c.Text = Convert.ToString(If(IsDBNull(_value), "", _value))
+        End Sub
+        Protected Overrides Function GetPopupValue(c As Control) As Object
+            Return c.Text
+        End Function
+        Protected Overrides ReadOnly Property AcceptOnOuterClose As Boolean
+            Get
+                Return True
+            End Get
+        End Property
     End Class
 
     Public Class FontEdit

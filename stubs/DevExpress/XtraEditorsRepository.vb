@@ -338,15 +338,6 @@ Namespace DevExpress.XtraEditors.Repository
         End Function
     End Class
 
-    Public Class RepositoryItemMemoExEdit
-        Inherits RepositoryItemMemoEdit
-        Public Property ShowIcon As Boolean = True
-        Public Overrides ReadOnly Property EditorTypeName As String
-            Get
-                Return "MemoExEdit"
-            End Get
-        End Property
-    End Class
 
     Public Class RepositoryItemButtonEdit
         Inherits RepositoryItemTextEdit
@@ -439,6 +430,18 @@ Namespace DevExpress.XtraEditors.Repository
         Friend Sub RaiseClosed(sender As Object, e As ClosedEventArgs)
             RaiseEvent Closed(sender, e)
         End Sub
+    End Class
+
+    Public Class RepositoryItemMemoExEdit
+        Inherits RepositoryItemPopupBase
+        Public Overrides ReadOnly Property EditorTypeName As String
+            Get
+                Return "MemoExEdit"
+            End Get
+        End Property
+        Protected Overrides Function CreateEditorInstance() As BaseEdit
+            Return New MemoExEdit
+        End Function
     End Class
 
     Public Class RepositoryItemComboBox

@@ -19,17 +19,6 @@ Namespace DevExpress.XtraTab
         Inherits TabPage
         Private _visible As Boolean = True
         Friend TabOwner As XtraTabControl
-        Public ReadOnly Property Appearance As New XtraTabPageAppearance
-        Public Property Image As Image
-        Public Property TooltipTitle As String
-        Public Property PageEnabled As Boolean
-            Get
-                Return Enabled
-            End Get
-            Set(value As Boolean)
-                Enabled = value
-            End Set
-        End Property
         Public Property PageVisible As Boolean
             Get
                 Return _visible
@@ -40,11 +29,6 @@ Namespace DevExpress.XtraTab
                 If TabOwner IsNot Nothing Then TabOwner.SyncPages()
             End Set
         End Property
-    End Class
-
-    Public Class XtraTabPageAppearance
-        Public ReadOnly Property Header As New DevExpress.Utils.AppearanceObject
-        Public ReadOnly Property PageClient As New DevExpress.Utils.AppearanceObject
     End Class
 
     ' All pages of the control, hidden ones included; the WinForms TabPages hold only the visible ones.
@@ -59,11 +43,6 @@ Namespace DevExpress.XtraTab
                 Add(p)
             Next
         End Sub
-        Public Overloads Function Add(text As String) As XtraTabPage
-            Dim p As New XtraTabPage With {.Text = text}
-            Add(p)
-            Return p
-        End Function
         Protected Overrides Sub InsertItem(index As Integer, item As XtraTabPage)
             MyBase.InsertItem(index, item)
             item.TabOwner = _owner
@@ -88,15 +67,29 @@ Namespace DevExpress.XtraTab
         Inherits TabControl
         Implements ISupportInitialize
         Public Event SelectedPageChanged As TabPageChangedEventHandler
-        Public Event SelectedPageChanging As TabPageChangingEventHandler
         Private ReadOnly _pages As XtraTabPageCollection
         Private _wanted As XtraTabPage
         Private _prev As XtraTabPage
         Private _sync As Boolean
-        Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
-        Public Property BorderStyle As DevExpress.XtraEditors.Controls.BorderStyles
-        Public Property BorderStylePage As DevExpress.XtraEditors.Controls.BorderStyles
-        Public Property HeaderLocation As TabHeaderLocation = TabHeaderLocation.Top
+        Private _showHeader As DevExpress.Utils.DefaultBoolean = DevExpress.Utils.DefaultBoolean.Default
+
+        ' False hides the tab strip (flat, one-pixel headers); the pages stay switchable by code.
+        Public Property ShowTabHeader As DevExpress.Utils.DefaultBoolean
+            Get
+                Return _showHeader
+            End Get
+            Set(value As DevExpress.Utils.DefaultBoolean)
+                _showHeader = value
+                If value = DevExpress.Utils.DefaultBoolean.False Then
+                    Appearance = TabAppearance.FlatButtons
+                    ItemSize = New Size(0, 1)
+                    SizeMode = TabSizeMode.Fixed
+                Else
+                    Appearance = TabAppearance.Normal
+                    SizeMode = TabSizeMode.Normal
+                End If
+            End Set
+        End Property
 
         Public Sub New()
             _pages = New XtraTabPageCollection(Me)
@@ -115,15 +108,6 @@ Namespace DevExpress.XtraTab
             Set(value As XtraTabPage)
                 _wanted = value
                 If value IsNot Nothing AndAlso MyBase.TabPages.Contains(value) Then SelectedTab = value
-            End Set
-        End Property
-
-        Public Property SelectedTabPageIndex As Integer
-            Get
-                Return _pages.IndexOf(SelectedTabPage)
-            End Get
-            Set(value As Integer)
-                If value >= 0 AndAlso value < _pages.Count Then SelectedTabPage = _pages(value)
             End Set
         End Property
 
@@ -167,14 +151,6 @@ Namespace DevExpress.XtraTab
             RaiseEvent SelectedPageChanged(Me, New TabPageChangedEventArgs(old, cur))
         End Sub
 
-        Protected Overrides Sub OnSelecting(e As TabControlCancelEventArgs)
-            MyBase.OnSelecting(e)
-            If _sync Then Return
-            Dim a As New TabPageChangingEventArgs(SelectedTabPage, TryCast(e.TabPage, XtraTabPage))
-            RaiseEvent SelectedPageChanging(Me, a)
-            e.Cancel = a.Cancel
-        End Sub
-
         Protected Overrides Sub OnSelectedIndexChanged(e As EventArgs)
             MyBase.OnSelectedIndexChanged(e)
             If Not _sync Then FireChanged()
@@ -185,22 +161,5 @@ Namespace DevExpress.XtraTab
         Public Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
     End Class
-
-    Public Class TabPageChangingEventArgs
-        Inherits TabPageChangedEventArgs
-        Public Property Cancel As Boolean
-        Public Sub New(prevPage As XtraTabPage, page As XtraTabPage)
-            MyBase.New(prevPage, page)
-        End Sub
-    End Class
-
-    Public Delegate Sub TabPageChangingEventHandler(sender As Object, e As TabPageChangingEventArgs)
-
-    Public Enum TabHeaderLocation
-        Top
-        Bottom
-        Left
-        Right
-    End Enum
 
 End Namespace
