@@ -549,6 +549,25 @@ Namespace DevExpress.XtraEditors
             End RaiseEvent
         End Event
 
+        ' Mono's ToolStripControlHost also disposes its control from the finalizer, which fails there.
+        Private Class PopupHost
+            Inherits ToolStripControlHost
+            Public Sub New(c As Control)
+                MyBase.New(c)
+            End Sub
+            Protected Overrides Sub Dispose(disposing As Boolean)
+                If disposing Then MyBase.Dispose(disposing)
+            End Sub
+        End Class
+
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing AndAlso _dd IsNot Nothing Then
+                _dd.Dispose()
+                _dd = Nothing
+            End If
+            MyBase.Dispose(disposing)
+        End Sub
+
         Public ReadOnly Property IsPopupOpen As Boolean
             Get
                 Return _dd IsNot Nothing AndAlso _dd.Visible
@@ -586,7 +605,7 @@ Namespace DevExpress.XtraEditors
             If a.Cancel Then Return
             If _dd Is Nothing Then
                 Dim c = CreatePopupControl()
-                _host = New ToolStripControlHost(c) With {.Margin = Padding.Empty, .Padding = Padding.Empty, .AutoSize = False}
+                _host = New PopupHost(c) With {.Margin = Padding.Empty, .Padding = Padding.Empty, .AutoSize = False}
                 _dd = New ToolStripDropDown With {.Padding = Padding.Empty, .AutoClose = True}
                 _dd.Items.Add(_host)
                 AddHandler _dd.Closed, AddressOf DropDownClosed
@@ -1216,7 +1235,6 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Sub UpdateDisplay()
             Dim cb = DirectCast(Inner, CheckBox)
             cb.CheckState = CheckState
-            _wasChecked = Checked
             If Properties.CheckStyle = CheckStyles.UserDefined Then
                 cb.Image = If(Checked, Properties.PictureChecked, Properties.PictureUnchecked)
                 cb.ImageAlign = ContentAlignment.MiddleLeft
@@ -1333,7 +1351,6 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Sub UpdateDisplay()
             If _radios Is Nothing Then Return
             Dim sel = SelectedIndex
-            _lastIndex = sel
             For i As Integer = 0 To _radios.Count - 1
                 _radios(i).Checked = (i = sel)
                 _radios(i).TabStop = (i = sel) OrElse (sel < 0 AndAlso i = 0)

@@ -105,7 +105,8 @@ Namespace DevExpress.XtraEditors.Repository
         ArrowDownRight
     End Enum
 
-    ' Settings and events of an editor. The events are raised by the editor that uses the item, with itself as sender.
+    ' Settings and events of an editor. The events are raised by the editor that uses the item, with itself as sender;
+    ' value events stay silent between BeginInit and EndInit (while the designer sets the editor up).
     Public Class RepositoryItem
         Inherits Component
         Implements ISupportInitialize
@@ -216,9 +217,11 @@ Namespace DevExpress.XtraEditors.Repository
         End Sub
 
         Friend Sub RaiseEditValueChanged(sender As Object, e As EventArgs)
+            If Initializing > 0 Then Return
             RaiseEvent EditValueChanged(sender, e)
         End Sub
         Friend Sub RaiseEditValueChanging(sender As Object, e As ChangingEventArgs)
+            If Initializing > 0 Then Return
             RaiseEvent EditValueChanging(sender, e)
         End Sub
         Friend Sub RaiseKeyDown(sender As Object, e As KeyEventArgs)
@@ -464,6 +467,7 @@ Namespace DevExpress.XtraEditors.Repository
             Return New ComboBoxEdit
         End Function
         Friend Sub RaiseSelectedIndexChanged(sender As Object, e As EventArgs)
+            If Initializing > 0 Then Return
             RaiseEvent SelectedIndexChanged(sender, e)
             RaiseEvent SelectedValueChanged(sender, e)
         End Sub
@@ -661,6 +665,7 @@ Namespace DevExpress.XtraEditors.Repository
             Return New DateEdit
         End Function
         Friend Sub RaiseDateTimeChanged(sender As Object, e As EventArgs)
+            If Initializing > 0 Then Return
             RaiseEvent DateTimeChanged(sender, e)
         End Sub
         Public Overrides Function GetDisplayText(editValue As Object) As String
@@ -764,6 +769,7 @@ Namespace DevExpress.XtraEditors.Repository
             Return If(IsChecked(editValue), "Checked", "Unchecked")
         End Function
         Friend Sub RaiseCheckedChanged(sender As Object, e As EventArgs)
+            If Initializing > 0 Then Return
             RaiseEvent CheckedChanged(sender, e)
             RaiseEvent CheckStateChanged(sender, e)
         End Sub
@@ -805,6 +811,7 @@ Namespace DevExpress.XtraEditors.Repository
             Return If(i < 0, "", Items(i).Description)
         End Function
         Friend Sub RaiseSelectedIndexChanged(sender As Object, e As EventArgs)
+            If Initializing > 0 Then Return
             RaiseEvent SelectedIndexChanged(sender, e)
         End Sub
     End Class

@@ -147,13 +147,14 @@ Namespace DevExpress.XtraTab
             If cur Is _prev Then Return
             Dim old = _prev
             _prev = cur
-            If cur IsNot Nothing Then _wanted = cur
             RaiseEvent SelectedPageChanged(Me, New TabPageChangedEventArgs(old, cur))
         End Sub
 
         Protected Overrides Sub OnSelectedIndexChanged(e As EventArgs)
             MyBase.OnSelectedIndexChanged(e)
-            If Not _sync Then FireChanged()
+            If _sync Then Return
+            _wanted = SelectedTabPage
+            FireChanged()
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
