@@ -30,22 +30,17 @@ Namespace DevExpress.Skins
 
     Public Class SkinManager
         Public Shared ReadOnly Property [Default] As New SkinManager
-        Private Shared _formSkins As Boolean
+        Friend Shared Property FormSkinsEnabled As Boolean
         Public ReadOnly Property Skins As New SkinContainerCollection
         Public Sub New()
             Skins.AddNames("Caramel", "Money Twins", "Lilian", "The Asphalt World", "iMaginary", "Black", "Blue")
         End Sub
         Public Shared Sub EnableFormSkins()
-            _formSkins = True
+            FormSkinsEnabled = True
         End Sub
         Public Shared Sub DisableFormSkins()
-            _formSkins = False
+            FormSkinsEnabled = False
         End Sub
-        Public Shared ReadOnly Property AllowFormSkins As Boolean
-            Get
-                Return _formSkins
-            End Get
-        End Property
     End Class
 
 End Namespace

@@ -36,15 +36,6 @@ Namespace DevExpress.Utils
         NoWrap
     End Enum
 
-    Public Enum Trimming
-        [Default]
-        None
-        Character
-        Word
-        EllipsisCharacter
-        EllipsisWord
-        EllipsisPath
-    End Enum
 
     Public Class FormatInfo
         Public Event Changed As EventHandler
@@ -78,12 +69,6 @@ Namespace DevExpress.Utils
             End Get
         End Property
 
-        Public Sub Assign(src As FormatInfo)
-            _type = src._type
-            _fmt = src._fmt
-            Format = src.Format
-            RaiseEvent Changed(Me, EventArgs.Empty)
-        End Sub
 
         ' Formats a value the way DevExpress does: "{0:...}" patterns or a plain .NET format string.
         Public Function GetDisplayText(val As Object) As String
@@ -167,7 +152,6 @@ Namespace DevExpress.Utils
         Private _h As HorzAlignment
         Private _v As VertAlignment
         Private _w As WordWrap
-        Public Property Trimming As Trimming
         Public Property HAlignment As HorzAlignment
             Get
                 Return _h
@@ -214,7 +198,6 @@ Namespace DevExpress.Utils
         Private _image As Image
         Public ReadOnly Property Options As New AppearanceOptions
         Public ReadOnly Property TextOptions As New TextOptions
-        Public Property GradientMode As Drawing2D.LinearGradientMode
 
         Public Sub New()
             Options.Owner = Me
@@ -260,9 +243,10 @@ Namespace DevExpress.Utils
                 Options.UseBorderColor = Not value.IsEmpty
             End Set
         End Property
+        ' Unset, the font is the default one (as in DevExpress), so New Font(appearance.Font, style) works.
         Public Property Font As Font
             Get
-                Return _font
+                Return If(_font, Control.DefaultFont)
             End Get
             Set(value As Font)
                 _font = value
@@ -293,15 +277,6 @@ Namespace DevExpress.Utils
             If Options.UseFont AndAlso _font IsNot Nothing Then c.Font = _font
         End Sub
 
-        Public Sub Assign(src As AppearanceObject)
-            _back = src._back : _back2 = src._back2 : _fore = src._fore : _border = src._border
-            _font = src._font : _image = src._image
-            Options.UseBackColor = src.Options.UseBackColor : Options.UseForeColor = src.Options.UseForeColor
-            Options.UseFont = src.Options.UseFont : Options.UseImage = src.Options.UseImage
-            TextOptions.HAlignment = src.TextOptions.HAlignment : TextOptions.VAlignment = src.TextOptions.VAlignment
-            TextOptions.WordWrap = src.TextOptions.WordWrap
-            Options.UseTextOptions = src.Options.UseTextOptions
-        End Sub
     End Class
 
     Public Class SerializableAppearanceObject
@@ -316,15 +291,7 @@ Namespace DevExpress.Utils
         Public Sub New(key As Keys)
             Me.Key = key
         End Sub
-        Public ReadOnly Property IsExist As Boolean
-            Get
-                Return Key <> Keys.None
-            End Get
-        End Property
         Public Shared ReadOnly Property Empty As New KeyShortcut(Keys.None)
-        Public Overrides Function ToString() As String
-            Return If(IsExist, Key.ToString().Replace(", ", "+"), "")
-        End Function
     End Class
 
     ' ---- Super tooltips: shown as the plain text of their items in a WinForms ToolTip ----
@@ -333,7 +300,6 @@ Namespace DevExpress.Utils
         Public Property Image As Image
         Public Property LeftIndent As Integer
         Public ReadOnly Property Appearance As New AppearanceObject
-        Public Property AllowHtmlText As DefaultBoolean = DefaultBoolean.Default
     End Class
 
     Public Class ToolTipItem
@@ -350,32 +316,10 @@ Namespace DevExpress.Utils
 
     Public Class ToolTipItemCollection
         Inherits Collections.ObjectModel.Collection(Of BaseToolTipItem)
-        Public Overloads Function Add(text As String) As ToolTipItem
-            Dim it As New ToolTipItem With {.Text = text}
-            Add(it)
-            Return it
-        End Function
-        Public Function AddTitle(text As String) As ToolTipTitleItem
-            Dim it As New ToolTipTitleItem With {.Text = text}
-            Add(it)
-            Return it
-        End Function
-        Public Function AddSeparator() As ToolTipSeparatorItem
-            Dim it As New ToolTipSeparatorItem
-            Add(it)
-            Return it
-        End Function
     End Class
 
     Public Class SuperToolTip
         Public ReadOnly Property Items As New ToolTipItemCollection
-        Public Property AllowHtmlText As DefaultBoolean = DefaultBoolean.Default
-        Public Property MaxWidth As Integer
-        Public ReadOnly Property IsEmpty As Boolean
-            Get
-                Return Items.Count = 0
-            End Get
-        End Property
         ' The tooltip's text: title lines and text items, separators as empty lines.
         Public Overrides Function ToString() As String
             Dim sb As New Text.StringBuilder
@@ -392,11 +336,6 @@ Namespace DevExpress.Utils
         Inherits Component
         Private Shared _default As ToolTipController
         Friend ReadOnly Tip As New ToolTip
-        Public Sub New()
-        End Sub
-        Public Sub New(container As IContainer)
-            If container IsNot Nothing Then container.Add(Me)
-        End Sub
         Public Shared ReadOnly Property DefaultController As ToolTipController
             Get
                 If _default Is Nothing Then _default = New ToolTipController
@@ -411,38 +350,11 @@ Namespace DevExpress.Utils
                 Tip.AutoPopDelay = value
             End Set
         End Property
-        Public Property InitialDelay As Integer
-            Get
-                Return Tip.InitialDelay
-            End Get
-            Set(value As Integer)
-                Tip.InitialDelay = value
-            End Set
-        End Property
-        Public Property ReshowDelay As Integer
-            Get
-                Return Tip.ReshowDelay
-            End Get
-            Set(value As Integer)
-                Tip.ReshowDelay = value
-            End Set
-        End Property
-        Public Property AllowHtmlText As Boolean
-        Public Property Rounded As Boolean
-        Public Property ShowBeak As Boolean
         Public Sub SetToolTip(c As Control, text As String)
             Tip.SetToolTip(c, text)
         End Sub
         Public Sub SetSuperTip(c As Control, tip As SuperToolTip)
             Me.Tip.SetToolTip(c, If(tip Is Nothing, Nothing, tip.ToString()))
-        End Sub
-        Public Sub SetAllowHtmlText(c As Object, value As DefaultBoolean)
-        End Sub
-        Public Sub SetTitle(c As Control, title As String)
-            Tip.ToolTipTitle = title
-        End Sub
-        Public Sub HideHint()
-            Tip.Hide(Form.ActiveForm)
         End Sub
     End Class
 
@@ -466,8 +378,6 @@ Namespace DevExpress.Utils
         Public Sub SetSuperTip(c As Control, tip As SuperToolTip)
             DefaultController.SetSuperTip(c, tip)
         End Sub
-        Public Sub SetTitle(c As Control, title As String)
-        End Sub
     End Class
 
     ' ---- Image collections: a list of images; the designer's ImageStream comes from an empty .resx (Nothing) ----
@@ -480,8 +390,6 @@ Namespace DevExpress.Utils
         Inherits Component
         Implements ISupportInitialize
         Public ReadOnly Property Images As New List(Of Image)
-        Public Property ImageSize As New Size(16, 16)
-        Public Property TransparentColor As Color = Color.Transparent
         Public Sub New()
         End Sub
         Public Sub New(container As IContainer)
@@ -498,39 +406,10 @@ Namespace DevExpress.Utils
                 If value IsNot Nothing Then Images.AddRange(value.Images)
             End Set
         End Property
-        Public Sub AddImage(img As Image)
-            Images.Add(img)
-        End Sub
-        Public Sub AddImage(img As Image, name As String)
-            Images.Add(img)
-        End Sub
-        ' A WinForms ImageList with the same images, for the controls that take one.
-        Public Function ToImageList() As ImageList
-            Dim il As New ImageList With {.ImageSize = ImageSize, .ColorDepth = ColorDepth.Depth32Bit}
-            For Each i As Image In Images
-                If i IsNot Nothing Then il.Images.Add(i)
-            Next
-            Return il
-        End Function
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
         Public Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
     End Class
-
-    ' Returns the image at index from an ImageCollection or ImageList (DevExpress ImageCollection.GetImageListImage).
-    Public Module ImageHelper
-        Public Function GetImageListImage(images As Object, index As Integer) As Image
-            If index < 0 OrElse images Is Nothing Then Return Nothing
-            If TypeOf images Is ImageCollection Then
-                Dim ic = DirectCast(images, ImageCollection)
-                If index < ic.Images.Count Then Return ic.Images(index)
-            ElseIf TypeOf images Is ImageList Then
-                Dim il = DirectCast(images, ImageList)
-                If index < il.Images.Count Then Return il.Images(index)
-            End If
-            Return Nothing
-        End Function
-    End Module
 
 End Namespace

@@ -80,14 +80,6 @@ Namespace DevExpress.XtraEditors
         Private _border As BorderStyles
         Public ReadOnly Property Appearance As New AppearanceObject
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
-        Public Property ContentImage As Image
-            Get
-                Return BackgroundImage
-            End Get
-            Set(value As Image)
-                BackgroundImage = value
-            End Set
-        End Property
         Public Sub New()
             AppearanceLink.Link(Appearance, Me)
             MyBase.BorderStyle = Windows.Forms.BorderStyle.FixedSingle
@@ -112,7 +104,6 @@ Namespace DevExpress.XtraEditors
         Inherits GroupBox
         Implements ISupportInitialize
         Public ReadOnly Property Appearance As New AppearanceObject
-        Public ReadOnly Property AppearanceCaption As New AppearanceObject
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
         Public Property ShowCaption As Boolean = True
         Public Property BorderStyle As BorderStyles
@@ -144,7 +135,6 @@ Namespace DevExpress.XtraEditors
         Public Property LineLocation As LineLocation
         Public Property LineVisible As Boolean
         Public Property LineOrientation As LabelLineOrientation
-        Public Property AllowHtmlString As Boolean
         Public Sub New()
             AutoSize = True
             AddHandler Appearance.Changed, Sub()
@@ -237,7 +227,6 @@ Namespace DevExpress.XtraEditors
         Inherits ListBox
         Public ReadOnly Property Appearance As New AppearanceObject
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
-        Public Property HotTrackItems As Boolean
         Public Sub New()
             IntegralHeight = False
             AppearanceLink.Link(Appearance, Me)
@@ -246,10 +235,6 @@ Namespace DevExpress.XtraEditors
             If index < 0 OrElse index >= Items.Count Then Return Nothing
             If DataSource IsNot Nothing AndAlso ValueMember <> "" Then Return FilterItemOnProperty(Items(index), ValueMember)
             Return Items(index)
-        End Function
-        Public Overloads Function GetItemText(index As Integer) As String
-            If index < 0 OrElse index >= Items.Count Then Return ""
-            Return MyBase.GetItemText(Items(index))
         End Function
         Public Shadows Property SelectedValue As Object
             Get
@@ -321,16 +306,6 @@ Namespace DevExpress.XtraEditors
             End If
             _items(ice.Index).SetState(ice.NewValue)
             RaiseEvent ItemCheck(Me, New Controls.ItemCheckEventArgs(ice.Index, ice.NewValue))
-        End Sub
-        Public Sub CheckAll()
-            For Each it In _items
-                it.CheckState = CheckState.Checked
-            Next
-        End Sub
-        Public Sub UnCheckAll()
-            For Each it In _items
-                it.CheckState = CheckState.Unchecked
-            Next
         End Sub
     End Class
 
@@ -499,7 +474,6 @@ Namespace DevExpress.XtraEditors
     Public Class DataNavigator
         Inherits FlowLayoutPanel
         Public Event ButtonClick As NavigatorButtonClickEventHandler
-        Public Event PositionChanged As EventHandler
         Private _ds As Object
         Private _cm As CurrencyManager
         Private ReadOnly _label As New Label With {.AutoSize = True, .Margin = New Padding(4, 5, 4, 0)}
@@ -507,7 +481,6 @@ Namespace DevExpress.XtraEditors
         Public ReadOnly Property Buttons As New NavigatorButtonsBase
         Public Property TextStringFormat As String = "Record {0} of {1}"
         Public Property TextLocation As NavigatorButtonsTextLocation = NavigatorButtonsTextLocation.Center
-        Public Property PageRecordCount As Integer = 10
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
 
         Public Sub New()
@@ -568,7 +541,6 @@ Namespace DevExpress.XtraEditors
 
         Private Sub OnCmChanged(sender As Object, e As EventArgs)
             UpdateState()
-            RaiseEvent PositionChanged(Me, EventArgs.Empty)
         End Sub
 
         Private Sub UpdateState()
@@ -592,10 +564,10 @@ Namespace DevExpress.XtraEditors
             If a.Handled OrElse _cm Is Nothing Then Return
             Select Case nb.ButtonType
                 Case NavigatorButtonType.First : _cm.Position = 0
-                Case NavigatorButtonType.PrevPage : _cm.Position = Math.Max(0, _cm.Position - PageRecordCount)
+                Case NavigatorButtonType.PrevPage : _cm.Position = Math.Max(0, _cm.Position - 10)
                 Case NavigatorButtonType.Prev : _cm.Position -= 1
                 Case NavigatorButtonType.Next : _cm.Position += 1
-                Case NavigatorButtonType.NextPage : _cm.Position = Math.Min(_cm.Count - 1, _cm.Position + PageRecordCount)
+                Case NavigatorButtonType.NextPage : _cm.Position = Math.Min(_cm.Count - 1, _cm.Position + 10)
                 Case NavigatorButtonType.Last : _cm.Position = _cm.Count - 1
                 Case NavigatorButtonType.Append : _cm.AddNew()
                 Case NavigatorButtonType.Remove : If _cm.Count > 0 Then _cm.RemoveAt(_cm.Position)

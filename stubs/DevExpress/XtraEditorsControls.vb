@@ -155,13 +155,10 @@ Namespace DevExpress.XtraEditors.Controls
         Public Property Width As Integer = -1
         Public Property IsLeft As Boolean
         Public Property ImageLocation As ImageLocation
-        Public Property Shortcut As KeyShortcut = KeyShortcut.Empty
         Public Property Appearance As AppearanceObject = New SerializableAppearanceObject
         Public Property ToolTip As String = ""
         Public Property Tag As Object
         Public Property SuperTip As SuperToolTip
-        Public Property EnableImageTransparency As Boolean
-        Public Property IsDefaultButton As Boolean
 
         Public Sub New()
         End Sub
@@ -181,10 +178,8 @@ Namespace DevExpress.XtraEditors.Controls
             Me.New(kind)
             _caption = If(caption, "") : Me.Width = width : _enabled = enabled : _visible = visible
             Me.IsLeft = isLeft : Me.ImageLocation = imageLocation : _image = image
-            If shortcut IsNot Nothing Then Me.Shortcut = shortcut
             If appearance IsNot Nothing Then Me.Appearance = appearance
             Me.ToolTip = If(toolTip, "") : Me.Tag = tag : Me.SuperTip = superTip
-            Me.EnableImageTransparency = enableImageTransparency
         End Sub
 
         Private Sub Chg()
@@ -273,11 +268,6 @@ Namespace DevExpress.XtraEditors.Controls
         Public Overloads Sub AddRange(buttons As EditorButton())
             MyBase.AddRange(buttons)
         End Sub
-        Public ReadOnly Property VisibleCount As Integer
-            Get
-                Return Enumerable.Count(Me, Function(b) b.Visible)
-            End Get
-        End Property
     End Class
 
     Public Class ButtonPressedEventArgs

@@ -45,17 +45,11 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
 
-        Public Overridable ReadOnly Property EditorTypeName As String
-            Get
-                Return _props.EditorTypeName
-            End Get
-        End Property
 
         ' Makes this editor use (and raise the events of) a shared repository item.
         Friend Sub SetProperties(item As RepositoryItem)
             RemoveHandler _props.PropertiesChanged, AddressOf OnPropertiesChanged
             _props = item
-            item.OwnerEdit = Me
             AddHandler item.PropertiesChanged, AddressOf OnPropertiesChanged
             ApplyProperties()
         End Sub
@@ -186,11 +180,6 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
 
-        Public ReadOnly Property IsModified As Boolean
-            Get
-                Return False
-            End Get
-        End Property
 
         Public Shadows Function Focus() As Boolean
             If Inner IsNot Nothing AndAlso Inner.CanFocus Then Return Inner.Focus()
@@ -207,11 +196,6 @@ Namespace DevExpress.XtraEditors
         Public Overridable Sub DeselectAll()
         End Sub
 
-        Public Function DoValidate() As Boolean
-            Dim a As New CancelEventArgs
-            OnValidating(a)
-            Return Not a.Cancel
-        End Function
 
         Protected Overrides Sub OnTabStopChanged(e As EventArgs)
             MyBase.OnTabStopChanged(e)
@@ -222,41 +206,9 @@ Namespace DevExpress.XtraEditors
             MyBase.OnKeyDown(e)
             _props.RaiseKeyDown(Me, e)
         End Sub
-        Protected Overrides Sub OnKeyUp(e As KeyEventArgs)
-            MyBase.OnKeyUp(e)
-            _props.RaiseKeyUp(Me, e)
-        End Sub
-        Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
-            MyBase.OnKeyPress(e)
-            _props.RaiseKeyPress(Me, e)
-        End Sub
-        Protected Overrides Sub OnClick(e As EventArgs)
-            MyBase.OnClick(e)
-            _props.RaiseClick(Me, e)
-        End Sub
-        Protected Overrides Sub OnDoubleClick(e As EventArgs)
-            MyBase.OnDoubleClick(e)
-            _props.RaiseDoubleClick(Me, e)
-        End Sub
-        Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
-            MyBase.OnMouseDown(e)
-            _props.RaiseMouseDown(Me, e)
-        End Sub
-        Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
-            MyBase.OnMouseUp(e)
-            _props.RaiseMouseUp(Me, e)
-        End Sub
-        Protected Overrides Sub OnEnter(e As EventArgs)
-            MyBase.OnEnter(e)
-            _props.RaiseEnter(Me, e)
-        End Sub
         Protected Overrides Sub OnLeave(e As EventArgs)
             MyBase.OnLeave(e)
             _props.RaiseLeave(Me, e)
-        End Sub
-        Protected Overrides Sub OnValidating(e As CancelEventArgs)
-            MyBase.OnValidating(e)
-            _props.RaiseValidating(Me, e)
         End Sub
     End Class
 
@@ -323,6 +275,7 @@ Namespace DevExpress.XtraEditors
 
         Public Overrides Property Text As String
             Get
+                If (_value Is Nothing OrElse IsDBNull(_value)) AndAlso Not ShowsEditText Then Return ""
                 Return Box.Text
             End Get
             Set(value As String)
@@ -340,23 +293,7 @@ Namespace DevExpress.XtraEditors
             Box.DeselectAll()
         End Sub
 
-        Public Property SelectionStart As Integer
-            Get
-                Return Box.SelectionStart
-            End Get
-            Set(value As Integer)
-                Box.SelectionStart = value
-            End Set
-        End Property
 
-        Public Property SelectionLength As Integer
-            Get
-                Return Box.SelectionLength
-            End Get
-            Set(value As Integer)
-                Box.SelectionLength = value
-            End Set
-        End Property
 
         Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
             MyBase.OnKeyPress(e)
@@ -389,14 +326,8 @@ Namespace DevExpress.XtraEditors
             Box.ScrollBars = Properties.ScrollBars
             Box.WordWrap = Properties.WordWrap
             Box.AcceptsReturn = Properties.AcceptsReturn
-            Box.AcceptsTab = Properties.AcceptsTab
             MyBase.ApplyProperties()
         End Sub
-        Public ReadOnly Property Lines As String()
-            Get
-                Return Box.Lines
-            End Get
-        End Property
     End Class
 
     ' A text box with the editor buttons of Properties.Buttons beside it.
@@ -426,17 +357,6 @@ Namespace DevExpress.XtraEditors
             End RaiseEvent
         End Event
 
-        Public Custom Event ButtonPressed As ButtonPressedEventHandler
-            AddHandler(value As ButtonPressedEventHandler)
-                AddHandler Properties.ButtonPressed, value
-            End AddHandler
-            RemoveHandler(value As ButtonPressedEventHandler)
-                RemoveHandler Properties.ButtonPressed, value
-            End RemoveHandler
-            RaiseEvent(sender As Object, e As ButtonPressedEventArgs)
-                Properties.RaiseButtonPressed(sender, e)
-            End RaiseEvent
-        End Event
 
         Protected Overrides Sub ApplyProperties()
             MyBase.ApplyProperties()
@@ -475,7 +395,6 @@ Namespace DevExpress.XtraEditors
 
         Protected Overridable Sub OnEditorButtonClick(eb As EditorButton)
             Dim a As New ButtonPressedEventArgs(eb)
-            Properties.RaiseButtonPressed(Me, a)
             Properties.RaiseButtonClick(Me, a)
         End Sub
 
@@ -513,17 +432,6 @@ Namespace DevExpress.XtraEditors
             End RaiseEvent
         End Event
 
-        Public Custom Event Popup As EventHandler
-            AddHandler(value As EventHandler)
-                AddHandler Properties.Popup, value
-            End AddHandler
-            RemoveHandler(value As EventHandler)
-                RemoveHandler Properties.Popup, value
-            End RemoveHandler
-            RaiseEvent(sender As Object, e As EventArgs)
-                Properties.RaisePopup(sender, e)
-            End RaiseEvent
-        End Event
 
         Public Custom Event CloseUp As CloseUpEventHandler
             AddHandler(value As CloseUpEventHandler)
@@ -614,7 +522,6 @@ Namespace DevExpress.XtraEditors
             _host.Size = GetPopupSize(_host.Control)
             _dd.Show(Me, New Point(0, Height))
             _host.Control.Focus()
-            Properties.RaisePopup(Me, EventArgs.Empty)
         End Sub
 
         Public Sub ClosePopup()
@@ -653,7 +560,6 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Sub OnEditorButtonClick(eb As EditorButton)
             Dim a As New ButtonPressedEventArgs(eb)
-            Properties.RaiseButtonPressed(Me, a)
             If eb.Index = Properties.ActionButtonIndex Then
                 If IsPopupOpen Then CancelPopup() Else ShowPopup()
             End If
@@ -1016,12 +922,6 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Function GetPopupSize(c As Control) As Size
             Return New Size(Math.Max(Width, Properties.PopupWidth), Math.Max(1, Math.Min(Properties.Items.Count, 10)) * 18 + 6)
         End Function
-        Public Sub CheckAll()
-            For Each it In Properties.Items
-                it.SetState(CheckState.Checked)
-            Next
-            EditValue = Properties.GetCheckedItemsText()
-        End Sub
     End Class
 
     ' Lists the rows of Properties.DataSource in a ListView popup and yields the ValueMember of the picked row.
@@ -1043,9 +943,6 @@ Namespace DevExpress.XtraEditors
             Return Properties.GetFieldValue(Properties.GetDataSourceRowByKeyValue(_value), fieldName)
         End Function
 
-        Public Function GetSelectedDataRow() As Object
-            Return Properties.GetDataSourceRowByKeyValue(_value)
-        End Function
 
         Public Property ItemIndex As Integer
             Get
@@ -1114,7 +1011,7 @@ Namespace DevExpress.XtraEditors
             lv.BeginUpdate()
             lv.Items.Clear()
             lv.Columns.Clear()
-            lv.HeaderStyle = If(Properties.ShowHeader, ColumnHeaderStyle.Nonclickable, ColumnHeaderStyle.None)
+            lv.HeaderStyle = ColumnHeaderStyle.Nonclickable
             For Each col In cols
                 lv.Columns.Add(col.Caption, Math.Max(col.Width, 40) + 20,
                                If(col.Alignment = HorzAlignment.Far, HorizontalAlignment.Right, HorizontalAlignment.Left))
@@ -1151,7 +1048,7 @@ Namespace DevExpress.XtraEditors
                 w += ch.Width
             Next
             Dim rows = Math.Max(1, Math.Min(lv.Items.Count, Properties.DropDownRows))
-            Return New Size(Math.Max(Math.Max(Width, Properties.PopupWidth), w), rows * 18 + If(Properties.ShowHeader, 26, 6))
+            Return New Size(Math.Max(Math.Max(Width, Properties.PopupWidth), w), rows * 18 + 26)
         End Function
     End Class
 
@@ -1206,15 +1103,6 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
-        Public Property CheckState As CheckState
-            Get
-                If Properties.AllowGrayed AndAlso (_value Is Nothing OrElse IsDBNull(_value)) Then Return CheckState.Indeterminate
-                Return If(Checked, CheckState.Checked, CheckState.Unchecked)
-            End Get
-            Set(value As CheckState)
-                EditValue = If(value = CheckState.Indeterminate, Properties.ValueGrayed, If(value = CheckState.Checked, Properties.ValueChecked, Properties.ValueUnchecked))
-            End Set
-        End Property
 
         Protected Overrides Sub OnEditValueChanged()
             MyBase.OnEditValueChanged()
@@ -1234,7 +1122,7 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Sub UpdateDisplay()
             Dim cb = DirectCast(Inner, CheckBox)
-            cb.CheckState = CheckState
+            cb.Checked = Checked
             If Properties.CheckStyle = CheckStyles.UserDefined Then
                 cb.Image = If(Checked, Properties.PictureChecked, Properties.PictureUnchecked)
                 cb.ImageAlign = ContentAlignment.MiddleLeft
@@ -1462,9 +1350,6 @@ Namespace DevExpress.XtraEditors
             Position += Properties.Step
         End Sub
 
-        Public Sub Increment(value As Integer)
-            Position += value
-        End Sub
 
         Protected Overrides Sub ApplyProperties()
             Bar.Minimum = Math.Min(Properties.Minimum, Properties.Maximum)
@@ -1494,7 +1379,6 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Sub ApplyProperties()
             Bar.Style = ProgressBarStyle.Marquee
-            Bar.MarqueeAnimationSpeed = Properties.MarqueeAnimationSpeed
             MyBase.ApplyProperties()
         End Sub
     End Class
@@ -1536,8 +1420,6 @@ Namespace DevExpress.XtraEditors
             Dim tb = DirectCast(Inner, TrackBar)
             tb.Minimum = Properties.Minimum
             tb.Maximum = Math.Max(Properties.Minimum, Properties.Maximum)
-            tb.SmallChange = Properties.SmallChange
-            tb.LargeChange = Properties.LargeChange
             MyBase.ApplyProperties()
         End Sub
 

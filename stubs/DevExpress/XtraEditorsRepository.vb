@@ -31,11 +31,6 @@ Namespace DevExpress.XtraEditors.Mask
         Private _mask As String = ""
         Public Property UseMaskAsDisplayFormat As Boolean
         Public Property AutoComplete As AutoCompleteType
-        Public Property IgnoreMaskBlank As Boolean = True
-        Public Property SaveLiteral As Boolean = True
-        Public Property ShowPlaceHolders As Boolean = True
-        Public Property PlaceHolder As Char = "_"c
-        Public Property BeepOnError As Boolean
         Public Property MaskType As MaskType
             Get
                 Return _type
@@ -115,15 +110,7 @@ Namespace DevExpress.XtraEditors.Repository
         Public Event EditValueChanged As EventHandler
         Public Event EditValueChanging As ChangingEventHandler
         Public Event KeyDown As KeyEventHandler
-        Public Event KeyUp As KeyEventHandler
-        Public Event KeyPress As KeyPressEventHandler
-        Public Event Enter As EventHandler
         Public Event Leave As EventHandler
-        Public Event Click As EventHandler
-        Public Event DoubleClick As EventHandler
-        Public Event MouseDown As MouseEventHandler
-        Public Event MouseUp As MouseEventHandler
-        Public Event Validating As CancelEventHandler
 
         Private _readOnly As Boolean
         Private _border As BorderStyles
@@ -138,11 +125,9 @@ Namespace DevExpress.XtraEditors.Repository
         Public ReadOnly Property Appearance As New AppearanceObject
         Public ReadOnly Property AppearanceDisabled As New AppearanceObject
         Public ReadOnly Property AppearanceReadOnly As New AppearanceObject
-        Public ReadOnly Property AppearanceFocused As New AppearanceObject
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
         Public ReadOnly Property DisplayFormat As New FormatInfo
         Public ReadOnly Property EditFormat As New FormatInfo
-        Public Property OwnerEdit As BaseEdit
 
         Public Sub New()
             AddHandler Appearance.Changed, AddressOf OnSubChanged
@@ -175,11 +160,6 @@ Namespace DevExpress.XtraEditors.Repository
             End Set
         End Property
 
-        Public Overridable ReadOnly Property EditorTypeName As String
-            Get
-                Return "BaseEdit"
-            End Get
-        End Property
 
         ' A new WinForms editor that works with this item's settings and raises this item's events (grid cells, bar items).
         Public Function CreateEditor() As BaseEdit
@@ -198,14 +178,6 @@ Namespace DevExpress.XtraEditors.Repository
             Return DisplayFormat.GetDisplayText(editValue)
         End Function
 
-        Public Overridable Sub Assign(item As RepositoryItem)
-            _readOnly = item._readOnly : _border = item._border
-            AutoHeight = item.AutoHeight : AllowFocused = item.AllowFocused : NullText = item.NullText
-            AllowNullInput = item.AllowNullInput
-            Appearance.Assign(item.Appearance)
-            DisplayFormat.Assign(item.DisplayFormat) : EditFormat.Assign(item.EditFormat)
-            OnPropertiesChanged()
-        End Sub
 
         Public Overridable Sub BeginInit() Implements ISupportInitialize.BeginInit
             Initializing += 1
@@ -227,32 +199,8 @@ Namespace DevExpress.XtraEditors.Repository
         Friend Sub RaiseKeyDown(sender As Object, e As KeyEventArgs)
             RaiseEvent KeyDown(sender, e)
         End Sub
-        Friend Sub RaiseKeyUp(sender As Object, e As KeyEventArgs)
-            RaiseEvent KeyUp(sender, e)
-        End Sub
-        Friend Sub RaiseKeyPress(sender As Object, e As KeyPressEventArgs)
-            RaiseEvent KeyPress(sender, e)
-        End Sub
-        Friend Sub RaiseEnter(sender As Object, e As EventArgs)
-            RaiseEvent Enter(sender, e)
-        End Sub
         Friend Sub RaiseLeave(sender As Object, e As EventArgs)
             RaiseEvent Leave(sender, e)
-        End Sub
-        Friend Sub RaiseClick(sender As Object, e As EventArgs)
-            RaiseEvent Click(sender, e)
-        End Sub
-        Friend Sub RaiseDoubleClick(sender As Object, e As EventArgs)
-            RaiseEvent DoubleClick(sender, e)
-        End Sub
-        Friend Sub RaiseMouseDown(sender As Object, e As MouseEventArgs)
-            RaiseEvent MouseDown(sender, e)
-        End Sub
-        Friend Sub RaiseMouseUp(sender As Object, e As MouseEventArgs)
-            RaiseEvent MouseUp(sender, e)
-        End Sub
-        Friend Sub RaiseValidating(sender As Object, e As CancelEventArgs)
-            RaiseEvent Validating(sender, e)
         End Sub
     End Class
 
@@ -290,11 +238,6 @@ Namespace DevExpress.XtraEditors.Repository
                 _case = value : OnPropertiesChanged()
             End Set
         End Property
-        Public Overrides ReadOnly Property EditorTypeName As String
-            Get
-                Return "TextEdit"
-            End Get
-        End Property
         Protected Overrides Function CreateEditorInstance() As BaseEdit
             Return New TextEdit
         End Function
@@ -314,28 +257,14 @@ Namespace DevExpress.XtraEditors.Repository
             If Not EditFormat.IsEmpty Then Return EditFormat.GetDisplayText(editValue)
             Return Convert.ToString(editValue)
         End Function
-        Public Overrides Sub Assign(item As RepositoryItem)
-            MyBase.Assign(item)
-            Dim t = TryCast(item, RepositoryItemTextEdit)
-            If t Is Nothing Then Return
-            _max = t._max : _pwd = t._pwd : _case = t._case
-            Mask.MaskType = t.Mask.MaskType : Mask.EditMask = t.Mask.EditMask
-            Mask.UseMaskAsDisplayFormat = t.Mask.UseMaskAsDisplayFormat
-        End Sub
     End Class
 
     Public Class RepositoryItemMemoEdit
         Inherits RepositoryItemTextEdit
         Public Property ScrollBars As ScrollBars = ScrollBars.Vertical
         Public Property WordWrap As Boolean = True
-        Public Property AcceptsTab As Boolean
         Public Property AcceptsReturn As Boolean = True
         Public Property LinesCount As Integer
-        Public Overrides ReadOnly Property EditorTypeName As String
-            Get
-                Return "MemoEdit"
-            End Get
-        End Property
         Protected Overrides Function CreateEditorInstance() As BaseEdit
             Return New MemoEdit
         End Function
@@ -345,7 +274,6 @@ Namespace DevExpress.XtraEditors.Repository
     Public Class RepositoryItemButtonEdit
         Inherits RepositoryItemTextEdit
         Public Event ButtonClick As ButtonPressedEventHandler
-        Public Event ButtonPressed As ButtonPressedEventHandler
         Private _style As TextEditStyles
         Private _defaultOnly As Boolean
         Public ReadOnly Property Buttons As New EditorButtonCollection
@@ -370,49 +298,30 @@ Namespace DevExpress.XtraEditors.Repository
         ' The designer lists every button, the default one included: it replaces the button made by the constructor.
         Public Overrides Sub BeginInit()
             If _defaultOnly AndAlso Initializing = 0 Then Buttons.Clear()
-            _defaultOnly = False
             MyBase.BeginInit()
         End Sub
-        Public Overrides ReadOnly Property EditorTypeName As String
-            Get
-                Return "ButtonEdit"
-            End Get
-        End Property
+        Public Overrides Sub EndInit()
+            If _defaultOnly AndAlso Buttons.Count = 0 Then Buttons.Add(New EditorButton(DefaultButtonKind))
+            _defaultOnly = False
+            MyBase.EndInit()
+        End Sub
         Protected Overrides Function CreateEditorInstance() As BaseEdit
             Return New ButtonEdit
         End Function
         Friend Sub RaiseButtonClick(sender As Object, e As ButtonPressedEventArgs)
             RaiseEvent ButtonClick(sender, e)
         End Sub
-        Friend Sub RaiseButtonPressed(sender As Object, e As ButtonPressedEventArgs)
-            RaiseEvent ButtonPressed(sender, e)
-        End Sub
-        Public Overrides Sub Assign(item As RepositoryItem)
-            MyBase.Assign(item)
-            Dim b = TryCast(item, RepositoryItemButtonEdit)
-            If b Is Nothing Then Return
-            _style = b._style
-            Buttons.Clear()
-            For Each eb As EditorButton In b.Buttons
-                Buttons.Add(New EditorButton(eb.Kind, eb.Caption, eb.Width, eb.Enabled, eb.Visible, eb.IsLeft, eb.ImageLocation,
-                                             eb.Image, eb.Shortcut, eb.Appearance, eb.ToolTip, eb.Tag, eb.SuperTip, False))
-            Next
-        End Sub
     End Class
 
     Public Class RepositoryItemPopupBase
         Inherits RepositoryItemButtonEdit
         Public Event QueryPopUp As CancelEventHandler
-        Public Event QueryCloseUp As CancelEventHandler
-        Public Event Popup As EventHandler
         Public Event CloseUp As CloseUpEventHandler
         Public Event Closed As ClosedEventHandler
         Public Property ActionButtonIndex As Integer
         Public Property ShowDropDown As ShowDropDown = ShowDropDown.SingleClick
         Public Property PopupWidth As Integer
-        Public Property PopupFormMinSize As Size
         Public Property ShowPopupShadow As Boolean = True
-        Public Property CloseOnOuterMouseClick As Boolean = True
         Protected Overrides ReadOnly Property DefaultButtonKind As ButtonPredefines
             Get
                 Return ButtonPredefines.Combo
@@ -420,12 +329,6 @@ Namespace DevExpress.XtraEditors.Repository
         End Property
         Friend Sub RaiseQueryPopUp(sender As Object, e As CancelEventArgs)
             RaiseEvent QueryPopUp(sender, e)
-        End Sub
-        Friend Sub RaiseQueryCloseUp(sender As Object, e As CancelEventArgs)
-            RaiseEvent QueryCloseUp(sender, e)
-        End Sub
-        Friend Sub RaisePopup(sender As Object, e As EventArgs)
-            RaiseEvent Popup(sender, e)
         End Sub
         Friend Sub RaiseCloseUp(sender As Object, e As CloseUpEventArgs)
             RaiseEvent CloseUp(sender, e)
@@ -437,11 +340,6 @@ Namespace DevExpress.XtraEditors.Repository
 
     Public Class RepositoryItemMemoExEdit
         Inherits RepositoryItemPopupBase
-        Public Overrides ReadOnly Property EditorTypeName As String
-            Get
-                Return "MemoExEdit"
-            End Get
-        End Property
         Protected Overrides Function CreateEditorInstance() As BaseEdit
             Return New MemoExEdit
         End Function
@@ -450,33 +348,18 @@ Namespace DevExpress.XtraEditors.Repository
     Public Class RepositoryItemComboBox
         Inherits RepositoryItemPopupBase
         Public Event SelectedIndexChanged As EventHandler
-        Public Event SelectedValueChanged As EventHandler
         Public ReadOnly Property Items As New ComboBoxItemCollection
         Public Property DropDownRows As Integer = 7
         Public Property Sorted As Boolean
-        Public Property CycleOnDblClick As Boolean = True
         Public Sub New()
             AddHandler Items.CollectionChanged, AddressOf OnSubChanged
         End Sub
-        Public Overrides ReadOnly Property EditorTypeName As String
-            Get
-                Return "ComboBoxEdit"
-            End Get
-        End Property
         Protected Overrides Function CreateEditorInstance() As BaseEdit
             Return New ComboBoxEdit
         End Function
         Friend Sub RaiseSelectedIndexChanged(sender As Object, e As EventArgs)
             If Initializing > 0 Then Return
             RaiseEvent SelectedIndexChanged(sender, e)
-            RaiseEvent SelectedValueChanged(sender, e)
-        End Sub
-        Public Overrides Sub Assign(item As RepositoryItem)
-            MyBase.Assign(item)
-            Dim c = TryCast(item, RepositoryItemComboBox)
-            If c Is Nothing Then Return
-            Items.Clear()
-            Items.AddRange(c.Items.ToArray())
         End Sub
     End Class
 
@@ -496,7 +379,6 @@ Namespace DevExpress.XtraEditors.Repository
         Inherits RepositoryItemPopupBase
         Public ReadOnly Property Items As New CheckedListBoxItemCollection
         Public Property SeparatorChar As Char = ","c
-        Public Property SelectAllItemVisible As Boolean = True
         Protected Overrides Function CreateEditorInstance() As BaseEdit
             Return New CheckedComboBoxEdit
         End Function
@@ -582,19 +464,7 @@ Namespace DevExpress.XtraEditors.Repository
             Return GetFieldValue(rows(rowIndex), fieldName)
         End Function
 
-        Public Function GetDisplayValueByKeyValue(keyValue As Object) As Object
-            Dim row = GetDataSourceRowByKeyValue(keyValue)
-            Return If(row Is Nothing, Nothing, GetFieldValue(row, If(_display = "", _value, _display)))
-        End Function
 
-        Public Function GetKeyValueByDisplayText(text As String) As Object
-            For Each row In GetRows()
-                If String.Equals(Convert.ToString(GetFieldValue(row, If(_display = "", _value, _display))), text, StringComparison.CurrentCultureIgnoreCase) Then
-                    Return GetFieldValue(row, _value)
-                End If
-            Next
-            Return Nothing
-        End Function
 
         Public Overrides Function GetDisplayText(editValue As Object) As String
             If editValue Is Nothing OrElse IsDBNull(editValue) Then Return NullText
@@ -603,41 +473,20 @@ Namespace DevExpress.XtraEditors.Repository
             Return DisplayFormat.GetDisplayText(GetFieldValue(row, If(_display = "", _value, _display)))
         End Function
 
-        Public Overrides Sub Assign(item As RepositoryItem)
-            MyBase.Assign(item)
-            Dim l = TryCast(item, RepositoryItemLookUpEditBase)
-            If l Is Nothing Then Return
-            _ds = l._ds : _display = l._display : _value = l._value
-        End Sub
     End Class
 
     Public Class RepositoryItemLookUpEdit
         Inherits RepositoryItemLookUpEditBase
         Public ReadOnly Property Columns As New LookUpColumnInfoCollection
-        Public Property ShowHeader As Boolean = True
         Public Property ShowFooter As Boolean = True
-        Public Property ShowLines As Boolean = True
         Public Property DropDownRows As Integer = 7
         Public Property SearchMode As SearchMode = SearchMode.AutoComplete
-        Public Property AutoSearchColumnIndex As Integer
         Public Sub New()
             NullText = "[EditValue is null]"
         End Sub
-        Public Overrides ReadOnly Property EditorTypeName As String
-            Get
-                Return "LookUpEdit"
-            End Get
-        End Property
         Protected Overrides Function CreateEditorInstance() As BaseEdit
             Return New LookUpEdit
         End Function
-        Public Overrides Sub Assign(item As RepositoryItem)
-            MyBase.Assign(item)
-            Dim l = TryCast(item, RepositoryItemLookUpEdit)
-            If l Is Nothing Then Return
-            Columns.Clear()
-            Columns.AddRange(l.Columns.ToArray())
-        End Sub
     End Class
 
     Public Class RepositoryItemDateEdit
@@ -647,20 +496,13 @@ Namespace DevExpress.XtraEditors.Repository
         Public Property MaxValue As Date = Date.MinValue
         Public Property ShowToday As Boolean = True
         Public Property ShowWeekNumbers As Boolean
-        Public Property ShowClear As Boolean = True
         Public Property VistaEditTime As DefaultBoolean = DefaultBoolean.Default
-        Public Property VistaDisplayMode As DefaultBoolean = DefaultBoolean.Default
         Public ReadOnly Property VistaTimeProperties As New RepositoryItemTimeEdit
         Public Sub New()
             DisplayFormat.FormatType = FormatType.DateTime : DisplayFormat.FormatString = "d"
             EditFormat.FormatType = FormatType.DateTime : EditFormat.FormatString = "d"
             Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.DateTime : Mask.EditMask = "d"
         End Sub
-        Public Overrides ReadOnly Property EditorTypeName As String
-            Get
-                Return "DateEdit"
-            End Get
-        End Property
         Protected Overrides Function CreateEditorInstance() As BaseEdit
             Return New DateEdit
         End Function
@@ -676,12 +518,6 @@ Namespace DevExpress.XtraEditors.Repository
             If editValue Is Nothing OrElse IsDBNull(editValue) Then Return ""
             Return If(EditFormat.IsEmpty, DisplayFormat, EditFormat).GetDisplayText(editValue)
         End Function
-        Public Overrides Sub Assign(item As RepositoryItem)
-            MyBase.Assign(item)
-            Dim d = TryCast(item, RepositoryItemDateEdit)
-            If d Is Nothing Then Return
-            MinValue = d.MinValue : MaxValue = d.MaxValue
-        End Sub
     End Class
 
     Public Class RepositoryItemTimeEdit
@@ -691,11 +527,6 @@ Namespace DevExpress.XtraEditors.Repository
             EditFormat.FormatType = FormatType.DateTime : EditFormat.FormatString = "t"
             Mask.MaskType = DevExpress.XtraEditors.Mask.MaskType.DateTime : Mask.EditMask = "t"
         End Sub
-        Public Overrides ReadOnly Property EditorTypeName As String
-            Get
-                Return "TimeEdit"
-            End Get
-        End Property
         Protected Overrides Function CreateEditorInstance() As BaseEdit
             Return New TimeEdit
         End Function
@@ -704,16 +535,12 @@ Namespace DevExpress.XtraEditors.Repository
     Public Class RepositoryItemCheckEdit
         Inherits RepositoryItem
         Public Event CheckedChanged As EventHandler
-        Public Event CheckStateChanged As EventHandler
         Private _caption As String = "Check"
         Private _style As CheckStyles
         Private _pc, _pu As Image
         Public Property ValueChecked As Object = True
         Public Property ValueUnchecked As Object = False
-        Public Property ValueGrayed As Object
-        Public Property AllowGrayed As Boolean
         Public Property GlyphAlignment As HorzAlignment
-        Public Property PictureGrayed As Image
         Public Property Caption As String
             Get
                 Return _caption
@@ -746,11 +573,6 @@ Namespace DevExpress.XtraEditors.Repository
                 _pu = value : OnPropertiesChanged()
             End Set
         End Property
-        Public Overrides ReadOnly Property EditorTypeName As String
-            Get
-                Return "CheckEdit"
-            End Get
-        End Property
         Protected Overrides Function CreateEditorInstance() As BaseEdit
             Return New CheckEdit
         End Function
@@ -771,14 +593,6 @@ Namespace DevExpress.XtraEditors.Repository
         Friend Sub RaiseCheckedChanged(sender As Object, e As EventArgs)
             If Initializing > 0 Then Return
             RaiseEvent CheckedChanged(sender, e)
-            RaiseEvent CheckStateChanged(sender, e)
-        End Sub
-        Public Overrides Sub Assign(item As RepositoryItem)
-            MyBase.Assign(item)
-            Dim c = TryCast(item, RepositoryItemCheckEdit)
-            If c Is Nothing Then Return
-            _caption = c._caption : _style = c._style : _pc = c._pc : _pu = c._pu
-            ValueChecked = c.ValueChecked : ValueUnchecked = c.ValueUnchecked
         End Sub
     End Class
 
@@ -798,11 +612,6 @@ Namespace DevExpress.XtraEditors.Repository
                 _cols = value : OnPropertiesChanged()
             End Set
         End Property
-        Public Overrides ReadOnly Property EditorTypeName As String
-            Get
-                Return "RadioGroup"
-            End Get
-        End Property
         Protected Overrides Function CreateEditorInstance() As BaseEdit
             Return New RadioGroup
         End Function
@@ -820,7 +629,6 @@ Namespace DevExpress.XtraEditors.Repository
         Inherits RepositoryItem
         Private _size As PictureSizeMode
         Public Property ShowMenu As Boolean = True
-        Public Property PictureAlignment As ContentAlignment = ContentAlignment.MiddleCenter
         Public Property SizeMode As PictureSizeMode
             Get
                 Return _size
@@ -828,11 +636,6 @@ Namespace DevExpress.XtraEditors.Repository
             Set(value As PictureSizeMode)
                 _size = value : OnPropertiesChanged()
             End Set
-        End Property
-        Public Overrides ReadOnly Property EditorTypeName As String
-            Get
-                Return "PictureEdit"
-            End Get
         End Property
         Protected Overrides Function CreateEditorInstance() As BaseEdit
             Return New PictureEdit
@@ -844,7 +647,6 @@ Namespace DevExpress.XtraEditors.Repository
 
     Public Class RepositoryItemBaseProgressBar
         Inherits RepositoryItem
-        Public Property ShowTitle As Boolean
         Public Property StartColor As Color
         Public Property EndColor As Color
         Public Property ProgressViewStyle As ProgressViewStyle
@@ -855,7 +657,6 @@ Namespace DevExpress.XtraEditors.Repository
         Private _min As Integer
         Private _max As Integer = 100
         Public Property [Step] As Integer = 10
-        Public Property PercentView As Boolean = True
         Public Property Minimum As Integer
             Get
                 Return _min
@@ -872,11 +673,6 @@ Namespace DevExpress.XtraEditors.Repository
                 _max = value : OnPropertiesChanged()
             End Set
         End Property
-        Public Overrides ReadOnly Property EditorTypeName As String
-            Get
-                Return "ProgressBarControl"
-            End Get
-        End Property
         Protected Overrides Function CreateEditorInstance() As BaseEdit
             Return New ProgressBarControl
         End Function
@@ -884,7 +680,6 @@ Namespace DevExpress.XtraEditors.Repository
 
     Public Class RepositoryItemMarqueeProgressBar
         Inherits RepositoryItemBaseProgressBar
-        Public Property MarqueeAnimationSpeed As Integer = 100
         Protected Overrides Function CreateEditorInstance() As BaseEdit
             Return New MarqueeProgressBarControl
         End Function
@@ -894,15 +689,7 @@ Namespace DevExpress.XtraEditors.Repository
         Inherits RepositoryItem
         Public Property Minimum As Integer
         Public Property Maximum As Integer = 10
-        Public Property Middle As Integer
-        Public Property SmallChange As Integer = 1
-        Public Property LargeChange As Integer = 5
         Public Property ScrollThumbStyle As ScrollThumbStyle
-        Public Overrides ReadOnly Property EditorTypeName As String
-            Get
-                Return "ZoomTrackBarControl"
-            End Get
-        End Property
         Protected Overrides Function CreateEditorInstance() As BaseEdit
             Return New ZoomTrackBarControl
         End Function
