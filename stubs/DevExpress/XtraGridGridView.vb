@@ -233,6 +233,12 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Sub ExpandAllGroups()
             RefreshData()
         End Sub
+        Public Sub ClearGrouping()
+            For Each c In Columns
+                c.GroupIndex = -1
+            Next
+            RefreshData()
+        End Sub
         Public Sub CollapseAllGroups()
             RefreshData()
         End Sub

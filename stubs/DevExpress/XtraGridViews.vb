@@ -184,6 +184,11 @@ Namespace DevExpress.XtraGrid.Views.Base
                 Return Grid IsNot Nothing AndAlso Grid.IsCurrentCellInEditMode AndAlso Grid.IsCurrentCellDirty
             End Get
         End Property
+        Public ReadOnly Property ActiveEditor As Object
+            Get
+                Return If(Grid Is Nothing, Nothing, Grid.EditingControl)
+            End Get
+        End Property
         Public ReadOnly Property IsEditing As Boolean
             Get
                 Return Grid IsNot Nothing AndAlso Grid.IsCurrentCellInEditMode
