@@ -1,6 +1,7 @@
 -- Template company database Templates/Reisekosten_tmp.rkdb (stands in for the Jet template the Windows
 -- installer shipped): every table and saved query the program reads, at DB version 6.1.16, with its seed rows.
--- SQLite dialect with Jet type names as declared types (the Jet stand-in maps them); dates as text, booleans 0/1.
+-- SQLite dialect with Jet type names as declared types (the Jet stand-in maps them; OLEOBJECT = byte array); dates as
+-- text, booleans 0/1.
 
 CREATE TABLE Optionen (OptID INTEGER PRIMARY KEY AUTOINCREMENT, Vers6_0_0 BIT, DBVersion TEXT(100));
 CREATE UNIQUE INDEX OptionenIndex ON Optionen(OptID);
@@ -73,7 +74,7 @@ CREATE TABLE Entfernungen (ID INTEGER PRIMARY KEY AUTOINCREMENT, Startort TEXT(2
 CREATE TABLE Kontierungsdaten (ID INTEGER PRIMARY KEY AUTOINCREMENT, ReisenderArt LONG, Reisekostenart TEXT(255),
   VorsteuerProzent DOUBLE, LandID LONG, MaximumAutoBetrag CURRENCY, Auszahlungskonto TEXT(50), Gegenkonto TEXT(50),
   Steuerschlüssel TEXT(50));
-CREATE TABLE Einstellungen (Einstellung TEXT(255) PRIMARY KEY, Wert MEMO, OleDaten LONGBINARY);
+CREATE TABLE Einstellungen (Einstellung TEXT(255) PRIMARY KEY, Wert MEMO, OleDaten OLEOBJECT);
 
 CREATE TABLE Passtabelle (a_ID INTEGER PRIMARY KEY AUTOINCREMENT, Name TEXT(100), Passwort TEXT(100), Kuerzel TEXT(20),
   Zugriff_RK MEMO, IstAdmin_RK BIT DEFAULT 0, IstVollzugriff_RK BIT DEFAULT 0, Aktiv BIT DEFAULT 1,
