@@ -175,7 +175,8 @@ CREATE VIEW automatischeKontierung AS
 
 CREATE VIEW automKontZusamm AS
   SELECT ReiseID, Reisender, Kürzel, Status, EndeDatum, MAX(Belegnummer) AS _Belegnummer, Buchungsmonat, ReiseStatus,
-    MAX(Datum) AS _Datum, (Gegenkonto || ' ' || VoSt || ' %') AS Reisekostenart, SUM(Betrag) AS _Betrag, VoSt,
+    MAX(Datum) AS _Datum, (COALESCE(Gegenkonto, '') || ' ' || CASE WHEN VoSt IS NULL THEN '' ELSE printf('%g', VoSt) END || ' %')
+    AS Reisekostenart, SUM(Betrag) AS _Betrag, VoSt,
     MAX(Auszahlungskonto) AS AuszahlungskontoNeu, Gegenkonto AS GegenkontoNeu, MAX(Steuerschlüssel) AS SteuerschlüsselNeu,
     MAX(Auszahlungskonto) AS _Auszahlungskonto, Gegenkonto, MAX(Steuerschlüssel) AS _Steuerschlüssel,
     MAX(Belegnummer) AS BelegNrBelege, MAX(Tabelle) AS _Tabelle, MAX(TabelleID) AS _TabelleID, MAX(Kost1) AS _Kost1,

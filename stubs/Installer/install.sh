@@ -4,13 +4,17 @@
 # reads them, and runs the program's own InstallClass (via InstallUtil.vb, the InstallUtil stand-in) with the
 # parameters the package passed, so the registry values come from the program's code.
 # Usage: install.sh [file.msi] [TARGETDIR=dir | dir] [ALLUSERS=1] [msiexec switches such as /i /qn, ignored]
+# The target defaults to the folder of an earlier install (registry InstallDir), else $HOME/TeltaVan. Needs root
+# (CommonApplicationData is /usr/share under Mono), sqlite3, mono, xvfb-run without a DISPLAY, dotnet to build.
 set -e
 HERE=$(cd "$(dirname "$0")" && pwd)
 REPO=$(cd "$HERE/../.." && pwd)
-TARGET="$HOME/TeltaVan"; ALLUSERS=1; SOURCEDIR="$HERE"
+REG=$(find /etc/mono/registry/LocalMachine -ipath '*software/jalsavel/reisekosten_net20_10/values.xml' 2>/dev/null | head -1)
+OLD=$( [ -z "$REG" ] || sed -n '/name="InstallDir"/{n;s/.*>\(.*\)<\/value>.*/\1/p}' "$REG")
+TARGET="${OLD:-$HOME/TeltaVan}"; ALLUSERS=1; SOURCEDIR="$HERE"   # default: the folder of an earlier install
 for a in "$@"; do
   case "$a" in
-    *.msi|*.MSI) SOURCEDIR=$(cd "$(dirname "$a")" && pwd) ;;   # the package file itself: its content is not read
+    *.msi|*.MSI) SOURCEDIR=$(dirname "$a") ;;   # the package file itself: its content is not read
     TARGETDIR=*|targetdir=*) TARGET="${a#*=}" ;;
     ALLUSERS=*|allusers=*) ALLUSERS="${a#*=}" ;;
     /*=*|*=*|-*) ;;                                           # other MSI properties and msiexec switches
