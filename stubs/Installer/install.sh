@@ -45,8 +45,8 @@ if [ -f "$DATA/System/Lizenz.rkdb" ]; then echo "  $DATA/System/Lizenz.rkdb kept
 WS="$REPO/002_WSSetupRK/src/bin/Debug/net48/WSSetupRK.exe"
 [ ! -f "$WS" ] || cp "$WS" "$DATA/System/"
 
-IU="$HERE/bin/InstallUtil.exe"
-[ -f "$IU" ] || dotnet build "$HERE/InstallUtil.vbproj" -o "$HERE/bin" >/dev/null
+IU="$HERE/bin/Debug/net48/InstallUtil.exe"
+[ -f "$IU" ] || dotnet build "$HERE/InstallUtil.vbproj" >/dev/null
 echo "Running InstallClass"
 RUN="env LANG=de_DE.UTF-8 MONO_IOMAP=all mono $IU"
 [ -n "$DISPLAY" ] || RUN="xvfb-run -a $RUN"
