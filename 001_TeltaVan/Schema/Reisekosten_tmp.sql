@@ -190,32 +190,34 @@ CREATE VIEW Zusammenfassung AS
   ORDER BY CASE Kostenart WHEN 'Verpflegung' THEN 1 WHEN 'Kürzung Verpfl. Pausch.' THEN 2 WHEN 'Übernachtung' THEN 3
     ELSE 0 END;
 
+-- One row per trip (Setup.8.vb 6.0.38, plus Zweck for the report); the trip columns are taken as they are
+-- (one Reisen row per group), so they keep their declared types
 CREATE VIEW Monatsübersicht AS
-  SELECT max(Reisen.ID) AS ID, max(Reisen.ReiseID) AS ReiseID, max(Reisen.gebucht) AS gebucht,
-    max(Reisen.gesperrt) AS gesperrt, max(Reisen.exportiert) AS exportiert, max(Reisen.FibuExport) AS FibuExport,
-    max(Reisen.Reisender) AS Reisender, max(Reisen.ReisenderArt) AS ReisenderArt, max(Reisen.Art) AS Art,
-    max(Reisen.BeginnDatum) AS BeginnDatum, max(Reisen.BeginnUhrzeit) AS BeginnUhrzeit,
-    max(Reisen.EndeDatum) AS EndeDatum, max(Reisen.EndeUhrzeit) AS EndeUhrzeit, max(Reisen.Startort) AS Startort,
-    max(Reisen.Zielort) AS Zielort, max(Reisen.Zweck) AS Zweck, max(Reisen.Fahrzeugart) AS Fahrzeugart,
-    max(Reisen.KFZKennzeichen) AS KFZKennzeichen, max(Reisen.Fahrzeugnutzung) AS Fahrzeugnutzung,
-    max(Reisen.Tachoanfang) AS Tachoanfang, max(Reisen.Tachoende) AS Tachoende,
-    max(Reisen.kmDienstlich) AS kmDienstlich, max(Reisen.kmPrivat) AS kmPrivat, max(Reisen.kmGesamt) AS kmGesamt,
-    max(Reisen.Kilometergeld) AS Kilometergeld, max(Reisen.KilometergeldOffiziell) AS KilometergeldOffiziell,
-    max(Reisen.VerpflegungPauschalbesteuert) AS Verpflegungpauschalbesteuert,
-    max(Reisen.VerpflegungDirektbesteuert) AS VerpflegungDirektbesteuert, max(Reisen.Übernachtung) AS Übernachtung,
-    max(Reisen.ÜbernachtungOffiziell) AS ÜbernachtungOffiziell, max(Reisen.Belege) AS Belege,
-    max(Reisen.Abzüge) AS Abzüge, max(Reisen.Vorschuss) AS Vorschuss, max(Reisen.BelegeDienstlich) AS BelegeDienstlich,
-    max(Reisen.Sachbezüge) AS Sachbezüge, max(Reisen.geldwerterVorteil) AS geldwerterVorteil,
-    max(Reisen.Belegnummer) AS Belegnummer, max(Reisen.Tätigkeitsbericht) AS Tätigkeitsbericht,
-    max(Reisen.Auszahlungskonto) AS Auszahlungskonto, max(Reisen.Gegenkonto) AS Gegenkonto,
-    max(Reisen.Steuerschlüssel) AS Steuerschlüssel, max(Reisen.x_antragnr) AS x_antragnr,
-    max(Reisen.x_antragdatum) AS x_antragdatum, max(Reisen.x_ersteller) AS x_ersteller,
-    max(Reisen.x_status) AS x_status, max(Reisen.x_Buchungsmonat) AS x_Buchungsmonat,
-    max(Reisen.x_abgeschlossen) AS x_abgeschlossen, max(Reisen.TaetBeginn) AS TaetBeginn, max(Reisen.Kost1) AS Kost1,
-    max(Reisen.Kost2) AS Kost2, max(Reisen.KontAuszahlung) AS KontAuszahlung, max(Reisen.Verpflegung) AS VerpflegungGesamt,
+  SELECT Reisen.ID, Reisen.ReiseID, Reisen.gebucht,
+    Reisen.gesperrt, Reisen.exportiert, Reisen.FibuExport,
+    Reisen.Reisender, Reisen.ReisenderArt, Reisen.Art,
+    Reisen.BeginnDatum, Reisen.BeginnUhrzeit,
+    Reisen.EndeDatum, Reisen.EndeUhrzeit, Reisen.Startort,
+    Reisen.Zielort, Reisen.Zweck, Reisen.Fahrzeugart,
+    Reisen.KFZKennzeichen, Reisen.Fahrzeugnutzung,
+    Reisen.Tachoanfang, Reisen.Tachoende,
+    Reisen.kmDienstlich, Reisen.kmPrivat, Reisen.kmGesamt,
+    Reisen.Kilometergeld, Reisen.KilometergeldOffiziell,
+    Reisen.VerpflegungPauschalbesteuert AS Verpflegungpauschalbesteuert,
+    Reisen.VerpflegungDirektbesteuert, Reisen.Übernachtung,
+    Reisen.ÜbernachtungOffiziell, Reisen.Belege,
+    Reisen.Abzüge, Reisen.Vorschuss, Reisen.BelegeDienstlich,
+    Reisen.Sachbezüge, Reisen.geldwerterVorteil,
+    Reisen.Belegnummer, Reisen.Tätigkeitsbericht,
+    Reisen.Auszahlungskonto, Reisen.Gegenkonto,
+    Reisen.Steuerschlüssel, Reisen.x_antragnr,
+    Reisen.x_antragdatum, Reisen.x_ersteller,
+    Reisen.x_status, Reisen.x_Buchungsmonat,
+    Reisen.x_abgeschlossen, Reisen.TaetBeginn, Reisen.Kost1,
+    Reisen.Kost2, Reisen.KontAuszahlung, Reisen.Verpflegung AS VerpflegungGesamt,
     SUM(ReisenPauschalen.VerpflPauschKuerzung) AS VerpflPauschKuerzung,
     SUM(ReisenPauschalen.Verpflegungspauschale) - SUM(ReisenPauschalen.VerpflPauschKuerzung) AS Verpflegung,
-    max(Mitarbeiter.Kürzel) AS Kürzel
+    Mitarbeiter.Kürzel
   FROM (Reisen LEFT JOIN Mitarbeiter ON Reisen.Reisender = Mitarbeiter.Name)
     LEFT OUTER JOIN ReisenPauschalen ON Reisen.ReiseID = ReisenPauschalen.ReiseID
   GROUP BY Reisen.ReiseID;
@@ -262,7 +264,7 @@ INSERT INTO Waehrung (Code, Bezeichnung, Symbol, Aktiv) VALUES ('DKK', 'Dänisch
 INSERT INTO Waehrung (Code, Bezeichnung, Symbol, Aktiv) VALUES ('PLN', 'Zloty', 'zł', 1);
 INSERT INTO Waehrung (Code, Bezeichnung, Symbol, Aktiv) VALUES ('USD', 'US-Dollar', '$', 1);
 
-INSERT INTO Belegarten (Belegart, Kostenart) VALUES ('Fahrtkosten', 'Fahrtkosten');
+INSERT INTO Belegarten (Belegart, Kostenart) VALUES ('Fahrtkosten', NULL);
 INSERT INTO Belegarten (Belegart, Kostenart) VALUES ('Übernachtung', 'Übernachtung');
 INSERT INTO Belegarten (Belegart, Kostenart) VALUES ('Bewirtung', 'Bewirtung');
 INSERT INTO Belegarten (Belegart, Kostenart) VALUES ('Parkgebühren', 'Reisenebenkosten');
