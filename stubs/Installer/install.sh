@@ -15,7 +15,7 @@ TARGET="${OLD:-$HOME/TeltaVan}"; ALLUSERS=1; SOURCEDIR="$HERE"   # default: the 
 for a in "$@"; do
   case "$a" in
     *.msi|*.MSI) SOURCEDIR=$(dirname "$a") ;;   # the package file itself: its content is not read
-    TARGETDIR=*|targetdir=*) TARGET="${a#*=}" ;;
+    TARGETDIR=*|targetdir=*) TARGET=$(printf '%s' "${a#*=}" | sed 's/^"//; s/"$//') ;;
     ALLUSERS=*|allusers=*) ALLUSERS="${a#*=}" ;;
     /*=*|*=*|-*) ;;                                           # other MSI properties and msiexec switches
     /i|/I|/q|/qn|/qb|/qr|/qf|/quiet|/passive|/norestart) ;;
