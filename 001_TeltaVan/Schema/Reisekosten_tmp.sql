@@ -9,7 +9,7 @@ CREATE UNIQUE INDEX OptionenIndex ON Optionen(OptID);
 CREATE TABLE Reisen (ID INTEGER PRIMARY KEY AUTOINCREMENT, ReiseID LONG, gebucht BIT DEFAULT 0, gesperrt BIT DEFAULT 0,
   exportiert BIT DEFAULT 0, FibuExport BIT DEFAULT 0, Reisender TEXT(100), ReisenderArt LONG, Art LONG,
   BeginnDatum DATETIME, BeginnUhrzeit LONG, EndeDatum DATETIME, EndeUhrzeit LONG, TaetBeginn DATETIME,
-  Startort TEXT(255), Zielort TEXT(255), LandID LONG, Zweck MEMO, Belegnummer TEXT(50), Fahrzeugart TEXT(50),
+  Startort TEXT(255), Zielort TEXT(255), LandID LONG, Zweck LONGTEXT, Belegnummer TEXT(50), Fahrzeugart TEXT(50),
   KFZKennzeichen TEXT(50), Fahrzeugnutzung LONG, Tachoanfang LONG, Tachoende LONG, kmDienstlich LONG, kmPrivat LONG,
   kmGesamt LONG, Kilometergeld CURRENCY, KilometergeldOffiziell CURRENCY, Verpflegung CURRENCY,
   VerpflegungPauschalbesteuert CURRENCY, VerpflegungDirektbesteuert CURRENCY, Übernachtung CURRENCY,
@@ -41,15 +41,15 @@ CREATE TABLE ReisenPauschalen (ID INTEGER PRIMARY KEY AUTOINCREMENT, ReiseID LON
 CREATE TABLE ReisenMitfahrer (ID INTEGER PRIMARY KEY AUTOINCREMENT, ReiseID LONG, Namen TEXT(255), AnzahlMitfahrer LONG,
   AnzahlKM LONG);
 CREATE TABLE ReisenTätigkeitsbericht (ID INTEGER PRIMARY KEY AUTOINCREMENT, ReiseID LONG, Datum DATETIME, von DATETIME,
-  bis DATETIME, Tätigkeit MEMO);
+  bis DATETIME, Tätigkeit LONGTEXT);
 CREATE TABLE ReisenVorschüsse (ID INTEGER PRIMARY KEY AUTOINCREMENT, ReiseID LONG, Datum DATETIME, BetragBrutto CURRENCY);
 CREATE TABLE ReiseAuszahlung (ID INTEGER PRIMARY KEY AUTOINCREMENT, ReiseID LONG, Datum DATETIME, BetragBrutto CURRENCY,
   Belegnummer LONG);
 
 CREATE TABLE ReiseAntrag (ID INTEGER PRIMARY KEY AUTOINCREMENT, ReiseID LONG, Reisender TEXT(100), ReisenderArt LONG,
   Art LONG, BeginnDatum DATETIME, BeginnUhrzeit LONG, EndeDatum DATETIME, EndeUhrzeit LONG, Startort TEXT(255),
-  Zielort TEXT(255), Zweck MEMO, Verpflegung CURRENCY, Übernachtung CURRENCY, Belege CURRENCY, Fahrtkosten CURRENCY,
-  Kosten CURRENCY, Status TEXT(50), Bezeichnung TEXT(255), Kommentar MEMO, NameAngelegt TEXT(100),
+  Zielort TEXT(255), Zweck LONGTEXT, Verpflegung CURRENCY, Übernachtung CURRENCY, Belege CURRENCY, Fahrtkosten CURRENCY,
+  Kosten CURRENCY, Status TEXT(50), Bezeichnung TEXT(255), Kommentar LONGTEXT, NameAngelegt TEXT(100),
   DatumAngelegt DATETIME, NameBeantragt TEXT(100), DatumBeantragt DATETIME, NameGenehmigt TEXT(100),
   DatumGenehmigt DATETIME, x_guid TEXT(50), x_ersteller TEXT(100), x_antragdatum DATETIME);
 
@@ -74,10 +74,10 @@ CREATE TABLE Entfernungen (ID INTEGER PRIMARY KEY AUTOINCREMENT, Startort TEXT(2
 CREATE TABLE Kontierungsdaten (ID INTEGER PRIMARY KEY AUTOINCREMENT, ReisenderArt LONG, Reisekostenart TEXT(255),
   VorsteuerProzent DOUBLE, LandID LONG, MaximumAutoBetrag CURRENCY, Auszahlungskonto TEXT(50), Gegenkonto TEXT(50),
   Steuerschlüssel TEXT(50));
-CREATE TABLE Einstellungen (Einstellung TEXT(255) PRIMARY KEY, Wert MEMO, OleDaten OLEOBJECT);
+CREATE TABLE Einstellungen (Einstellung TEXT(255) PRIMARY KEY, Wert LONGTEXT, OleDaten OLEOBJECT);
 
 CREATE TABLE Passtabelle (a_ID INTEGER PRIMARY KEY AUTOINCREMENT, Name TEXT(100), Passwort TEXT(100), Kuerzel TEXT(20),
-  Zugriff_RK MEMO, IstAdmin_RK BIT DEFAULT 0, IstVollzugriff_RK BIT DEFAULT 0, Aktiv BIT DEFAULT 1,
+  Zugriff_RK LONGTEXT, IstAdmin_RK BIT DEFAULT 0, IstVollzugriff_RK BIT DEFAULT 0, Aktiv BIT DEFAULT 1,
   Abteilung TEXT(100), Email TEXT(255), Telefon TEXT(50), Fax TEXT(50), DruckName TEXT(100), x_guid TEXT(50),
   x_ersteller TEXT(100), x_angelegt DATETIME, x_geaendert DATETIME, x_reisender TEXT(100), x_owner TEXT(100),
   RechteVon TEXT(100), KeinEntwHinw BIT DEFAULT 0, KeinBackupHinw INTEGER DEFAULT 0);
