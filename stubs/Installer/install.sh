@@ -1,7 +1,7 @@
 #!/bin/sh
 # Stand-in for the Windows Installer package ReisekostenSetup6.msi: lays the built TeltaVan program into a folder,
 # creates the databases the package shipped (from the SQL in 001_TeltaVan/Schema, with sqlite3) where the program
-# reads them, and runs the program's own InstallClass (via InstallUtil.vb, the InstallUtil stand-in) with the
+# reads them, and runs the program's own InstallClass (via InstallUtil/InstallUtil.vb, the InstallUtil stand-in) with the
 # parameters the package passed, so the registry values come from the program's code.
 # Usage: install.sh [file.msi] [TARGETDIR=dir | dir] [ALLUSERS=1] [msiexec switches such as /i /qn, ignored]
 # The target defaults to the folder of an earlier install (registry InstallDir), else $HOME/TeltaVan. Needs root
@@ -45,8 +45,8 @@ if [ -f "$DATA/System/Lizenz.rkdb" ]; then echo "  $DATA/System/Lizenz.rkdb kept
 WS="$REPO/002_WSSetupRK/src/bin/Debug/net48/WSSetupRK.exe"
 [ ! -f "$WS" ] || cp "$WS" "$DATA/System/"
 
-IU="$HERE/bin/Debug/net48/InstallUtil.exe"
-[ -f "$IU" ] || dotnet build "$HERE/InstallUtil.vbproj" >/dev/null
+IU="$HERE/InstallUtil/bin/Debug/net48/InstallUtil.exe"
+[ -f "$IU" ] || dotnet build "$HERE/InstallUtil/InstallUtil.vbproj" >/dev/null
 echo "Running InstallClass"
 RUN="env LANG=de_DE.UTF-8 MONO_IOMAP=all mono $IU"
 [ -n "$DISPLAY" ] || RUN="xvfb-run -a $RUN"
