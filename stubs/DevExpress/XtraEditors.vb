@@ -275,7 +275,6 @@ Namespace DevExpress.XtraEditors
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
         Public Sub New()
             IntegralHeight = False
-            CheckOnClick = True
             AddHandler _items.CollectionChanged, Sub() SyncItems()
             AddHandler _items.ItemStateChanged, Sub(s, e)
                                                     Dim i = _items.IndexOf(DirectCast(s, CheckedListBoxItem))

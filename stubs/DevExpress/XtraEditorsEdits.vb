@@ -19,6 +19,7 @@ Namespace DevExpress.XtraEditors
 
         Public Sub New()
             SetStyle(ControlStyles.Selectable, False)
+            SetStyle(ControlStyles.SupportsTransparentBackColor, True)
             _props = CreateRepositoryItem()
             AddHandler _props.PropertiesChanged, AddressOf OnPropertiesChanged
             Inner = CreateInner()
@@ -206,6 +207,11 @@ Namespace DevExpress.XtraEditors
             MyBase.OnKeyDown(e)
             _props.RaiseKeyDown(Me, e)
         End Sub
+        ' Focus given to the editor itself goes on to the hosted control.
+        Protected Overrides Sub OnGotFocus(e As EventArgs)
+            MyBase.OnGotFocus(e)
+            If Inner IsNot Nothing AndAlso Inner.CanFocus AndAlso Not Inner.Focused Then Inner.Focus()
+        End Sub
         Protected Overrides Sub OnLeave(e As EventArgs)
             MyBase.OnLeave(e)
             _props.RaiseLeave(Me, e)
@@ -334,6 +340,7 @@ Namespace DevExpress.XtraEditors
     Public Class ButtonEdit
         Inherits TextEdit
         Private _btns As List(Of Button)
+        Private _sig As String
 
         Protected Overrides Function CreateRepositoryItem() As RepositoryItem
             Return New RepositoryItemButtonEdit
@@ -374,12 +381,16 @@ Namespace DevExpress.XtraEditors
 
         Protected Sub RebuildButtons()
             If _btns Is Nothing Then _btns = New List(Of Button)
+            Dim shown = GetShownButtons().ToList()
+            Dim sig = String.Join("|", shown.Select(Function(b) String.Join(",", Runtime.CompilerServices.RuntimeHelpers.GetHashCode(b), b.Caption, b.Enabled, b.IsLeft, b.Width, If(b.Image Is Nothing, 0, b.Image.GetHashCode()))))
+            If sig = _sig AndAlso _btns.Count = shown.Count Then Return
+            _sig = sig
             For Each b In _btns
                 Controls.Remove(b)
                 b.Dispose()
             Next
             _btns.Clear()
-            For Each eb In GetShownButtons()
+            For Each eb In shown
                 Dim cap = eb.GetDisplayCaption()
                 Dim w = If(eb.Width > 0, eb.Width, If(eb.Image Is Nothing AndAlso cap.Length > 3, TextRenderer.MeasureText(cap, Font).Width + 10, 20))
                 Dim b As New Button With {.Dock = If(eb.IsLeft, DockStyle.Left, DockStyle.Right), .Width = w, .TabStop = False,
@@ -707,8 +718,10 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
+        Private Shared ReadOnly SpinButtons As EditorButton() = {New EditorButton(ButtonPredefines.SpinUp), New EditorButton(ButtonPredefines.SpinDown)}
+
         Protected Overrides Function GetShownButtons() As IEnumerable(Of EditorButton)
-            Return {New EditorButton(ButtonPredefines.SpinUp), New EditorButton(ButtonPredefines.SpinDown)}
+            Return SpinButtons
         End Function
 
         ' Typed time keeps the date part of the value it replaces.
