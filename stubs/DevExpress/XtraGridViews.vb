@@ -239,8 +239,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             End If
             If nh < 0 AndAlso _items.Count > 0 Then nh = Math.Max(0, Math.Min(If(oldHandle < 0, 0, oldHandle), _items.Count - 1))
             FillGrid()
-            _focused = GridControl.InvalidRowHandle
-            ChangeFocus(nh, False)
+            ChangeFocus(nh, True)
         End Sub
         Private Function RowKey(item As Object) As Object
             If TypeOf item Is DataRowView Then Return DirectCast(item, DataRowView).Row
@@ -511,13 +510,12 @@ Namespace DevExpress.XtraGrid.Views.Base
             If g Is Nothing Then Return
             AddHandler g.CellFormatting, AddressOf OnCellFormatting
             AddHandler g.CellValidating, AddressOf OnCellValidating
-            AddHandler g.CellParsing, AddressOf OnCellParsing
             AddHandler g.CellValueChanged, AddressOf OnGridCellValueChanged
             AddHandler g.CellBeginEdit, AddressOf OnCellBeginEdit
             AddHandler g.CurrentCellChanged, AddressOf OnCurrentCellChanged
-            AddHandler g.RowValidating, AddressOf OnRowValidating
             AddHandler g.CurrentCellDirtyStateChanged, AddressOf OnDirtyStateChanged
             AddHandler g.ColumnHeaderMouseClick, AddressOf OnHeaderClick
+            AddHandler g.EditingControlShowing, AddressOf OnEditingControlShowing
             AddHandler g.DataError, Sub(s, e) e.ThrowException = False
             AddHandler g.DoubleClick, Sub(s, e) RaiseDoubleClick(e)
             AddHandler g.Click, Sub(s, e) RaiseClick(e)
@@ -557,7 +555,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                     If TypeOf c.ColumnEdit Is RepositoryItemCheckEdit OrElse (c.ColumnEdit Is Nothing AndAlso FieldType(c) Is GetType(Boolean)) Then
                         dc = New DataGridViewCheckBoxColumn()
                     Else
-                        dc = New DataGridViewTextBoxColumn()
+                        dc = New DataGridViewTextBoxColumn With {.ValueType = GetType(String)}
                     End If
                     dc.Name = If(c.Name <> "", c.Name, c.FieldName)
                     dc.HeaderText = If(c.OptionsColumn.ShowCaption, c.Caption, "")
@@ -573,6 +571,9 @@ Namespace DevExpress.XtraGrid.Views.Base
                         Case HorzAlignment.Center : dc.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
                         Case HorzAlignment.Far : dc.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
                         Case HorzAlignment.Near : dc.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
+                        Case Else
+                            Dim ft = FieldType(c)
+                            If c.ColumnEdit Is Nothing AndAlso ft IsNot GetType(String) AndAlso ft IsNot GetType(Object) AndAlso ft.IsPrimitive OrElse ft Is GetType(Decimal) Then dc.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
                     End Select
                     If c.SortOrder <> ColumnSortOrder.None Then dc.HeaderCell.SortGlyphDirection = If(c.SortOrder = ColumnSortOrder.Ascending, SortOrder.Ascending, SortOrder.Descending)
                     g.Columns.Add(dc)
@@ -616,9 +617,14 @@ Namespace DevExpress.XtraGrid.Views.Base
             _fill += 1
             Try
                 For Each dc As DataGridViewColumn In g.Columns
-                    Dim v = GetItemValue(_items(h), DirectCast(dc.Tag, GridColumn).FieldName)
-                    If TypeOf dc Is DataGridViewCheckBoxColumn AndAlso Not TypeOf v Is Boolean Then v = If(v Is Nothing OrElse IsDBNull(v), False, CBool(v))
-                    g.Rows(h).Cells(dc.Index).Value = v
+                    Dim c = DirectCast(dc.Tag, GridColumn)
+                    Dim v = GetItemValue(_items(h), c.FieldName)
+                    If TypeOf dc Is DataGridViewCheckBoxColumn Then
+                        If Not TypeOf v Is Boolean Then v = If(v Is Nothing OrElse IsDBNull(v), False, CBool(v))
+                    Else
+                        v = GetDisplayText(c, v)
+                    End If
+                    If Not Object.Equals(g.Rows(h).Cells(dc.Index).Value, v) Then g.Rows(h).Cells(dc.Index).Value = v
                 Next
             Finally
                 _fill -= 1
@@ -642,7 +648,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             If e.RowIndex < 0 OrElse e.RowIndex >= _items.Count Then Return
             Dim col = ColumnOf(e.ColumnIndex)
             Dim raw = GetItemValue(_items(e.RowIndex), col.FieldName)
-            If Not TypeOf Grid.Columns(e.ColumnIndex) Is DataGridViewCheckBoxColumn Then e.Value = GetDisplayText(col, raw) : e.FormattingApplied = True
             Dim a As New AppearanceObject
             Dim ca = col.AppearanceCell
             If ca.BackColor <> Color.Empty Then a.BackColor = ca.BackColor
@@ -675,13 +680,12 @@ Namespace DevExpress.XtraGrid.Views.Base
                 _pushed = a.Value : _hasPushed = True
             End If
         End Sub
-        Private Sub OnCellParsing(sender As Object, e As DataGridViewCellParsingEventArgs)
-            If _hasPushed Then
-                e.Value = _pushed : e.ParsingApplied = True
-            Else
-                Dim v As Object = Nothing
-                If ParseValue(ColumnOf(e.ColumnIndex), e.Value, v) Then e.Value = v : e.ParsingApplied = True
-            End If
+        Private Sub OnEditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs)
+            RemoveHandler e.Control.TextChanged, AddressOf OnEditorTextChanged
+            AddHandler e.Control.TextChanged, AddressOf OnEditorTextChanged
+        End Sub
+        Private Sub OnEditorTextChanged(sender As Object, e As EventArgs)
+            If Grid IsNot Nothing AndAlso Grid.IsCurrentCellInEditMode AndAlso Not Grid.IsCurrentCellDirty Then Grid.NotifyCurrentCellDirty(True)
         End Sub
         Private Sub OnDirtyStateChanged(sender As Object, e As EventArgs)
             If _fill > 0 OrElse Grid.CurrentCell Is Nothing Then Return
@@ -695,6 +699,11 @@ Namespace DevExpress.XtraGrid.Views.Base
             If _fill > 0 OrElse e.RowIndex < 0 OrElse e.RowIndex >= _items.Count Then Return
             Dim col = ColumnOf(e.ColumnIndex)
             Dim v = Grid.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
+            If _hasPushed Then
+                v = _pushed
+            ElseIf Not ParseValue(col, v, v) Then
+                UpdateGridRow(e.RowIndex) : Return
+            End If
             _hasPushed = False
             _inGrid += 1
             Try
@@ -710,6 +719,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             Finally
                 _inGrid -= 1
             End Try
+            If e.RowIndex < _items.Count AndAlso Grid.Rows.Count > e.RowIndex Then Grid.BeginInvoke(New Action(Of Integer)(AddressOf UpdateGridRow), e.RowIndex)
         End Sub
         Private Sub OnCellBeginEdit(sender As Object, e As DataGridViewCellCancelEventArgs)
             If _fill > 0 Then Return
@@ -722,24 +732,31 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Try
             e.Cancel = a.Cancel
         End Sub
-        Private Sub OnRowValidating(sender As Object, e As DataGridViewCellCancelEventArgs)
-            If _fill > 0 OrElse e.RowIndex <> _focused Then Return
+        Private Sub OnCurrentCellChanged(sender As Object, e As EventArgs)
+            If _fill > 0 OrElse Grid.CurrentCell Is Nothing OrElse Grid.CurrentCell.RowIndex = _focused Then Return
+            Dim nr = Grid.CurrentCell.RowIndex
             _inGrid += 1
             Try
-                Dim a As New RowAllowEventArgs(e.RowIndex, True)
-                RaiseEvent BeforeLeaveRow(Me, a)
-                If Not a.Allow OrElse Not CommitRow(e.RowIndex) Then e.Cancel = True
+                If _focused >= 0 AndAlso _focused < _items.Count Then
+                    Dim a As New RowAllowEventArgs(_focused, True)
+                    RaiseEvent BeforeLeaveRow(Me, a)
+                    If Not a.Allow OrElse Not CommitRow(_focused) Then
+                        Grid.BeginInvoke(New Action(Of Integer)(AddressOf RevertFocus), _focused)
+                        Return
+                    End If
+                End If
+                ChangeFocus(nr, False)
             Finally
                 _inGrid -= 1
             End Try
         End Sub
-        Private Sub OnCurrentCellChanged(sender As Object, e As EventArgs)
-            If _fill > 0 OrElse Grid.CurrentCell Is Nothing Then Return
-            _inGrid += 1
+        Private Sub RevertFocus(h As Integer)
+            If h < 0 OrElse h >= Grid.Rows.Count Then Return
+            _fill += 1
             Try
-                ChangeFocus(Grid.CurrentCell.RowIndex, False)
+                Grid.CurrentCell = Grid.Rows(h).Cells(If(Grid.CurrentCell Is Nothing, FirstVisibleGridColumn(Grid), Grid.CurrentCell.ColumnIndex))
             Finally
-                _inGrid -= 1
+                _fill -= 1
             End Try
         End Sub
         Private Sub OnHeaderClick(sender As Object, e As DataGridViewCellMouseEventArgs)
@@ -982,7 +999,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         ' ---- export and layout ----
         Private Sub ExportText(path As String, sep As String, header As Boolean)
             Dim vis = VisibleColumns
-            Using w As New IO.StreamWriter(path, False, Text.Encoding.UTF8)
+            Using w As New IO.StreamWriter(path, False, New Text.UTF8Encoding(False))
                 If header Then w.WriteLine(String.Join(sep, vis.Select(Function(c) c.Caption)))
                 For h = 0 To _items.Count - 1
                     Dim hh = h
