@@ -118,7 +118,7 @@ Namespace DevExpress.XtraGrid
             [Next] = New GridNavigatorButton(">", Sub(s, e) If v() IsNot Nothing Then v().FocusedRowHandle += 1)
             Last = New GridNavigatorButton(">|", Sub(s, e) If v() IsNot Nothing Then v().FocusedRowHandle = v().RowCount - 1)
             Append = New GridNavigatorButton("+", Sub(s, e) If v() IsNot Nothing Then v().AddNewRow())
-            Remove = New GridNavigatorButton("-", Sub(s, e) If v() IsNot Nothing Then v().DeleteSelectedRows())
+            Remove = New GridNavigatorButton("-", Sub(s, e) If v() IsNot Nothing Then v().DeleteRow(v().FocusedRowHandle))
             Edit = New GridNavigatorButton("Bearbeiten", Sub(s, e) If v() IsNot Nothing Then v().ShowEditor())
             EndEdit = New GridNavigatorButton("OK", Sub(s, e) If v() IsNot Nothing Then v().UpdateCurrentRow())
             CancelEdit = New GridNavigatorButton("X", Sub(s, e) If v() IsNot Nothing Then v().CancelUpdateCurrentRow())
@@ -216,12 +216,13 @@ Namespace DevExpress.XtraGrid
                 Return DevExpress.LookAndFeel.UserLookAndFeel.Default
             End Get
         End Property
+        Private _useNav As Boolean
         Public Property UseEmbeddedNavigator As Boolean
             Get
-                Return EmbeddedNavigator.Strip.Visible
+                Return _useNav
             End Get
             Set(value As Boolean)
-                EmbeddedNavigator.Strip.Visible = value
+                _useNav = value : EmbeddedNavigator.Strip.Visible = value
             End Set
         End Property
         Public Overrides Property ContextMenuStrip As ContextMenuStrip

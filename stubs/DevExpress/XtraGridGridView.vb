@@ -281,7 +281,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                     Case SummaryItemType.Min : r = If(vals.Count = 0, Nothing, vals.Min())
                     Case SummaryItemType.Max : r = If(vals.Count = 0, Nothing, vals.Max())
                 End Select
-                parts.Add(c.Caption & ": " & String.Format(If(String.IsNullOrEmpty(si.DisplayFormat), "{0}", si.DisplayFormat), r))
+                parts.Add(String.Format(If(String.IsNullOrEmpty(si.DisplayFormat), "{0}", si.DisplayFormat), r))
             Next
             _grid.SetFooter(String.Join("     ", parts))
         End Sub

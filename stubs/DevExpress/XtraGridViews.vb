@@ -719,7 +719,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             Finally
                 _inGrid -= 1
             End Try
-            If e.RowIndex < _items.Count AndAlso Grid.Rows.Count > e.RowIndex Then Grid.BeginInvoke(New Action(Of Integer)(AddressOf UpdateGridRow), e.RowIndex)
+            If Grid.IsHandleCreated AndAlso e.RowIndex < _items.Count AndAlso Grid.Rows.Count > e.RowIndex Then Grid.BeginInvoke(New Action(Of Integer)(AddressOf UpdateGridRow), e.RowIndex)
         End Sub
         Private Sub OnCellBeginEdit(sender As Object, e As DataGridViewCellCancelEventArgs)
             If _fill > 0 Then Return
