@@ -17,15 +17,38 @@ Namespace DevExpress.XtraGrid.Columns
     End Enum
 
     Public Class OptionsColumn
-        Public Property AllowEdit As Boolean = True
-        Public Property AllowFocus As Boolean = True
+        Friend Owner As GridColumn
+        Private _edit As Boolean = True, _focus As Boolean = True, _ro As Boolean
+        Public Property AllowEdit As Boolean
+            Get
+                Return _edit
+            End Get
+            Set(value As Boolean)
+                _edit = value : Owner.EditChanged()
+            End Set
+        End Property
+        Public Property AllowFocus As Boolean
+            Get
+                Return _focus
+            End Get
+            Set(value As Boolean)
+                _focus = value : Owner.EditChanged()
+            End Set
+        End Property
+        Public Property [ReadOnly] As Boolean
+            Get
+                Return _ro
+            End Get
+            Set(value As Boolean)
+                _ro = value : Owner.EditChanged()
+            End Set
+        End Property
         Public Property AllowMove As Boolean = True
         Public Property AllowGroup As DefaultBoolean = DefaultBoolean.Default
         Public Property AllowSort As DefaultBoolean = DefaultBoolean.Default
         Public Property AllowSize As Boolean = True
         Public Property AllowIncrementalSearch As Boolean = True
         Public Property FixedWidth As Boolean
-        Public Property [ReadOnly] As Boolean
         Public Property ShowCaption As Boolean = True
         Public Property ShowInCustomizationForm As Boolean = True
     End Class
@@ -63,7 +86,7 @@ Namespace DevExpress.XtraGrid.Columns
         Public Property SortMode As ColumnSortMode
         Public Property UnboundType As UnboundColumnType
         Public Property GroupIndex As Integer = -1
-        Public ReadOnly Property OptionsColumn As New OptionsColumn
+        Public ReadOnly Property OptionsColumn As New OptionsColumn With {.Owner = Me}
         Public ReadOnly Property OptionsFilter As New OptionsColumnFilter
         Public ReadOnly Property DisplayFormat As New FormatInfo
         Public ReadOnly Property GroupFormat As New FormatInfo
@@ -150,6 +173,9 @@ Namespace DevExpress.XtraGrid.Columns
                 Return If(View Is Nothing, -1, View.Columns.IndexOf(Me))
             End Get
         End Property
+        Friend Sub EditChanged()
+            If View IsNot Nothing Then View.ApplyReadOnly(Me)
+        End Sub
         Private Sub Changed()
             If View IsNot Nothing Then View.LayoutChanged()
         End Sub

@@ -565,7 +565,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                     dc.Width = Math.Max(5, c.Width)
                     dc.Resizable = If(c.OptionsColumn.AllowSize AndAlso Not c.OptionsColumn.FixedWidth, DataGridViewTriState.True, DataGridViewTriState.False)
                     dc.SortMode = DataGridViewColumnSortMode.Programmatic
-                    dc.ReadOnly = Not c.OptionsColumn.AllowEdit OrElse c.OptionsColumn.ReadOnly OrElse Not Editable
+                    dc.ReadOnly = IsReadOnly(c)
                     dc.Frozen = c.Fixed = FixedStyle.Left
                     Select Case c.AppearanceCell.TextOptions.HAlignment
                         Case HorzAlignment.Center : dc.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
@@ -582,6 +582,13 @@ Namespace DevExpress.XtraGrid.Views.Base
                 _fill -= 1
             End Try
             RefreshData()
+        End Sub
+        Private Function IsReadOnly(c As GridColumn) As Boolean
+            Return Not c.OptionsColumn.AllowEdit OrElse Not c.OptionsColumn.AllowFocus OrElse c.OptionsColumn.ReadOnly OrElse Not Editable
+        End Function
+        Friend Sub ApplyReadOnly(c As GridColumn)
+            Dim ci = GridColumnIndex(c)
+            If ci >= 0 Then Grid.Columns(ci).ReadOnly = IsReadOnly(c)
         End Sub
         Friend Overridable ReadOnly Property Editable As Boolean
             Get
