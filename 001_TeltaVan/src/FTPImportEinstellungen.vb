@@ -219,7 +219,7 @@ Public Class FTPImportEinstellungen
                     Dim ConnString As String
                     ConnString = "Provider=" & DBProvider & ";Data Source="
                     ConnString = ConnString & filename.ToString
-                    If Right(filename, 4) = ".rkn" Then
+                    If Strings.Right(filename, 4) = ".rkn" Then
                         ConnString = ConnString & ";Jet OLEDB:Database Password=" & UserLog.General
                     Else : ConnString = ConnString & ""
                     End If

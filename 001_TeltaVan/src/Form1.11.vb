@@ -347,7 +347,7 @@ Partial Public Class Form1
             ' Only a file name ending in ".rkn" gets the database password in the connection
             ' string. A file picked through this dialog ends in ".rke" and is opened with no
             ' password.
-            If Right(DBRKExportImport, 4) = ".rkn" Then
+            If Strings.Right(DBRKExportImport, 4) = ".rkn" Then
                 strTempPW = ";Jet OLEDB:Database Password=" & Passwort
             Else
                 strTempPW = ""

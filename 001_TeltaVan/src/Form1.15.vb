@@ -36,7 +36,7 @@ Partial Public Class Form1
     Private Sub BarButton_rei_exportftp_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButton_rei_exportftp.ItemClick
         Dim fo As ReiseExportFTP
         Try
-            Dim loConnLog As OleDb.OleDbConnection = Daten.ConnLog
+            Dim loConnLog As Boolean = Daten.ConnLog
             fo = New ReiseExportFTP
             Try
                 Einstellungen.setKonfigMandant("LetzterMonat", Format(CDate(AuswahlDatum1.EditValue), "MM.yyyy"))

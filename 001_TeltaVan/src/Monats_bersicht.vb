@@ -116,12 +116,12 @@ Public Class Monatsübersicht
                     If Not Me.BeginnDatum.EditValue Is Nothing Then
                         ' The date is built as a #month/day/yyyy# literal whatever the UI culture
                         ' is. For example, 5 March 2024 becomes #3/5/2024#.
-                        cBeginnDate = "#" & Month(Me.BeginnDatum.EditValue) & "/" & Day(Me.BeginnDatum.EditValue) & "/" & _
+                        cBeginnDate = "#" & Month(Me.BeginnDatum.EditValue) & "/" & DateAndTime.Day(Me.BeginnDatum.EditValue) & "/" & _
                                         Year(Me.BeginnDatum.EditValue) & "#"
                         cFilter = cFilter & " AND BeginnDatum >= " & cBeginnDate
                     End If
                     If Not Me.EndeDatum.EditValue Is Nothing Then
-                        cEndeDate = "#" & Month(Me.EndeDatum.EditValue) & "/" & Day(Me.EndeDatum.EditValue) & "/" & _
+                        cEndeDate = "#" & Month(Me.EndeDatum.EditValue) & "/" & DateAndTime.Day(Me.EndeDatum.EditValue) & "/" & _
                                         Year(Me.EndeDatum.EditValue) & "#"
                         cFilter = cFilter & " AND  EndeDatum <= " & cEndeDate
                     End If

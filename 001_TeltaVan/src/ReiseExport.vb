@@ -211,8 +211,8 @@ Public Class ReiseExport
                     ' Month prefixes 99, 13 and 14 filter on the whole year taken from the last
                     ' four characters. For example, "13.2023" gives
                     ' Year(Reisen.x_Buchungsmonat)=2023.
-                    If Val(Left(Monat.Text, 2)) = 99 Or Val(Left(Monat.Text, 2)) = 13 Or Val(Left(Monat.Text, 2)) = 14 Then
-                        _select += " AND Year(Reisen.x_Buchungsmonat)=" & Right(Monat.Text, 4)
+                    If Val(Strings.Left(Monat.Text, 2)) = 99 Or Val(Strings.Left(Monat.Text, 2)) = 13 Or Val(Strings.Left(Monat.Text, 2)) = 14 Then
+                        _select += " AND Year(Reisen.x_Buchungsmonat)=" & Strings.Right(Monat.Text, 4)
                     Else
                         ' The 'MM.yyyy' pattern matches the format used to fill the Monat list on
                         ' load.

@@ -53,6 +53,22 @@ Namespace DevExpress.XtraEditors
         Inherits Form
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
         Public ReadOnly Property Appearance As New AppearanceObject
+        Public Property BackgroundImageLayoutStore As ImageLayout
+            Get
+                Return BackgroundImageLayout
+            End Get
+            Set(value As ImageLayout)
+                BackgroundImageLayout = value
+            End Set
+        End Property
+        Public Property BackgroundImageStore As Image
+            Get
+                Return BackgroundImage
+            End Get
+            Set(value As Image)
+                BackgroundImage = value
+            End Set
+        End Property
     End Class
 
     Public Class XtraUserControl

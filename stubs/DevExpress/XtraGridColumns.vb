@@ -161,6 +161,7 @@ Namespace DevExpress.XtraGrid.Columns
     Public Class GridColumnCollection
         Inherits System.Collections.ObjectModel.Collection(Of GridColumn)
         Private ReadOnly _view As ColumnView
+        Friend GroupCount As Integer
         Public Sub New(view As ColumnView)
             _view = view
         End Sub
@@ -229,6 +230,7 @@ Namespace DevExpress.XtraGrid.Columns
     Public Class GridColumnSortInfoCollection
         Inherits System.Collections.ObjectModel.Collection(Of GridColumnSortInfo)
         Private ReadOnly _view As ColumnView
+        Friend GroupCount As Integer
         Public Sub New(view As ColumnView)
             _view = view
         End Sub
@@ -246,6 +248,7 @@ Namespace DevExpress.XtraGrid.Columns
             RemoveColumn(item.Column)
             MyBase.InsertItem(Math.Min(index, Count), item)
             item.Column.SetSort(item.SortOrder)
+            If IndexOf(item) < GroupCount Then item.Column.GroupIndex = IndexOf(item)
             _view.RefreshData()
         End Sub
         Protected Overrides Sub RemoveItem(index As Integer)

@@ -225,10 +225,17 @@ Namespace DevExpress.XtraGrid.Views.Grid
             OptionsView.Changed = a : OptionsSelection.Changed = a : OptionsCustomization.Changed = a : OptionsBehavior.Changed = a
         End Sub
 
-        Public ReadOnly Property GroupCount As Integer
+        Public Property GroupCount As Integer
             Get
                 Return Columns.Where(Function(c) c.GroupIndex >= 0).Count()
             End Get
+            Set(value As Integer)
+                SortInfo.GroupCount = value
+                For i = 0 To SortInfo.Count - 1
+                    SortInfo(i).Column.GroupIndex = If(i < value, i, -1)
+                Next
+                RefreshData()
+            End Set
         End Property
         Public Sub ExpandAllGroups()
             RefreshData()
