@@ -1,0 +1,630 @@
+' Stand-in for the missing part of the trip form Reisen: fill and save routines of the trip's pages.
+Imports DevExpress.XtraEditors
+Imports DevExpress.XtraBars
+Imports DevExpress.XtraGrid.Views.Base
+
+Partial Public Class Reisen
+    Inherits DevExpress.XtraEditors.XtraForm
+
+#Region "Füllen"
+
+    ' Sicht auf die Zeilen der aktuellen Reise in einer Detailtabelle
+    Private Function ReiseSicht(ByVal ds As DataSet) As GridDataView
+        Dim dv As New GridDataView(ds.Tables(0))
+        dv.InternalRowFilter = "ReiseID = " & ReiseID
+        Return dv
+    End Function
+
+    Private Sub MitfahrerFüllen()
+        MitfahrerGrid.DataSource = ReiseSicht(DSReisen_Mitfahrer)
+    End Sub
+
+    Private Sub PauschalenFüllen()
+        Try
+            PauschalenLandLookUp1.DataSource = DSPauschalen.Tables("LND")
+            AuswahlLand.Properties.DataSource = DSPauschalen.Tables("LND")
+            If AuswahlLand.EditValue Is Nothing AndAlso Not IsDBNull(ExistRow("LandID")) Then AuswahlLand.EditValue = CInt(ExistRow("LandID"))
+            PauschalenGrid.DataSource = ReiseSicht(DSReisen_Pauschalen)
+        Catch ex As Exception
+            Alert(ex.ToString, "Formular: " & Me.Name.ToString)
+        End Try
+    End Sub
+
+    Private Sub BelegeFüllen()
+        Belegfelder.Visible = False
+        BelegeGrid.DataSource = ReiseSicht(DSReisen_Belege)
+    End Sub
+
+    Private Sub BeköstigungFüllen()
+        BeköstigungGrid.DataSource = ReiseSicht(DSReisen_Beköst)
+        With BeköstigungGridView
+            ' Die Häkchenspalten sind ungebunden und zeigen die IsTrue-Werte der Zeile
+            For i As Integer = 0 To .RowCount - 1
+                .SetRowCellValue(i, "_Frühstück", toDec(.GetRowCellValue(i, "FrühstückIsTrue")) > 0)
+                .SetRowCellValue(i, "_Mittagessen", toDec(.GetRowCellValue(i, "MittagessenIsTrue")) > 0)
+                .SetRowCellValue(i, "_Abendessen", toDec(.GetRowCellValue(i, "AbendessenIsTrue")) > 0)
+                .SetRowCellValue(i, "_Zuzahlung", FormatNumber(toDec(.GetRowCellValue(i, "Zuzahlung")), 2))
+            Next
+        End With
+        BeköstigungSummen()
+    End Sub
+
+    Private Sub TätigkeitsberichtFüllen()
+        dv_ttb = ReiseSicht(DSReisen_TtBericht)
+        TätigkeitsberichtGrid.DataSource = dv_ttb
+        With TätigkeitsberichtGridView
+            For i As Integer = 0 To .RowCount - 1
+                If Not IsDBNull(.GetRowCellValue(i, "von")) Then .SetRowCellValue(i, "_von", .GetRowCellValue(i, "von"))
+                If Not IsDBNull(.GetRowCellValue(i, "bis")) Then .SetRowCellValue(i, "_bis", .GetRowCellValue(i, "bis"))
+            Next
+        End With
+    End Sub
+
+    Private Sub VorschüsseFüllen()
+        VorschüsseGrid.DataSource = ReiseSicht(DSReisen_Vorschüsse)
+    End Sub
+
+    Private Sub AuszahlungFüllen()
+        AuszahlungGrid.DataSource = ReiseSicht(DSReisen_Auszahlung)
+    End Sub
+
+#End Region
+
+#Region "Speichern"
+
+    ' Pflichtangaben der Reise prüfen; der Hinweis blendet die übrigen Seiten aus
+    Private Function CheckReiseDetails() As Boolean
+        Dim ok As Boolean = True
+        Try
+            If toStr(Reisender.EditValue) = "" Or toStr(Startort.Text) = "" Or toStr(ZielortLookUp.EditValue) = "" Or toStr(Zweck.Text) = "" Then ok = False
+            If toStr(BeginnDatum.EditValue) = "" Or toStr(EndeDatum.EditValue) = "" Or toStr(ReiseArt.EditValue) = "" Then ok = False
+            If ok AndAlso CDate(CDate(EndeDatum.EditValue).ToShortDateString & " " & EndeUhrzeit.Time.ToShortTimeString) <= CDate(CDate(BeginnDatum.EditValue).ToShortDateString & " " & BeginnUhrzeit.Time.ToShortTimeString) Then ok = False
+        Catch
+            ok = False
+        End Try
+        WarnungPflichtfelder.Visible = Not ok
+        Return ok
+    End Function
+
+    Private Function ReiseSpeichern(ByVal bSchließen As Boolean) As Boolean
+        Try
+            If Not CheckReiseDetails() Then
+                XtraMessageBox.Show(Me, "Bitte füllen Sie zuerst alle fett markierten Felder aus.")
+                tabsEinblenden()
+                Return False
+            End If
+            Dim bNeu As Boolean = (ReiseID = 0)
+            ' Die Zeile aus ReiseAnlegen kann zu einem inzwischen neu geladenen DSReisen gehören
+            If bNeu AndAlso ExistRow.Table IsNot DSReisen.Tables(0) Then
+                Dim r As DataRow = DSReisen.Tables(0).NewRow
+                For Each c As DataColumn In ExistRow.Table.Columns
+                    If r.Table.Columns.Contains(c.ColumnName) Then r(c.ColumnName) = ExistRow(c)
+                Next
+                ExistRow = r
+            End If
+
+            ExistRow("Reisender") = Reisender.EditValue.ToString
+            ExistRow("ReisenderArt") = IIf(CInt(rgStatus.EditValue) = 0, 1, 2)
+            ExistRow("Art") = CInt(ReiseArt.EditValue)
+            ExistRow("Startort") = Startort.Text
+            ExistRow("Zielort") = ZielortLookUp.EditValue.ToString
+            If CInt(ReiseArt.EditValue) = 2 AndAlso toStr(AuswahlLand.EditValue) <> "" Then
+                ExistRow("LandID") = CInt(AuswahlLand.EditValue)
+            Else
+                ExistRow("LandID") = 1
+            End If
+            ExistRow("Zweck") = Zweck.Text
+            ExistRow("Belegnummer") = BelegnummerDATEV.Text
+            ExistRow("BeginnDatum") = CDate(BeginnDatum.EditValue).Date
+            ExistRow("BeginnUhrzeit") = SetTime(BeginnUhrzeit.Time)
+            ExistRow("EndeDatum") = CDate(EndeDatum.EditValue).Date
+            ExistRow("EndeUhrzeit") = SetTime(EndeUhrzeit.Time)
+            ExistRow("TaetBeginn") = IIf(toStr(TaetBeginn.EditValue) = "", CDate(BeginnDatum.EditValue).Date, TaetBeginn.EditValue)
+            ExistRow("Tätigkeitsbericht") = Tätigkeitsbericht.Checked
+            ExistRow("Fahrzeugart") = Fahrzeugart.Text
+            ExistRow("KFZKennzeichen") = toStr(Kennzeichen.EditValue)
+            ' Gespeichert wird der Index der Auswahl + 1 (1 privat, 2 dienstlich, 3 kein Fahrzeug)
+            ExistRow("Fahrzeugnutzung") = CInt(toDec(rgFahrzeug.EditValue)) + 1
+            ExistRow("Tachoanfang") = IIf(Tachoanfang.Text = "", DBNull.Value, CInt(toDec(Tachoanfang.Text)))
+            ExistRow("Tachoende") = IIf(Tachoende.Text = "", DBNull.Value, CInt(toDec(Tachoende.Text)))
+            ExistRow("kmDienstlich") = CInt(toDec(kmDienstlich.Text))
+            ExistRow("kmPrivat") = CInt(toDec(kmPrivat.Text))
+            ExistRow("kmGesamt") = CInt(toDec(kmGesamt.Text))
+            ExistRow("Kost1") = toStr(LookUpKoSt1.EditValue)
+            ExistRow("Kost2") = toStr(LookUpKoSt2.EditValue)
+            ExistRow("x_status") = IIf(toStr(Status.Caption) = "", "angelegt", Status.Caption)
+            If toStr(Buchungsmonat.EditValue) <> "" Then ExistRow("x_Buchungsmonat") = CDate(Buchungsmonat.EditValue)
+
+            If bNeu Then
+                ' Neue ReiseID = höchste vorhandene + 1
+                Dim dsMax As DataSet = CreateDS(ConnReisen, "SELECT Max(ReiseID) AS MaxReiseID FROM Reisen")
+                Dim iMax As Integer = 0
+                If dsMax IsNot Nothing AndAlso dsMax.Tables(0).Rows.Count > 0 Then iMax = CInt(toDec(dsMax.Tables(0).Rows(0)("MaxReiseID")))
+                For Each r As DataRow In DSReisen.Tables(0).Rows
+                    If r.RowState <> DataRowState.Deleted AndAlso toDec(r("ReiseID")) > iMax Then iMax = CInt(r("ReiseID"))
+                Next
+                ExistRow("ReiseID") = iMax + 1
+                ExistRow("gebucht") = False
+                ExistRow("exportiert") = False
+                ExistRow("x_ersteller") = UserLog.UserName
+                ExistRow("x_guid") = MakeGuid()
+                DSReisen.Tables(0).Rows.Add(ExistRow)
+                ReiseID = CInt(ExistRow("ReiseID"))
+                If Not Update_DSReisen(True) Then ReiseID = 0 : Return False
+                ExistRow = DSReisen.Tables(0).Select("ReiseID = " & ReiseID)(0)
+                NeueReiseAngelegt = True
+            End If
+            DSOpen = False
+
+            ' Summen der Reise neu berechnen, sie werden in die Reisezeile geschrieben
+            auswertungBerechnen()
+            If Not Update_DSReisen(True) Then Return False
+            ExistRow = DSReisen.Tables(0).Select("ReiseID = " & ReiseID)(0)
+
+            Me.Text = "Aktuelle Reise von: " & ExistRow("Reisender").ToString & " - vom " & CDate(ExistRow("BeginnDatum")).ToShortDateString & " bis " & CDate(ExistRow("EndeDatum")).ToShortDateString
+            If bNeu Then
+                BarLarge_save.Visibility = BarItemVisibility.Always
+                Reisender.Enabled = False
+                AnzeigeAktualisieren()
+            Else
+                tabsEinblenden()
+            End If
+            If bSchließen Then
+                bCheckOnClose = False
+                DialogResult = Windows.Forms.DialogResult.OK
+                Me.Close()
+            End If
+            Return True
+        Catch ex As Exception
+            XtraMessageBox.Show(Me, ex.ToString, ex.Source)
+            Return False
+        End Try
+    End Function
+
+    ' Offene Eingabe übernehmen, neuen Zeilen die ReiseID geben und die Tabelle speichern
+    Private Function TeilSpeichern(ByVal view As ColumnView, ByVal ds As DataSet, ByVal speichern As Func(Of Boolean, Boolean)) As Boolean
+        If ReiseID = 0 Or ds Is Nothing Then Return False
+        Try
+            view.PostEditor()
+            view.UpdateCurrentRow()
+        Catch
+        End Try
+        For Each r As DataRow In ds.Tables(0).Rows
+            If r.RowState <> DataRowState.Deleted AndAlso IsDBNull(r("ReiseID")) Then r("ReiseID") = ReiseID
+        Next
+        If Not ds.HasChanges Then Return True
+        Return speichern(True)
+    End Function
+
+    Private Sub MitfahrerSpeichern()
+        If TeilSpeichern(MitfahrerGridview, DSReisen_Mitfahrer, AddressOf Update_DSReisen_Mitfahrer) Then
+            MitfahrerFüllen()
+            auswertungBerechnen()
+        End If
+    End Sub
+
+    Private Sub PauschalenSpeichern()
+        If TeilSpeichern(PauschalenGridView, DSReisen_Pauschalen, AddressOf Update_DSReisen_Pauschalen) Then
+            PauschalenFüllen()
+            auswertungBerechnen()
+        End If
+    End Sub
+
+    Private Sub BelegeSpeichern()
+        If TeilSpeichern(BelegeGridView, DSReisen_Belege, AddressOf Update_DSReisen_Belege) Then
+            BelegeFüllen()
+            auswertungBerechnen()
+        End If
+    End Sub
+
+    Private Sub BeköstigungSpeichern()
+        BeköstigungSummen()
+        If TeilSpeichern(BeköstigungGridView, DSReisen_Beköst, AddressOf Update_DSReisen_Beköst) Then
+            BeköstigungChange = False
+            BeköstigungFüllen()
+            auswertungBerechnen()
+        End If
+    End Sub
+
+    Private Sub TätigkeitsberichtSpeichern()
+        TätigkeitsberichtZeiten()
+        If TeilSpeichern(TätigkeitsberichtGridView, DSReisen_TtBericht, AddressOf Update_DSReisen_TtBericht) Then TätigkeitsberichtFüllen()
+    End Sub
+
+    Private Sub VorschüsseSpeichern()
+        If TeilSpeichern(VorschüsseGridView, DSReisen_Vorschüsse, AddressOf Update_DSReisen_Vorschüsse) Then
+            VorschüsseFüllen()
+            auswertungBerechnen()
+        End If
+    End Sub
+
+    Private Sub AuszahlungSpeichern()
+        If TeilSpeichern(AuszahlungGridView, DSReisen_Auszahlung, AddressOf Update_DSReisen_Auszahlung) Then AuszahlungFüllen()
+    End Sub
+
+    ' Die ungebundenen Zeitspalten _von/_bis in die Tabellenspalten von/bis übernehmen
+    Private Sub TätigkeitsberichtZeiten()
+        With TätigkeitsberichtGridView
+            For i As Integer = 0 To .RowCount - 1
+                For Each f As String In New String() {"von", "bis"}
+                    Dim v As Object = .GetRowCellValue(i, "_" & f)
+                    If v IsNot Nothing AndAlso Not IsDBNull(v) AndAlso Not Object.Equals(v, .GetRowCellValue(i, f)) Then .SetRowCellValue(i, f, v)
+                Next
+            Next
+        End With
+    End Sub
+
+    Private Sub TätigkeitsberichtGridView_CellValueChanged(ByVal sender As Object, ByVal e As CellValueChangedEventArgs) Handles TätigkeitsberichtGridView.CellValueChanged
+        If e.Column IsNot Nothing AndAlso (e.Column.FieldName = "_von" Or e.Column.FieldName = "_bis") Then TätigkeitsberichtZeiten()
+    End Sub
+
+    Private Sub BeköstigungGridView_CellValueChanged(ByVal sender As Object, ByVal e As CellValueChangedEventArgs) Handles BeköstigungGridView.CellValueChanged
+        If e.Column Is Nothing OrElse e.Column.FieldName.StartsWith("_") OrElse e.Column.FieldName = "verrechnet" Then
+            BeköstigungChange = True
+            BeköstigungSummen()
+            auswertungBerechnen()
+        End If
+    End Sub
+
+#End Region
+
+#Region "Pauschalen"
+
+    ' Fehlende oder überzählige Pauschalentage als Hinweis anzeigen
+    Private Sub pauschalenPrüfen()
+        Try
+            If ReiseID = 0 Or DSOpen Or DSReisen_Pauschalen Is Nothing Then Exit Sub
+            Dim sHinweis As String = ""
+            If CInt(ExistRow("Art")) <> 3 AndAlso CInt(ExistRow("Art")) <> 4 Then
+                Dim rows() As DataRow = DSReisen_Pauschalen.Tables(0).Select("ReiseID = " & ReiseID)
+                Dim d As Date = CDate(ExistRow("BeginnDatum")).Date
+                Dim iFehlt As Integer = 0, iAußen As Integer = 0
+                While d <= CDate(ExistRow("EndeDatum")).Date
+                    Dim bDa As Boolean = False
+                    For Each r As DataRow In rows
+                        If Not IsDBNull(r("Datum")) AndAlso CDate(r("Datum")).Date = d Then bDa = True : Exit For
+                    Next
+                    If Not bDa Then iFehlt += 1
+                    d = d.AddDays(1)
+                End While
+                For Each r As DataRow In rows
+                    If IsDBNull(r("Datum")) OrElse CDate(r("Datum")).Date < CDate(ExistRow("BeginnDatum")).Date OrElse CDate(r("Datum")).Date > CDate(ExistRow("EndeDatum")).Date Then iAußen += 1
+                Next
+                If iFehlt > 0 Then sHinweis = "Für " & iFehlt & " Reisetag(e) sind keine Pauschalen erfasst."
+                If iAußen > 0 Then sHinweis &= IIf(sHinweis = "", "", " ") & iAußen & " Pauschale(n) liegen außerhalb des Reisezeitraums."
+            End If
+            beiHinweis2.EditValue = sHinweis
+            beiHinweis2.Enabled = (sHinweis <> "")
+            RibbonPageGroup_Hinweis.Visible = (sHinweis <> "")
+        Catch ex As Exception
+            Alert(ex.ToString, "Formular: " & Me.Name.ToString)
+        End Try
+    End Sub
+
+    ' Land des Tages: bei Auslandsreisen die Auswahl, sonst Deutschland
+    Private Function ReiseLand() As Integer
+        If CInt(ReiseArt.EditValue) = 2 AndAlso toStr(AuswahlLand.EditValue) <> "" Then Return CInt(AuswahlLand.EditValue)
+        Return 1
+    End Function
+
+    ' Pauschalen eines Tages berechnen und in die Zeile schreiben
+    Private Sub PauschZeileBerechnen(ByVal r As DataRow)
+        Dim stunden As Double, vp, üp, vpst, vpdir, üpoff, kürz As Decimal
+        Dim tag As Date = CDate(r("Datum")).Date
+        Dim land As Integer = IIf(IsDBNull(r("LandID")), ReiseLand(), r("LandID"))
+        If CInt(ReiseArt.EditValue) = 4 Then
+            ' Zweitägige Reise ohne Übernachtung: eine Zeile mit allen Stunden
+            stunden = (CDate(CDate(EndeDatum.EditValue).ToShortDateString & " " & EndeUhrzeit.Time.ToShortTimeString) - CDate(CDate(BeginnDatum.EditValue).ToShortDateString & " " & BeginnUhrzeit.Time.ToShortTimeString)).TotalHours
+            berechnePauschalen2tägig(land, tag, stunden, vp, üp, vpst, vpdir, üpoff, ReiseID, kürz)
+        Else
+            berechnePauschalen(land, tag, stunden, vp, üp, vpst, vpdir, üpoff, ReiseID, kürz)
+        End If
+        r("LandID") = land
+        r("AnzahlStunden") = stunden
+        r("Verpflegungspauschale") = vp
+        r("VerpflegungPauschalbesteuert") = vpst
+        r("VerpflegungDirektbesteuert") = vpdir
+        r("Übernachtungspauschale") = üp
+        r("ÜbernachtungspauschaleOffiziell") = üpoff
+        r("VerpflPauschKuerzung") = kürz
+        If IsDBNull(r("inaktiv")) Then r("inaktiv") = False
+    End Sub
+
+    Private Sub PauschGridAnzeige()
+        Try
+            Dim r As DataRow = PauschalenGridView.GetFocusedDataRow
+            If r Is Nothing OrElse IsDBNull(r("Datum")) Then Exit Sub
+            If IsDBNull(r("ReiseID")) Then r("ReiseID") = ReiseID
+            PauschZeileBerechnen(r)
+            auswertungBerechnen()
+        Catch ex As Exception
+            XtraMessageBox.Show(Me, ex.ToString, ex.Source)
+        End Try
+    End Sub
+
+    ' Nach Wechsel des Landes die Pauschalen des Tages mit dem neuen Land berechnen
+    Private Sub PauschGridAnzeige_NeuesLand()
+        PauschGridAnzeige()
+        pauschalenPrüfen()
+    End Sub
+
+    ' Pauschalen für alle Reisetage neu anlegen; sender False: ohne Rückfrage (neue Reise)
+    Private Sub AlleTagePauschalen_Click(ByVal sender As Object, Optional ByVal e As EventArgs = Nothing)
+        Try
+            If ReiseID = 0 OrElse CInt(ReiseArt.EditValue) = 3 Then Exit Sub
+            Dim alt() As DataRow = DSReisen_Pauschalen.Tables(0).Select("ReiseID = " & ReiseID)
+            If alt.Length > 0 AndAlso Not TypeOf sender Is Boolean Then
+                If XtraMessageBox.Show(Me, "Sollen alle Pauschalen dieser Reise neu berechnet werden?", "Aktion bestätigen", MessageBoxButtons.YesNo) <> DialogResult.Yes Then Exit Sub
+            End If
+            For Each r As DataRow In alt
+                r.Delete()
+            Next
+            Dim d As Date = CDate(BeginnDatum.EditValue).Date
+            Dim dEnde As Date = IIf(CInt(ReiseArt.EditValue) = 4, d, CDate(EndeDatum.EditValue).Date)
+            While d <= dEnde
+                Dim r As DataRow = DSReisen_Pauschalen.Tables(0).NewRow
+                r("ReiseID") = ReiseID
+                r("Datum") = d
+                r("LandID") = ReiseLand()
+                r("inaktiv") = False
+                DSReisen_Pauschalen.Tables(0).Rows.Add(r)
+                PauschZeileBerechnen(r)
+                d = d.AddDays(1)
+            End While
+            PauschalenSpeichern()
+            pauschalenPrüfen()
+        Catch ex As Exception
+            XtraMessageBox.Show(Me, ex.ToString, ex.Source)
+        End Try
+    End Sub
+
+#End Region
+
+#Region "Beköstigung"
+
+    ' Beträge der gestellten Mahlzeiten je Tag setzen und Summen anzeigen
+    Private Sub BeköstigungSummen()
+        Try
+            Dim sF, sM, sA, vF, vM, vA As Decimal
+            For Each r As DataRow In DSReisen_Beköst.Tables(0).Select("ReiseID = " & ReiseID)
+                If IsDBNull(r("Datum")) Then Continue For
+                Dim f, m, a As Decimal
+                berechneBeköstigung(CDate(r("Datum")), f, m, a)
+                f = IIf(toDec(r("FrühstückIsTrue")) > 0, f, 0)
+                m = IIf(toDec(r("MittagessenIsTrue")) > 0, m, 0)
+                a = IIf(toDec(r("AbendessenIsTrue")) > 0, a, 0)
+                If toDec(r("Frühstück")) <> f Then r("Frühstück") = f
+                If toDec(r("Mittagessen")) <> m Then r("Mittagessen") = m
+                If toDec(r("Abendessen")) <> a Then r("Abendessen") = a
+                If Not IsDBNull(r("verrechnet")) AndAlso CBool(r("verrechnet")) Then
+                    vF += f : vM += m : vA += a
+                Else
+                    sF += f : sM += m : sA += a
+                End If
+            Next
+            ' verrechnet: von der Auszahlung abgezogen; sonst Sachbezug
+            SummeFrühstück.Text = FormatNumber(vF, 2)
+            SummeMittagessen.Text = FormatNumber(vM, 2)
+            SummeAbendessen.Text = FormatNumber(vA, 2)
+            SummeFrühstückSachbezug.Text = FormatNumber(sF, 2)
+            SummeMittagessenSachbezug.Text = FormatNumber(sM, 2)
+            SummeAbendessenSachbezug.Text = FormatNumber(sA, 2)
+            GesamtZuVerrechnen.Text = FormatNumber(vF + vM + vA, 2)
+            GesamtSachbezüge.Text = FormatNumber(sF + sM + sA, 2)
+        Catch ex As Exception
+            Alert(ex.ToString, "Formular: " & Me.Name.ToString)
+        End Try
+    End Sub
+
+    ' Beköstigung für alle Reisetage anlegen; sender False: ohne Rückfrage (neue Reise)
+    Private Sub AlleTageBeköstigung_Click(ByVal sender As Object, Optional ByVal e As EventArgs = Nothing)
+        Try
+            If ReiseID = 0 Then Exit Sub
+            Dim alt() As DataRow = DSReisen_Beköst.Tables(0).Select("ReiseID = " & ReiseID)
+            If alt.Length > 0 AndAlso Not TypeOf sender Is Boolean Then
+                If XtraMessageBox.Show(Me, "Soll die Beköstigung für alle Reisetage neu angelegt werden?", "Aktion bestätigen", MessageBoxButtons.YesNo) <> DialogResult.Yes Then Exit Sub
+            End If
+            For Each r As DataRow In alt
+                r.Delete()
+            Next
+            Dim d As Date = CDate(BeginnDatum.EditValue).Date
+            While d <= CDate(EndeDatum.EditValue).Date
+                Dim r As DataRow = DSReisen_Beköst.Tables(0).NewRow
+                r("ReiseID") = ReiseID
+                r("Datum") = d
+                For Each c As String In New String() {"Frühstück", "Mittagessen", "Abendessen", "Zuzahlung", "FrühstückIsTrue", "MittagessenIsTrue", "AbendessenIsTrue"}
+                    r(c) = 0
+                Next
+                r("verrechnet") = False
+                DSReisen_Beköst.Tables(0).Rows.Add(r)
+                d = d.AddDays(1)
+            End While
+            BeköstigungChange = True
+            BeköstigungSpeichern()
+        Catch ex As Exception
+            XtraMessageBox.Show(Me, ex.ToString, ex.Source)
+        End Try
+    End Sub
+
+#End Region
+
+#Region "Belege"
+
+    ' Die Belegfelder in die markierte Belegzeile übernehmen und speichern
+    Private Sub BelegSave(ByVal bSchließen As Boolean)
+        Try
+            With BelegeGridView
+                Dim h As Integer = .FocusedRowHandle
+                If .IsValidRowHandle(h) Then
+                    Dim decKurs As Decimal = GetKurs()
+                    If IsDBNull(.GetRowCellValue(h, "ReiseID")) Then .SetRowCellValue(h, "ReiseID", ReiseID)
+                    .SetRowCellValue(h, "Belegnummer", Belegnummer.Text)
+                    If toStr(Belegdatum.EditValue) <> "" Then .SetRowCellValue(h, "Datum", CDate(Belegdatum.EditValue))
+                    .SetRowCellValue(h, "Art", toStr(Belegart.EditValue))
+                    .SetRowCellValue(h, "Waehrung", IIf(toStr(Waehrung.EditValue) = "", "EUR", Waehrung.EditValue))
+                    .SetRowCellValue(h, "Kurs", decKurs)
+                    .SetRowCellValue(h, "BetragBruttoW", toDec(BruttoW.EditValue))
+                    .SetRowCellValue(h, "BetragBrutto", Math.Round(toDec(Brutto.EditValue), 2))
+                    .SetRowCellValue(h, "VorsteuerProzent", toDec(VorsteuerProzent.Text))
+                    .SetRowCellValue(h, "Vorsteuer", Math.Round(toDec(VorsteuerBetrag.EditValue), 2))
+                    .SetRowCellValue(h, "AbzugFrühstück", Math.Round(toDec(AbzugFrühstückW.EditValue) / decKurs, 2))
+                    .SetRowCellValue(h, "AbzugSonstiges", Math.Round(toDec(AbzugSonstigesW.EditValue) / decKurs, 2))
+                    .SetRowCellValue(h, "Zahlung", toStr(Zahlung.EditValue))
+                    .SetRowCellValue(h, "Bemerkung", Bemerkung.Text)
+                End If
+            End With
+            BelegeSpeichern()
+            If bSchließen Then Belegfelder.Visible = False
+        Catch ex As Exception
+            XtraMessageBox.Show(Me, ex.ToString, ex.Source)
+        End Try
+    End Sub
+
+    Private Sub btn_belege_delete_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_belege_delete.Click
+        Try
+            Dim r As DataRow = BelegeGridView.GetFocusedDataRow
+            If r Is Nothing Then Exit Sub
+            If sender Is btn_belege_delete AndAlso XtraMessageBox.Show(Me, "Möchten Sie den Beleg wirklich löschen?", "Aktion bestätigen", MessageBoxButtons.YesNo) <> DialogResult.Yes Then Exit Sub
+            r.Delete()
+            Belegfelder.Visible = False
+            BelegeSpeichern()
+        Catch ex As Exception
+            XtraMessageBox.Show(Me, ex.ToString, ex.Source)
+        End Try
+    End Sub
+
+    ' Abzug für Frühstück und Mahlzeiten eines Übernachtungsbelegs berechnen
+    Private Sub FrühstückBerechnen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles FrühstückBerechnen.Click
+        Try
+            If Not Belegfelder.Visible Or Not FrühstückBerechnen.Visible Then Exit Sub
+            Dim frm As New Frühstück2008
+            If frm.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+            With BelegeGridView
+                Dim h As Integer = .FocusedRowHandle
+                .SetRowCellValue(h, "Anreise", CDate(frm.Anreise.EditValue))
+                .SetRowCellValue(h, "Abreise", CDate(frm.Abreise.EditValue))
+                .SetRowCellValue(h, "PauschaleAbzugFrühstück", frm.AbzugJaNein.Checked)
+                .SetRowCellValue(h, "AnzF", CInt(toDec(frm.AnzF.EditValue)))
+                .SetRowCellValue(h, "AnzM", CInt(toDec(frm.AnzM.EditValue)))
+                .SetRowCellValue(h, "AnzA", CInt(toDec(frm.AnzA.EditValue)))
+                .SetRowCellValue(h, "WertF", toDec(frm.WertF.EditValue))
+                .SetRowCellValue(h, "WertM", toDec(frm.WertM.EditValue))
+                .SetRowCellValue(h, "WertA", toDec(frm.WertA.EditValue))
+                .SetRowCellValue(h, "VorsteuerProzentAbzug", CInt(toDec(frm.VorsteuerProzent.EditValue)))
+                .SetRowCellValue(h, "AbzugFrühstück", toDec(frm.AbzugFrühstück.EditValue))
+            End With
+            AbzugFrühstückW.EditValue = FormatNumber(toDec(frm.AbzugFrühstück.EditValue) * GetKurs(), 2)
+            AbzugFrühstückW.Properties.ReadOnly = True
+            Zwischensumme.EditValue = toDec(BruttoW.EditValue) - toDec(AbzugFrühstückW.EditValue) - toDec(AbzugSonstigesW.EditValue)
+            auswertungBerechnen()
+        Catch ex As Exception
+            XtraMessageBox.Show(Me, ex.ToString, ex.Source)
+        End Try
+    End Sub
+
+#End Region
+
+#Region "Auszahlung"
+
+    Private Sub AuszahlungNeu_Click()
+        Try
+            If ReiseID = 0 Then Exit Sub
+            auswertungBerechnen()
+            ' Vorgeschlagen wird der noch offene Auszahlungsbetrag
+            Dim offen As Decimal = toDec(ExistRow("Kilometergeld")) + toDec(ExistRow("Verpflegung")) - toDec(ExistRow("VerpflPauschKuerzung")) + toDec(ExistRow("Übernachtung")) _
+                                   + toDec(ExistRow("Belege")) - toDec(ExistRow("Abzüge")) - toDec(ExistRow("Vorschuss")) - toDec(ExistRow("BelegeDienstlich")) - toDec(ExistRow("Sachbezüge"))
+            For Each ra As DataRow In DSReisen_Auszahlung.Tables(0).Select("ReiseID = " & ReiseID)
+                offen -= toDec(ra("BetragBrutto"))
+            Next
+            Dim r As DataRow = DSReisen_Auszahlung.Tables(0).NewRow
+            r("ReiseID") = ReiseID
+            r("Datum") = Date.Today
+            r("BetragBrutto") = Math.Round(Math.Max(offen, 0D), 2)
+            DSReisen_Auszahlung.Tables(0).Rows.Add(r)
+            AuszahlungSpeichern()
+        Catch ex As Exception
+            XtraMessageBox.Show(Me, ex.ToString, ex.Source)
+        End Try
+    End Sub
+
+    Private Sub AuszahlungDelete_Click()
+        Try
+            Dim r As DataRow = AuszahlungGridView.GetFocusedDataRow
+            If r Is Nothing Then Exit Sub
+            If XtraMessageBox.Show(Me, "Möchten Sie die Auszahlung wirklich löschen?", "Aktion bestätigen", MessageBoxButtons.YesNo) <> DialogResult.Yes Then Exit Sub
+            r.Delete()
+            AuszahlungSpeichern()
+        Catch ex As Exception
+            XtraMessageBox.Show(Me, ex.ToString, ex.Source)
+        End Try
+    End Sub
+
+    Private Sub AuszahlungDeleteAll_Click()
+        Try
+            Dim rows() As DataRow = DSReisen_Auszahlung.Tables(0).Select("ReiseID = " & ReiseID)
+            If rows.Length = 0 Then Exit Sub
+            If XtraMessageBox.Show(Me, "Möchten Sie alle Auszahlungen dieser Reise löschen?", "Aktion bestätigen", MessageBoxButtons.YesNo) <> DialogResult.Yes Then Exit Sub
+            For Each r As DataRow In rows
+                r.Delete()
+            Next
+            AuszahlungSpeichern()
+        Catch ex As Exception
+            XtraMessageBox.Show(Me, ex.ToString, ex.Source)
+        End Try
+    End Sub
+
+#End Region
+
+#Region "Seitenwechsel"
+
+    ' Zur nächsten bzw. vorigen sichtbaren Seite; der Seitenwechsel speichert die verlassene Seite
+    Private Sub SeiteWechseln(ByVal iSchritt As Integer)
+        Dim i As Integer = XtraTabControl1.TabPages.IndexOf(XtraTabControl1.SelectedTabPage) + iSchritt
+        While i >= 0 And i < XtraTabControl1.TabPages.Count
+            If XtraTabControl1.TabPages(i).PageVisible Then
+                XtraTabControl1.SelectedTabPage = XtraTabControl1.TabPages(i)
+                Exit Sub
+            End If
+            i += iSchritt
+        End While
+    End Sub
+
+    Private Sub btn_save_ttb_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_save_ttb.Click
+        SeiteWechseln(1)
+    End Sub
+
+    Private Sub btn_save_ttb_ret_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_save_ttb_ret.Click
+        SeiteWechseln(-1)
+    End Sub
+
+    Private Sub btn_fahtkosten_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_fahtkosten.Click
+        SeiteWechseln(1)
+    End Sub
+
+    Private Sub btn_fahrtkosten_ret_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_fahrtkosten_ret.Click
+        SeiteWechseln(-1)
+    End Sub
+
+    Private Sub btn_ok_pauschalen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_ok_pauschalen.Click
+        SeiteWechseln(1)
+    End Sub
+
+    Private Sub btn_ok_pauschalen_ret_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_ok_pauschalen_ret.Click
+        SeiteWechseln(-1)
+    End Sub
+
+    Private Sub btn_ok_beköst_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_ok_beköst.Click
+        SeiteWechseln(1)
+    End Sub
+
+    Private Sub btn_ok_beköst_ret_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_ok_beköst_ret.Click
+        SeiteWechseln(-1)
+    End Sub
+
+    Private Sub btn_save_vorschüsse_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_save_vorschüsse.Click
+        SeiteWechseln(-1)
+    End Sub
+
+#End Region
+
+End Class
