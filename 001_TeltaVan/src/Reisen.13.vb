@@ -8,6 +8,9 @@ Partial Public Class Reisen
 
 #Region "Füllen"
 
+    ' Gesetzt, während die ungebundenen Spalten gefüllt werden (keine Änderung durch den Benutzer)
+    Private bInTeilFüllen As Boolean
+
     ' Sicht auf die Zeilen der aktuellen Reise in einer Detailtabelle
     Private Function ReiseSicht(ByVal ds As DataSet) As GridDataView
         Dim dv As New GridDataView(ds.Tables(0))
@@ -37,6 +40,7 @@ Partial Public Class Reisen
 
     Private Sub BeköstigungFüllen()
         BeköstigungGrid.DataSource = ReiseSicht(DSReisen_Beköst)
+        bInTeilFüllen = True
         With BeköstigungGridView
             ' Die Häkchenspalten sind ungebunden und zeigen die IsTrue-Werte der Zeile
             For i As Integer = 0 To .RowCount - 1
@@ -46,18 +50,21 @@ Partial Public Class Reisen
                 .SetRowCellValue(i, "_Zuzahlung", FormatNumber(toDec(.GetRowCellValue(i, "Zuzahlung")), 2))
             Next
         End With
+        bInTeilFüllen = False
         BeköstigungSummen()
     End Sub
 
     Private Sub TätigkeitsberichtFüllen()
         dv_ttb = ReiseSicht(DSReisen_TtBericht)
         TätigkeitsberichtGrid.DataSource = dv_ttb
+        bInTeilFüllen = True
         With TätigkeitsberichtGridView
             For i As Integer = 0 To .RowCount - 1
                 If Not IsDBNull(.GetRowCellValue(i, "von")) Then .SetRowCellValue(i, "_von", .GetRowCellValue(i, "von"))
                 If Not IsDBNull(.GetRowCellValue(i, "bis")) Then .SetRowCellValue(i, "_bis", .GetRowCellValue(i, "bis"))
             Next
         End With
+        bInTeilFüllen = False
     End Sub
 
     Private Sub VorschüsseFüllen()
@@ -94,11 +101,13 @@ Partial Public Class Reisen
                 Return False
             End If
             Dim bNeu As Boolean = (ReiseID = 0)
-            ' Die Zeile aus ReiseAnlegen kann zu einem inzwischen neu geladenen DSReisen gehören
-            If bNeu AndAlso ExistRow.Table IsNot DSReisen.Tables(0) Then
+            ' ExistRow kann zu einem inzwischen neu geladenen DSReisen gehören: Werte in dessen Zeile übernehmen
+            If ExistRow.Table IsNot DSReisen.Tables(0) Then
+                Dim akt() As DataRow = DSReisen.Tables(0).Select("ReiseID = " & ReiseID)
                 Dim r As DataRow = DSReisen.Tables(0).NewRow
+                If Not bNeu AndAlso akt.Length > 0 Then r = akt(0)
                 For Each c As DataColumn In ExistRow.Table.Columns
-                    If r.Table.Columns.Contains(c.ColumnName) Then r(c.ColumnName) = ExistRow(c)
+                    If c.ColumnName <> "ID" AndAlso r.Table.Columns.Contains(c.ColumnName) Then r(c.ColumnName) = ExistRow(c)
                 Next
                 ExistRow = r
             End If
@@ -255,10 +264,11 @@ Partial Public Class Reisen
     End Sub
 
     Private Sub TätigkeitsberichtGridView_CellValueChanged(ByVal sender As Object, ByVal e As CellValueChangedEventArgs) Handles TätigkeitsberichtGridView.CellValueChanged
-        If e.Column IsNot Nothing AndAlso (e.Column.FieldName = "_von" Or e.Column.FieldName = "_bis") Then TätigkeitsberichtZeiten()
+        If Not bInTeilFüllen AndAlso e.Column IsNot Nothing AndAlso (e.Column.FieldName = "_von" Or e.Column.FieldName = "_bis") Then TätigkeitsberichtZeiten()
     End Sub
 
     Private Sub BeköstigungGridView_CellValueChanged(ByVal sender As Object, ByVal e As CellValueChangedEventArgs) Handles BeköstigungGridView.CellValueChanged
+        If bInTeilFüllen Then Exit Sub
         If e.Column Is Nothing OrElse e.Column.FieldName.StartsWith("_") OrElse e.Column.FieldName = "verrechnet" Then
             BeköstigungChange = True
             BeköstigungSummen()
@@ -367,8 +377,8 @@ Partial Public Class Reisen
                 r("Datum") = d
                 r("LandID") = ReiseLand()
                 r("inaktiv") = False
-                DSReisen_Pauschalen.Tables(0).Rows.Add(r)
                 PauschZeileBerechnen(r)
+                DSReisen_Pauschalen.Tables(0).Rows.Add(r)
                 d = d.AddDays(1)
             End While
             PauschalenSpeichern()
