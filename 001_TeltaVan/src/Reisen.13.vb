@@ -199,7 +199,7 @@ Partial Public Class Reisen
         Catch
         End Try
         For Each r As DataRow In ds.Tables(0).Rows
-            If r.RowState <> DataRowState.Deleted AndAlso IsDBNull(r("ReiseID")) Then r("ReiseID") = ReiseID
+            If r.RowState = DataRowState.Added AndAlso IsDBNull(r("ReiseID")) Then r("ReiseID") = ReiseID
         Next
         If Not ds.HasChanges Then Return True
         Return speichern(True)
@@ -483,8 +483,13 @@ Partial Public Class Reisen
                     .SetRowCellValue(h, "Bemerkung", Bemerkung.Text)
                 End If
             End With
+            ' Speichern lädt die Belege neu und blendet die Belegfelder aus; ohne Schließen den Beleg wieder anzeigen
+            Dim hBeleg As Integer = BelegeGridView.FocusedRowHandle
             BelegeSpeichern()
-            If bSchließen Then Belegfelder.Visible = False
+            If Not bSchließen AndAlso BelegeGridView.IsValidRowHandle(hBeleg) Then
+                BelegeGridView.FocusedRowHandle = hBeleg
+                BelegeGridView_Click(BelegeGridView, EventArgs.Empty)
+            End If
         Catch ex As Exception
             XtraMessageBox.Show(Me, ex.ToString, ex.Source)
         End Try
