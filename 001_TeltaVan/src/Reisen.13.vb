@@ -128,7 +128,9 @@ Partial Public Class Reisen
             ExistRow("BeginnUhrzeit") = SetTime(BeginnUhrzeit.Time)
             ExistRow("EndeDatum") = CDate(EndeDatum.EditValue).Date
             ExistRow("EndeUhrzeit") = SetTime(EndeUhrzeit.Time)
-            ExistRow("TaetBeginn") = IIf(toStr(TaetBeginn.EditValue) = "", CDate(BeginnDatum.EditValue).Date, TaetBeginn.EditValue)
+            ' Ohne Tätigkeitsbeginn gilt der Reisebeginn (die Pauschalenberechnung liest das Feld)
+            If toStr(TaetBeginn.EditValue) = "" Then TaetBeginn.EditValue = CDate(BeginnDatum.EditValue).Date
+            ExistRow("TaetBeginn") = CDate(TaetBeginn.EditValue)
             ExistRow("Tätigkeitsbericht") = Tätigkeitsbericht.Checked
             ExistRow("Fahrzeugart") = Fahrzeugart.Text
             ExistRow("KFZKennzeichen") = toStr(Kennzeichen.EditValue)
