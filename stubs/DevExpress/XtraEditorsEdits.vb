@@ -688,7 +688,7 @@ Namespace DevExpress.XtraEditors
         End Function
 
         Protected Overrides Function GetPopupSize(c As Control) As Size
-            Return c.PreferredSize
+            Return New Size(250, 200)
         End Function
     End Class
 
