@@ -1056,12 +1056,12 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Function GetPopupSize(c As Control) As Size
             Dim lv = DirectCast(c, ListView)
-            Dim w = 4
+            Dim w = SystemInformation.VerticalScrollBarWidth + 8
             For Each ch As ColumnHeader In lv.Columns
                 w += ch.Width
             Next
             Dim rows = Math.Max(1, Math.Min(lv.Items.Count, Properties.DropDownRows))
-            Return New Size(Math.Max(Math.Max(Width, Properties.PopupWidth), w), rows * 18 + 26)
+            Return New Size(Math.Max(Math.Max(Width, Properties.PopupWidth), w), (rows + 1) * (lv.Font.Height + 8) + 8)
         End Function
     End Class
 
