@@ -53,6 +53,23 @@ Namespace DevExpress.XtraEditors
         Inherits Form
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
         Public ReadOnly Property Appearance As New AppearanceObject
+        ' The designer stores the form's background through these.
+        Public Property BackgroundImageStore As Image
+            Get
+                Return BackgroundImage
+            End Get
+            Set(value As Image)
+                BackgroundImage = value
+            End Set
+        End Property
+        Public Property BackgroundImageLayoutStore As ImageLayout
+            Get
+                Return BackgroundImageLayout
+            End Get
+            Set(value As ImageLayout)
+                BackgroundImageLayout = value
+            End Set
+        End Property
     End Class
 
     Public Class XtraUserControl
@@ -129,6 +146,7 @@ Namespace DevExpress.XtraEditors
     Public Class LabelControl
         Inherits Label
         Private _mode As LabelAutoSizeMode
+        Private _border As BorderStyles
         Public ReadOnly Property Appearance As New AppearanceObject
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
         Public Property LineColor As Color
@@ -149,6 +167,16 @@ Namespace DevExpress.XtraEditors
             End Get
             Set(value As String)
                 ToolTipController.DefaultController.SetToolTip(Me, value)
+            End Set
+        End Property
+        Public Shadows Property BorderStyle As BorderStyles
+            Get
+                Return _border
+            End Get
+            Set(value As BorderStyles)
+                _border = value
+                MyBase.BorderStyle = If(value = BorderStyles.NoBorder OrElse value = BorderStyles.Default, Windows.Forms.BorderStyle.None,
+                    If(value = BorderStyles.Style3D, Windows.Forms.BorderStyle.Fixed3D, Windows.Forms.BorderStyle.FixedSingle))
             End Set
         End Property
         Public Shadows Property AutoSizeMode As LabelAutoSizeMode
@@ -225,6 +253,7 @@ Namespace DevExpress.XtraEditors
     ' A ListBox whose SelectedValue also works with plain Items (as DevExpress does).
     Public Class ListBoxControl
         Inherits ListBox
+        Implements ISupportInitialize
         Public ReadOnly Property Appearance As New AppearanceObject
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
         Public Sub New()
@@ -263,11 +292,16 @@ Namespace DevExpress.XtraEditors
                 SelectedValue = value
             End Set
         End Property
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
     End Class
 
     ' A CheckedListBox over CheckedListBoxItems; ItemCheck reports the new state after it is set, by user or code.
     Public Class CheckedListBoxControl
         Inherits CheckedListBox
+        Implements ISupportInitialize
         Public Shadows Event ItemCheck As ItemCheckEventHandler
         Private ReadOnly _items As New CheckedListBoxItemCollection
         Private _sync As Boolean
@@ -295,6 +329,10 @@ Namespace DevExpress.XtraEditors
             Next
             EndUpdate()
             _sync = False
+        End Sub
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
         Protected Overrides Sub OnItemCheck(ice As Windows.Forms.ItemCheckEventArgs)
             MyBase.OnItemCheck(ice)
