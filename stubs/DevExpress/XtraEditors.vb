@@ -122,8 +122,28 @@ Namespace DevExpress.XtraEditors
         Implements ISupportInitialize
         Public ReadOnly Property Appearance As New AppearanceObject
         Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
-        Public Property ShowCaption As Boolean = True
+        Private _caption As String = ""
+        Private _showCaption As Boolean = True
         Public Property BorderStyle As BorderStyles
+        ' Without caption the group box draws no title (its Text still holds it).
+        Public Property ShowCaption As Boolean
+            Get
+                Return _showCaption
+            End Get
+            Set(value As Boolean)
+                _showCaption = value
+                MyBase.Text = If(value, _caption, "")
+            End Set
+        End Property
+        Public Overrides Property Text As String
+            Get
+                Return _caption
+            End Get
+            Set(value As String)
+                _caption = If(value, "")
+                MyBase.Text = If(_showCaption, _caption, "")
+            End Set
+        End Property
         Public Sub New()
             AppearanceLink.Link(Appearance, Me)
         End Sub

@@ -718,10 +718,22 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
-        Private Shared ReadOnly SpinButtons As EditorButton() = {New EditorButton(ButtonPredefines.SpinUp), New EditorButton(ButtonPredefines.SpinDown)}
+        Private _spin As Panel
 
+        ' The spin buttons sit stacked in one narrow column, as in DevExpress.
         Protected Overrides Function GetShownButtons() As IEnumerable(Of EditorButton)
-            Return SpinButtons
+            If _spin Is Nothing Then
+                _spin = New Panel With {.Dock = DockStyle.Right, .Width = 16}
+                Dim up As New Button With {.Text = "▲", .Dock = DockStyle.Top, .TabStop = False, .Padding = Padding.Empty, .Font = New Font(FontFamily.GenericSansSerif, 5.0F)}
+                Dim dn As New Button With {.Text = "▼", .Dock = DockStyle.Fill, .TabStop = False, .Padding = Padding.Empty, .Font = up.Font}
+                AddHandler _spin.Resize, Sub() up.Height = _spin.Height \ 2
+                AddHandler up.Click, Sub() Spin(True)
+                AddHandler dn.Click, Sub() Spin(False)
+                _spin.Controls.Add(dn)
+                _spin.Controls.Add(up)
+                Controls.Add(_spin)
+            End If
+            Return New EditorButton() {}
         End Function
 
         ' Typed time keeps the date part of the value it replaces.
@@ -739,10 +751,6 @@ Namespace DevExpress.XtraEditors
             Dim n = If(up, 1, -1)
             EditValue = If(hours, t.AddHours(n), t.AddMinutes(n))
             Box.SelectionStart = If(hours, 0, Math.Min(3, Box.Text.Length))
-        End Sub
-
-        Protected Overrides Sub OnEditorButtonClick(eb As EditorButton)
-            Spin(eb.Kind = ButtonPredefines.SpinUp)
         End Sub
 
         Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
