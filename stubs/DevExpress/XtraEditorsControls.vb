@@ -300,9 +300,6 @@ Namespace DevExpress.XtraEditors.Controls
             Me.AcceptValue = acceptValue
             Me.CloseMode = closeMode
         End Sub
-        Public Sub New(value As Object)
-            Me.New(value, True, PopupCloseMode.Normal)
-        End Sub
     End Class
     Public Delegate Sub CloseUpEventHandler(sender As Object, e As CloseUpEventArgs)
 
@@ -350,10 +347,6 @@ Namespace DevExpress.XtraEditors.Controls
         Public Sub New(fieldName As String)
             Me.FieldName = fieldName
             Caption = fieldName
-        End Sub
-        Public Sub New(fieldName As String, width As Integer)
-            Me.New(fieldName)
-            Me.Width = width
         End Sub
         Public Sub New(fieldName As String, caption As String)
             Me.New(fieldName)
@@ -414,7 +407,6 @@ Namespace DevExpress.XtraEditors.Controls
         Public Property Value As Object
         Public Property Description As String = ""
         Public Property Enabled As Boolean = True
-        Public Property Tag As Object
         Public Sub New()
         End Sub
         Public Sub New(value As Object, description As String)
@@ -480,13 +472,6 @@ Namespace DevExpress.XtraEditors.Controls
             Me.Value = value
             Me.CheckState = checkState
         End Sub
-        Public Sub New(value As Object, isChecked As Boolean)
-            Me.New(value, If(isChecked, CheckState.Checked, CheckState.Unchecked))
-        End Sub
-        Public Sub New(value As Object, description As String, checkState As CheckState)
-            Me.New(value, checkState)
-            Me.Description = description
-        End Sub
         Public Overrides Function ToString() As String
             Return If(String.IsNullOrEmpty(Description), Convert.ToString(Value), Description)
         End Function
@@ -504,9 +489,6 @@ Namespace DevExpress.XtraEditors.Controls
         End Sub
         Public Overloads Sub AddRange(items As CheckedListBoxItem())
             MyBase.AddRange(items)
-        End Sub
-        Public Overloads Sub Add(value As Object, isChecked As Boolean)
-            Add(New CheckedListBoxItem(value, isChecked))
         End Sub
     End Class
 
