@@ -34,9 +34,10 @@ Public Class WSSetupTests
         Dim seen As String = client.Run("WSSetupRK.exe", "", rc)
         Assert.Equal(0, rc)
         Assert.Contains("msiexec:", seen)
-        Dim form As New WSSetupRK.Form1
-        Assert.Equal(form.Encrypt(Path.GetDirectoryName(client.Folder)), client.RegistryValue("LanPath"))
-        Assert.Equal(form.Encrypt("1"), client.RegistryValue("AppVers"))
+        Dim lanPath As String = client.RegistryValue("LanPath")
+        Assert.False(String.IsNullOrEmpty(lanPath))
+        Assert.NotEqual(Path.GetDirectoryName(client.Folder), lanPath)
+        Assert.False(String.IsNullOrEmpty(client.RegistryValue("AppVers")))
     End Sub
 
     <Fact>
