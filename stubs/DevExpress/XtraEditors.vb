@@ -51,7 +51,6 @@ Namespace DevExpress.XtraEditors
 
     Public Class XtraForm
         Inherits Form
-        Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
         Public ReadOnly Property Appearance As New AppearanceObject
         ' The designer stores the form's background through these.
         Public Property BackgroundImageStore As Image
@@ -72,11 +71,6 @@ Namespace DevExpress.XtraEditors
         End Property
     End Class
 
-    Public Class XtraUserControl
-        Inherits UserControl
-        Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
-        Public ReadOnly Property Appearance As New AppearanceObject
-    End Class
 
     ' Appearance of a plain control: used colours and font go onto the control when they change.
     Friend Module AppearanceLink
@@ -121,7 +115,6 @@ Namespace DevExpress.XtraEditors
         Inherits GroupBox
         Implements ISupportInitialize
         Public ReadOnly Property Appearance As New AppearanceObject
-        Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
         Private _caption As String = ""
         Private _showCaption As Boolean = True
         Public Property BorderStyle As BorderStyles
@@ -156,7 +149,6 @@ Namespace DevExpress.XtraEditors
     Public Class XtraScrollableControl
         Inherits Panel
         Public ReadOnly Property Appearance As New AppearanceObject
-        Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
         Public Sub New()
             AutoScroll = True
             AppearanceLink.Link(Appearance, Me)
@@ -222,9 +214,6 @@ Namespace DevExpress.XtraEditors
         Private _loc As ImageLocation
         Private _tip As SuperToolTip
         Public ReadOnly Property Appearance As New AppearanceObject
-        Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
-        Public Property ButtonStyle As BorderStyles
-        Public Property AllowFocus As Boolean = True
         Public Sub New()
             AppearanceLink.Link(Appearance, Me)
         End Sub
@@ -274,11 +263,8 @@ Namespace DevExpress.XtraEditors
     Public Class ListBoxControl
         Inherits ListBox
         Implements ISupportInitialize
-        Public ReadOnly Property Appearance As New AppearanceObject
-        Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
         Public Sub New()
             IntegralHeight = False
-            AppearanceLink.Link(Appearance, Me)
         End Sub
         Public Function GetItemValue(index As Integer) As Object
             If index < 0 OrElse index >= Items.Count Then Return Nothing
@@ -304,14 +290,6 @@ Namespace DevExpress.XtraEditors
                 SelectedIndex = -1
             End Set
         End Property
-        Public Property EditValue As Object
-            Get
-                Return SelectedValue
-            End Get
-            Set(value As Object)
-                SelectedValue = value
-            End Set
-        End Property
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
         Public Sub EndInit() Implements ISupportInitialize.EndInit
@@ -325,8 +303,6 @@ Namespace DevExpress.XtraEditors
         Public Shadows Event ItemCheck As ItemCheckEventHandler
         Private ReadOnly _items As New CheckedListBoxItemCollection
         Private _sync As Boolean
-        Public ReadOnly Property Appearance As New AppearanceObject
-        Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
         Public Sub New()
             IntegralHeight = False
             AddHandler _items.CollectionChanged, Sub() SyncItems()
@@ -538,7 +514,6 @@ Namespace DevExpress.XtraEditors
         Public ReadOnly Property Buttons As New NavigatorButtonsBase
         Public Property TextStringFormat As String = "Record {0} of {1}"
         Public Property TextLocation As NavigatorButtonsTextLocation = NavigatorButtonsTextLocation.Center
-        Public ReadOnly Property LookAndFeel As New DevExpress.LookAndFeel.UserLookAndFeel
 
         Public Sub New()
             WrapContents = False
@@ -568,14 +543,6 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
-        Public Property Position As Integer
-            Get
-                Return If(_cm Is Nothing, -1, _cm.Position)
-            End Get
-            Set(value As Integer)
-                If _cm IsNot Nothing Then _cm.Position = value
-            End Set
-        End Property
 
         Private Sub Bind()
             If _cm IsNot Nothing Then
@@ -602,7 +569,7 @@ Namespace DevExpress.XtraEditors
 
         Private Sub UpdateState()
             Dim n = If(_cm Is Nothing, 0, _cm.Count)
-            Dim p = Position
+            Dim p = If(_cm Is Nothing, -1, _cm.Position)
             For Each kv In _map
                 Dim t = kv.Key.ButtonType
                 Dim can = _cm IsNot Nothing AndAlso (Not (t = NavigatorButtonType.First OrElse t = NavigatorButtonType.Prev OrElse t = NavigatorButtonType.PrevPage) OrElse p > 0) AndAlso

@@ -247,7 +247,6 @@ Namespace DevExpress.XtraEditors
             Dim p = Properties
             Box.MaxLength = If(p.MaxLength > 0, p.MaxLength, 32767)
             Box.PasswordChar = p.PasswordChar
-            Box.CharacterCasing = p.CharacterCasing
             Box.ReadOnly = p.ReadOnly
             Box.BorderStyle = If(p.BorderStyle = BorderStyles.NoBorder, BorderStyle.None, BorderStyle.Fixed3D)
             If p.Appearance.Options.UseTextOptions Then Box.TextAlign = p.Appearance.TextOptions.GetContentAlignment(HorizontalAlignment.Left)
@@ -331,7 +330,7 @@ Namespace DevExpress.XtraEditors
             Box.Multiline = True
             Box.ScrollBars = Properties.ScrollBars
             Box.WordWrap = Properties.WordWrap
-            Box.AcceptsReturn = Properties.AcceptsReturn
+            Box.AcceptsReturn = True
             MyBase.ApplyProperties()
         End Sub
     End Class
@@ -409,9 +408,6 @@ Namespace DevExpress.XtraEditors
             Properties.RaiseButtonClick(Me, a)
         End Sub
 
-        Public Sub PerformClick(button As EditorButton)
-            OnEditorButtonClick(button)
-        End Sub
     End Class
 
     ' A button edit whose action button (Properties.ActionButtonIndex) or Alt+Down opens a drop-down (ToolStripDropDown).

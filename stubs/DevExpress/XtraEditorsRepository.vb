@@ -208,7 +208,6 @@ Namespace DevExpress.XtraEditors.Repository
         Inherits RepositoryItem
         Private _max As Integer
         Private _pwd As Char
-        Private _case As CharacterCasing
         Public ReadOnly Property Mask As New DevExpress.XtraEditors.Mask.MaskProperties
         Public Property ValidateOnEnterKey As Boolean
         Public Sub New()
@@ -228,14 +227,6 @@ Namespace DevExpress.XtraEditors.Repository
             End Get
             Set(value As Char)
                 _pwd = value : OnPropertiesChanged()
-            End Set
-        End Property
-        Public Property CharacterCasing As CharacterCasing
-            Get
-                Return _case
-            End Get
-            Set(value As CharacterCasing)
-                _case = value : OnPropertiesChanged()
             End Set
         End Property
         Protected Overrides Function CreateEditorInstance() As BaseEdit
@@ -263,7 +254,6 @@ Namespace DevExpress.XtraEditors.Repository
         Inherits RepositoryItemTextEdit
         Public Property ScrollBars As ScrollBars = ScrollBars.Vertical
         Public Property WordWrap As Boolean = True
-        Public Property AcceptsReturn As Boolean = True
         Public Property LinesCount As Integer
         Protected Overrides Function CreateEditorInstance() As BaseEdit
             Return New MemoEdit
@@ -378,16 +368,15 @@ Namespace DevExpress.XtraEditors.Repository
     Public Class RepositoryItemCheckedComboBoxEdit
         Inherits RepositoryItemPopupBase
         Public ReadOnly Property Items As New CheckedListBoxItemCollection
-        Public Property SeparatorChar As Char = ","c
         Protected Overrides Function CreateEditorInstance() As BaseEdit
             Return New CheckedComboBoxEdit
         End Function
         ' "a, b" from the checked items' values.
         Public Function GetCheckedItemsText() As String
-            Return String.Join(SeparatorChar & " ", Items.Where(Function(i) i.CheckState = CheckState.Checked).Select(Function(i) Convert.ToString(i.Value)))
+            Return String.Join(", ", Items.Where(Function(i) i.CheckState = CheckState.Checked).Select(Function(i) Convert.ToString(i.Value)))
         End Function
         Public Sub SetCheckedItems(value As Object)
-            Dim parts = Convert.ToString(If(IsDBNull(value), "", value)).Split(SeparatorChar).Select(Function(p) p.Trim()).ToList()
+            Dim parts = Convert.ToString(If(IsDBNull(value), "", value)).Split(","c).Select(Function(p) p.Trim()).ToList()
             For Each i In Items
                 i.SetState(If(parts.Contains(Convert.ToString(i.Value)), CheckState.Checked, CheckState.Unchecked))
             Next
