@@ -599,6 +599,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private Sub FillGrid()
             Dim g = Grid
             If g Is Nothing Then Return
+            If g.IsCurrentCellInEditMode Then g.EndEdit()
             _fill += 1
             Try
                 g.Rows.Clear()
