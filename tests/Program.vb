@@ -18,13 +18,15 @@ Public Class Program
     End Sub
 
     ' Runs exe through the driver with the user's actions; returns what the driver saw (message boxes, clicks).
-    Public Function Run(ByVal exe As String, ByVal actions As String, ByRef exitCode As Integer) As String
-        Dim info As New ProcessStartInfo("mono", "Driver.exe " & exe & " """ & actions & """")
+    Public Function Run(ByVal exe As String, ByVal actions As String, ByRef exitCode As Integer, Optional ByVal arguments As String = "") As String
+        Dim info As New ProcessStartInfo("mono", "Driver.exe " & arguments)
         info.WorkingDirectory = Folder
         info.UseShellExecute = False
         info.RedirectStandardOutput = True
         info.EnvironmentVariables("HOME") = Home
         info.EnvironmentVariables("MONO_IOMAP") = "all"
+        info.EnvironmentVariables("PROGRAM") = exe
+        info.EnvironmentVariables("ACTIONS") = actions
         Dim p As Process = Process.Start(info)
         Dim output As String = p.StandardOutput.ReadToEnd()
         If Not p.WaitForExit(180000) Then p.Kill()

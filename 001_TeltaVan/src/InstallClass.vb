@@ -29,7 +29,7 @@ Imports System.Security.AccessControl
     End Sub
 
 #End Region
-    Private SEncryptionKey As String = "ENCRYPTION_KEY_PLACEHOLDER"
+    Private SEncryptionKey As String = "YOUR_ENCRYPTION_KEY"
     Private IV() As Byte = {0, 0, 0, 0, 0, 0, 0, 0}
     Private mkey() As Byte = New Byte() {}
     Public Const REGISTRY_EINTRAG As String = "Software\JalsaVel\Reisekosten_NET20_10"

@@ -1,9 +1,11 @@
 ' Test helper: loads a program, runs its own entry point in this process and acts as its user.
-' Usage: Driver.exe <program.exe> <actions> [program arguments]
+' Usage: PROGRAM=<program.exe> ACTIONS=<actions> Driver.exe [program arguments]
+' (program and actions come from the environment, so that the program sees only its own arguments)
 ' actions, comma-separated, done in order: Yes/No/OK/Cancel/... answers the next message box;
 ' click:<control> clicks a control of the open program window once it is visible and enabled;
 ' exit ends the program as a user who kills it would.
 ' Each message box is written to standard output as MSG|<caption>|<text>.
+Imports System.IO
 Imports System.Reflection
 
 Module Driver
@@ -11,16 +13,19 @@ Module Driver
     Private actions As Queue(Of String)
 
     Function Main(ByVal args() As String) As Integer
-        actions = New Queue(Of String)(args(1).Split(New Char() {","c}, StringSplitOptions.RemoveEmptyEntries))
-        Dim program As Assembly = Assembly.LoadFrom(args(0))
+        ' The program runs in a domain of its own, so that it is the entry assembly there and its .config is read.
+        Dim program As String = Path.GetFullPath(Environment.GetEnvironmentVariable("PROGRAM"))
+        Dim domain As AppDomain = AppDomain.CreateDomain("program", Nothing, New AppDomainSetup With {.ApplicationBase = Path.GetDirectoryName(program), .ConfigurationFile = program & ".config"})
+        domain.DoCallBack(AddressOf StartActing)
+        Return domain.ExecuteAssembly(program, args)
+    End Function
+
+    Private Sub StartActing()
+        actions = New Queue(Of String)(Environment.GetEnvironmentVariable("ACTIONS").Split(New Char() {","c}, StringSplitOptions.RemoveEmptyEntries))
         Dim timer As New Timer With {.Interval = 150}
         AddHandler timer.Tick, AddressOf Act
         timer.Start()
-        Dim entry As MethodInfo = program.EntryPoint
-        Dim rest() As String = args.Skip(2).ToArray()
-        entry.Invoke(Nothing, If(entry.GetParameters().Length = 0, Nothing, New Object() {rest}))
-        Return 0
-    End Function
+    End Sub
 
     Private Sub Act(ByVal sender As Object, ByVal e As EventArgs)
         Dim forms As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList()

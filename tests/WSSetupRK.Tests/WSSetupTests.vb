@@ -7,7 +7,7 @@ Public Class WSSetupTests
     Public Sub New(ByVal server As UpdateServer)
         Me.server = server
         File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ReisekostenSetup6.exe"), Path.Combine(server.Downloads, Setup), True)
-        File.WriteAllText(Path.Combine(server.Downloads, "Update.txt"), "'Workstation-Setup" & vbCrLf & "ReisekostenSetup;6.1.14;" & Setup & ";" & Setup & vbCrLf)
+        File.WriteAllText(Path.Combine(server.Downloads, "Update.txt"), "'Workstation-Setup" & vbCrLf & "ReisekostenSetup;6.1.16;" & Setup & ";" & Setup & vbCrLf)
     End Sub
 
     Private Function NewClient() As Program
@@ -22,7 +22,7 @@ Public Class WSSetupTests
         Assert.Contains("Möchten Sie das aktuelle Setup jetzt herunterladen?", seen)
         Assert.Contains("Der Download wurde gespeichert", seen)
         Assert.Equal(File.ReadAllBytes(Path.Combine(server.Downloads, Setup)), File.ReadAllBytes(Path.Combine(client.Folder, Setup)))
-        Assert.Equal("6.1.14", XDocument.Load(Path.Combine(client.Folder, "WSUpdateVers.xml")).Descendants("Version").Single().Value)
+        Assert.Equal("6.1.16", XDocument.Load(Path.Combine(client.Folder, "WSUpdateVers.xml")).Descendants("Version").Single().Value)
         Assert.Null(client.RegistryValue("LanPath"))
     End Sub
 
