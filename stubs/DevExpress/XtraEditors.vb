@@ -51,6 +51,11 @@ Namespace DevExpress.XtraEditors
 
     Public Class XtraForm
         Inherits Form
+        ' Windows Forms raises only FormClosing when Application.Exit closes the forms; Mono raises Closing too.
+        Protected Overrides Sub OnClosing(e As System.ComponentModel.CancelEventArgs)
+            If New System.Diagnostics.StackTrace().GetFrames().Any(Function(f) f.GetMethod().DeclaringType Is GetType(Application) AndAlso f.GetMethod().Name = "Exit") Then Return
+            MyBase.OnClosing(e)
+        End Sub
         Public ReadOnly Property Appearance As New AppearanceObject
         ' The designer stores the form's background through these.
         Public Property BackgroundImageStore As Image

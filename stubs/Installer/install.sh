@@ -9,7 +9,7 @@
 set -e
 HERE=$(cd "$(dirname "$0")" && pwd)
 REPO=$(cd "$HERE/../.." && pwd)
-REG=$(find /etc/mono/registry/LocalMachine -ipath '*software/jalsavel/reisekosten_net20_10/values.xml' 2>/dev/null | head -1)
+REG=$(find "${MONO_REGISTRY_PATH:-/etc/mono/registry}/LocalMachine" -ipath '*software/jalsavel/reisekosten_net20_10/values.xml' 2>/dev/null | head -1)
 OLD=$( [ -z "$REG" ] || sed -n '/name="InstallDir"/{n;s/.*>\(.*\)<\/value>.*/\1/p}' "$REG")
 TARGET="${OLD:-$HOME/TeltaVan}"; ALLUSERS=1; SOURCEDIR="$HERE"   # default: the folder of an earlier install
 for a in "$@"; do
@@ -34,7 +34,7 @@ cp -r "$BUILD"/. "$TARGET"/
 ln -sf TeltaVan.exe "$TARGET/Reisekosten6.exe"                  # the package's name for the program (InstallClass, restart)
 [ ! -f "$TARGET/TeltaVan.exe.config" ] || ln -sf TeltaVan.exe.config "$TARGET/Reisekosten6.exe.config"
 
-mkdir -p "$DATA/System" "$DATA/Templates"
+mkdir -p "$DATA/System" "$DATA/Templates" "$DATA/Mandant"      # Mandant: the companies' shortcuts
 [ -e "$PROGRAMDATA/Jalsavel" ] || ln -s JalsaVel "$PROGRAMDATA/Jalsavel"   # the code spells it both ways
 makedb() { rm -f "$2"; sqlite3 "$2" < "$SCHEMA/$1"; echo "  $2"; }
 echo "Creating the databases"
@@ -52,7 +52,7 @@ RUN="env LANG=de_DE.UTF-8 MONO_IOMAP=all mono $IU"
 [ -n "$DISPLAY" ] || RUN="xvfb-run -a $RUN"
 $RUN "/Args=$TARGET\\Reisekosten6.exe" "/SourceDir=$SOURCEDIR/" "/AllUsers=$ALLUSERS" "$TARGET/TeltaVan.exe" || \
   echo "  (InstallClass ends with its ngen step, which needs Windows' mscoree.dll and has no counterpart under Mono)"
-REG=$(find /etc/mono/registry/LocalMachine -ipath '*software/jalsavel/reisekosten_net20_10/values.xml' 2>/dev/null | head -1)
+REG=$(find "${MONO_REGISTRY_PATH:-/etc/mono/registry}/LocalMachine" -ipath '*software/jalsavel/reisekosten_net20_10/values.xml' 2>/dev/null | head -1)
 if [ -n "$REG" ] && grep -qi 'name="InstallDir"' "$REG" && grep -qi 'name="LocalPath"' "$REG"; then
   echo "Done. Start: cd $TARGET && MONO_IOMAP=all xvfb-run -a mono TeltaVan.exe"
 else

@@ -2,7 +2,8 @@
 ' Usage: PROGRAM=<program.exe> ACTIONS=<actions> Driver.exe [program arguments]
 ' (program and actions come from the environment, so that the program sees only its own arguments)
 ' actions, comma-separated, done in order: Yes/No/OK/Cancel/... answers the next message box;
-' click:<control> clicks a control of the open program window once it is visible and enabled;
+' click:<name> clicks a control or bar item (a field of an open window) once it is visible and enabled;
+' set:<name>=<text> types text into such a control (its EditValue, else its Text);
 ' exit ends the program as a user who kills it would.
 ' Each message box is written to standard output as MSG|<caption>|<text>.
 Imports System.IO
@@ -33,21 +34,36 @@ Module Driver
         If box IsNot Nothing Then
             Dim text As Object = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)
             Console.WriteLine("MSG|" & box.Text & "|" & CStr(text).Replace(vbCr, " ").Replace(vbLf, " "))
-            Dim answer As String = If(actions.Count > 0 AndAlso Not actions.Peek().StartsWith("click:") AndAlso actions.Peek() <> "exit", actions.Dequeue(), "OK")
+            Dim answer As String = If(actions.Count > 0 AndAlso Not actions.Peek().Contains(":") AndAlso actions.Peek() <> "exit", actions.Dequeue(), "OK")
             box.DialogResult = CType([Enum].Parse(GetType(DialogResult), answer), DialogResult)
             Return
         End If
         If actions.Count > 0 AndAlso actions.Peek() = "exit" Then Console.WriteLine("EXIT") : Environment.Exit(0)
-        If actions.Count = 0 OrElse Not actions.Peek().StartsWith("click:") Then Return
-        Dim name As String = actions.Peek().Substring(6)
-        For Each f As Form In forms
-            Dim found() As Control = f.Controls.Find(name, True)
-            If found.Length > 0 AndAlso found(0).Visible AndAlso found(0).Enabled Then
-                actions.Dequeue()
-                Console.WriteLine("CLICK|" & name)
-                If TypeOf found(0) Is Button Then DirectCast(found(0), Button).PerformClick() Else found(0).GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(found(0), New Object() {EventArgs.Empty})
+        If actions.Count = 0 OrElse Not (actions.Peek().StartsWith("click:") OrElse actions.Peek().StartsWith("set:")) Then Return
+        Dim action As String = actions.Peek()
+        Dim name As String = action.Substring(action.IndexOf(":"c) + 1)
+        Dim value As String = Nothing
+        If action.StartsWith("set:") Then value = name.Substring(name.IndexOf("="c) + 1) : name = name.Substring(0, name.IndexOf("="c))
+        For Each f As Form In forms.Where(Function(x) x.Visible)
+            Dim flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.IgnoreCase
+            Dim member As PropertyInfo = f.GetType().GetProperty(name, flags)
+            Dim target As Object = If(member IsNot Nothing, member.GetValue(f, Nothing), f.GetType().GetField(name, flags)?.GetValue(f))
+            If target Is Nothing Then Continue For
+            Dim enabled As PropertyInfo = target.GetType().GetProperty("Enabled")
+            If TypeOf target Is Control AndAlso Not DirectCast(target, Control).Visible OrElse enabled IsNot Nothing AndAlso Not CBool(enabled.GetValue(target, Nothing)) Then Continue For
+            actions.Dequeue()
+            Console.WriteLine(action.Replace(":", "|"))
+            If value IsNot Nothing Then
+                Dim edit As PropertyInfo = If(target.GetType().GetProperty("EditValue"), target.GetType().GetProperty("Text"))
+                edit.SetValue(target, value, Nothing)
                 Return
             End If
+            Dim click As MethodInfo = target.GetType().GetMethod("PerformClick", Type.EmptyTypes)
+            ' after this tick has ended, so that a window the click opens finds the timer running
+            f.BeginInvoke(New MethodInvoker(Sub()
+                                                If click IsNot Nothing Then click.Invoke(target, Nothing) Else target.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, New Object() {EventArgs.Empty})
+                                            End Sub))
+            Return
         Next
     End Sub
 
