@@ -5,17 +5,50 @@ Public Class Program
 
     Public ReadOnly Folder As String
     Public ReadOnly Home As String
+    Public ReadOnly Machine As String
+    ' The data folder of TeltaVan (CommonApplicationData under Mono is /usr/share), shared by all its tests.
+    Public Const Data As String = "/usr/share/JalsaVel/Reisekosten"
 
     Public Sub New(ByVal ParamArray files() As String)
         Dim root As String = Path.Combine(Path.GetTempPath(), "tv-" & Guid.NewGuid().ToString("N"))
         Folder = Path.Combine(root, "app")
         Home = Path.Combine(root, "home")
+        Machine = Path.Combine(root, "machine")
         Directory.CreateDirectory(Folder)
         Directory.CreateDirectory(Home)
         For Each f As String In files.Concat({"Driver.exe"})
             File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, f), Path.Combine(Folder, f))
         Next
     End Sub
+
+    ' TeltaVan laid out by the install stand-in, as the README installs it, with no company made yet.
+    Public Shared Function Installed() As Program
+        Dim p As New Program()
+        For Each f As String In {Data, Data & "/Mandant"}.Where(AddressOf Directory.Exists).SelectMany(AddressOf Directory.GetFiles)
+            File.Delete(f)
+        Next
+        Dim repo As String = AppDomain.CurrentDomain.BaseDirectory
+        Do Until File.Exists(Path.Combine(repo, "Reisekosten.slnx"))
+            repo = Path.GetDirectoryName(repo.TrimEnd("/"c))
+        Loop
+        Dim info As New ProcessStartInfo("bash", "stubs/Installer/install.sh TARGETDIR=" & p.Folder) With {.WorkingDirectory = repo, .UseShellExecute = False, .RedirectStandardOutput = True}
+        info.EnvironmentVariables("HOME") = p.Home
+        info.EnvironmentVariables("MONO_REGISTRY_PATH") = p.Machine
+        Dim install As Process = Process.Start(info)
+        install.StandardOutput.ReadToEnd()
+        install.WaitForExit()
+        Assert.Equal(0, install.ExitCode)
+        Return p
+    End Function
+
+    ' An answer of sqlite3 (each .rkdb is an SQLite file) to a query on a database of the program.
+    Public Shared Function Query(ByVal database As String, ByVal sql As String) As String
+        Dim info As New ProcessStartInfo("sqlite3", """" & database & """ """ & sql & """") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Dim p As Process = Process.Start(info)
+        Dim answer As String = p.StandardOutput.ReadToEnd().Trim()
+        p.WaitForExit()
+        Return answer
+    End Function
 
     ' Runs exe through the driver with the user's actions; returns what the driver saw (message boxes, clicks).
     Public Function Run(ByVal exe As String, ByVal actions As String, ByRef exitCode As Integer, Optional ByVal arguments As String = "") As String
@@ -24,20 +57,22 @@ Public Class Program
         info.UseShellExecute = False
         info.RedirectStandardOutput = True
         info.EnvironmentVariables("HOME") = Home
+        info.EnvironmentVariables("MONO_REGISTRY_PATH") = Machine
         info.EnvironmentVariables("MONO_IOMAP") = "all"
         info.EnvironmentVariables("PROGRAM") = exe
         info.EnvironmentVariables("ACTIONS") = actions
         Dim p As Process = Process.Start(info)
-        Dim output As String = p.StandardOutput.ReadToEnd()
+        Dim output As Threading.Tasks.Task(Of String) = p.StandardOutput.ReadToEndAsync()
         If Not p.WaitForExit(180000) Then p.Kill()
+        p.WaitForExit()
         exitCode = p.ExitCode
-        Return output
+        Return output.Result
     End Function
 
-    ' A value the program wrote to its registry (Mono keeps HKEY_CURRENT_USER in files under HOME).
+    ' A value the program wrote to its registry (Mono keeps it in files: HKEY_CURRENT_USER under HOME,
+    ' HKEY_LOCAL_MACHINE under MONO_REGISTRY_PATH).
     Public Function RegistryValue(ByVal name As String) As String
-        If Not Directory.Exists(Path.Combine(Home, ".mono")) Then Return Nothing
-        For Each f As String In Directory.GetFiles(Path.Combine(Home, ".mono"), "values.xml", SearchOption.AllDirectories)
+        For Each f As String In {Home, Machine}.Where(AddressOf Directory.Exists).SelectMany(Function(d) Directory.GetFiles(d, "values.xml", SearchOption.AllDirectories))
             Dim v = XDocument.Load(f).Descendants("value").FirstOrDefault(Function(x) String.Equals(x.@name, name, StringComparison.OrdinalIgnoreCase))
             If v IsNot Nothing Then Return v.Value
         Next
