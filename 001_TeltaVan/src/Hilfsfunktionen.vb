@@ -142,19 +142,28 @@ Public Module Hilfsfunktionen
 
     ' Nächste Belegnummer nach Einstellung AutoNummerFormat (%n Nummer, %j/%J Jahr), AutoNummerStellen und LfdAutoNummer
     Public Function GetAutoNummer(ByVal jahr As Integer) As String
-        Dim nr As String = CStr(CInt(toDec(getKonfigMandant("LfdAutoNummer"))) + 1)
-        Dim stellen As Integer = CInt(toDec(getKonfigMandant("AutoNummerStellen")))
-        If stellen > 0 Then nr = nr.PadLeft(stellen, "0"c)
         Dim format As String = toStr(getKonfigMandant("AutoNummerFormat"))
         If format = "" Then format = "%n"
+        Dim nr As String = CStr(LfdNummer(format, jahr) + 1)
+        Dim stellen As Integer = CInt(toDec(getKonfigMandant("AutoNummerStellen")))
+        If stellen > 0 Then nr = nr.PadLeft(stellen, "0"c)
         Return format.Replace("%n", nr).Replace("%J", jahr.ToString).Replace("%j", (jahr Mod 100).ToString("00"))
     End Function
 
     ' Zählt die laufende Nummer nach Vergabe einer Belegnummer weiter
     Public Sub SetAutonummer(ByVal jahr As Integer)
-        setKonfigMandant("LfdAutoNummer", CStr(CInt(toDec(getKonfigMandant("LfdAutoNummer"))) + 1))
+        Dim format As String = toStr(getKonfigMandant("AutoNummerFormat"))
+        setKonfigMandant("LfdAutoNummer", CStr(LfdNummer(format, jahr) + 1))
+        If jahr > CInt(toDec(getKonfigMandant("AutoNummerJahr"))) Then setKonfigMandant("AutoNummerJahr", CStr(jahr))
         DBDaten.Update_DSEinstellungen(True)
     End Sub
+
+    ' Letzte vergebene Nummer; mit %j/%J im Format wird in jedem neuen Jahr (AutoNummerJahr) neu nummeriert
+    Private Function LfdNummer(ByVal format As String, ByVal jahr As Integer) As Integer
+        Dim letztesJahr As Integer = CInt(toDec(getKonfigMandant("AutoNummerJahr")))
+        If format.ToLower.Contains("%j") AndAlso letztesJahr > 0 AndAlso jahr > letztesJahr Then Return 0
+        Return CInt(toDec(getKonfigMandant("LfdAutoNummer")))
+    End Function
 
     ' Typnamen der Eingabefelder, die das Benutzerformular an Datenspalten bindet
     Public Function SetTypeHash() As Hashtable
