@@ -145,6 +145,8 @@ Namespace DevExpress.XtraTab
         Private Sub FireChanged()
             Dim cur = SelectedTabPage
             If cur Is _prev Then Return
+            ' Between BeginInit and EndInit (the designer's InitializeComponent) no page events are raised.
+            If _init Then _prev = cur : Return
             Dim old = _prev
             _prev = cur
             RaiseEvent SelectedPageChanged(Me, New TabPageChangedEventArgs(old, cur))
@@ -157,9 +159,13 @@ Namespace DevExpress.XtraTab
             FireChanged()
         End Sub
 
+        Private _init As Boolean
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            _init = True
         End Sub
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+            _init = False
+            _prev = SelectedTabPage
         End Sub
     End Class
 
