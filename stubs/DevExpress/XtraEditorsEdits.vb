@@ -813,7 +813,8 @@ Namespace DevExpress.XtraEditors
                 Return If(i >= 0, Properties.Items(i), _value)
             End Get
             Set(value As Object)
-                EditValue = value
+                ' Only an element of Items (or Nothing) is taken, as in DevExpress.
+                If value Is Nothing OrElse IndexOfValue(value) >= 0 Then EditValue = value
             End Set
         End Property
 

@@ -501,6 +501,7 @@ Namespace Global.System.Data.OleDb
             SqliteFunction.RegisterFunction(GetType(JetConcat))
             SqliteFunction.RegisterFunction(GetType(JetCStr))
             SqliteFunction.RegisterFunction(GetType(JetNoCase))
+            SqliteFunction.RegisterFunction(GetType(JetFormat))
         End Sub
 
         ' Jet's text of a value (CStr): whole numbers without ".0", dates as the short date.
@@ -527,6 +528,18 @@ Namespace Global.System.Data.OleDb
         Inherits SqliteFunction
         Public Overrides Function Invoke(args() As Object) As Object
             Return If(CObj(JetText(args(0))), DBNull.Value)
+        End Function
+    End Class
+
+    ' Jet's Format(value, format), e.g. Format(EndeDatum,'MM.yyyy') of the monthly overview.
+    <SqliteFunction(Name:="FORMAT", Arguments:=2, FuncType:=FunctionType.Scalar)>
+    Friend Class JetFormat
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(args() As Object) As Object
+            Dim v As Object = args(0)
+            If v Is Nothing OrElse TypeOf v Is DBNull Then Return DBNull.Value
+            If TypeOf v Is String AndAlso Regex.IsMatch(CStr(v), "^\d{4}-\d\d-\d\d \d\d:\d\d:\d\d$") Then v = ParseDate(CStr(v), False)
+            Return Microsoft.VisualBasic.Strings.Format(v, Convert.ToString(args(1)))
         End Function
     End Class
 
