@@ -52,6 +52,7 @@ Namespace DevExpress.XtraReports.UI
         Private _topScope As DataScope
         Private _inPageBand As Boolean
         Private _pageBodyStart As Integer
+        Private _breakPending As Boolean
 
         Public Function Render(report As XtraReport) As String
             _top = report
@@ -167,11 +168,9 @@ Namespace DevExpress.XtraReports.UI
                     If source IsNot Nothing Then RenderReport(source, scope)
                 ElseIf TypeOf c Is XRPageBreak Then
                     Flush(items, prefix)
-                    ' A break on a page that has nothing below its header yet starts no empty page.
-                    If Not _inPageBand AndAlso _lines.Count > _pageBodyStart Then
-                        EndPage()
-                        StartPage()
-                    End If
+                    ' The new page starts with the next line: a break on a page with nothing below its header yet,
+                    ' or at the end of the document, makes no empty page.
+                    If Not _inPageBand AndAlso _lines.Count > _pageBodyStart Then _breakPending = True
                 ElseIf TypeOf c Is XRLine Then
                     items.Add(New Item With {.Text = "--------", .X = x, .Y = y})
                 ElseIf TypeOf c Is XRPictureBox Then
@@ -180,7 +179,7 @@ Namespace DevExpress.XtraReports.UI
                 ElseIf TypeOf c Is XRPageInfo Then
                     items.Add(New Item With {.Text = PageInfoText(DirectCast(c, XRPageInfo)), .X = x, .Y = y})
                 Else
-                    If Not String.IsNullOrEmpty(c.Text) Then items.Add(New Item With {.Text = c.Text, .X = x, .Y = y})
+                    If Not String.IsNullOrEmpty(c.Text) AndAlso Not Unseen(c) Then items.Add(New Item With {.Text = c.Text, .X = x, .Y = y})
                     RenderControls(c, x, y, scope, items, prefix)
                 End If
             Next
@@ -199,10 +198,17 @@ Namespace DevExpress.XtraReports.UI
                     Dim cx As Integer = x + If(total > 0, CInt(acc / total * t.Width), 0)
                     acc += CellWeight(cell)
                     If Not cell.Visible OrElse Not cell.RaiseBeforePrint() OrElse Not cell.Visible Then Continue For
-                    items.Add(New Item With {.Text = If(cell.Text, ""), .X = cx, .Y = ry})
+                    ' A cell too narrow for one character shows nothing of its text.
+                    Dim w As Double = If(total > 0, CellWeight(cell) / total * t.Width, 0)
+                    items.Add(New Item With {.Text = If(w < 5 OrElse Unseen(cell), "", If(cell.Text, "")), .X = cx, .Y = ry})
                 Next
             Next
         End Sub
+
+        ' Text in a transparent colour is not seen on the page.
+        Private Shared Function Unseen(c As XRControl) As Boolean
+            Return c.ForeColor.A = 0 AndAlso Not c.ForeColor.IsEmpty
+        End Function
 
         Private Shared Function CellWeight(c As XRControl) As Double
             Dim cell As XRTableCell = TryCast(c, XRTableCell)
@@ -240,7 +246,13 @@ Namespace DevExpress.XtraReports.UI
 
         Private Sub EmitLine(line As List(Of Item), prefix As String)
             Dim texts As List(Of String) = line.OrderBy(Function(k) k.X).Select(Function(k) k.Text.Replace(vbCrLf, " ").Replace(vbCr, " ").Replace(vbLf, " ").Trim()).ToList()
-            If texts.Any(Function(k) k <> "") Then _lines.Add(prefix & String.Join(" | ", texts))
+            If Not texts.Any(Function(k) k <> "") Then Return
+            If _breakPending AndAlso Not _inPageBand Then
+                _breakPending = False
+                EndPage()
+                StartPage()
+            End If
+            _lines.Add(prefix & String.Join(" | ", texts))
         End Sub
 
         Private Sub BindAll(parent As XRControl, scope As DataScope)
