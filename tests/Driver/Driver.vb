@@ -4,7 +4,7 @@
 ' actions, comma-separated, done in order: Yes/No/OK/Cancel/... answers the next message box;
 ' click:<name> clicks a control or bar item (a field of an open window) once it is visible and enabled;
 ' set:<name>=<text> types text into such a control (its EditValue, else its Text);
-' exit ends the program as a user who kills it would.
+' wait waits until no modal window is open; exit ends the program as a user who kills it would.
 ' Each message box is written to standard output as MSG|<caption>|<text>.
 Imports System.IO
 Imports System.Reflection
@@ -36,6 +36,13 @@ Module Driver
             Console.WriteLine("MSG|" & box.Text & "|" & CStr(text).Replace(vbCr, " ").Replace(vbLf, " "))
             Dim answer As String = If(actions.Count > 0 AndAlso Not actions.Peek().Contains(":") AndAlso actions.Peek() <> "exit", actions.Dequeue(), "OK")
             box.DialogResult = CType([Enum].Parse(GetType(DialogResult), answer), DialogResult)
+            Return
+        End If
+        ' wait: until no modal window is open (the job that the last click started has ended)
+        If actions.Count > 0 AndAlso actions.Peek() = "wait" Then
+            If forms.Any(Function(f) f.Modal) Then Return
+            actions.Dequeue()
+            Console.WriteLine("WAIT")
             Return
         End If
         If actions.Count > 0 AndAlso actions.Peek() = "exit" Then Console.WriteLine("EXIT") : Environment.Exit(0)
