@@ -1,4 +1,4 @@
-' Class DataSetHelper: builds a table of the distinct values of one column (for pick lists).
+' Klasse DataSetHelper (fehlt im ersten Commit): Tabelle der verschiedenen Werte einer Spalte (für Auswahllisten)
 Public Class DataSetHelper
 
     ' Neue Tabelle mit der Spalte feld, jeder Wert (ohne Null) einmal, aufsteigend sortiert

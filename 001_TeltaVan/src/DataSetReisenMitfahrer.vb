@@ -1,4 +1,4 @@
-' Class DataSetReisenMitfahrer: typed DataSet behind ReportAbrechnung, table ReisenMitfahrer with the columns the report binds.
+' Klasse DataSetReisenMitfahrer (fehlt im ersten Commit): typisiertes DataSet von ReportAbrechnung, Tabelle ReisenMitfahrer mit den gebundenen Spalten
 Public Class DataSetReisenMitfahrer
     Inherits DataSet
 

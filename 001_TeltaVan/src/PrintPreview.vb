@@ -1,4 +1,4 @@
-' Module PrintPreview: prepares the printing system of a report for its preview window (title, icon, size, no margin prompt).
+' Modul PrintPreview (fehlt im ersten Commit): bereitet das Vorschaufenster eines Berichts vor (Titel, Symbol, Größe, keine Randwarnung)
 Public Module PrintPreview
 
     Public Sub SetPrintPreview(ByVal ps As Object)

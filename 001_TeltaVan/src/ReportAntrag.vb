@@ -1,5 +1,5 @@
-' Report class missing from the first commit: the travel request (print layout). It has no data source; ReiseAntrag.5.vb
-' fills its labels through FindControl, and ReportGesamtausdruckAntrag prints it as a subreport.
+' Im ersten Commit fehlende Berichtsklasse: Reiseantrag (Drucklayout), ohne Datenquelle; ReiseAntrag.5.vb füllt
+' die Felder über FindControl, ReportGesamtausdruckAntrag druckt ihn als Unterbericht.
 Public Class ReportAntrag
     Inherits DevExpress.XtraReports.UI.XtraReport
 

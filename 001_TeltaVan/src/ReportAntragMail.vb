@@ -1,5 +1,5 @@
-' Report class missing from the first commit: the travel request in its mail layout, the print layout of ReportAntrag
-' (the same control names, as ReiseAntrag.5.vb needs) without the signature block.
+' Im ersten Commit fehlende Berichtsklasse: Reiseantrag für die Mail, das Drucklayout von ReportAntrag
+' (dieselben Feldnamen, die ReiseAntrag.5.vb braucht) ohne Unterschriften.
 Public Class ReportAntragMail
     Inherits ReportAntrag
 

@@ -1,5 +1,5 @@
-' Building blocks of the report classes that the first commit lacks (ReportAntrag, ReportEinzelaufstellung,
-' ReportLohnsteuerbericht, ReportTätigkeitsbericht, ReportZusammenfassung), laid out like ReportAbrechnung.
+' Bausteine der im ersten Commit fehlenden Berichtsklassen (ReportAntrag, ReportEinzelaufstellung,
+' ReportLohnsteuerbericht, ReportTätigkeitsbericht, ReportZusammenfassung), im Layout von ReportAbrechnung.
 Friend Module ReportBausteine
 
     Private ReadOnly Normal As New Font("Arial", 8.25!)
@@ -9,7 +9,7 @@ Friend Module ReportBausteine
         Return New DevExpress.XtraReports.UI.XRLabel With {.Name = name, .Text = text, .Location = New Point(x, y), .Size = New Size(w, h), .Font = If(bold, Fett, Normal), .Multiline = h > 17}
     End Function
 
-    ' A section title, white on black over the page width.
+    ' Abschnittstitel, weiß auf schwarz über die Seitenbreite
     Friend Function Titel(name As String, text As String, y As Integer) As DevExpress.XtraReports.UI.XRLabel
         Dim t As DevExpress.XtraReports.UI.XRLabel = Lbl(name, text, 0, y, 686, True, 20)
         t.BackColor = Color.Black
@@ -17,14 +17,14 @@ Friend Module ReportBausteine
         Return t
     End Function
 
-    ' A table cell; with a data member it shows that column of the current row in the given format.
+    ' Tabellenzelle; mit Datenfeld zeigt sie diese Spalte der aktuellen Zeile im angegebenen Format
     Friend Function Zelle(name As String, text As String, weight As Double, Optional member As String = Nothing, Optional format As String = "", Optional bold As Boolean = False) As DevExpress.XtraReports.UI.XRTableCell
         Dim c As New DevExpress.XtraReports.UI.XRTableCell With {.Name = name, .Text = text, .Weight = weight, .Font = If(bold, Fett, Normal)}
         If member IsNot Nothing Then c.DataBindings.Add("Text", Nothing, member, format)
         Return c
     End Function
 
-    ' A cell that sums its column over the whole report.
+    ' Zelle mit der Summe ihrer Spalte über den ganzen Bericht
     Friend Function Summe(name As String, weight As Double, member As String) As DevExpress.XtraReports.UI.XRTableCell
         Dim c As DevExpress.XtraReports.UI.XRTableCell = Zelle(name, "", weight, member, "{0:c}", True)
         c.Summary = New DevExpress.XtraReports.UI.XRSummary With {.Running = DevExpress.XtraReports.UI.SummaryRunning.Report, .FormatString = "{0:c}", .IgnoreNullValues = True}
@@ -37,15 +37,15 @@ Friend Module ReportBausteine
         Return r
     End Function
 
-    ' A table whose rows are 18 units high.
+    ' Tabelle mit Zeilen von 18 Einheiten Höhe
     Friend Function Tabelle(name As String, x As Integer, y As Integer, w As Integer, ParamArray rows As DevExpress.XtraReports.UI.XRTableRow()) As DevExpress.XtraReports.UI.XRTable
         Dim t As New DevExpress.XtraReports.UI.XRTable With {.Name = name, .Location = New Point(x, y), .Size = New Size(w, 18 * rows.Length)}
         t.Rows.AddRange(rows)
         Return t
     End Function
 
-    ' The trip block of ReportAbrechnung: captions and the labels that the callers fill through FindControl.
-    ' The third field is Belegnummer (reports of a trip) or Antragsteller (travel request).
+    ' Reiseangaben wie in ReportAbrechnung: Beschriftungen und die Felder, die die Aufrufer über FindControl füllen.
+    ' Drittes Feld: Belegnummer (Berichte einer Reise) oder Antragsteller (Reiseantrag)
     Friend Function Reiseangaben(y As Integer, drittesFeld As String, drittesLabel As String) As DevExpress.XtraReports.UI.XRPanel
         Dim p As New DevExpress.XtraReports.UI.XRPanel With {.Name = "Reiseangaben", .Location = New Point(0, y), .Size = New Size(686, 110)}
         p.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {

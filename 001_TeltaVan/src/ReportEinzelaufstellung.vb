@@ -1,5 +1,5 @@
-' Report class missing from the first commit: the itemised statement of one trip, the rows that Reisen.9.vb writes into
-' tmpAbrechnungDruck, read through the saved query Einzelaufstellung (as ReportEinzelaufstellungAnlagen reads them).
+' Im ersten Commit fehlende Berichtsklasse: Einzeldarstellung einer Reise, die Zeilen, die Reisen.9.vb in
+' tmpAbrechnungDruck schreibt, gelesen über die Abfrage Einzelaufstellung (wie ReportEinzelaufstellungAnlagen).
 Public Class ReportEinzelaufstellung
     Inherits DevExpress.XtraReports.UI.XtraReport
 
@@ -22,7 +22,7 @@ Public Class ReportEinzelaufstellung
         OleDbConnection1.ConnectionString = ConnReisen
     End Sub
 
-    ' Shows the page break after the statement, so that the report that follows starts on a new page.
+    ' Seitenumbruch nach der Aufstellung, damit der folgende Bericht auf einer neuen Seite beginnt
     Public Sub _BlendBreak(ByVal einblenden As Boolean)
         Umbruch.Visible = einblenden
     End Sub
@@ -50,7 +50,7 @@ Public Class ReportEinzelaufstellung
             Zelle("_Beleg", "", 0.08, "Einzelaufstellung.Beleg"), Zelle("_Z", "", 0.03, "Einzelaufstellung.Z"),
             Zelle("_VoSt", "", 0.07, "Einzelaufstellung.VoSt", "{0:0.##} %"), Zelle("_Konto", "", 0.08, "Einzelaufstellung.Konto"))))
 
-        ' The caller writes the trip's totals into SummeReisekosten and FirmenIntern.
+        ' Die Summen der Reise schreibt der Aufrufer in SummeReisekosten und FirmenIntern
         Me.SummeReisekosten = Zelle("SummeReisekosten", "", 0.17, , , True)
         Me.FirmenIntern = Zelle("FirmenIntern", "", 0.17)
         Me.Umbruch = New DevExpress.XtraReports.UI.XRPageBreak With {.Name = "Umbruch", .Location = New Point(0, 100), .Visible = False}

@@ -1,5 +1,5 @@
-' Report class missing from the first commit: the wage-tax report of one trip, the rows that Reisen.9.vb writes into
-' tmpLohnsteuerDruck, read through the saved query Lohnsteuerbericht into DataSetLohnsteuerbericht.
+' Im ersten Commit fehlende Berichtsklasse: Lohnsteuerbericht einer Reise, die Zeilen, die Reisen.9.vb in
+' tmpLohnsteuerDruck schreibt, gelesen über die Abfrage Lohnsteuerbericht in DataSetLohnsteuerbericht.
 Public Class ReportLohnsteuerbericht
     Inherits DevExpress.XtraReports.UI.XtraReport
 
@@ -27,7 +27,7 @@ Public Class ReportLohnsteuerbericht
         Me.OleDbDataAdapter1.TableMappings.Add("Table", "Lohnsteuerbericht")
         Me.DataSetLohnsteuerbericht1 = New DataSetLohnsteuerbericht
 
-        ' Reisen.9.vb fills the trip labels through FindControl.
+        ' Die Reiseangaben füllt Reisen.9.vb über FindControl
         Dim ReportHeader As New DevExpress.XtraReports.UI.ReportHeaderBand With {.Name = "ReportHeader", .Height = 180}
         ReportHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Titel("XrLabel1", " Lohnsteuerbericht", 0),
             Reiseangaben(25, "Belegnummer", "Beleg:"),
@@ -45,7 +45,7 @@ Public Class ReportLohnsteuerbericht
             Zelle("_Arbeitslohn", "", 0.12, "Lohnsteuerbericht.Arbeitslohn", "{0:c}"), Zelle("_Pauschal", "", 0.11, "Lohnsteuerbericht.Pauschal", "{0:c}"),
             Zelle("_Sachbezug", "", 0.11, "Lohnsteuerbericht.Sachbezug", "{0:c}"))))
 
-        ' The benefit-in-kind lines stay hidden until Reisen.9.vb finds benefits in kind; Umbruch breaks the page when a report follows.
+        ' Die Sachbezugszeilen blendet erst Reisen.9.vb ein, wenn es Sachbezüge gibt; Umbruch, wenn ein Bericht folgt
         Me.Umbruch = New DevExpress.XtraReports.UI.XRPageBreak With {.Name = "Umbruch", .Location = New Point(0, 70), .Visible = False}
         Dim ReportFooter As New DevExpress.XtraReports.UI.ReportFooterBand With {.Name = "ReportFooter", .Height = 80}
         ReportFooter.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {

@@ -1,5 +1,5 @@
-' Report class missing from the first commit: the activity report of one trip, read from the saved query tätigkeitsbericht
-' (Reisen.9.vb sets OleDbSelectCommand1 to the trip's rows, ordered by Datum, von, bis).
+' Im ersten Commit fehlende Berichtsklasse: Tätigkeitsbericht einer Reise aus der Abfrage tätigkeitsbericht
+' (Reisen.9.vb setzt OleDbSelectCommand1 auf die Zeilen der Reise, sortiert nach Datum, von, bis).
 Public Class ReportTätigkeitsbericht
     Inherits DevExpress.XtraReports.UI.XtraReport
 
@@ -26,7 +26,7 @@ Public Class ReportTätigkeitsbericht
         Me.OleDbDataAdapter1.TableMappings.Add("Table", "Tätigkeitsbericht")
         Me.DataSetTätigkeitsbericht1 = New System.Data.DataSet("DataSetTätigkeitsbericht")
 
-        ' Reisen.9.vb fills the trip labels through FindControl.
+        ' Die Reiseangaben füllt Reisen.9.vb über FindControl
         Dim ReportHeader As New DevExpress.XtraReports.UI.ReportHeaderBand With {.Name = "ReportHeader", .Height = 180}
         ReportHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Titel("XrLabel1", " Tätigkeitsbericht", 0),
             Reiseangaben(25, "Belegnummer", "Beleg:"),

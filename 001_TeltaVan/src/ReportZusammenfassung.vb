@@ -1,5 +1,5 @@
-' Report class missing from the first commit: the summary of a trip's costs by cost type, VAT rate and account, read from
-' the saved query Zusammenfassung (Setup.6.vb) over tmpAbrechnungDruck.
+' Im ersten Commit fehlende Berichtsklasse: Zusammenfassung der Reisekosten nach Kostenart, Vorsteuersatz und Konto
+' aus der Abfrage Zusammenfassung (Setup.6.vb) über tmpAbrechnungDruck.
 Public Class ReportZusammenfassung
     Inherits DevExpress.XtraReports.UI.XtraReport
 
