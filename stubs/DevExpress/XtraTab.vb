@@ -71,6 +71,7 @@ Namespace DevExpress.XtraTab
         Private _wanted As XtraTabPage
         Private _prev As XtraTabPage
         Private _sync As Boolean
+        Private _init As Boolean
         Private _showHeader As DevExpress.Utils.DefaultBoolean = DevExpress.Utils.DefaultBoolean.Default
 
         ' False hides the tab strip (flat, one-pixel headers); the pages stay switchable by code.
@@ -144,7 +145,7 @@ Namespace DevExpress.XtraTab
 
         Private Sub FireChanged()
             Dim cur = SelectedTabPage
-            If cur Is _prev Then Return
+            If cur Is _prev OrElse _init Then Return
             Dim old = _prev
             _prev = cur
             RaiseEvent SelectedPageChanged(Me, New TabPageChangedEventArgs(old, cur))
@@ -157,9 +158,13 @@ Namespace DevExpress.XtraTab
             FireChanged()
         End Sub
 
+        ' The page selected while the designer sets the control up (BeginInit..EndInit) raises no page change.
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            _init = True
         End Sub
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+            _init = False
+            _prev = SelectedTabPage
         End Sub
     End Class
 
