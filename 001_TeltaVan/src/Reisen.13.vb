@@ -207,7 +207,7 @@ Partial Public Class Reisen
         Return speichern(True)
     End Function
 
-    Private Sub MitfahrerSpeichern()
+    Private Sub MitfahrerSpeichern() Handles MitfahrerGrid.Leave
         If TeilSpeichern(MitfahrerGridview, DSReisen_Mitfahrer, AddressOf Update_DSReisen_Mitfahrer) Then
             MitfahrerFüllen()
             auswertungBerechnen()
@@ -361,7 +361,7 @@ Partial Public Class Reisen
     End Sub
 
     ' Pauschalen für alle Reisetage neu anlegen; sender False: ohne Rückfrage (neue Reise)
-    Private Sub AlleTagePauschalen_Click(ByVal sender As Object, Optional ByVal e As EventArgs = Nothing)
+    Private Sub AlleTagePauschalen_Click(ByVal sender As Object, Optional ByVal e As EventArgs = Nothing) Handles btn_psch_alleneu.Click
         Try
             If ReiseID = 0 OrElse CInt(ReiseArt.EditValue) = 3 Then Exit Sub
             Dim alt() As DataRow = DSReisen_Pauschalen.Tables(0).Select("ReiseID = " & ReiseID)
@@ -429,7 +429,7 @@ Partial Public Class Reisen
     End Sub
 
     ' Beköstigung für alle Reisetage anlegen; sender False: ohne Rückfrage (neue Reise)
-    Private Sub AlleTageBeköstigung_Click(ByVal sender As Object, Optional ByVal e As EventArgs = Nothing)
+    Private Sub AlleTageBeköstigung_Click(ByVal sender As Object, Optional ByVal e As EventArgs = Nothing) Handles btn_beköst_alleneu.Click
         Try
             If ReiseID = 0 Then Exit Sub
             Dim alt() As DataRow = DSReisen_Beköst.Tables(0).Select("ReiseID = " & ReiseID)
@@ -587,6 +587,174 @@ Partial Public Class Reisen
             AuszahlungSpeichern()
         Catch ex As Exception
             XtraMessageBox.Show(Me, ex.ToString, ex.Source)
+        End Try
+    End Sub
+
+#End Region
+
+#Region "Zeilen anlegen und löschen"
+
+    ' Neue Zeile der Reise in der Tabelle anlegen (Feldname, Wert, ...), markiert lassen und übernehmen
+    Private Function NeueZeile(ByVal view As ColumnView, ByVal ParamArray werte() As Object) As Boolean
+        If ReiseID = 0 Then Return False
+        view.AddNewRow()
+        view.SetRowCellValue(view.FocusedRowHandle, "ReiseID", ReiseID)
+        For i As Integer = 0 To werte.Length - 2 Step 2
+            view.SetRowCellValue(view.FocusedRowHandle, CStr(werte(i)), werte(i + 1))
+        Next
+        Return view.UpdateCurrentRow()
+    End Function
+
+    ' Der Tag nach dem letzten erfassten Tag der Reise, sonst der Reisebeginn
+    Private Function NächsterTag(ByVal ds As DataSet) As Date
+        Dim d As Date = CDate(BeginnDatum.EditValue).Date
+        For Each r As DataRow In ds.Tables(0).Select("ReiseID = " & ReiseID & " AND Datum IS NOT NULL")
+            If CDate(r("Datum")).Date >= d Then d = CDate(r("Datum")).Date.AddDays(1)
+        Next
+        Return d
+    End Function
+
+    Private Sub Neu_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_belege_neu.Click, btn_psch_neu.Click, btn_beköst_neu.Click, btn_mitfahrer_neu.Click, btn_vorschuss_neu.Click, btn_ttb_neu.Click
+        Try
+            Select Case CType(sender, Control).Name
+                Case "btn_belege_neu"
+                    Dim arten As DataTable = Belegart.Properties.DataSource
+                    If NeueZeile(BelegeGridView, "Datum", CDate(BeginnDatum.EditValue).Date, "Art", IIf(arten.Rows.Count > 0, arten.Rows(0)("Belegart"), ""), "Waehrung", "EUR", "Kurs", 1, _
+                                 "BetragBrutto", 0, "BetragBruttoW", 0, "Vorsteuer", 0, "VorsteuerProzent", 0, "AbzugFrühstück", 0, "AbzugSonstiges", 0) Then BelegeGridView_Click(BelegeGridView, e)
+                Case "btn_psch_neu"
+                    If NeueZeile(PauschalenGridView, "Datum", NächsterTag(DSReisen_Pauschalen), "LandID", ReiseLand(), "inaktiv", False) Then PauschGridAnzeige() : PauschalenSpeichern()
+                Case "btn_beköst_neu"
+                    If NeueZeile(BeköstigungGridView, "Datum", NächsterTag(DSReisen_Beköst), "Frühstück", 0, "Mittagessen", 0, "Abendessen", 0, "Zuzahlung", 0, _
+                                 "FrühstückIsTrue", 0, "MittagessenIsTrue", 0, "AbendessenIsTrue", 0, "verrechnet", False) Then BeköstigungChange = True : BeköstigungSpeichern()
+                Case "btn_mitfahrer_neu"
+                    NeueZeile(MitfahrerGridview, "AnzahlMitfahrer", 1, "AnzahlKM", CInt(toDec(kmDienstlich.Text)))
+                Case "btn_vorschuss_neu"
+                    NeueZeile(VorschüsseGridView, "Datum", Date.Today, "BetragBrutto", 0)
+                Case "btn_ttb_neu"
+                    NeueZeile(TätigkeitsberichtGridView, "Datum", NächsterTag(DSReisen_TtBericht))
+            End Select
+        Catch ex As Exception
+            XtraMessageBox.Show(Me, ex.ToString, ex.Source)
+        End Try
+    End Sub
+
+    ' Markierte Zeile oder (…deleteall) alle Zeilen der Reise nach Rückfrage löschen und speichern
+    Private Sub Löschen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_belege_deleteall.Click, btn_psch_delete.Click, btn_psch_deletealle.Click, btn_beköst_delete.Click, btn_beköst_deleteall.Click, _
+            btn_mitfahrer_delete.Click, btn_mitfahrer_deleteall.Click, btn_vorschuss_delete.Click, btn_vorschuss_deleteall.Click, btn_ttb_delete.Click, btn_ttb_deleteall.Click
+        Try
+            Dim n As String = CType(sender, Control).Name
+            Dim view As ColumnView = Nothing, ds As DataSet = Nothing, speichern As Action = Nothing
+            If n.StartsWith("btn_belege") Then view = BelegeGridView : ds = DSReisen_Belege : speichern = AddressOf BelegeSpeichern
+            If n.StartsWith("btn_psch") Then view = PauschalenGridView : ds = DSReisen_Pauschalen : speichern = AddressOf PauschalenSpeichern
+            If n.StartsWith("btn_beköst") Then view = BeköstigungGridView : ds = DSReisen_Beköst : speichern = AddressOf BeköstigungSpeichern
+            If n.StartsWith("btn_mitfahrer") Then view = MitfahrerGridview : ds = DSReisen_Mitfahrer : speichern = AddressOf MitfahrerSpeichern
+            If n.StartsWith("btn_vorschuss") Then view = VorschüsseGridView : ds = DSReisen_Vorschüsse : speichern = AddressOf VorschüsseSpeichern
+            If n.StartsWith("btn_ttb") Then view = TätigkeitsberichtGridView : ds = DSReisen_TtBericht : speichern = AddressOf TätigkeitsberichtSpeichern
+            Dim rows() As DataRow = ds.Tables(0).Select("ReiseID = " & ReiseID)
+            If Not n.Contains("deleteall") Then rows = IIf(view.GetFocusedDataRow Is Nothing, New DataRow() {}, New DataRow() {view.GetFocusedDataRow})
+            If rows.Length = 0 Then Exit Sub
+            If XtraMessageBox.Show(Me, IIf(rows.Length = 1, "Möchten Sie den Eintrag wirklich löschen?", "Möchten Sie alle " & rows.Length & " Einträge wirklich löschen?"), "Aktion bestätigen", MessageBoxButtons.YesNo) <> DialogResult.Yes Then Exit Sub
+            For Each r As DataRow In rows
+                r.Delete()
+            Next
+            BeköstigungChange = BeköstigungChange Or ds Is DSReisen_Beköst
+            speichern()
+        Catch ex As Exception
+            XtraMessageBox.Show(Me, ex.ToString, ex.Source)
+        End Try
+    End Sub
+
+    ' Tätigkeitsbericht: ein Eintrag je Reisetag, am ersten und letzten Tag mit Beginn- bzw. Endezeit der Reise
+    Private Sub btn_ttb_alleneu_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_ttb_alleneu.Click
+        Try
+            If ReiseID = 0 Then Exit Sub
+            Dim alt() As DataRow = DSReisen_TtBericht.Tables(0).Select("ReiseID = " & ReiseID)
+            If alt.Length > 0 AndAlso XtraMessageBox.Show(Me, "Soll der Tätigkeitsbericht für alle Reisetage neu angelegt werden?", "Aktion bestätigen", MessageBoxButtons.YesNo) <> DialogResult.Yes Then Exit Sub
+            For Each r As DataRow In alt
+                r.Delete()
+            Next
+            Dim d As Date = CDate(BeginnDatum.EditValue).Date
+            While d <= CDate(EndeDatum.EditValue).Date
+                Dim r As DataRow = DSReisen_TtBericht.Tables(0).NewRow
+                r("ReiseID") = ReiseID
+                r("Datum") = d
+                If d = CDate(BeginnDatum.EditValue).Date Then r("von") = d + BeginnUhrzeit.Time.TimeOfDay
+                If d = CDate(EndeDatum.EditValue).Date Then r("bis") = d + EndeUhrzeit.Time.TimeOfDay
+                DSReisen_TtBericht.Tables(0).Rows.Add(r)
+                d = d.AddDays(1)
+            End While
+            TätigkeitsberichtSpeichern()
+        Catch ex As Exception
+            XtraMessageBox.Show(Me, ex.ToString, ex.Source)
+        End Try
+    End Sub
+
+#End Region
+
+#Region "Felder"
+
+    Private Sub BelegSpeichernSchließen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BelegSpeichernSchließen.Click
+        BelegSave(True)
+    End Sub
+
+    ' Zahlungsart und Bemerkung gehen gleich in den markierten Beleg (dienstliche Zahlungen mindern die Auszahlung)
+    Private Sub Belegfeld_EditValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Zahlung.EditValueChanged, Bemerkung.EditValueChanged
+        If bInBelChange OrElse Not Belegfelder.Visible OrElse Not BelegeGridView.IsValidRowHandle(BelegeGridView.FocusedRowHandle) Then Exit Sub
+        If sender Is Zahlung Then
+            BelegeGridView.SetRowCellValue(BelegeGridView.FocusedRowHandle, "Zahlung", toStr(Zahlung.EditValue))
+            auswertungBerechnen()
+        Else
+            BelegeGridView.SetRowCellValue(BelegeGridView.FocusedRowHandle, "Bemerkung", Bemerkung.Text)
+        End If
+    End Sub
+
+    ' Länderauswahl nur bei Reisen ins Ausland; die Seiten folgen der Reiseart
+    Private Sub ReiseArt_EditValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ReiseArt.EditValueChanged
+        AuswahlLand.Visible = (toStr(ReiseArt.EditValue) = "2")
+        Label28.Visible = AuswahlLand.Visible
+        PauschalenLandLookUp1.ReadOnly = Not AuswahlLand.Visible
+        tabsEinblenden()
+    End Sub
+
+    ' Fahrzeug: das Kennzeichen bringt die Nutzungsart aus den Stammdaten mit; Nutzung und Art ändern die Fahrtkosten
+    Private Sub Fahrzeug_EditValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Fahrzeugart.EditValueChanged, Kennzeichen.EditValueChanged, rgFahrzeug.EditValueChanged
+        Try
+            If sender Is Kennzeichen Then
+                For Each r As DataRow In DSFahrzeuge.Tables(0).Select("Kennzeichen = '" & toStr(Kennzeichen.EditValue).Replace("'", "''") & "'")
+                    rgFahrzeug.EditValue = IIf(toStr(r("Nutzungsart")) = "Privatfahrzeug", 0, IIf(toStr(r("Nutzungsart")) = "Dienstfahrzeug", 1, 2))
+                Next
+            End If
+            If sender Is rgFahrzeug Then AnzeigeFahrtkostenTAB(CInt(toDec(rgFahrzeug.EditValue)) + 1)
+            If ExistRow IsNot Nothing Then auswertungBerechnen()
+        Catch ex As Exception
+            XtraMessageBox.Show(Me, ex.ToString, ex.Source)
+        End Try
+    End Sub
+
+    Private Sub Kennzeichen_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles Kennzeichen.ButtonClick
+        If e.Button.Index <> 1 Then Exit Sub
+        Dim frm As New Fahrzeuge
+        frm.ShowDialog(Me)
+        Kennzeichen.Properties.DataSource = CreateDT("aktiv = true", "Kennzeichen", DSFahrzeuge)
+    End Sub
+
+    ' Kilometer abgleichen wie btn_km_Click: mit Tachoständen ist die Gesamtstrecke fest, sonst dienstlich + privat
+    Private Sub Kilometer_Changed(ByVal sender As Object, ByVal e As EventArgs) Handles kmDienstlich.Validating, kmPrivat.Validating, Tachoanfang.Leave, Tachoende.Leave
+        Try
+            Dim dienstlich As Integer = Math.Abs(CInt(toDec(kmDienstlich.Text))), privat As Integer = CInt(toDec(kmPrivat.Text))
+            If Tachoanfang.Text <> "" And Tachoende.Text <> "" Then
+                Dim gesamt As Integer = Math.Max(0, CInt(toDec(Tachoende.Text)) - CInt(toDec(Tachoanfang.Text)))
+                kmGesamt.Text = gesamt
+                If dienstlich + privat > gesamt Then dienstlich = gesamt - privat Else privat = gesamt - dienstlich
+            Else
+                kmGesamt.Text = dienstlich + privat
+            End If
+            kmDienstlich.Text = dienstlich
+            kmPrivat.Text = privat
+            CheckKM()
+            auswertungBerechnen()
+        Catch ex As Exception
+            Alert(ex.ToString, "Formular: " & Name.ToString)
         End Try
     End Sub
 

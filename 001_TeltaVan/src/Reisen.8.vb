@@ -80,7 +80,7 @@ Partial Public Class Reisen
                     Brutto.EditValue = CDbl(IIf(.GetRowCellValue(.FocusedRowHandle, "BetragBrutto").ToString = "", 0, .GetRowCellValue(.FocusedRowHandle, "BetragBrutto")))
                     BruttoW.EditValue = CDbl(IIf(.GetRowCellValue(.FocusedRowHandle, "BetragBruttoW").ToString = "", 0, .GetRowCellValue(.FocusedRowHandle, "BetragBruttoW")))
                     'Abzug Sonstiges
-                    AbzugSonstigesW.EditValue = (CDbl(IIf(.GetRowCellValue(.FocusedRowHandle, "AbzugSonstiges").ToString = "", 0, .GetRowCellValue(.FocusedRowHandle, "AbzugSonstiges"))) / decKurs)
+                    AbzugSonstigesW.EditValue = (CDbl(IIf(.GetRowCellValue(.FocusedRowHandle, "AbzugSonstiges").ToString = "", 0, .GetRowCellValue(.FocusedRowHandle, "AbzugSonstiges"))) * decKurs)
                     'Zwischensumme
                     Zwischensumme.EditValue = BruttoW.Text - AbzugFrühstückW.Text - AbzugSonstigesW.Text
                     ' Any failure here is ignored, and ZwischensummeEUR then keeps its previous

@@ -181,17 +181,17 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Property
         Public ReadOnly Property EditingValueModified As Boolean
             Get
-                Return Grid IsNot Nothing AndAlso Grid.IsCurrentCellInEditMode AndAlso Grid.IsCurrentCellDirty
+                Return _host IsNot Nothing OrElse Grid IsNot Nothing AndAlso Grid.IsCurrentCellInEditMode AndAlso Grid.IsCurrentCellDirty
             End Get
         End Property
         Public ReadOnly Property ActiveEditor As Object
             Get
-                Return If(Grid Is Nothing, Nothing, Grid.EditingControl)
+                Return If(_host, If(Grid Is Nothing, Nothing, Grid.EditingControl))
             End Get
         End Property
         Public ReadOnly Property IsEditing As Boolean
             Get
-                Return Grid IsNot Nothing AndAlso Grid.IsCurrentCellInEditMode
+                Return _host IsNot Nothing OrElse Grid IsNot Nothing AndAlso Grid.IsCurrentCellInEditMode
             End Get
         End Property
 
@@ -600,6 +600,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim g = Grid
             If g Is Nothing Then Return
             If g.IsCurrentCellInEditMode Then g.EndEdit()
+            CloseHosted(False)
             _fill += 1
             Try
                 g.Rows.Clear()
@@ -724,6 +725,11 @@ Namespace DevExpress.XtraGrid.Views.Base
                     _busy -= 1
                 End Try
                 RaiseEvent CellValueChanged(Me, New CellValueChangedEventArgs(e.RowIndex, col, v))
+                If TypeOf col.ColumnEdit Is RepositoryItemCheckEdit Then
+                    Dim ed = col.ColumnEdit.CreateEditor()
+                    SetSilently(ed, col, Not CBool(If(IsDBNull(v) OrElse v Is Nothing, False, v)))
+                    ed.EditValue = v
+                End If
             Finally
                 _inGrid -= 1
             End Try
@@ -739,6 +745,49 @@ Namespace DevExpress.XtraGrid.Views.Base
                 _inGrid -= 1
             End Try
             e.Cancel = a.Cancel
+            If a.Cancel OrElse ColumnOf(e.ColumnIndex).ColumnEdit Is Nothing OrElse TypeOf ColumnOf(e.ColumnIndex).ColumnEdit Is RepositoryItemCheckEdit Then Return
+            e.Cancel = True
+            Grid.BeginInvoke(New Action(Of Integer, GridColumn)(AddressOf ShowHosted), e.RowIndex, ColumnOf(e.ColumnIndex))
+        End Sub
+
+        ' The column's own editor (ColumnEdit.CreateEditor()) edits the cell, so its events reach the program;
+        ' check columns keep the grid's check box and raise the item's events through an editor when toggled.
+        Private _host As Global.DevExpress.XtraEditors.BaseEdit
+        Private _hostRow As Integer
+        Private _hostCol As GridColumn
+        Private Sub SetSilently(ed As Global.DevExpress.XtraEditors.BaseEdit, col As GridColumn, v As Object)
+            col.ColumnEdit.BeginInit()
+            Try
+                ed.EditValue = v
+            Finally
+                col.ColumnEdit.EndInit()
+            End Try
+        End Sub
+        Private Sub ShowHosted(row As Integer, col As GridColumn)
+            CloseHosted(True)
+            If row >= _items.Count OrElse GridColumnIndex(col) < 0 Then Return
+            Dim ed = col.ColumnEdit.CreateEditor()
+            SetSilently(ed, col, GetItemValue(_items(row), col.FieldName))
+            _host = ed : _hostRow = row : _hostCol = col
+            ed.Bounds = Grid.GetCellDisplayRectangle(GridColumnIndex(col), row, False)
+            AddHandler ed.Leave, Sub() CloseHosted(True)
+            AddHandler ed.KeyDown, Sub(s, k)
+                                       If k.KeyCode = Keys.Enter OrElse k.KeyCode = Keys.Escape Then CloseHosted(k.KeyCode = Keys.Enter) : Grid.Focus()
+                                   End Sub
+            Grid.Controls.Add(ed)
+            ed.Focus()
+        End Sub
+        Private Sub CloseHosted(commit As Boolean)
+            Dim ed = _host
+            If ed Is Nothing Then Return
+            _host = Nothing
+            If commit AndAlso _hostRow < _items.Count AndAlso Not Object.Equals(ed.EditValue, GetItemValue(_items(_hostRow), _hostCol.FieldName)) Then
+                Dim a As New BaseContainerValidateEditorEventArgs(ed.EditValue)
+                RaiseEvent ValidatingEditor(Me, a)
+                If a.Valid Then SetRowCellValue(_hostRow, _hostCol, a.Value)
+            End If
+            ed.Visible = False
+            If Grid IsNot Nothing AndAlso Grid.IsHandleCreated Then Grid.BeginInvoke(New MethodInvoker(Sub() ed.Dispose())) Else ed.Dispose()
         End Sub
         Private Sub OnCurrentCellChanged(sender As Object, e As EventArgs)
             If _fill > 0 OrElse Grid.CurrentCell Is Nothing OrElse Grid.CurrentCell.RowIndex = _focused Then Return
@@ -917,6 +966,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             Next
         End Sub
         Public Function PostEditor() As Boolean
+            CloseHosted(True)
             Dim g = Grid
             If g Is Nothing OrElse Not g.IsCurrentCellInEditMode Then Return True
             Return g.EndEdit()
@@ -925,6 +975,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             PostEditor()
         End Sub
         Public Sub HideEditor()
+            CloseHosted(False)
             If Grid IsNot Nothing AndAlso Grid.IsCurrentCellInEditMode Then Grid.CancelEdit() : Grid.EndEdit()
         End Sub
         Public Sub ShowEditor()
