@@ -71,6 +71,7 @@ Namespace DevExpress.XtraTab
         Private _wanted As XtraTabPage
         Private _prev As XtraTabPage
         Private _sync As Boolean
+        Private _init As Boolean
         Private _showHeader As DevExpress.Utils.DefaultBoolean = DevExpress.Utils.DefaultBoolean.Default
 
         ' False hides the tab strip (flat, one-pixel headers); the pages stay switchable by code.
@@ -159,7 +160,6 @@ Namespace DevExpress.XtraTab
             FireChanged()
         End Sub
 
-        Private _init As Boolean
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
             _init = True
         End Sub
