@@ -3,7 +3,7 @@
 ' (program and actions come from the environment, so that the program sees only its own arguments)
 ' actions, comma-separated, done in order: Yes/No/OK/Cancel/... answers the next message box;
 ' click:<name> clicks a control or bar item (a field of an open window) once it is visible and enabled;
-' set:<name>=<text> types text into such a control (its EditValue, else its Text);
+' set:<name>=<text> types text into such a control (its EditValue, else its Text), set:<view>.<field>=<text> into a grid cell;
 ' exit ends the program as a user who kills it would.
 ' Each message box is written to standard output as MSG|<caption>|<text>.
 Imports System.IO
@@ -44,7 +44,10 @@ Module Driver
         Dim name As String = action.Substring(action.IndexOf(":"c) + 1)
         Dim value As String = Nothing
         If action.StartsWith("set:") Then value = name.Substring(name.IndexOf("="c) + 1) : name = name.Substring(0, name.IndexOf("="c))
-        For Each f As Form In forms.Where(Function(x) x.Visible)
+        Dim field As String = Nothing
+        If name.Contains(".") Then field = name.Substring(name.IndexOf("."c) + 1) : name = name.Substring(0, name.IndexOf("."c))
+        ' a grid is looked for in the newest window first (the main window has grids of its own)
+        For Each f As Form In If(field Is Nothing, forms, Enumerable.Reverse(forms)).Where(Function(x) x.Visible)
             Dim flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.IgnoreCase
             Dim member As PropertyInfo = f.GetType().GetProperty(name, flags)
             Dim target As Object = If(member IsNot Nothing, member.GetValue(f, Nothing), f.GetType().GetField(name, flags)?.GetValue(f))
@@ -53,6 +56,19 @@ Module Driver
             If TypeOf target Is Control AndAlso Not DirectCast(target, Control).Visible OrElse enabled IsNot Nothing AndAlso Not CBool(enabled.GetValue(target, Nothing)) Then Continue For
             actions.Dequeue()
             Console.WriteLine(action.Replace(":", "|"))
+            If field IsNot Nothing Then
+                ' a grid view: set:<view>.<field>=<text> types into that cell of the focused row
+                Dim grid As DataGridView = DirectCast(target.GridControl, Control).Controls.OfType(Of DataGridView)().First()
+                Dim column As Object = target.Columns(field)
+                grid.CurrentCell = grid.CurrentRow.Cells(grid.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Tag Is column).Index)
+                If TypeOf grid.CurrentCell Is DataGridViewCheckBoxCell Then
+                    grid.CurrentCell.Value = CBool(value)
+                Else
+                    grid.BeginEdit(True)
+                    grid.EditingControl.Text = value
+                End If
+                Return
+            End If
             If value IsNot Nothing Then
                 Dim edit As PropertyInfo = If(target.GetType().GetProperty("EditValue"), target.GetType().GetProperty("Text"))
                 edit.SetValue(target, value, Nothing)
