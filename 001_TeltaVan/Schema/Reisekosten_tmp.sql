@@ -264,7 +264,6 @@ INSERT INTO Waehrung (Code, Bezeichnung, Symbol, Aktiv) VALUES ('DKK', 'Dänisch
 INSERT INTO Waehrung (Code, Bezeichnung, Symbol, Aktiv) VALUES ('PLN', 'Zloty', 'zł', 1);
 INSERT INTO Waehrung (Code, Bezeichnung, Symbol, Aktiv) VALUES ('USD', 'US-Dollar', '$', 1);
 
-INSERT INTO Belegarten (Belegart, Kostenart) VALUES ('Fahrtkosten', NULL);
 INSERT INTO Belegarten (Belegart, Kostenart) VALUES ('Übernachtung', 'Übernachtung');
 INSERT INTO Belegarten (Belegart, Kostenart) VALUES ('Bewirtung', 'Bewirtung');
 INSERT INTO Belegarten (Belegart, Kostenart) VALUES ('Parkgebühren', 'Reisenebenkosten');

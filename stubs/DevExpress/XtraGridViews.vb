@@ -198,6 +198,9 @@ Namespace DevExpress.XtraGrid.Views.Base
         ' ---- binding ----
         Friend Sub SetList(list As IList)
             If TypeOf _list Is IBindingList Then RemoveHandler DirectCast(_list, IBindingList).ListChanged, AddressOf OnListChanged
+            ' a new data source posts the focused row's pending edit (a new row) to its table first
+            Dim drv = TryCast(If(_focused >= 0 AndAlso _focused < _items.Count, _items(_focused), Nothing), DataRowView)
+            If drv IsNot Nothing AndAlso (drv.IsNew OrElse drv.IsEdit) Then drv.EndEdit()
             _list = list
             _unbound.Clear()
             If TypeOf _list Is IBindingList Then AddHandler DirectCast(_list, IBindingList).ListChanged, AddressOf OnListChanged

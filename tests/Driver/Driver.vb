@@ -60,7 +60,7 @@ Module Driver
                 ' a grid view: set:<view>.<field>=<text> types into that cell of the focused row
                 Dim grid As DataGridView = DirectCast(target.GridControl, Control).Controls.OfType(Of DataGridView)().First()
                 Dim column As Object = target.Columns(field)
-                grid.CurrentCell = grid.CurrentRow.Cells(grid.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Tag Is column).Index)
+                grid.CurrentCell = grid.Rows(target.FocusedRowHandle).Cells(grid.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Tag Is column).Index)
                 If TypeOf grid.CurrentCell Is DataGridViewCheckBoxCell Then
                     grid.CurrentCell.Value = CBool(value)
                 Else
