@@ -257,7 +257,6 @@ INSERT INTO Einstellungen (Einstellung, Wert) VALUES ('MinStundenPauschale1', '8
 INSERT INTO Einstellungen (Einstellung, Wert) VALUES ('MinStundenPauschale2', '14');
 INSERT INTO Einstellungen (Einstellung, Wert) VALUES ('MinStundenPauschale3', '24');
 
-INSERT INTO Waehrung (Code, Bezeichnung, Symbol, Aktiv) VALUES ('EUR', 'Euro', '€', 1);
 INSERT INTO Waehrung (Code, Bezeichnung, Symbol, Aktiv) VALUES ('CHF', 'Schweizer Franken', 'CHF', 1);
 INSERT INTO Waehrung (Code, Bezeichnung, Symbol, Aktiv) VALUES ('CZK', 'Tschechische Krone', 'Kč', 1);
 INSERT INTO Waehrung (Code, Bezeichnung, Symbol, Aktiv) VALUES ('DKK', 'Dänische Krone', 'kr', 1);

@@ -772,6 +772,16 @@ Namespace Global.System.Data.OleDb
             Return MyBase.Update(dataRows, tableMapping)
         End Function
 
+        ' Jet's Yes/No fields hold No for a null
+        Protected Overrides Sub OnRowUpdating(value As RowUpdatingEventArgs)
+            If value.Command IsNot Nothing AndAlso value.Row IsNot Nothing Then
+                For Each p As DbParameter In value.Command.Parameters
+                    If IsDBNull(p.Value) AndAlso p.SourceVersion = DataRowVersion.Current AndAlso value.Row.Table.Columns.Contains(p.SourceColumn) AndAlso value.Row.Table.Columns(p.SourceColumn).DataType Is GetType(Boolean) Then p.Value = False
+                Next
+            End If
+            MyBase.OnRowUpdating(value)
+        End Sub
+
         Protected Overrides Sub OnRowUpdated(value As RowUpdatedEventArgs)
             ' a new row learns the number its counter column got
             If Builder IsNot Nothing AndAlso value.Status = UpdateStatus.Continue AndAlso value.StatementType = StatementType.Insert Then Builder.FetchKey(value.Row)

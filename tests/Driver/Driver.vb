@@ -60,12 +60,18 @@ Module Driver
                 ' a grid view: set:<view>.<field>=<text> types into that cell of the focused row
                 Dim grid As DataGridView = DirectCast(target.GridControl, Control).Controls.OfType(Of DataGridView)().First()
                 Dim column As Object = target.Columns(field)
-                grid.CurrentCell = grid.Rows(target.FocusedRowHandle).Cells(grid.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Tag Is column).Index)
+                Dim shown As DataGridViewColumn = grid.Columns.Cast(Of DataGridViewColumn)().FirstOrDefault(Function(c) c.Tag Is column)
+                If shown Is Nothing OrElse target.FocusedRowHandle < 0 Then Console.WriteLine("NOCELL|" & field) : Return
+                grid.CurrentCell = grid.Rows(target.FocusedRowHandle).Cells(shown.Index)
                 If TypeOf grid.CurrentCell Is DataGridViewCheckBoxCell Then
                     grid.CurrentCell.Value = CBool(value)
                 Else
                     grid.BeginEdit(True)
-                    grid.EditingControl.Text = value
+                    If grid.EditingControl IsNot Nothing Then
+                        grid.EditingControl.Text = value
+                    Else ' the grid hosts the column's own editor once it has shown it
+                        f.BeginInvoke(New MethodInvoker(Sub() target.ActiveEditor.Text = value))
+                    End If
                 End If
                 Return
             End If
