@@ -3,7 +3,7 @@
 ' (program and actions come from the environment, so that the program sees only its own arguments)
 ' actions, comma-separated, done in order: Yes/No/OK/Cancel/... answers the next message box;
 ' click:<name> clicks a control or bar item (a field of an open window) once it is visible and enabled;
-' set:<name>=<text> types text into such a control (its EditValue, else its Text);
+' set:<name>=<text> types text into such a control (its EditValue, else its Text), set:<view>.<field>=<text> into a grid cell;
 ' wait waits until no modal window is open; exit ends the program as a user who kills it would.
 ' Each message box is written to standard output as MSG|<caption>|<text>.
 Imports System.IO
@@ -51,7 +51,10 @@ Module Driver
         Dim name As String = action.Substring(action.IndexOf(":"c) + 1)
         Dim value As String = Nothing
         If action.StartsWith("set:") Then value = name.Substring(name.IndexOf("="c) + 1) : name = name.Substring(0, name.IndexOf("="c))
-        For Each f As Form In forms.Where(Function(x) x.Visible)
+        Dim field As String = Nothing
+        If name.Contains(".") Then field = name.Substring(name.IndexOf("."c) + 1) : name = name.Substring(0, name.IndexOf("."c))
+        ' a grid is looked for in the newest window first (the main window has grids of its own)
+        For Each f As Form In If(field Is Nothing, forms, Enumerable.Reverse(forms)).Where(Function(x) x.Visible)
             Dim flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.IgnoreCase
             Dim member As PropertyInfo = f.GetType().GetProperty(name, flags)
             Dim target As Object = If(member IsNot Nothing, member.GetValue(f, Nothing), f.GetType().GetField(name, flags)?.GetValue(f))
@@ -60,6 +63,25 @@ Module Driver
             If TypeOf target Is Control AndAlso Not DirectCast(target, Control).Visible OrElse enabled IsNot Nothing AndAlso Not CBool(enabled.GetValue(target, Nothing)) Then Continue For
             actions.Dequeue()
             Console.WriteLine(action.Replace(":", "|"))
+            If field IsNot Nothing Then
+                ' a grid view: set:<view>.<field>=<text> types into that cell of the focused row
+                Dim grid As DataGridView = DirectCast(target.GridControl, Control).Controls.OfType(Of DataGridView)().First()
+                Dim column As Object = target.Columns(field)
+                Dim shown As DataGridViewColumn = grid.Columns.Cast(Of DataGridViewColumn)().FirstOrDefault(Function(c) c.Tag Is column)
+                If shown Is Nothing OrElse target.FocusedRowHandle < 0 Then Console.WriteLine("NOCELL|" & field) : Return
+                grid.CurrentCell = grid.Rows(target.FocusedRowHandle).Cells(shown.Index)
+                If TypeOf grid.CurrentCell Is DataGridViewCheckBoxCell Then
+                    grid.CurrentCell.Value = CBool(value)
+                Else
+                    grid.BeginEdit(True)
+                    If grid.EditingControl IsNot Nothing Then
+                        grid.EditingControl.Text = value
+                    Else ' the grid hosts the column's own editor once it has shown it
+                        f.BeginInvoke(New MethodInvoker(Sub() target.ActiveEditor.Text = value))
+                    End If
+                End If
+                Return
+            End If
             If value IsNot Nothing Then
                 Dim edit As PropertyInfo = If(target.GetType().GetProperty("EditValue"), target.GetType().GetProperty("Text"))
                 edit.SetValue(target, value, Nothing)
