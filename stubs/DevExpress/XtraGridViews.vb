@@ -822,8 +822,21 @@ Namespace DevExpress.XtraGrid.Views.Base
             If value = _focused Then Return
             Dim prev = _focused
             _focused = value
+            SyncPosition()
             RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prev, value))
         End Sub
+        ' As DevExpress: the focused row is the position of the form's CurrencyManager, so editors bound to the same source show it.
+        Private Sub SyncPosition()
+            Dim cm = FormPosition()
+            If cm Is Nothing OrElse _focused < 0 Then Return
+            Dim i = cm.List.IndexOf(_items(_focused))
+            If i >= 0 AndAlso cm.Position <> i Then cm.Position = i
+        End Sub
+        Private Function FormPosition() As CurrencyManager
+            Dim gc = GridControl
+            If gc Is Nothing OrElse gc.DataSource Is Nothing OrElse gc.BindingContext Is Nothing Then Return Nothing
+            Return TryCast(gc.BindingContext(gc.DataSource, gc.DataMember), CurrencyManager)
+        End Function
         Private Shared Function FirstVisibleGridColumn(g As DataGridView) As Integer
             For Each dc As DataGridViewColumn In g.Columns
                 If dc.Visible Then Return dc.Index
@@ -832,6 +845,13 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Function
         Private Function CommitRow(h As Integer) As Boolean
             Dim drv = TryCast(GetRow(h), DataRowView)
+            ' the form's editors bound to this row hand in their values first (EndCurrentEdit)
+            Dim cm = FormPosition()
+            If drv IsNot Nothing AndAlso cm IsNot Nothing AndAlso cm.Position = cm.List.IndexOf(drv) Then
+                For Each b As Binding In cm.Bindings
+                    b.WriteValue()
+                Next
+            End If
             If drv Is Nothing OrElse Not (drv.IsNew OrElse drv.IsEdit) Then Return True
             Try
                 _busy += 1
@@ -897,6 +917,13 @@ Namespace DevExpress.XtraGrid.Views.Base
             ChangeFocus(h, True)
             RaiseEvent InitNewRow(Me, New DevExpress.XtraGrid.Views.Grid.InitNewRowEventArgs(h))
             UpdateGridRow(h)
+            ' the form's editors show the values the new row was given
+            Dim cm = FormPosition()
+            If cm IsNot Nothing AndAlso cm.Position = cm.List.IndexOf(item) Then
+                For Each b As Binding In cm.Bindings
+                    b.ReadValue()
+                Next
+            End If
         End Sub
         Public Sub DeleteRow(rowHandle As Integer)
             Dim item = GetRow(rowHandle)
