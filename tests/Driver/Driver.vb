@@ -3,7 +3,9 @@
 ' (program and actions come from the environment, so that the program sees only its own arguments)
 ' actions, comma-separated, done in order: Yes/No/OK/Cancel/... answers the next message box;
 ' click:<name> clicks a control or bar item (a field of an open window) once it is visible and enabled;
-' set:<name>=<text> types text into such a control (its EditValue, else its Text);
+' set:<name>=<text> types text into such a control (its EditValue, else its Text); in a file dialog
+' set:fileNameComboBox=<path>,click:openSaveButton picks a file;
+' wait:<ms> lets the program work that long before the next action;
 ' exit ends the program as a user who kills it would.
 ' Each message box is written to standard output as MSG|<caption>|<text>.
 Imports System.IO
@@ -12,6 +14,7 @@ Imports System.Reflection
 Module Driver
 
     Private actions As Queue(Of String)
+    Private waitUntil As Date = Date.MinValue
 
     Function Main(ByVal args() As String) As Integer
         ' The program runs in a domain of its own, so that it is the entry assembly there and its .config is read.
@@ -38,6 +41,11 @@ Module Driver
             box.DialogResult = CType([Enum].Parse(GetType(DialogResult), answer), DialogResult)
             Return
         End If
+        If actions.Count > 0 AndAlso actions.Peek().StartsWith("wait:") Then
+            If waitUntil = Date.MinValue Then waitUntil = Date.Now.AddMilliseconds(CInt(actions.Peek().Substring(5)))
+            If Date.Now >= waitUntil Then actions.Dequeue() : waitUntil = Date.MinValue
+            Return
+        End If
         If actions.Count > 0 AndAlso actions.Peek() = "exit" Then Console.WriteLine("EXIT") : Environment.Exit(0)
         If actions.Count = 0 OrElse Not (actions.Peek().StartsWith("click:") OrElse actions.Peek().StartsWith("set:")) Then Return
         Dim action As String = actions.Peek()
@@ -48,6 +56,13 @@ Module Driver
             Dim flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.IgnoreCase
             Dim member As PropertyInfo = f.GetType().GetProperty(name, flags)
             Dim target As Object = If(member IsNot Nothing, member.GetValue(f, Nothing), f.GetType().GetField(name, flags)?.GetValue(f))
+            ' the window of a common dialog (Mono's file dialogs): its controls are fields of the dialog behind it
+            Dim owner As Object = If(target Is Nothing, f.GetType().GetField("owner", flags)?.GetValue(f), Nothing)
+            Dim t As Type = owner?.GetType()
+            Do Until t Is Nothing OrElse target IsNot Nothing
+                target = t.GetField(name, flags Or BindingFlags.DeclaredOnly)?.GetValue(owner)
+                t = t.BaseType
+            Loop
             If target Is Nothing Then Continue For
             Dim enabled As PropertyInfo = target.GetType().GetProperty("Enabled")
             If TypeOf target Is Control AndAlso Not DirectCast(target, Control).Visible OrElse enabled IsNot Nothing AndAlso Not CBool(enabled.GetValue(target, Nothing)) Then Continue For
