@@ -4,7 +4,7 @@
 ' actions, comma-separated, done in order: Yes/No/OK/Cancel/... answers the next message box;
 ' click:<name> clicks a control or bar item (a field of an open window) once it is visible and enabled;
 ' set:<name>=<text> types text into such a control (its EditValue, else its Text); in a file dialog
-' set:fileNameComboBox=<path>,click:openSaveButton picks a file;
+' set:fileNameComboBox=<path>,click:openSaveButton picks a file, in a folder dialog set:folderBrowserTreeView=<path>,click:okButton a folder;
 ' wait:<ms> lets the program work that long before the next action;
 ' exit ends the program as a user who kills it would.
 ' Each message box is written to standard output as MSG|<caption>|<text>.
@@ -69,7 +69,7 @@ Module Driver
             actions.Dequeue()
             Console.WriteLine(action.Replace(":", "|"))
             If value IsNot Nothing Then
-                Dim edit As PropertyInfo = If(target.GetType().GetProperty("EditValue"), target.GetType().GetProperty("Text"))
+                Dim edit As PropertyInfo = If(If(target.GetType().GetProperty("EditValue"), target.GetType().GetProperty("SelectedPath")), target.GetType().GetProperty("Text"))
                 edit.SetValue(target, value, Nothing)
                 Return
             End If
