@@ -4,7 +4,10 @@
 ' actions, comma-separated, done in order: Yes/No/OK/Cancel/... answers the next message box;
 ' click:<name> clicks a control or bar item (a field of an open window) once it is visible and enabled;
 ' set:<name>=<text> types text into such a control (its EditValue, else its Text), set:<view>.<field>=<text> into a grid cell;
-' wait waits until no modal window is open; exit ends the program as a user who kills it would.
+' in a file dialog set:fileNameComboBox=<path>,click:openSaveButton picks a file, in a folder dialog
+' set:folderBrowserTreeView=<path>,click:okButton a folder;
+' wait waits until no modal window is open, wait:<ms> lets the program work that long before the next action;
+' exit ends the program as a user who kills it would.
 ' Each message box is written to standard output as MSG|<caption>|<text>.
 Imports System.IO
 Imports System.Reflection
@@ -12,6 +15,7 @@ Imports System.Reflection
 Module Driver
 
     Private actions As Queue(Of String)
+    Private waitUntil As Date = Date.MinValue
 
     Function Main(ByVal args() As String) As Integer
         ' The program runs in a domain of its own, so that it is the entry assembly there and its .config is read.
@@ -34,7 +38,7 @@ Module Driver
         If box IsNot Nothing Then
             Dim text As Object = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)
             Console.WriteLine("MSG|" & box.Text & "|" & CStr(text).Replace(vbCr, " ").Replace(vbLf, " "))
-            Dim answer As String = If(actions.Count > 0 AndAlso Not actions.Peek().Contains(":") AndAlso actions.Peek() <> "exit", actions.Dequeue(), "OK")
+            Dim answer As String = If(actions.Count > 0 AndAlso Not actions.Peek().Contains(":") AndAlso actions.Peek() <> "exit" AndAlso actions.Peek() <> "wait", actions.Dequeue(), "OK")
             box.DialogResult = CType([Enum].Parse(GetType(DialogResult), answer), DialogResult)
             Return
         End If
@@ -43,6 +47,11 @@ Module Driver
             If forms.Any(Function(f) f.Modal) Then Return
             actions.Dequeue()
             Console.WriteLine("WAIT")
+            Return
+        End If
+        If actions.Count > 0 AndAlso actions.Peek().StartsWith("wait:") Then
+            If waitUntil = Date.MinValue Then waitUntil = Date.Now.AddMilliseconds(CInt(actions.Peek().Substring(5)))
+            If Date.Now >= waitUntil Then actions.Dequeue() : waitUntil = Date.MinValue
             Return
         End If
         If actions.Count > 0 AndAlso actions.Peek() = "exit" Then Console.WriteLine("EXIT") : Environment.Exit(0)
@@ -58,6 +67,13 @@ Module Driver
             Dim flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.IgnoreCase
             Dim member As PropertyInfo = f.GetType().GetProperty(name, flags)
             Dim target As Object = If(member IsNot Nothing, member.GetValue(f, Nothing), f.GetType().GetField(name, flags)?.GetValue(f))
+            ' the window of a common dialog (Mono's file dialogs): its controls are fields of the dialog behind it
+            Dim owner As Object = If(target Is Nothing, f.GetType().GetField("owner", flags)?.GetValue(f), Nothing)
+            Dim t As Type = owner?.GetType()
+            Do Until t Is Nothing OrElse target IsNot Nothing
+                target = t.GetField(name, flags Or BindingFlags.DeclaredOnly)?.GetValue(owner)
+                t = t.BaseType
+            Loop
             If target Is Nothing Then Continue For
             Dim enabled As PropertyInfo = target.GetType().GetProperty("Enabled")
             If TypeOf target Is Control AndAlso Not DirectCast(target, Control).Visible OrElse enabled IsNot Nothing AndAlso Not CBool(enabled.GetValue(target, Nothing)) Then Continue For
@@ -83,7 +99,7 @@ Module Driver
                 Return
             End If
             If value IsNot Nothing Then
-                Dim edit As PropertyInfo = If(target.GetType().GetProperty("EditValue"), target.GetType().GetProperty("Text"))
+                Dim edit As PropertyInfo = If(If(target.GetType().GetProperty("EditValue"), target.GetType().GetProperty("SelectedPath")), target.GetType().GetProperty("Text"))
                 edit.SetValue(target, value, Nothing)
                 Return
             End If
