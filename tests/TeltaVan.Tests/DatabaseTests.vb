@@ -107,7 +107,7 @@ Public Class DatabaseTests
         DBDaten.DSEinstellungen = DBDaten.CreateDSEinstellungen()
         Assert.Equal("Muster GmbH", getKonfigMandant("FirmendatenFirma"))
         Assert.Null(getKonfigMandant("LetzterMonat"))
-        Assert.Equal("5", Program.Query(other & "/Muster.rkdb", "SELECT count(*) FROM Belegarten"))
+        Assert.Equal(Program.Query(Db, "SELECT count(*) FROM Belegarten"), Program.Query(other & "/Muster.rkdb", "SELECT count(*) FROM Belegarten"))
     End Sub
 
     <Fact>
