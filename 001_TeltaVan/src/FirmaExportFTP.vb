@@ -138,7 +138,7 @@ Public Class FirmaExportFTP
             Dim myFilepath As String = ""
 
 
-            myFilepath = myFilepath + DateTime.Now.Year.ToString + "-" + IIf(Len(DateAndTime.Now.Month.ToString) = 1, "0" + DateAndTime.Now.Month.ToString, DateAndTime.Now.Month) + "-" + IIf(Len(DateAndTime.Now.Day.ToString) = 1, "0" + DateAndTime.Now.Day.ToString, DateAndTime.Now.Day)
+            myFilepath = myFilepath & DateTime.Now.Year.ToString & "-" & IIf(Len(DateAndTime.Now.Month.ToString) = 1, "0" + DateAndTime.Now.Month.ToString, DateAndTime.Now.Month) & "-" & IIf(Len(DateAndTime.Now.Day.ToString) = 1, "0" + DateAndTime.Now.Day.ToString, DateAndTime.Now.Day)
 
             myFilepath = myFilepath + "-" + Replace(DateTime.Now.ToShortTimeString, ":", "")
             myFilepath = myFilepath + "-Support-rk-" + RKBackUpName.ToString + ".rkdb"

@@ -432,7 +432,7 @@ erwjjj2:
             End If
 
             usr = cc.Decrypt("rKOryOsCLYA=") & "-" & prognam.ToString & "-" & Einstellungen.getKonfigMandant("FTPUser")
-            url = cc.Decrypt("")
+            url = cc.Decrypt("R+DQsAZc9Me9M04UIdpqVInurlMicflX")
 
             Dim ftp As New FTP.FTPclient(url, usr, pwd)
             ftp.UsePassive = True
