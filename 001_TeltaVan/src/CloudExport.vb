@@ -17,7 +17,7 @@ Public Class CloudExport
         lbl.SetBounds(10, 10, 320, 16) : lbl.Text = "Zu übertragende Stammdaten:"
         Auswahl.SetBounds(10, 32, 320, 220)
         For Each t In Tabellen
-            Auswahl.Items.Add(t, True)
+            Auswahl.Items.Add(t, CheckState.Checked, True)
         Next
         btn_export.SetBounds(144, 262, 90, 26) : btn_export.Text = "Exportieren"
         btn_close.SetBounds(240, 262, 90, 26) : btn_close.Text = "Schließen"
