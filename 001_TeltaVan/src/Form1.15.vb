@@ -460,7 +460,7 @@ Partial Public Class Form1
             Dim Proxy As New Net.WebProxy
 
             Dim FromURI As New Uri(IIf(Setup.UpdatePath.EndsWith("/"), Setup.UpdatePath, Setup.UpdatePath & "/") & Setup.Hilfe)
-            Dim ToFile As String = Daten.PhysDBPath & "\system\" & Setup.Hilfe
+            Dim ToFile As String = Daten.PhysDBPath & "\System\" & Setup.Hilfe
             Proxy = Net.WebProxy.GetDefaultProxy
             downloadFrom.Proxy = CType(Proxy, Net.IWebProxy)
             tt = New System.Threading.Thread(New Threading.ThreadStart(AddressOf StartHelpUpd))
@@ -501,7 +501,7 @@ Partial Public Class Form1
 
     Private Sub HilfeAnzeigen()
         Try
-            Dim sFile As String = Daten.PhysDBPath & "\system\" & Setup.Hilfe
+            Dim sFile As String = Daten.PhysDBPath & "\System\" & Setup.Hilfe
             If System.IO.File.Exists(sFile) = True Then
                 System.Diagnostics.Process.Start(sFile)
             Else
