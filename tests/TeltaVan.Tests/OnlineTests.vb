@@ -72,12 +72,14 @@ Public Class OnlineTests
         Dim ftp As String = Ordner()
         Dim rc As Integer
         Dim seen As String
-        Using srv As Process = FtpServer(ftp, Kunde, "geheim", SupportUser, SupportPwd)
+        Dim srv As Process = FtpServer(ftp, Kunde, "geheim", SupportUser, SupportPwd)
+        Try
             seen = tv.Run("TeltaVan.exe", "click:BarButton_rei_exportftp," & Zugang & "set:Monat=,set:Mitarbeiter=,click:btn_ok,Yes,OK," &
                           "click:bbiExportCloud,click:btn_export,OK," &
                           "click:BarButton_hilfe_firmasenden,click:btn_ok,Yes,OK,exit", rc)
+        Finally
             srv.Kill()
-        End Using
+        End Try
         Assert.Contains("Es wurden 1 Reise erfolgreich zum Rechenzentrum übertragen.", seen)
         Assert.Contains("Die Stammdaten wurden erfolgreich übertragen", seen)
         Assert.Contains("Datenbank: 'Muster' wurde erfolgreich an das solvero Rechenzentrum übertragen.", seen)
@@ -97,15 +99,17 @@ Public Class OnlineTests
         Einstellungsdatei(ftp, "2025-02-02-1030-Muster", "Vertrieb", version)
         Dim rc As Integer
         Dim seen, start As String
-        Using srv As Process = FtpServer(ftp, Kunde, "geheim")
+        Dim srv As Process = FtpServer(ftp, Kunde, "geheim")
+        Try
             seen = tv.Run("TeltaVan.exe", "click:BarButton_ftp_einstellungen," & Zugang & "click:btn_ok,Yes,exit", rc)
             Assert.Equal("Vertrieb", Program.Query(Muster, "SELECT Bez FROM Kost1"))
             ' A newer file of another version: the check at start offers it, the import refuses it.
             File.Delete(Path.Combine(ftp, "settings", "2025-02-02-1030-Muster.zip"))
             Einstellungsdatei(ftp, "2025-03-02-1030-Muster", "Einkauf", "00005.00000.00000")
             start = tv.Run("TeltaVan.exe", "click:btn_ok,OK,exit", rc)
+        Finally
             srv.Kill()
-        End Using
+        End Try
         Assert.Contains("Möchten Sie den Import jetzt starten?", seen)
         Assert.Equal("02.02.2025 10:30:00", Program.Query(Muster, "SELECT Wert FROM Einstellungen WHERE Einstellung='FTPLetzteEinstellungen'"))
         Assert.Contains("mit einer anderen Version der Reisekostenabrechnung erstellt", start)
@@ -129,12 +133,14 @@ Public Class OnlineTests
         Process.Start(sync).WaitForExit()
         Dim rc As Integer
         Dim seen As String
-        Using srv As Process = Server(443, "import sys,ssl,functools,http.server as h;s=h.ThreadingHTTPServer(('127.0.0.1',443),functools.partial(h.SimpleHTTPRequestHandler,directory=sys.argv[1]));" &
+        Dim srv As Process = Server(443, "import sys,ssl,functools,http.server as h;s=h.ThreadingHTTPServer(('127.0.0.1',443),functools.partial(h.SimpleHTTPRequestHandler,directory=sys.argv[1]));" &
                                       "c=ssl.SSLContext(ssl.PROTOCOL_TLS_SERVER);c.load_cert_chain(sys.argv[2],sys.argv[3]);s.socket=c.wrap_socket(s.socket,server_side=True);s.serve_forever()", web, cert, key)
+        Try
             seen = tv.Run("TeltaVan.exe", "click:bbiHilfeUpdate,click:BarButton_hilfe_hilfe,OK," &
                           "click:BarButton_hilfe_updates,click:btn_check,click:btn_downloadinstall,Yes,OK", rc)
+        Finally
             srv.Kill()
-        End Using
+        End Try
         Assert.Equal("%PDF-1.4", File.ReadAllText(Program.Data & "/System/Reisekosten6.pdf"))
         Assert.Contains("Kein PDF Reader gefunden!", seen)
         Assert.Contains("Der Download wurde gespeichert:", seen)
