@@ -138,7 +138,7 @@ Public Class FirmaExportFTP
             Dim myFilepath As String = ""
 
 
-            myFilepath = myFilepath + DateTime.Now.Year.ToString + "-" + IIf(Len(DateAndTime.Now.Month.ToString) = 1, "0" + DateAndTime.Now.Month.ToString, DateAndTime.Now.Month) + "-" + IIf(Len(DateAndTime.Now.Day.ToString) = 1, "0" + DateAndTime.Now.Day.ToString, DateAndTime.Now.Day)
+            myFilepath = myFilepath & DateTime.Now.Year.ToString & "-" & IIf(Len(DateAndTime.Now.Month.ToString) = 1, "0" + DateAndTime.Now.Month.ToString, DateAndTime.Now.Month) & "-" & IIf(Len(DateAndTime.Now.Day.ToString) = 1, "0" + DateAndTime.Now.Day.ToString, DateAndTime.Now.Day)
 
             myFilepath = myFilepath + "-" + Replace(DateTime.Now.ToShortTimeString, ":", "")
             myFilepath = myFilepath + "-Support-rk-" + RKBackUpName.ToString + ".rkdb"
@@ -354,7 +354,7 @@ Public Class FirmaExportFTP
             Dim trpl As New crypto
             _FTPPassword = trpl.Decrypt("<ENCRYPTED_FTP_PASSWORD>")
             _FTPUsername = trpl.Decrypt("")
-            _FTPHost = trpl.Decrypt("")
+            _FTPHost = trpl.Decrypt("R+DQsAZc9Me9M04UIdpqVInurlMicflX")
         Catch ex As Exception
 
             DBDaten.Alert(ex.ToString, "Formular: " & Me.Name.ToString)
