@@ -35,7 +35,7 @@ Public Class FTPBrowser
         Dim cc As New crypto
         Dim pwd As String = Einstellungen.getKonfigMandant("FTPPassword")
         If pwd = "" Then pwd = cc.Decrypt("")
-        Dim ftp As New GalraLixFTPClient.Utilities.FTP.FTPclient(cc.Decrypt("R+DQsAZc9Me9M04UIdpqVInurlMicflX"), cc.Decrypt("rKOryOsCLYA=") & "-rk-" & Einstellungen.getKonfigMandant("FTPUser"), pwd)
+        Dim ftp As New GalraLixFTPClient.Utilities.FTP.FTPclient(cc.Decrypt(""), cc.Decrypt("rKOryOsCLYA=") & "-rk-" & Einstellungen.getKonfigMandant("FTPUser"), pwd)
         ftp.UsePassive = True
         Return ftp
     End Function

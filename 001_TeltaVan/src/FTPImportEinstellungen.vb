@@ -730,7 +730,7 @@ Public Class FTPImportEinstellungen
                 _FTPPassword = txt_password.Text.ToString
             End If
             _FTPUsername = crypt.Decrypt("rKOryOsCLYA=") & "-" & _Programm.ToString & "-" & txt_username.Text.ToString
-            _FTPHost = crypt.Decrypt("R+DQsAZc9Me9M04UIdpqVInurlMicflX")
+            _FTPHost = crypt.Decrypt("")
         Catch ex As Exception
             btn_cancel.Visible = True
             Alert(ex.ToString, "Formular: " & Me.Name.ToString)

@@ -354,7 +354,7 @@ Public Class FirmaExportFTP
             Dim trpl As New crypto
             _FTPPassword = trpl.Decrypt("<ENCRYPTED_FTP_PASSWORD>")
             _FTPUsername = trpl.Decrypt("")
-            _FTPHost = trpl.Decrypt("R+DQsAZc9Me9M04UIdpqVInurlMicflX")
+            _FTPHost = trpl.Decrypt("")
         Catch ex As Exception
 
             DBDaten.Alert(ex.ToString, "Formular: " & Me.Name.ToString)

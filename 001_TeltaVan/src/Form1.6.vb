@@ -432,7 +432,7 @@ erwjjj2:
             End If
 
             usr = cc.Decrypt("rKOryOsCLYA=") & "-" & prognam.ToString & "-" & Einstellungen.getKonfigMandant("FTPUser")
-            url = cc.Decrypt("R+DQsAZc9Me9M04UIdpqVInurlMicflX")
+            url = cc.Decrypt("")
 
             Dim ftp As New FTP.FTPclient(url, usr, pwd)
             ftp.UsePassive = True

@@ -695,7 +695,7 @@ Public Class ReiseExportFTP
                 _FTPPassword = txt_password.Text.ToString
             End If
             _FTPUsername = _crypto.Decrypt("rKOryOsCLYA=") & "-" & _Programm.ToString & "-" & txt_username.Text.ToString
-            _FTPHost = _crypto.Decrypt("R+DQsAZc9Me9M04UIdpqVInurlMicflX")
+            _FTPHost = _crypto.Decrypt("")
         Catch ex As Exception
             DBDaten.Alert(ex.ToString, "Formular: " & Me.Name.ToString)
         End Try

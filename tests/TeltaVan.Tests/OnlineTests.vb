@@ -1,16 +1,10 @@
-' TeltaVan's online jobs: the data centre over FTP, the program update over HTTPS, licence and help.
-' The FTP server (pyftpdlib) and the update server (Python's http.server over TLS, for www.vendor-app.example
-' mapped to 127.0.0.1 in /etc/hosts) run on this machine, started by the tests.
+' TeltaVan's online jobs: the program update over HTTPS, licence and help, and the data centre's error path
+' (its FTP host is hidden and blank in the code, so no server is reached). The update server (Python's
+' http.server over TLS, for www.vendor-app.example mapped to 127.0.0.1 in /etc/hosts) is started by the tests.
 <Collection("TeltaVan")>
 Public Class OnlineTests
 
-    ' The data-centre accounts as the forms build them: their fixed parts are what crypto makes of the hidden
-    ' ciphertexts under its placeholder key.
-    Private Shared ReadOnly Kunde As String = New TeltaVan.crypto().Decrypt("rKOryOsCLYA=") & "-rk-kunde"
-    Private Shared ReadOnly SupportUser As String = New TeltaVan.crypto().Decrypt("")
-    Private Shared ReadOnly SupportPwd As String = New TeltaVan.crypto().Decrypt("<ENCRYPTED_FTP_PASSWORD>")
     Private Const Zugang As String = "set:txt_ftpNr=4711,set:txt_username=kunde,set:txt_password=geheim,"
-    Private Const Muster As String = Program.Data & "/Muster.rkdb"
 
     ' TeltaVan after its first start: the company Muster in Muster.rkdb.
     Private Shared Function Firma() As Program
@@ -42,79 +36,11 @@ Public Class OnlineTests
         Return p
     End Function
 
-    ' pyftpdlib serving folder with the given accounts (user, password, ...).
-    Private Shared Function FtpServer(ByVal folder As String, ByVal ParamArray konten() As String) As Process
-        Return Server(2121, "import sys;from pyftpdlib import authorizers,handlers,servers;a=authorizers.DummyAuthorizer();" &
-                      "[a.add_user(sys.argv[i],sys.argv[i+1],sys.argv[1],perm='elradfmw') for i in range(2,len(sys.argv),2)];" &
-                      "handlers.FTPHandler.authorizer=a;servers.FTPServer(('127.0.0.1',2121),handlers.FTPHandler).serve_forever()", {folder}.Concat(konten).ToArray())
-    End Function
-
     Private Shared Function Ordner() As String
         Dim d As String = Path.Combine(Path.GetTempPath(), "srv-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(d)
         Return d
     End Function
-
-    ' A settings file of the data centre: the company database with one cost centre, zipped by the program's ZipLib.
-    Private Shared Sub Einstellungsdatei(ByVal ftp As String, ByVal name As String, ByVal kostenstelle As String, ByVal version As String)
-        Dim rke As String = Path.Combine(Path.GetTempPath(), name & ".rke")
-        File.Copy(Muster, rke, True)
-        Program.Query(rke, "DELETE FROM Kost1; INSERT INTO Kost1 (Bez, KstNr) VALUES ('" & kostenstelle & "', '1'); UPDATE Optionen SET DBVersion='" & version & "'")
-        Directory.CreateDirectory(Path.Combine(ftp, "settings"))
-        Assert.True(TeltaVan.ZipLib.CreateArchive(Path.Combine(ftp, "settings", name & ".zip"), rke))
-        File.Delete(rke)
-    End Sub
-
-    <Fact>
-    Public Sub TripsMasterDataAndCompanyAreUploadedToTheDataCentre()
-        Dim tv As Program = Firma()
-        Program.Query(Muster, "INSERT INTO Reisen (ReiseID, Reisender, x_status, BeginnDatum, EndeDatum, x_Buchungsmonat) VALUES (1, 'Max Muster', 'abgeschlossen', '2024-03-04 00:00:00', '2024-03-05 00:00:00', '2024-03-01 00:00:00')")
-        Dim ftp As String = Ordner()
-        Dim rc As Integer
-        Dim seen As String
-        Dim srv As Process = FtpServer(ftp, Kunde, "geheim", SupportUser, SupportPwd)
-        Try
-            seen = tv.Run("TeltaVan.exe", "click:BarButton_rei_exportftp," & Zugang & "set:Monat=,set:Mitarbeiter=,click:btn_ok,Yes,OK," &
-                          "click:bbiExportCloud,click:btn_export,OK," &
-                          "click:BarButton_hilfe_firmasenden,click:btn_ok,Yes,OK,exit", rc)
-        Finally
-            srv.Kill()
-        End Try
-        Assert.Contains("Es wurden 1 Reise erfolgreich zum Rechenzentrum übertragen.", seen)
-        Assert.Contains("Die Stammdaten wurden erfolgreich übertragen", seen)
-        Assert.Contains("Datenbank: 'Muster' wurde erfolgreich an das solvero Rechenzentrum übertragen.", seen)
-        Dim files As String() = Directory.GetFiles(ftp).Select(AddressOf Path.GetFileName).ToArray()
-        Assert.Single(files, Function(f) f.EndsWith("-Muster-Administrator.zip"))
-        Assert.Single(files, Function(f) f.StartsWith("Stammdaten-rk-"))
-        Assert.Single(files, Function(f) f.EndsWith("-Support-rk-Muster.zip"))
-        Assert.Equal("1", Program.Query(Muster, "SELECT exportiert FROM Reisen WHERE ReiseID=1"))
-        Assert.Equal("kunde", Program.Query(Muster, "SELECT Wert FROM Einstellungen WHERE Einstellung='FTPUser'"))
-    End Sub
-
-    <Fact>
-    Public Sub SettingsOfTheDataCentreAreImportedAndCheckedAtStart()
-        Dim tv As Program = Firma()
-        Dim ftp As String = Ordner()
-        Dim version As String = Program.Query(Muster, "SELECT DBVersion FROM Optionen")
-        Einstellungsdatei(ftp, "2025-02-02-1030-Muster", "Vertrieb", version)
-        Dim rc As Integer
-        Dim seen, start As String
-        Dim srv As Process = FtpServer(ftp, Kunde, "geheim")
-        Try
-            seen = tv.Run("TeltaVan.exe", "click:BarButton_ftp_einstellungen," & Zugang & "click:btn_ok,Yes,exit", rc)
-            Assert.Equal("Vertrieb", Program.Query(Muster, "SELECT Bez FROM Kost1"))
-            ' A newer file of another version: the check at start offers it, the import refuses it.
-            File.Delete(Path.Combine(ftp, "settings", "2025-02-02-1030-Muster.zip"))
-            Einstellungsdatei(ftp, "2025-03-02-1030-Muster", "Einkauf", "00005.00000.00000")
-            start = tv.Run("TeltaVan.exe", "click:btn_ok,OK,exit", rc)
-        Finally
-            srv.Kill()
-        End Try
-        Assert.Contains("Möchten Sie den Import jetzt starten?", seen)
-        Assert.Equal("02.02.2025 10:30:00", Program.Query(Muster, "SELECT Wert FROM Einstellungen WHERE Einstellung='FTPLetzteEinstellungen'"))
-        Assert.Contains("mit einer anderen Version der Reisekostenabrechnung erstellt", start)
-        Assert.Equal("Vertrieb", Program.Query(Muster, "SELECT Bez FROM Kost1"))
-    End Sub
 
     <Fact>
     Public Sub HelpAndNewerProgramAreDownloadedAndTheSetupIsRun()
