@@ -701,6 +701,11 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim col = ColumnOf(Grid.CurrentCell.ColumnIndex)
             If TypeOf Grid.CurrentCell Is DataGridViewCheckBoxCell AndAlso Grid.IsCurrentCellDirty Then
                 RaiseEvent CellValueChanging(Me, New CellValueChangedEventArgs(_focused, col, Grid.CurrentCell.EditedFormattedValue))
+                ' a check editor posts at once: its value is validated before the cell takes it
+                Dim a As New BaseContainerValidateEditorEventArgs(Grid.CurrentCell.EditedFormattedValue)
+                RaiseEvent ValidatingEditor(Me, a)
+                If Not a.Valid Then Grid.CancelEdit() : Return
+                _pushed = a.Value : _hasPushed = True
                 Grid.CommitEdit(DataGridViewDataErrorContexts.Commit)
             End If
         End Sub
