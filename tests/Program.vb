@@ -21,12 +21,10 @@ Public Class Program
         Next
     End Sub
 
-    ' TeltaVan laid out by the install stand-in, as the README installs it, with no company made yet.
+    ' TeltaVan laid out by the install stand-in, as the README installs it, on an empty data folder.
     Public Shared Function Installed() As Program
         Dim p As New Program()
-        For Each f As String In {Data, Data & "/Mandant"}.Where(AddressOf Directory.Exists).SelectMany(AddressOf Directory.GetFiles)
-            File.Delete(f)
-        Next
+        If Directory.Exists(Path.GetDirectoryName(Data)) Then Directory.Delete(Path.GetDirectoryName(Data), True)
         Dim repo As String = AppDomain.CurrentDomain.BaseDirectory
         Do Until File.Exists(Path.Combine(repo, "Reisekosten.slnx"))
             repo = Path.GetDirectoryName(repo.TrimEnd("/"c))
