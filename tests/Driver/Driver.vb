@@ -44,7 +44,8 @@ Module Driver
         Dim name As String = action.Substring(action.IndexOf(":"c) + 1)
         Dim value As String = Nothing
         If action.StartsWith("set:") Then value = name.Substring(name.IndexOf("="c) + 1) : name = name.Substring(0, name.IndexOf("="c))
-        For Each f As Form In forms.Where(Function(x) x.Visible)
+        ' the newest window first, as the user acts in the dialog on top
+        For Each f As Form In Enumerable.Reverse(forms).Where(Function(x) x.Visible)
             Dim flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.IgnoreCase
             Dim member As PropertyInfo = f.GetType().GetProperty(name, flags)
             Dim target As Object = If(member IsNot Nothing, member.GetValue(f, Nothing), f.GetType().GetField(name, flags)?.GetValue(f))
