@@ -71,6 +71,7 @@ Namespace DevExpress.XtraTab
         Private _wanted As XtraTabPage
         Private _prev As XtraTabPage
         Private _sync As Boolean
+        Private _init As Boolean
         Private _showHeader As DevExpress.Utils.DefaultBoolean = DevExpress.Utils.DefaultBoolean.Default
 
         ' False hides the tab strip (flat, one-pixel headers); the pages stay switchable by code.
@@ -145,6 +146,8 @@ Namespace DevExpress.XtraTab
         Private Sub FireChanged()
             Dim cur = SelectedTabPage
             If cur Is _prev Then Return
+            ' Between BeginInit and EndInit (the designer's InitializeComponent) no page events are raised.
+            If _init Then _prev = cur : Return
             Dim old = _prev
             _prev = cur
             RaiseEvent SelectedPageChanged(Me, New TabPageChangedEventArgs(old, cur))
@@ -158,8 +161,11 @@ Namespace DevExpress.XtraTab
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            _init = True
         End Sub
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+            _init = False
+            _prev = SelectedTabPage
         End Sub
     End Class
 

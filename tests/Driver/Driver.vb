@@ -3,7 +3,10 @@
 ' (program and actions come from the environment, so that the program sees only its own arguments)
 ' actions, comma-separated, done in order: Yes/No/OK/Cancel/... answers the next message box;
 ' click:<name> clicks a control or bar item (a field of an open window) once it is visible and enabled;
-' set:<name>=<text> types text into such a control (its EditValue, else its Text);
+' set:<name>=<text> types text into such a control (its EditValue, else its Text), set:<view>.<field>=<text> into a grid cell;
+' in a file dialog set:fileNameComboBox=<path>,click:openSaveButton picks a file, in a folder dialog
+' set:folderBrowserTreeView=<path>,click:okButton a folder;
+' wait waits until no modal window is open, wait:<ms> lets the program work that long before the next action;
 ' exit ends the program as a user who kills it would.
 ' Each message box is written to standard output as MSG|<caption>|<text>.
 Imports System.IO
@@ -12,6 +15,7 @@ Imports System.Reflection
 Module Driver
 
     Private actions As Queue(Of String)
+    Private waitUntil As Date = Date.MinValue
 
     Function Main(ByVal args() As String) As Integer
         ' The program runs in a domain of its own, so that it is the entry assembly there and its .config is read.
@@ -34,8 +38,20 @@ Module Driver
         If box IsNot Nothing Then
             Dim text As Object = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)
             Console.WriteLine("MSG|" & box.Text & "|" & CStr(text).Replace(vbCr, " ").Replace(vbLf, " "))
-            Dim answer As String = If(actions.Count > 0 AndAlso Not actions.Peek().Contains(":") AndAlso actions.Peek() <> "exit", actions.Dequeue(), "OK")
+            Dim answer As String = If(actions.Count > 0 AndAlso Not actions.Peek().Contains(":") AndAlso actions.Peek() <> "exit" AndAlso actions.Peek() <> "wait", actions.Dequeue(), "OK")
             box.DialogResult = CType([Enum].Parse(GetType(DialogResult), answer), DialogResult)
+            Return
+        End If
+        ' wait: until no modal window is open (the job that the last click started has ended)
+        If actions.Count > 0 AndAlso actions.Peek() = "wait" Then
+            If forms.Any(Function(f) f.Modal) Then Return
+            actions.Dequeue()
+            Console.WriteLine("WAIT")
+            Return
+        End If
+        If actions.Count > 0 AndAlso actions.Peek().StartsWith("wait:") Then
+            If waitUntil = Date.MinValue Then waitUntil = Date.Now.AddMilliseconds(CInt(actions.Peek().Substring(5)))
+            If Date.Now >= waitUntil Then actions.Dequeue() : waitUntil = Date.MinValue
             Return
         End If
         If actions.Count > 0 AndAlso actions.Peek() = "exit" Then Console.WriteLine("EXIT") : Environment.Exit(0)
@@ -44,18 +60,46 @@ Module Driver
         Dim name As String = action.Substring(action.IndexOf(":"c) + 1)
         Dim value As String = Nothing
         If action.StartsWith("set:") Then value = name.Substring(name.IndexOf("="c) + 1) : name = name.Substring(0, name.IndexOf("="c))
-        ' the newest window first, as the user acts in the dialog on top
+        Dim field As String = Nothing
+        If name.Contains(".") Then field = name.Substring(name.IndexOf("."c) + 1) : name = name.Substring(0, name.IndexOf("."c))
+        ' the newest window first, as the user acts in the dialog on top (the main window has grids and fields of its own)
         For Each f As Form In Enumerable.Reverse(forms).Where(Function(x) x.Visible)
             Dim flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.IgnoreCase
             Dim member As PropertyInfo = f.GetType().GetProperty(name, flags)
             Dim target As Object = If(member IsNot Nothing, member.GetValue(f, Nothing), f.GetType().GetField(name, flags)?.GetValue(f))
+            ' the window of a common dialog (Mono's file dialogs): its controls are fields of the dialog behind it
+            Dim owner As Object = If(target Is Nothing, f.GetType().GetField("owner", flags)?.GetValue(f), Nothing)
+            Dim t As Type = owner?.GetType()
+            Do Until t Is Nothing OrElse target IsNot Nothing
+                target = t.GetField(name, flags Or BindingFlags.DeclaredOnly)?.GetValue(owner)
+                t = t.BaseType
+            Loop
             If target Is Nothing Then Continue For
             Dim enabled As PropertyInfo = target.GetType().GetProperty("Enabled")
             If TypeOf target Is Control AndAlso Not DirectCast(target, Control).Visible OrElse enabled IsNot Nothing AndAlso Not CBool(enabled.GetValue(target, Nothing)) Then Continue For
             actions.Dequeue()
             Console.WriteLine(action.Replace(":", "|"))
+            If field IsNot Nothing Then
+                ' a grid view: set:<view>.<field>=<text> types into that cell of the focused row
+                Dim grid As DataGridView = DirectCast(target.GridControl, Control).Controls.OfType(Of DataGridView)().First()
+                Dim column As Object = target.Columns(field)
+                Dim shown As DataGridViewColumn = grid.Columns.Cast(Of DataGridViewColumn)().FirstOrDefault(Function(c) c.Tag Is column)
+                If shown Is Nothing OrElse target.FocusedRowHandle < 0 Then Console.WriteLine("NOCELL|" & field) : Return
+                grid.CurrentCell = grid.Rows(target.FocusedRowHandle).Cells(shown.Index)
+                If TypeOf grid.CurrentCell Is DataGridViewCheckBoxCell Then
+                    grid.CurrentCell.Value = CBool(value)
+                Else
+                    grid.BeginEdit(True)
+                    If grid.EditingControl IsNot Nothing Then
+                        grid.EditingControl.Text = value
+                    Else ' the grid hosts the column's own editor once it has shown it
+                        f.BeginInvoke(New MethodInvoker(Sub() target.ActiveEditor.Text = value))
+                    End If
+                End If
+                Return
+            End If
             If value IsNot Nothing Then
-                Dim edit As PropertyInfo = If(target.GetType().GetProperty("EditValue"), target.GetType().GetProperty("Text"))
+                Dim edit As PropertyInfo = If(If(target.GetType().GetProperty("EditValue"), target.GetType().GetProperty("SelectedPath")), target.GetType().GetProperty("Text"))
                 edit.SetValue(target, value, Nothing)
                 Return
             End If
