@@ -62,8 +62,8 @@ Module Driver
         If action.StartsWith("set:") Then value = name.Substring(name.IndexOf("="c) + 1) : name = name.Substring(0, name.IndexOf("="c))
         Dim field As String = Nothing
         If name.Contains(".") Then field = name.Substring(name.IndexOf("."c) + 1) : name = name.Substring(0, name.IndexOf("."c))
-        ' a grid is looked for in the newest window first (the main window has grids of its own)
-        For Each f As Form In If(field Is Nothing, forms, Enumerable.Reverse(forms)).Where(Function(x) x.Visible)
+        ' the newest window first, as the user acts in the dialog on top (the main window has grids and fields of its own)
+        For Each f As Form In Enumerable.Reverse(forms).Where(Function(x) x.Visible)
             Dim flags As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.IgnoreCase
             Dim member As PropertyInfo = f.GetType().GetProperty(name, flags)
             Dim target As Object = If(member IsNot Nothing, member.GetValue(f, Nothing), f.GetType().GetField(name, flags)?.GetValue(f))
