@@ -6,4 +6,8 @@ cd "$(dirname "$0")/.."
 grep -q " updates.example" /etc/hosts || echo "127.0.0.1 updates.example" >> /etc/hosts
 grep -q " www.vendor-app.example" /etc/hosts || echo "127.0.0.1 www.vendor-app.example" >> /etc/hosts
 dotnet build Reisekosten.slnx
-xvfb-run -a dotnet test tests/Tests.vbproj --no-build
+# The tests empty and refill TeltaVan's data folder (/usr/share/JalsaVel): they get a scratch one, mounted over it in
+# a mount namespace of their own, so that the machine's own data stays as it is.
+mkdir -p /usr/share/JalsaVel
+scratch=$(mktemp -d)
+unshare -m bash -c "mount --bind $scratch /usr/share/JalsaVel && xvfb-run -a dotnet test tests/Tests.vbproj --no-build"
