@@ -24,7 +24,9 @@ Public Class Program
     ' TeltaVan laid out by the install stand-in, as the README installs it, on an empty data folder.
     Public Shared Function Installed() As Program
         Dim p As New Program()
-        If Directory.Exists(Path.GetDirectoryName(Data)) Then Directory.Delete(Path.GetDirectoryName(Data), True)
+        For Each d As String In Directory.GetDirectories(Path.GetDirectoryName(Data))
+            Directory.Delete(d, True)
+        Next
         Dim repo As String = AppDomain.CurrentDomain.BaseDirectory
         Do Until File.Exists(Path.Combine(repo, "Reisekosten.slnx"))
             repo = Path.GetDirectoryName(repo.TrimEnd("/"c))
