@@ -34,13 +34,13 @@ Module Driver
         If box IsNot Nothing Then
             Dim text As Object = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)
             Console.WriteLine("MSG|" & box.Text & "|" & CStr(text).Replace(vbCr, " ").Replace(vbLf, " "))
-            Dim answer As String = If(actions.Count > 0 AndAlso Not actions.Peek().Contains(":") AndAlso actions.Peek() <> "exit", actions.Dequeue(), "OK")
+            Dim answer As String = If(actions.Count > 0 AndAlso Not actions.Peek().Contains(":") AndAlso actions.Peek() <> "exit" AndAlso actions.Peek() <> "wait", actions.Dequeue(), "OK")
             box.DialogResult = CType([Enum].Parse(GetType(DialogResult), answer), DialogResult)
             Return
         End If
         ' wait: until no modal window is open (the job that the last click started has ended)
         If actions.Count > 0 AndAlso actions.Peek() = "wait" Then
-            If forms.Any(Function(f) f.Modal) Then Return
+            If forms.Any(Function(f) f.Modal AndAlso f.Visible) Then Return
             actions.Dequeue()
             Console.WriteLine("WAIT")
             Return

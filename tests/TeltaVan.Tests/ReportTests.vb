@@ -72,10 +72,9 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub PreviewOfATripWritesTheDocumentAsPdf()
-        Dim text As String = Gedruckt(MitReise(), "click:AuswahlAlleMonate1,click:BarLargeButton_PrintAll2,click:btnJa", Path.GetTempPath(), "ReportGesamtausdruck_*.pdf")
-        Assert.Contains("| REISEKOSTEN GESAMT | 327,00 € | 19,00 € | 308,00 € |", text)
-        Assert.Contains("Montage der Anlage", text)
+    Public Sub PreviewWritesTheDocumentAsPdfIntoTheTempFolder()
+        Dim text As String = Gedruckt(MitReise(), "click:BarButton_Extras_ueber,click:btn_preview,click:btn_cancel", Path.GetTempPath(), "ReportMonatsübersicht_*.pdf")
+        Assert.Contains("| München | 600 | 180,00 € | 28,00 € | 0,00 € | 119,00 € | 327,00 € | 327,00 € | Entwurf |", text)
     End Sub
 
     <Fact>
