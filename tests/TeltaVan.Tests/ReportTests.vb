@@ -17,7 +17,7 @@ Public Class ReportTests
         tv.Run("TeltaVan.exe", "OK,set:Firma=Muster GmbH,click:btn_ok,click:AppMenu_btnBeenden,set:txt_name=Muster,click:btn_ok", rc)
         Dim d As Func(Of Integer, String) = Function(n) "date('now','localtime','" & n & " day')||' 00:00:00'"
         Program.Query(Program.Data & "/Muster.rkdb",
-            "INSERT INTO Mitarbeiter (Name, Kürzel, Startort, aktiv, PersNr) VALUES ('Max Mustermann', 'MM', 'Berlin', 1, '4711');" &
+            "INSERT INTO Mitarbeiter (Name, Kürzel, MitarbeiterArt, Startort, aktiv, PersNr) VALUES ('Max Mustermann', 'MM', 'Arbeitnehmer', 'Berlin', 1, '4711');" &
             "INSERT INTO Reisen (ReiseID, Reisender, ReisenderArt, Art, BeginnDatum, BeginnUhrzeit, EndeDatum, EndeUhrzeit, TaetBeginn, Startort, Zielort, LandID, Zweck, Belegnummer, Fahrzeugart, KFZKennzeichen, Fahrzeugnutzung, kmDienstlich, kmPrivat, kmGesamt, Kilometergeld, KilometergeldOffiziell, Verpflegung, VerpflegungPauschalbesteuert, VerpflegungDirektbesteuert, Übernachtung, ÜbernachtungOffiziell, Belege, BelegeDienstlich, Abzüge, Vorschuss, Sachbezüge, Tätigkeitsbericht, VerpflPauschKuerzung, x_status, x_Buchungsmonat) " &
             "VALUES (1, 'Max Mustermann', 1, 1, " & d(-6) & ", 28800, " & d(-5) & ", 64800, " & d(-6) & ", 'Berlin', 'München', 1, 'Kundenbesuch', 'TRK-1', 'KFZ', 'B-MM 1', 1, 600, 0, 600, 180, 180, 28, 0, 0, 0, 0, 119, 0, 0, 0, 0, 1, 0, 'angelegt', date('now','localtime','start of month')||' 00:00:00');" &
             "INSERT INTO ReisenPauschalen (ReiseID, Datum, LandID, AnzahlStunden, Verpflegungspauschale, VerpflegungPauschalbesteuert, VerpflegungDirektbesteuert, Übernachtungspauschale, ÜbernachtungspauschaleOffiziell, inaktiv, VerpflPauschKuerzung) " &
