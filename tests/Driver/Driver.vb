@@ -44,7 +44,7 @@ Module Driver
         End If
         ' wait: until no modal window is open (the job that the last click started has ended)
         If actions.Count > 0 AndAlso actions.Peek() = "wait" Then
-            If forms.Any(Function(f) f.Modal) Then Return
+            If forms.Any(Function(f) f.Modal AndAlso f.Visible) Then Return
             actions.Dequeue()
             Console.WriteLine("WAIT")
             Return
