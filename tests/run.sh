@@ -7,7 +7,10 @@ grep -q " updates.example" /etc/hosts || echo "127.0.0.1 updates.example" >> /et
 grep -q " www.vendor-app.example" /etc/hosts || echo "127.0.0.1 www.vendor-app.example" >> /etc/hosts
 dotnet build Reisekosten.slnx
 # The tests empty and refill TeltaVan's data folder (/usr/share/JalsaVel): they get a scratch one, mounted over it in
-# a mount namespace of their own, so that the machine's own data stays as it is.
+# a mount namespace of their own, so that the machine's own data stays as it is. There, too, the program's fixed mail
+# host smtp.1und1.de (internal mail, CDOMail) is this machine: a copy of /etc/hosts with that line is mounted over it.
 mkdir -p /usr/share/JalsaVel
 scratch=$(mktemp -d)
-unshare -m bash -c "mount --bind $scratch /usr/share/JalsaVel && xvfb-run -a dotnet test tests/Tests.vbproj --no-build"
+hosts=$(mktemp)
+cp /etc/hosts "$hosts" && chmod 644 "$hosts" && echo "127.0.0.1 smtp.1und1.de" >> "$hosts"
+unshare -m bash -c "mount --bind $scratch /usr/share/JalsaVel && mount --bind $hosts /etc/hosts && xvfb-run -a dotnet test tests/Tests.vbproj --no-build"

@@ -99,11 +99,12 @@ End Class
 Public Class MailServer
     Implements IDisposable
 
-    Public ReadOnly Port As Integer = 2525
+    Public ReadOnly Port As Integer
     Private ReadOnly box As String = Path.Combine(Path.GetTempPath(), "mail-" & Guid.NewGuid().ToString("N"))
     Private ReadOnly server As Process
 
-    Public Sub New()
+    Public Sub New(Optional ByVal port As Integer = 2525)
+        Me.Port = port
         server = Process.Start(New ProcessStartInfo("/usr/bin/python3", "-m aiosmtpd -n -l 127.0.0.1:" & Port & " -c aiosmtpd.handlers.Mailbox " & box) With {.UseShellExecute = False})
         For i As Integer = 1 To 50
             Try
@@ -116,10 +117,13 @@ Public Class MailServer
         Next
     End Sub
 
-    ' The mails received, oldest first, each as its decoded headers To and Subject and its text.
+    ' The mails received, oldest first, each as its decoded headers From, To and Subject, its text and the names of its
+    ' attachments (each saved as <box>.<name>, see Attachment).
     Public Function Mails() As List(Of String)
         Dim py As String = "import email,email.header,sys" & vbLf & "m=email.message_from_binary_file(open(sys.argv[1],'rb'))" & vbLf &
-            "print('To: '+m['To']);print('Subject: '+str(email.header.make_header(email.header.decode_header(m['Subject']))));print(m.get_payload(decode=True).decode(),end='')"
+            "print('From: '+m['From']);print('To: '+m['To']);print('Subject: '+str(email.header.make_header(email.header.decode_header(m['Subject']))))" & vbLf &
+            "t=[p for p in m.walk() if p.get_content_type()=='text/plain' and not p.get_filename()][0];print(t.get_payload(decode=True).decode(),end='')" & vbLf &
+            "for p in m.walk():" & vbLf & " if p.get_filename(): print('\nAttachment: '+p.get_filename(),end='');open('" & box & ".'+p.get_filename(),'wb').write(p.get_payload(decode=True))"
         File.WriteAllText(box & ".py", py)
         Return Directory.GetFiles(Path.Combine(box, "new")).OrderBy(Function(f) File.GetLastWriteTimeUtc(f)).Select(Function(f)
                 Dim p As Process = Process.Start(New ProcessStartInfo("/usr/bin/python3", box & ".py " & f) With {.UseShellExecute = False, .RedirectStandardOutput = True})
@@ -127,6 +131,11 @@ Public Class MailServer
                 p.WaitForExit()
                 Return text
             End Function).ToList()
+    End Function
+
+    ' The file saved by Mails of the attachment named name.
+    Public Function Attachment(ByVal name As String) As String
+        Return box & "." & name
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
