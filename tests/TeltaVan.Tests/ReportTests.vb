@@ -96,4 +96,11 @@ Public Class ReportTests
         Assert.Contains("Messestand aufbauen", text)
     End Sub
 
+    <Fact>
+    Public Sub TravelRequestPreviewWritesItAsPdfIntoTheTempFolder()
+        Dim text As String = Gedruckt(MitReise(), "click:Cont_antrag_öffnen,click:BarLarge_Vorschau,click:BarLarge_save", Path.GetTempPath(), "ReportGesamtausdruckAntrag_*.pdf")
+        Assert.Contains("Wasserzeichen: ENTWURF", text)
+        Assert.Contains("[ReportAntrag.ReportHeader] REISEKOSTEN GESAMT | 329,00 €", text)
+    End Sub
+
 End Class
