@@ -52,6 +52,29 @@ Public Class UserTests
         Assert.Contains("Der 'Administrator' kann nicht gelöscht werden!", seen)
     End Sub
 
+    ' The rights rule (DBDaten.CheckZugriff) on the rights list of the template: a right counts when the program's
+    ' variant offers it and the user is admin, has full access, or has its code in the list.
+    <Fact>
+    Public Sub ARightCountsWhenTheVariantOffersItAndTheUserHoldsIt()
+        DatabaseTests.Company()
+        TeltaVan.DBDaten.DSZugriff = TeltaVan.DBDaten.CreateDSZugriff()
+        TeltaVan.Variablen.gl_programmVariante = 1
+        TeltaVan.UserLog.IstAdmin = False
+        TeltaVan.UserLog.Zugriff = "ReiNeu, Mitarbeiter"
+        Assert.True(TeltaVan.DBDaten.CheckZugriff("ReiNeu") And TeltaVan.DBDaten.CheckZugriff("Mitarbeiter"))
+        Assert.False(TeltaVan.DBDaten.CheckZugriff("ReiLöschen"))
+        TeltaVan.UserLog.Zugriff = "Vollzugriff"
+        Assert.True(TeltaVan.DBDaten.CheckZugriff("ReiLöschen"))
+        TeltaVan.UserLog.Zugriff = ""
+        TeltaVan.UserLog.IstAdmin = True
+        Assert.True(TeltaVan.DBDaten.CheckZugriff("ReiGenehmigen"))
+        Assert.False(TeltaVan.DBDaten.CheckZugriff("Gibtsnicht"))
+        ' the standard variant offers no approval of requests, not even to the admin
+        TeltaVan.Variablen.gl_programmVariante = 0
+        Assert.False(TeltaVan.DBDaten.CheckZugriff("ReiGenehmigen"))
+        TeltaVan.UserLog.IstAdmin = False
+    End Sub
+
     <Fact>
     Public Sub RequestIsSubmittedMailedToTheApproverApprovedAndMadeIntoATrip()
         Using smtp As New MailServer
