@@ -6,6 +6,8 @@
 ' set:<name>=<text> types text into such a control (its EditValue, else its Text), set:<view>.<field>=<text> into a grid cell;
 ' in a file dialog set:fileNameComboBox=<path>,click:openSaveButton picks a file, in a folder dialog
 ' set:folderBrowserTreeView=<path>,click:okButton a folder;
+' show:<view>.<field> writes that field of each row a grid view shows as SHOW|<view>.<field>|<value>;<value>...;
+' input:<text> types text into an input box (Interaction.InputBox, a plain form) and clicks its OK;
 ' wait waits until no modal window is open, wait:<ms> lets the program work that long before the next action;
 ' exit ends the program as a user who kills it would.
 ' Each message box is written to standard output as MSG|<caption>|<text>.
@@ -54,8 +56,15 @@ Module Driver
             If Date.Now >= waitUntil Then actions.Dequeue() : waitUntil = Date.MinValue
             Return
         End If
+        Dim ask As Form = forms.LastOrDefault(Function(f) f.GetType() Is GetType(Form) AndAlso f.Visible)
+        If actions.Count > 0 AndAlso actions.Peek().StartsWith("input:") AndAlso ask IsNot Nothing Then
+            Console.WriteLine("INPUT|" & ask.Text & "|" & actions.Peek().Substring(6))
+            ask.Controls.OfType(Of TextBox)().First().Text = actions.Dequeue().Substring(6)
+            ask.AcceptButton.PerformClick()
+            Return
+        End If
         If actions.Count > 0 AndAlso actions.Peek() = "exit" Then Console.WriteLine("EXIT") : Environment.Exit(0)
-        If actions.Count = 0 OrElse Not (actions.Peek().StartsWith("click:") OrElse actions.Peek().StartsWith("set:")) Then Return
+        If actions.Count = 0 OrElse Not {"click:", "set:", "show:"}.Any(Function(a) actions.Peek().StartsWith(a)) Then Return
         Dim action As String = actions.Peek()
         Dim name As String = action.Substring(action.IndexOf(":"c) + 1)
         Dim value As String = Nothing
@@ -79,6 +88,10 @@ Module Driver
             If TypeOf target Is Control AndAlso Not DirectCast(target, Control).Visible OrElse enabled IsNot Nothing AndAlso Not CBool(enabled.GetValue(target, Nothing)) Then Continue For
             actions.Dequeue()
             Console.WriteLine(action.Replace(":", "|"))
+            If action.StartsWith("show:") Then
+                Console.WriteLine("SHOW|" & name & "." & field & "|" & String.Join(";", Enumerable.Range(0, CInt(target.RowCount)).Select(Function(i) CStr(target.GetRowCellValue(i, field)))))
+                Return
+            End If
             If field IsNot Nothing Then
                 ' a grid view: set:<view>.<field>=<text> types into that cell of the focused row
                 Dim grid As DataGridView = DirectCast(target.GridControl, Control).Controls.OfType(Of DataGridView)().First()
