@@ -86,7 +86,8 @@ Public Class TripListTests
             "click:bbiOffen," & Shown & "click:bbiBezahlt," & Shown & "click:bbiAlle,click:biReisendeAusw," & Shown &
             "click:bbiOffen,click:Cont_Bezahlt,wait:500," & Shown & "exit", 0)
         Dim lists As String() = seen.Split({vbLf}, StringSplitOptions.None).Where(Function(l) l.StartsWith("SHOW|")).Select(Function(l) l.Substring(l.LastIndexOf("|") + 1)).ToArray()
-        ' the month two back, the open ones, the paid ones, Max Muster's, then the open ones after the payout
+        ' the month two back, the open ones, the paid ones, Max Muster's (the traveller menu's last entry, as it is sorted),
+        ' then the open ones after the payout
         Assert.Equal({"Erika Beispiel", "Max Muster", "Erika Beispiel", "Max Muster", ""}, lists)
         ' 56 + 40 + 119 paid out today, the trip's first payout
         Assert.Equal(Date.Today.ToString("yyyy-MM-dd") & "|215|1", Program.Query(Company, "SELECT date(Datum), BetragBrutto, Belegnummer FROM ReiseAuszahlung WHERE ReiseID = 1"))
