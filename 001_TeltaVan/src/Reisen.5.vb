@@ -308,7 +308,6 @@ Partial Public Class Reisen
             kmGesamt.Text = CType(IIf(IsDBNull(ExistRow("kmgesamt")) = False, ExistRow("kmgesamt").ToString, "0"), String)
             Tachoanfang.Text = CType(IIf(IsDBNull(ExistRow("Tachoanfang")) = False, ExistRow("Tachoanfang").ToString, ""), String)
             Tachoende.Text = CType(IIf(IsDBNull(ExistRow("Tachoende")) = False, ExistRow("Tachoende").ToString, ""), String)
-            ' Eine Kopie behält den Buchungsmonat aus ReiseAnlegen (x_Buchungsmonat wird nicht kopiert).
             If Not bDoCopy Then Buchungsmonat.EditValue = CDate(ExistRow("x_Buchungsmonat"))
             ' The booking-close check runs only when _abg is set, the trip is not locked and the
             ' form is not printing.
