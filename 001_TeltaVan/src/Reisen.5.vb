@@ -309,7 +309,7 @@ Partial Public Class Reisen
             Tachoanfang.Text = CType(IIf(IsDBNull(ExistRow("Tachoanfang")) = False, ExistRow("Tachoanfang").ToString, ""), String)
             Tachoende.Text = CType(IIf(IsDBNull(ExistRow("Tachoende")) = False, ExistRow("Tachoende").ToString, ""), String)
             If Not bDoCopy Then Buchungsmonat.EditValue = CDate(ExistRow("x_Buchungsmonat"))
-            ' The booking-close check runs only when _abg is set, the trip is not locked and the
+            ' The booking-close check runs only when _abg is set, the trip is no copy, is not locked and the
             ' form is not printing.
             If _abg <> "" And Not bDoCopy Then
                 If CBool(ExistRow("gesperrt")) = False Then
