@@ -106,9 +106,12 @@ Namespace DevExpress.XtraEditors.Controls
 
     ' A list that reports every change through CollectionChanged.
     Public Class NotifyCollection(Of T)
-        Inherits Collections.ObjectModel.Collection(Of T)
+        Inherits OwnedCollection(Of T)
         Public Event CollectionChanged As EventHandler
         Private _lock As Integer
+        Public Sub New()
+            Changed = AddressOf OnChanged
+        End Sub
         Protected Sub OnChanged()
             If _lock = 0 Then RaiseEvent CollectionChanged(Me, EventArgs.Empty)
         End Sub
@@ -119,28 +122,10 @@ Namespace DevExpress.XtraEditors.Controls
             _lock -= 1
             OnChanged()
         End Sub
-        Public Sub AddRange(items As IEnumerable)
+        Public Overrides Sub AddRange(items As IEnumerable)
             BeginUpdate()
-            For Each it In items
-                Add(CType(it, T))
-            Next
+            MyBase.AddRange(items)
             EndUpdate()
-        End Sub
-        Protected Overrides Sub InsertItem(index As Integer, item As T)
-            MyBase.InsertItem(index, item)
-            OnChanged()
-        End Sub
-        Protected Overrides Sub RemoveItem(index As Integer)
-            MyBase.RemoveItem(index)
-            OnChanged()
-        End Sub
-        Protected Overrides Sub SetItem(index As Integer, item As T)
-            MyBase.SetItem(index, item)
-            OnChanged()
-        End Sub
-        Protected Overrides Sub ClearItems()
-            MyBase.ClearItems()
-            OnChanged()
         End Sub
     End Class
 
@@ -253,20 +238,11 @@ Namespace DevExpress.XtraEditors.Controls
 
     Public Class EditorButtonCollection
         Inherits NotifyCollection(Of EditorButton)
-        Private Sub Hook(b As EditorButton)
-            b.Collection = Me
-            AddHandler b.Changed, Sub() OnChanged()
-        End Sub
-        Protected Overrides Sub InsertItem(index As Integer, item As EditorButton)
-            Hook(item)
-            MyBase.InsertItem(index, item)
-        End Sub
-        Protected Overrides Sub SetItem(index As Integer, item As EditorButton)
-            Hook(item)
-            MyBase.SetItem(index, item)
-        End Sub
-        Public Overloads Sub AddRange(buttons As EditorButton())
-            MyBase.AddRange(buttons)
+        Public Sub New()
+            Attach = Sub(b)
+                         b.Collection = Me
+                         AddHandler b.Changed, Sub() OnChanged()
+                     End Sub
         End Sub
     End Class
 
@@ -393,9 +369,6 @@ Namespace DevExpress.XtraEditors.Controls
 
     Public Class LookUpColumnInfoCollection
         Inherits NotifyCollection(Of LookUpColumnInfo)
-        Public Overloads Sub AddRange(columns As LookUpColumnInfo())
-            MyBase.AddRange(columns)
-        End Sub
         Public Overloads ReadOnly Property Item(fieldName As String) As LookUpColumnInfo
             Get
                 Return Me.FirstOrDefault(Function(c) String.Equals(c.FieldName, fieldName, StringComparison.OrdinalIgnoreCase))
@@ -420,9 +393,6 @@ Namespace DevExpress.XtraEditors.Controls
 
     Public Class RadioGroupItemCollection
         Inherits NotifyCollection(Of RadioGroupItem)
-        Public Overloads Sub AddRange(items As RadioGroupItem())
-            MyBase.AddRange(items)
-        End Sub
         Public Function GetItemIndexByValue(value As Object) As Integer
             For i As Integer = 0 To Count - 1
                 If Object.Equals(Me(i).Value, value) Then Return i
@@ -439,9 +409,6 @@ Namespace DevExpress.XtraEditors.Controls
             MyBase.Add(item)
             Return Count - 1
         End Function
-        Public Overloads Sub AddRange(items As Object())
-            MyBase.AddRange(items)
-        End Sub
     End Class
 
     Public Class CheckedListBoxItem
@@ -480,15 +447,11 @@ Namespace DevExpress.XtraEditors.Controls
     Public Class CheckedListBoxItemCollection
         Inherits NotifyCollection(Of CheckedListBoxItem)
         Public Event ItemStateChanged As EventHandler
-        Protected Overrides Sub InsertItem(index As Integer, item As CheckedListBoxItem)
-            item.StateChanged = Sub(it) RaiseEvent ItemStateChanged(it, EventArgs.Empty)
-            MyBase.InsertItem(index, item)
+        Public Sub New()
+            Attach = Sub(item) item.StateChanged = Sub(it) RaiseEvent ItemStateChanged(it, EventArgs.Empty)
         End Sub
         Public Overloads Sub Add(value As Object, state As CheckState, enabled As Boolean)
             Add(New CheckedListBoxItem(value, state) With {.Enabled = enabled})
-        End Sub
-        Public Overloads Sub AddRange(items As CheckedListBoxItem())
-            MyBase.AddRange(items)
         End Sub
         Public Overloads Sub Add(value As Object, isChecked As Boolean)
             Add(New CheckedListBoxItem(value, isChecked))
