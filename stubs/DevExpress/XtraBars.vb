@@ -1,7 +1,7 @@
 ' Stand-in for DevExpress.XtraBars (BarManager, bars, bar items, popup menus), built on WinForms ToolStrips.
 Imports System.ComponentModel
 Imports System.Linq
-Imports System.Collections.ObjectModel
+Imports DevExpress.Utils
 Imports DevExpress.XtraEditors.Repository
 
 Namespace DevExpress.XtraBars
@@ -124,10 +124,12 @@ Namespace DevExpress.XtraBars
     End Interface
 
     Public Class BarItemLinkCollection
-        Inherits Collection(Of BarItemLink)
+        Inherits OwnedCollection(Of BarItemLink)
         Friend Host As ILinkHost
         Friend Sub New(host As ILinkHost)
             Me.Host = host
+            Attach = Sub(l) l.Owner = Me
+            If host IsNot Nothing Then Changed = AddressOf host.LinksChanged
         End Sub
         Public Overloads Function Add(item As BarItem) As BarItemLink
             Return Add(item, False)
@@ -140,19 +142,6 @@ Namespace DevExpress.XtraBars
             MyBase.Add(l)
             Return l
         End Function
-        Protected Overrides Sub InsertItem(index As Integer, link As BarItemLink)
-            link.Owner = Me
-            MyBase.InsertItem(index, link)
-            If Host IsNot Nothing Then Host.LinksChanged()
-        End Sub
-        Protected Overrides Sub RemoveItem(index As Integer)
-            MyBase.RemoveItem(index)
-            If Host IsNot Nothing Then Host.LinksChanged()
-        End Sub
-        Protected Overrides Sub ClearItems()
-            MyBase.ClearItems()
-            If Host IsNot Nothing Then Host.LinksChanged()
-        End Sub
     End Class
 
     Public Class LinkPersistInfo
@@ -168,19 +157,9 @@ Namespace DevExpress.XtraBars
 
     ' The designer's LinksPersistInfo: each entry becomes a link of the owner.
     Public Class LinksInfo
-        Inherits Collection(Of LinkPersistInfo)
-        Private ReadOnly _links As BarItemLinkCollection
+        Inherits OwnedCollection(Of LinkPersistInfo)
         Friend Sub New(links As BarItemLinkCollection)
-            _links = links
-        End Sub
-        Public Sub AddRange(infos As LinkPersistInfo())
-            For Each i In infos
-                Add(i)
-            Next
-        End Sub
-        Protected Overrides Sub InsertItem(index As Integer, info As LinkPersistInfo)
-            MyBase.InsertItem(index, info)
-            If info.Item IsNot Nothing Then _links.Add(info.Item, info.BeginGroup)
+            Attach = Sub(info) If info.Item IsNot Nothing Then links.Add(info.Item, info.BeginGroup)
         End Sub
     End Class
 
@@ -763,36 +742,16 @@ Namespace DevExpress.XtraBars
     End Class
 
     Public Class Bars
-        Inherits Collection(Of Bar)
-        Private ReadOnly _m As BarManager
+        Inherits OwnedCollection(Of Bar)
         Friend Sub New(m As BarManager)
-            _m = m
-        End Sub
-        Public Sub AddRange(bars As Bar())
-            For Each b In bars
-                Add(b)
-            Next
-        End Sub
-        Protected Overrides Sub InsertItem(index As Integer, b As Bar)
-            b._manager = _m
-            MyBase.InsertItem(index, b)
+            Attach = Sub(b) b._manager = m
         End Sub
     End Class
 
     Public Class BarItems
-        Inherits Collection(Of BarItem)
-        Private ReadOnly _m As BarManager
+        Inherits OwnedCollection(Of BarItem)
         Friend Sub New(m As BarManager)
-            _m = m
-        End Sub
-        Public Sub AddRange(items As BarItem())
-            For Each i In items
-                Add(i)
-            Next
-        End Sub
-        Protected Overrides Sub InsertItem(index As Integer, item As BarItem)
-            item._manager = _m
-            MyBase.InsertItem(index, item)
+            Attach = Sub(i) i._manager = m
         End Sub
     End Class
 
