@@ -1,6 +1,5 @@
 ' Stand-in for DevExpress.XtraBars.Ribbon (RibbonControl, pages, groups, application menu, status bar, RibbonForm) on WinForms ToolStrips.
 Imports System.ComponentModel
-Imports System.Collections.ObjectModel
 Imports System.Linq
 Imports System.Xml.Linq
 
@@ -122,19 +121,9 @@ Namespace DevExpress.XtraBars.Ribbon
     End Class
 
     Public Class RibbonPageGroupCollection
-        Inherits Collection(Of RibbonPageGroup)
-        Private ReadOnly _page As RibbonPage
+        Inherits Utils.OwnedCollection(Of RibbonPageGroup)
         Friend Sub New(page As RibbonPage)
-            _page = page
-        End Sub
-        Public Sub AddRange(groups As RibbonPageGroup())
-            For Each g In groups
-                Add(g)
-            Next
-        End Sub
-        Protected Overrides Sub InsertItem(index As Integer, g As RibbonPageGroup)
-            g.Page = _page
-            MyBase.InsertItem(index, g)
+            Attach = Sub(g) g.Page = page
         End Sub
     End Class
 
@@ -169,19 +158,9 @@ Namespace DevExpress.XtraBars.Ribbon
     End Class
 
     Public Class RibbonPageCollection
-        Inherits Collection(Of RibbonPage)
-        Private ReadOnly _ribbon As RibbonControl
+        Inherits Utils.OwnedCollection(Of RibbonPage)
         Friend Sub New(ribbon As RibbonControl)
-            _ribbon = ribbon
-        End Sub
-        Public Sub AddRange(pages As RibbonPage())
-            For Each p In pages
-                Add(p)
-            Next
-        End Sub
-        Protected Overrides Sub InsertItem(index As Integer, p As RibbonPage)
-            p.Ribbon = _ribbon
-            MyBase.InsertItem(index, p)
+            Attach = Sub(p) p.Ribbon = ribbon
         End Sub
     End Class
 
