@@ -33,33 +33,11 @@ Namespace DevExpress.XtraTab
 
     ' All pages of the control, hidden ones included; the WinForms TabPages hold only the visible ones.
     Public Class XtraTabPageCollection
-        Inherits Collections.ObjectModel.Collection(Of XtraTabPage)
-        Private ReadOnly _owner As XtraTabControl
+        Inherits Utils.OwnedCollection(Of XtraTabPage)
         Friend Sub New(owner As XtraTabControl)
-            _owner = owner
-        End Sub
-        Public Sub AddRange(pages As XtraTabPage())
-            For Each p As XtraTabPage In pages
-                Add(p)
-            Next
-        End Sub
-        Protected Overrides Sub InsertItem(index As Integer, item As XtraTabPage)
-            MyBase.InsertItem(index, item)
-            item.TabOwner = _owner
-            _owner.SyncPages()
-        End Sub
-        Protected Overrides Sub RemoveItem(index As Integer)
-            Dim p = Me(index)
-            MyBase.RemoveItem(index)
-            p.TabOwner = Nothing
-            _owner.SyncPages()
-        End Sub
-        Protected Overrides Sub ClearItems()
-            For Each p In Me
-                p.TabOwner = Nothing
-            Next
-            MyBase.ClearItems()
-            _owner.SyncPages()
+            Attach = Sub(p) p.TabOwner = owner
+            Detach = Sub(p) p.TabOwner = Nothing
+            Changed = AddressOf owner.SyncPages
         End Sub
     End Class
 
