@@ -185,7 +185,7 @@ Namespace DevExpress.XtraGrid.Columns
     End Class
 
     Public Class GridColumnCollection
-        Inherits System.Collections.ObjectModel.Collection(Of GridColumn)
+        Inherits OwnedCollection(Of GridColumn)
         Private ReadOnly _view As ColumnView
         Friend GroupCount As Integer
         Public Sub New(view As ColumnView)
@@ -208,11 +208,6 @@ Namespace DevExpress.XtraGrid.Columns
             Next
             Return Nothing
         End Function
-        Public Sub AddRange(columns As GridColumn())
-            For Each c In columns
-                Add(c)
-            Next
-        End Sub
         Public Function AddField(fieldName As String) As GridColumn
             Dim c As New GridColumn With {.FieldName = fieldName}
             Add(c)
@@ -254,16 +249,11 @@ Namespace DevExpress.XtraGrid.Columns
     End Class
 
     Public Class GridColumnSortInfoCollection
-        Inherits System.Collections.ObjectModel.Collection(Of GridColumnSortInfo)
+        Inherits OwnedCollection(Of GridColumnSortInfo)
         Private ReadOnly _view As ColumnView
         Friend GroupCount As Integer
         Public Sub New(view As ColumnView)
             _view = view
-        End Sub
-        Public Sub AddRange(infos As GridColumnSortInfo())
-            For Each i In infos
-                Add(i)
-            Next
         End Sub
         Friend Sub RemoveColumn(c As GridColumn)
             For i = Count - 1 To 0 Step -1
