@@ -216,6 +216,13 @@ Namespace DevExpress.XtraEditors
             MyBase.OnLeave(e)
             _props.RaiseLeave(Me, e)
         End Sub
+        ' The value as a date (DateTime, Time); MinValue when it is none.
+        Protected Function ValueAsDate() As Date
+            If TypeOf _value Is Date Then Return CDate(_value)
+            Dim d As Date
+            If _value IsNot Nothing AndAlso Not IsDBNull(_value) AndAlso Date.TryParse(_value.ToString(), d) Then Return d
+            Return Date.MinValue
+        End Function
     End Class
 
     Public Class TextEdit
@@ -632,10 +639,7 @@ Namespace DevExpress.XtraEditors
 
         Public Property DateTime As Date
             Get
-                If TypeOf _value Is Date Then Return CDate(_value)
-                Dim d As Date
-                If _value IsNot Nothing AndAlso Not IsDBNull(_value) AndAlso Date.TryParse(_value.ToString(), d) Then Return d
-                Return Date.MinValue
+                Return ValueAsDate()
             End Get
             Set(value As Date)
                 EditValue = value
@@ -704,10 +708,7 @@ Namespace DevExpress.XtraEditors
 
         Public Property Time As Date
             Get
-                If TypeOf _value Is Date Then Return CDate(_value)
-                Dim d As Date
-                If _value IsNot Nothing AndAlso Not IsDBNull(_value) AndAlso Date.TryParse(_value.ToString(), d) Then Return d
-                Return Date.MinValue
+                Return ValueAsDate()
             End Get
             Set(value As Date)
                 EditValue = value
