@@ -653,22 +653,21 @@ Namespace Global.System.Data.OleDb
         Public Overrides Function GetByte(ordinal As Integer) As Byte
             Return Convert.ToByte(GetValue(ordinal))
         End Function
-        Public Overrides Function GetBytes(ordinal As Integer, dataOffset As Long, buffer() As Byte, bufferOffset As Integer, length As Integer) As Long
-            Dim b = CType(GetValue(ordinal), Byte())
-            If buffer Is Nothing Then Return b.Length
-            Dim n = CInt(Math.Max(0, Math.Min(length, b.Length - dataOffset)))
-            Array.Copy(b, dataOffset, buffer, bufferOffset, n)
+        ' GetBytes/GetChars: copy a part of the whole value; its length when no buffer is given.
+        Private Shared Function CopyPart(whole As Array, dataOffset As Long, buffer As Array, bufferOffset As Integer, length As Integer) As Long
+            If buffer Is Nothing Then Return whole.Length
+            Dim n = CInt(Math.Max(0, Math.Min(length, whole.Length - dataOffset)))
+            Array.Copy(whole, dataOffset, buffer, bufferOffset, n)
             Return n
+        End Function
+        Public Overrides Function GetBytes(ordinal As Integer, dataOffset As Long, buffer() As Byte, bufferOffset As Integer, length As Integer) As Long
+            Return CopyPart(CType(GetValue(ordinal), Byte()), dataOffset, buffer, bufferOffset, length)
         End Function
         Public Overrides Function GetChar(ordinal As Integer) As Char
             Return Convert.ToChar(GetValue(ordinal))
         End Function
         Public Overrides Function GetChars(ordinal As Integer, dataOffset As Long, buffer() As Char, bufferOffset As Integer, length As Integer) As Long
-            Dim s = GetString(ordinal)
-            If buffer Is Nothing Then Return s.Length
-            Dim n = CInt(Math.Max(0, Math.Min(length, s.Length - dataOffset)))
-            s.CopyTo(CInt(dataOffset), buffer, bufferOffset, n)
-            Return n
+            Return CopyPart(GetString(ordinal).ToCharArray(), dataOffset, buffer, bufferOffset, length)
         End Function
         Public Overrides Function GetDateTime(ordinal As Integer) As DateTime
             Return Convert.ToDateTime(GetValue(ordinal))
