@@ -61,3 +61,27 @@ Friend Module ReportBausteine
     End Function
 
 End Module
+
+' Basis der Berichte, die eine Abfrage lesen (ReportEinzelaufstellung, ReportLohnsteuerbericht, ReportTätigkeitsbericht,
+' ReportZusammenfassung): Verbindung, Abfrage und Adapter wie im Designer-Code der Berichte des ersten Commits.
+Public Class AbfrageBericht
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+    Friend WithEvents OleDbConnection1 As System.Data.OleDb.OleDbConnection
+    Friend WithEvents OleDbSelectCommand1 As System.Data.OleDb.OleDbCommand
+    Friend WithEvents OleDbDataAdapter1 As System.Data.OleDb.OleDbDataAdapter
+
+    ' Die Bänder zeigen die Zeilen, die sql in die Tabelle von daten liest
+    Protected Sub Abfrage(sql As String, tabelle As String, daten As System.Data.DataSet, ParamArray bands As DevExpress.XtraReports.UI.Band())
+        Me.OleDbConnection1 = New System.Data.OleDb.OleDbConnection(ConnReisen)
+        Me.OleDbSelectCommand1 = New System.Data.OleDb.OleDbCommand(sql, Me.OleDbConnection1)
+        Me.OleDbDataAdapter1 = New System.Data.OleDb.OleDbDataAdapter(Me.OleDbSelectCommand1)
+        Me.OleDbDataAdapter1.TableMappings.Add("Table", tabelle)
+        Me.Bands.AddRange(bands)
+        Me.DataAdapter = Me.OleDbDataAdapter1
+        Me.DataMember = tabelle
+        Me.DataSource = daten
+        Me.Margins = New System.Drawing.Printing.Margins(80, 60, 42, 42)
+    End Sub
+
+End Class

@@ -1,12 +1,8 @@
 ' Im ersten Commit fehlende Berichtsklasse: Einzeldarstellung einer Reise, die Zeilen, die Reisen.9.vb in
 ' tmpAbrechnungDruck schreibt, gelesen über die Abfrage Einzelaufstellung (wie ReportEinzelaufstellungAnlagen).
 Public Class ReportEinzelaufstellung
-    Inherits DevExpress.XtraReports.UI.XtraReport
+    Inherits AbfrageBericht
 
-    Friend WithEvents OleDbConnection1 As System.Data.OleDb.OleDbConnection
-    Friend WithEvents OleDbSelectCommand1 As System.Data.OleDb.OleDbCommand
-    Friend WithEvents OleDbDataAdapter1 As System.Data.OleDb.OleDbDataAdapter
-    Friend WithEvents DataSetEinzelaufstellung1 As DataSetEinzelaufstellung
     Friend WithEvents SummeReisekosten As DevExpress.XtraReports.UI.XRTableCell
     Friend WithEvents FirmenIntern As DevExpress.XtraReports.UI.XRTableCell
     Friend WithEvents Umbruch As DevExpress.XtraReports.UI.XRPageBreak
@@ -19,7 +15,6 @@ Public Class ReportEinzelaufstellung
     Public Sub New()
         MyBase.New()
         InitializeComponent()
-        OleDbConnection1.ConnectionString = ConnReisen
     End Sub
 
     ' Seitenumbruch nach der Aufstellung, damit der folgende Bericht auf einer neuen Seite beginnt
@@ -28,12 +23,6 @@ Public Class ReportEinzelaufstellung
     End Sub
 
     Private Sub InitializeComponent()
-        Me.OleDbConnection1 = New System.Data.OleDb.OleDbConnection
-        Me.OleDbSelectCommand1 = New System.Data.OleDb.OleDbCommand("SELECT Beleg, Datum, ID, Konto, Kosten, Kostenart, Kürzung, LandID, Landname, VoSt, Z, Zusatztext FROM Einzelaufstellung", Me.OleDbConnection1)
-        Me.OleDbDataAdapter1 = New System.Data.OleDb.OleDbDataAdapter(Me.OleDbSelectCommand1)
-        Me.OleDbDataAdapter1.TableMappings.Add("Table", "Einzelaufstellung")
-        Me.DataSetEinzelaufstellung1 = New DataSetEinzelaufstellung
-
         Dim ReportHeader As New DevExpress.XtraReports.UI.ReportHeaderBand With {.Name = "ReportHeader", .Height = 45}
         ReportHeader.Controls.Add(Titel("XrLabel1", " 4. Einzeldarstellung der Reisekosten", 0))
         ReportHeader.Controls.Add(Tabelle("XrTable1", 0, 25, 686, Reihe(Zelle("XrTableCell1", "Datum", 0.11, , , True),
@@ -61,11 +50,7 @@ Public Class ReportEinzelaufstellung
             Lbl("XrLabel2", "1) P = Pauschale", 212, 58, 375), Lbl("XrLabel3", "2) Zahlung durch F=Firma, P=Privat (Arbeitnehmer)", 212, 75, 375),
             Me.Umbruch})
 
-        Me.Bands.AddRange(New DevExpress.XtraReports.UI.Band() {Detail, ReportHeader, ReportFooter})
-        Me.DataAdapter = Me.OleDbDataAdapter1
-        Me.DataMember = "Einzelaufstellung"
-        Me.DataSource = Me.DataSetEinzelaufstellung1
-        Me.Margins = New System.Drawing.Printing.Margins(80, 60, 42, 42)
+        Abfrage("SELECT Beleg, Datum, ID, Konto, Kosten, Kostenart, Kürzung, LandID, Landname, VoSt, Z, Zusatztext FROM Einzelaufstellung", "Einzelaufstellung", New DataSetEinzelaufstellung, Detail, ReportHeader, ReportFooter)
     End Sub
 
 End Class

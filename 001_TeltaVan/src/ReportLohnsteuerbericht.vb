@@ -1,12 +1,8 @@
 ' Im ersten Commit fehlende Berichtsklasse: Lohnsteuerbericht einer Reise, die Zeilen, die Reisen.9.vb in
 ' tmpLohnsteuerDruck schreibt, gelesen über die Abfrage Lohnsteuerbericht in DataSetLohnsteuerbericht.
 Public Class ReportLohnsteuerbericht
-    Inherits DevExpress.XtraReports.UI.XtraReport
+    Inherits AbfrageBericht
 
-    Friend WithEvents OleDbConnection1 As System.Data.OleDb.OleDbConnection
-    Friend WithEvents OleDbSelectCommand1 As System.Data.OleDb.OleDbCommand
-    Friend WithEvents OleDbDataAdapter1 As System.Data.OleDb.OleDbDataAdapter
-    Friend WithEvents DataSetLohnsteuerbericht1 As DataSetLohnsteuerbericht
     Friend WithEvents Umbruch As DevExpress.XtraReports.UI.XRPageBreak
 
     Public Sub New(ByVal Container As System.ComponentModel.IContainer)
@@ -17,16 +13,9 @@ Public Class ReportLohnsteuerbericht
     Public Sub New()
         MyBase.New()
         InitializeComponent()
-        OleDbConnection1.ConnectionString = ConnReisen
     End Sub
 
     Private Sub InitializeComponent()
-        Me.OleDbConnection1 = New System.Data.OleDb.OleDbConnection
-        Me.OleDbSelectCommand1 = New System.Data.OleDb.OleDbCommand("SELECT Arbeitslohn, Betrag, Datum, ID, Kostenart, LandID, Landname, Pauschal, Sachbezug, Steuerfrei, verrechnet FROM Lohnsteuerbericht", Me.OleDbConnection1)
-        Me.OleDbDataAdapter1 = New System.Data.OleDb.OleDbDataAdapter(Me.OleDbSelectCommand1)
-        Me.OleDbDataAdapter1.TableMappings.Add("Table", "Lohnsteuerbericht")
-        Me.DataSetLohnsteuerbericht1 = New DataSetLohnsteuerbericht
-
         ' Die Reiseangaben füllt Reisen.9.vb über FindControl
         Dim ReportHeader As New DevExpress.XtraReports.UI.ReportHeaderBand With {.Name = "ReportHeader", .Height = 180}
         ReportHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Titel("XrLabel1", " Lohnsteuerbericht", 0),
@@ -59,11 +48,7 @@ Public Class ReportLohnsteuerbericht
             ReportFooter.FindControl(name, False).Visible = False
         Next
 
-        Me.Bands.AddRange(New DevExpress.XtraReports.UI.Band() {Detail, ReportHeader, ReportFooter})
-        Me.DataAdapter = Me.OleDbDataAdapter1
-        Me.DataMember = "Lohnsteuerbericht"
-        Me.DataSource = Me.DataSetLohnsteuerbericht1
-        Me.Margins = New System.Drawing.Printing.Margins(80, 60, 42, 42)
+        Abfrage("SELECT Arbeitslohn, Betrag, Datum, ID, Kostenart, LandID, Landname, Pauschal, Sachbezug, Steuerfrei, verrechnet FROM Lohnsteuerbericht", "Lohnsteuerbericht", New DataSetLohnsteuerbericht, Detail, ReportHeader, ReportFooter)
     End Sub
 
 End Class

@@ -1,12 +1,7 @@
 ' Im ersten Commit fehlende Berichtsklasse: Tätigkeitsbericht einer Reise aus der Abfrage tätigkeitsbericht
 ' (Reisen.9.vb setzt OleDbSelectCommand1 auf die Zeilen der Reise, sortiert nach Datum, von, bis).
 Public Class ReportTätigkeitsbericht
-    Inherits DevExpress.XtraReports.UI.XtraReport
-
-    Friend WithEvents OleDbConnection1 As System.Data.OleDb.OleDbConnection
-    Friend WithEvents OleDbSelectCommand1 As System.Data.OleDb.OleDbCommand
-    Friend WithEvents OleDbDataAdapter1 As System.Data.OleDb.OleDbDataAdapter
-    Friend WithEvents DataSetTätigkeitsbericht1 As System.Data.DataSet
+    Inherits AbfrageBericht
 
     Public Sub New(ByVal Container As System.ComponentModel.IContainer)
         MyClass.New()
@@ -16,16 +11,9 @@ Public Class ReportTätigkeitsbericht
     Public Sub New()
         MyBase.New()
         InitializeComponent()
-        OleDbConnection1.ConnectionString = ConnReisen
     End Sub
 
     Private Sub InitializeComponent()
-        Me.OleDbConnection1 = New System.Data.OleDb.OleDbConnection
-        Me.OleDbSelectCommand1 = New System.Data.OleDb.OleDbCommand("SELECT * FROM tätigkeitsbericht ORDER BY Datum, von, bis", Me.OleDbConnection1)
-        Me.OleDbDataAdapter1 = New System.Data.OleDb.OleDbDataAdapter(Me.OleDbSelectCommand1)
-        Me.OleDbDataAdapter1.TableMappings.Add("Table", "Tätigkeitsbericht")
-        Me.DataSetTätigkeitsbericht1 = New System.Data.DataSet("DataSetTätigkeitsbericht")
-
         ' Die Reiseangaben füllt Reisen.9.vb über FindControl
         Dim ReportHeader As New DevExpress.XtraReports.UI.ReportHeaderBand With {.Name = "ReportHeader", .Height = 180}
         ReportHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Titel("XrLabel1", " Tätigkeitsbericht", 0),
@@ -38,11 +26,7 @@ Public Class ReportTätigkeitsbericht
             Zelle("_von", "", 0.09, "Tätigkeitsbericht.von", "{0:HH:mm}"), Zelle("_bis", "", 0.09, "Tätigkeitsbericht.bis", "{0:HH:mm}"),
             Zelle("_Tätigkeit", "", 0.68, "Tätigkeitsbericht.Tätigkeit"))))
 
-        Me.Bands.AddRange(New DevExpress.XtraReports.UI.Band() {Detail, ReportHeader})
-        Me.DataAdapter = Me.OleDbDataAdapter1
-        Me.DataMember = "Tätigkeitsbericht"
-        Me.DataSource = Me.DataSetTätigkeitsbericht1
-        Me.Margins = New System.Drawing.Printing.Margins(80, 60, 42, 42)
+        Abfrage("SELECT * FROM tätigkeitsbericht ORDER BY Datum, von, bis", "Tätigkeitsbericht", New System.Data.DataSet("DataSetTätigkeitsbericht"), Detail, ReportHeader)
     End Sub
 
 End Class
