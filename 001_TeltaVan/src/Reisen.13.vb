@@ -360,29 +360,37 @@ Partial Public Class Reisen
         pauschalenPrüfen()
     End Sub
 
+    ' Die Zeilen der Reise in ds nach Rückfrage (nicht bei sender False) durch je eine neue Zeile für jeden Reisetag ersetzen
+    ' (nurEinTag: nur den ersten); füllen setzt die übrigen Felder der Zeile eines Tages. False: nicht bestätigt
+    Private Function TageNeuAnlegen(ByVal ds As DataSet, ByVal sender As Object, ByVal frage As String, ByVal nurEinTag As Boolean, ByVal füllen As Action(Of DataRow, Date)) As Boolean
+        Dim alt() As DataRow = ds.Tables(0).Select("ReiseID = " & ReiseID)
+        If alt.Length > 0 AndAlso Not TypeOf sender Is Boolean AndAlso XtraMessageBox.Show(Me, frage, "Aktion bestätigen", MessageBoxButtons.YesNo) <> DialogResult.Yes Then Return False
+        For Each r As DataRow In alt
+            r.Delete()
+        Next
+        Dim d As Date = CDate(BeginnDatum.EditValue).Date
+        Dim dEnde As Date = IIf(nurEinTag, d, CDate(EndeDatum.EditValue).Date)
+        While d <= dEnde
+            Dim r As DataRow = ds.Tables(0).NewRow
+            r("ReiseID") = ReiseID
+            r("Datum") = d
+            füllen(r, d)
+            ds.Tables(0).Rows.Add(r)
+            d = d.AddDays(1)
+        End While
+        Return True
+    End Function
+
     ' Pauschalen für alle Reisetage neu anlegen; sender False: ohne Rückfrage (neue Reise)
     Private Sub AlleTagePauschalen_Click(ByVal sender As Object, Optional ByVal e As EventArgs = Nothing) Handles btn_psch_alleneu.Click
         Try
             If ReiseID = 0 OrElse CInt(ReiseArt.EditValue) = 3 Then Exit Sub
-            Dim alt() As DataRow = DSReisen_Pauschalen.Tables(0).Select("ReiseID = " & ReiseID)
-            If alt.Length > 0 AndAlso Not TypeOf sender Is Boolean Then
-                If XtraMessageBox.Show(Me, "Sollen alle Pauschalen dieser Reise neu berechnet werden?", "Aktion bestätigen", MessageBoxButtons.YesNo) <> DialogResult.Yes Then Exit Sub
-            End If
-            For Each r As DataRow In alt
-                r.Delete()
-            Next
-            Dim d As Date = CDate(BeginnDatum.EditValue).Date
-            Dim dEnde As Date = IIf(CInt(ReiseArt.EditValue) = 4, d, CDate(EndeDatum.EditValue).Date)
-            While d <= dEnde
-                Dim r As DataRow = DSReisen_Pauschalen.Tables(0).NewRow
-                r("ReiseID") = ReiseID
-                r("Datum") = d
-                r("LandID") = ReiseLand()
-                r("inaktiv") = False
-                PauschZeileBerechnen(r)
-                DSReisen_Pauschalen.Tables(0).Rows.Add(r)
-                d = d.AddDays(1)
-            End While
+            If Not TageNeuAnlegen(DSReisen_Pauschalen, sender, "Sollen alle Pauschalen dieser Reise neu berechnet werden?", CInt(ReiseArt.EditValue) = 4,
+                                  Sub(r, d)
+                                      r("LandID") = ReiseLand()
+                                      r("inaktiv") = False
+                                      PauschZeileBerechnen(r)
+                                  End Sub) Then Exit Sub
             PauschalenSpeichern()
             pauschalenPrüfen()
         Catch ex As Exception
@@ -432,25 +440,13 @@ Partial Public Class Reisen
     Private Sub AlleTageBeköstigung_Click(ByVal sender As Object, Optional ByVal e As EventArgs = Nothing) Handles btn_beköst_alleneu.Click
         Try
             If ReiseID = 0 Then Exit Sub
-            Dim alt() As DataRow = DSReisen_Beköst.Tables(0).Select("ReiseID = " & ReiseID)
-            If alt.Length > 0 AndAlso Not TypeOf sender Is Boolean Then
-                If XtraMessageBox.Show(Me, "Soll die Beköstigung für alle Reisetage neu angelegt werden?", "Aktion bestätigen", MessageBoxButtons.YesNo) <> DialogResult.Yes Then Exit Sub
-            End If
-            For Each r As DataRow In alt
-                r.Delete()
-            Next
-            Dim d As Date = CDate(BeginnDatum.EditValue).Date
-            While d <= CDate(EndeDatum.EditValue).Date
-                Dim r As DataRow = DSReisen_Beköst.Tables(0).NewRow
-                r("ReiseID") = ReiseID
-                r("Datum") = d
-                For Each c As String In New String() {"Frühstück", "Mittagessen", "Abendessen", "Zuzahlung", "FrühstückIsTrue", "MittagessenIsTrue", "AbendessenIsTrue"}
-                    r(c) = 0
-                Next
-                r("verrechnet") = False
-                DSReisen_Beköst.Tables(0).Rows.Add(r)
-                d = d.AddDays(1)
-            End While
+            If Not TageNeuAnlegen(DSReisen_Beköst, sender, "Soll die Beköstigung für alle Reisetage neu angelegt werden?", False,
+                                  Sub(r, d)
+                                      For Each c As String In New String() {"Frühstück", "Mittagessen", "Abendessen", "Zuzahlung", "FrühstückIsTrue", "MittagessenIsTrue", "AbendessenIsTrue"}
+                                          r(c) = 0
+                                      Next
+                                      r("verrechnet") = False
+                                  End Sub) Then Exit Sub
             BeköstigungChange = True
             BeköstigungSpeichern()
         Catch ex As Exception
@@ -668,21 +664,11 @@ Partial Public Class Reisen
     Private Sub btn_ttb_alleneu_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_ttb_alleneu.Click
         Try
             If ReiseID = 0 Then Exit Sub
-            Dim alt() As DataRow = DSReisen_TtBericht.Tables(0).Select("ReiseID = " & ReiseID)
-            If alt.Length > 0 AndAlso XtraMessageBox.Show(Me, "Soll der Tätigkeitsbericht für alle Reisetage neu angelegt werden?", "Aktion bestätigen", MessageBoxButtons.YesNo) <> DialogResult.Yes Then Exit Sub
-            For Each r As DataRow In alt
-                r.Delete()
-            Next
-            Dim d As Date = CDate(BeginnDatum.EditValue).Date
-            While d <= CDate(EndeDatum.EditValue).Date
-                Dim r As DataRow = DSReisen_TtBericht.Tables(0).NewRow
-                r("ReiseID") = ReiseID
-                r("Datum") = d
-                If d = CDate(BeginnDatum.EditValue).Date Then r("von") = d + BeginnUhrzeit.Time.TimeOfDay
-                If d = CDate(EndeDatum.EditValue).Date Then r("bis") = d + EndeUhrzeit.Time.TimeOfDay
-                DSReisen_TtBericht.Tables(0).Rows.Add(r)
-                d = d.AddDays(1)
-            End While
+            If Not TageNeuAnlegen(DSReisen_TtBericht, sender, "Soll der Tätigkeitsbericht für alle Reisetage neu angelegt werden?", False,
+                                  Sub(r, d)
+                                      If d = CDate(BeginnDatum.EditValue).Date Then r("von") = d + BeginnUhrzeit.Time.TimeOfDay
+                                      If d = CDate(EndeDatum.EditValue).Date Then r("bis") = d + EndeUhrzeit.Time.TimeOfDay
+                                  End Sub) Then Exit Sub
             TätigkeitsberichtSpeichern()
         Catch ex As Exception
             XtraMessageBox.Show(Me, ex.ToString, ex.Source)
