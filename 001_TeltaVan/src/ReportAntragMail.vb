@@ -3,13 +3,8 @@
 Public Class ReportAntragMail
     Inherits ReportAntrag
 
-    Public Sub New(ByVal Container As System.ComponentModel.IContainer)
-        MyClass.New()
-        Container.Add(Me)
-    End Sub
-
-    Public Sub New()
-        MyBase.New()
+    Public Sub New(Optional ByVal Container As System.ComponentModel.IContainer = Nothing)
+        MyBase.New(Container)
         Unterschriften.Visible = False
     End Sub
 

@@ -7,14 +7,10 @@ Public Class ReportEinzelaufstellung
     Friend WithEvents FirmenIntern As DevExpress.XtraReports.UI.XRTableCell
     Friend WithEvents Umbruch As DevExpress.XtraReports.UI.XRPageBreak
 
-    Public Sub New(ByVal Container As System.ComponentModel.IContainer)
-        MyClass.New()
-        Container.Add(Me)
-    End Sub
-
-    Public Sub New()
+    Public Sub New(Optional ByVal Container As System.ComponentModel.IContainer = Nothing)
         MyBase.New()
         InitializeComponent()
+        If Container IsNot Nothing Then Container.Add(Me)
     End Sub
 
     ' Seitenumbruch nach der Aufstellung, damit der folgende Bericht auf einer neuen Seite beginnt
