@@ -6,9 +6,11 @@
 ' set:<name>=<text> types text into such a control (its EditValue, else its Text), set:<view>.<field>=<text> into a grid cell;
 ' in a file dialog set:fileNameComboBox=<path>,click:openSaveButton picks a file, in a folder dialog
 ' set:folderBrowserTreeView=<path>,click:okButton a folder;
+' a save dialog's overwrite question is a message box (Yes); key:<name>=<keys> sends keys (e.g. Alt+Control+Shift+D)
+' to the window holding <name>, as its KeyDown sees them with KeyPreview;
 ' wait waits until no modal window is open, wait:<ms> lets the program work that long before the next action;
 ' exit ends the program as a user who kills it would.
-' Each message box is written to standard output as MSG|<caption>|<text>.
+' Each message box is written to standard output as MSG|<caption>|<text>, each other window once shown as FORM|<caption>.
 Imports System.IO
 Imports System.Reflection
 
@@ -16,6 +18,7 @@ Module Driver
 
     Private actions As Queue(Of String)
     Private waitUntil As Date = Date.MinValue
+    Private ReadOnly shown As New HashSet(Of Form)
 
     Function Main(ByVal args() As String) As Integer
         ' The program runs in a domain of its own, so that it is the entry assembly there and its .config is read.
@@ -42,6 +45,9 @@ Module Driver
             box.DialogResult = CType([Enum].Parse(GetType(DialogResult), answer), DialogResult)
             Return
         End If
+        For Each f As Form In forms.Where(Function(x) x.Visible AndAlso shown.Add(x))
+            Console.WriteLine("FORM|" & f.Text)
+        Next
         ' wait: until no modal window is open (the job that the last click started has ended)
         If actions.Count > 0 AndAlso actions.Peek() = "wait" Then
             If forms.Any(Function(f) f.Modal AndAlso f.Visible) Then Return
@@ -55,11 +61,11 @@ Module Driver
             Return
         End If
         If actions.Count > 0 AndAlso actions.Peek() = "exit" Then Console.WriteLine("EXIT") : Environment.Exit(0)
-        If actions.Count = 0 OrElse Not (actions.Peek().StartsWith("click:") OrElse actions.Peek().StartsWith("set:")) Then Return
+        If actions.Count = 0 OrElse Not (actions.Peek().StartsWith("click:") OrElse actions.Peek().StartsWith("set:") OrElse actions.Peek().StartsWith("key:")) Then Return
         Dim action As String = actions.Peek()
         Dim name As String = action.Substring(action.IndexOf(":"c) + 1)
         Dim value As String = Nothing
-        If action.StartsWith("set:") Then value = name.Substring(name.IndexOf("="c) + 1) : name = name.Substring(0, name.IndexOf("="c))
+        If Not action.StartsWith("click:") Then value = name.Substring(name.IndexOf("="c) + 1) : name = name.Substring(0, name.IndexOf("="c))
         Dim field As String = Nothing
         If name.Contains(".") Then field = name.Substring(name.IndexOf("."c) + 1) : name = name.Substring(0, name.IndexOf("."c))
         ' the newest window first, as the user acts in the dialog on top (the main window has grids and fields of its own)
@@ -96,6 +102,10 @@ Module Driver
                         f.BeginInvoke(New MethodInvoker(Sub() target.ActiveEditor.Text = value))
                     End If
                 End If
+                Return
+            End If
+            If action.StartsWith("key:") Then
+                f.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {New KeyEventArgs(CType([Enum].Parse(GetType(Keys), value.Replace("+", ",")), Keys))})
                 Return
             End If
             If value IsNot Nothing Then
