@@ -96,4 +96,47 @@ Public Class ReportTests
         Assert.Contains("Messestand aufbauen", text)
     End Sub
 
+    <Fact>
+    Public Sub TripListIsExportedAsCsvXlsAndPdf()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "tv-" & Guid.NewGuid().ToString("N"))
+        Dim save As Func(Of String, String) = Function(ext) ",click:Cont_AllExp,set:fileNameComboBox=" & folder & "/Reisen." & ext & ",click:openSaveButton,wait"
+        Gedruckt(MitReise(), "click:AuswahlAlleMonate1" & save("csv") & save("xls") & save("pdf"), folder)
+        Dim row As String = "Max Mustermann;4711;" & Beginn & " 08:00;" & Ende & " 18:00;Berlin;München;327,00 €;327,00 €"
+        Assert.Contains(row, File.ReadAllText(folder & "/Reisen.csv"))
+        Assert.Contains(row.Replace(";", vbTab), File.ReadAllText(folder & "/Reisen.xls"))
+        Assert.Contains(row.Replace(";", vbTab), File.ReadAllText(folder & "/Reisen.pdf"))
+    End Sub
+
+    <Fact>
+    Public Sub PrintDialogOpensTheDesignerOfEachReportAfterAltCtrlShiftD()
+        Dim rc As Integer
+        Dim seen As String = MitReise().Run("TeltaVan.exe", "click:AuswahlAlleMonate1,click:BarLargeButton_print,key:btn_print=Alt+Control+Shift+D,click:btn_designer," &
+            "click:btn_abrechnung,click:btn_einzel,click:btn_lohn,click:btn_tät,click:btn_zusammen,click:btn_gesamt,click:btn_monat,click:btn_cancel,click:btn_cancel,wait,exit", rc)
+        For Each report As String In {"Abrechnung", "Einzelaufstellung", "Lohnsteuerbericht", "Tätigkeitsbericht", "Zusammenfassung", "Gesamtausdruck", "Monatsübersicht"}
+            Assert.Contains("FORM|Report" & report & vbLf, seen)
+        Next
+        Assert.DoesNotContain("MSG|", seen)
+    End Sub
+
+    <Fact>
+    Public Sub PreviewOfAllReportsFromTheListAndFromTheTripForm()
+        Dim text As String = Gedruckt(MitReise(), "click:AuswahlAlleMonate1,click:BarButton_Rei_print,click:btnJa,OK,click:Bar_exit,wait:1000," &
+            "click:BarLargeButton_Open,click:bbiVorschau,click:btnJa,OK,click:Bar_exit", Path.GetTempPath(), "ReportGesamtausdruck_*.pdf")
+        For Each line As String In {"Name: | Max Mustermann | Personal-Nr.: | 4711", "[ReportAbrechnung.ReportHeader] Beginn der Reise: | " & Beginn & "  08:00 Uhr", "| AUSZAHLUNGSBETRAG | 327,00 €",
+                                    "[ReportLohnsteuerbericht.ReportFooter] Summe | 327,00 €", "Montage der Anlage", "Seite 4 von 4"}
+            Assert.Equal(3, text.Split({line}, StringSplitOptions.None).Length)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub TripFormPrintsAllReportsDirectly()
+        Dim text As String = Gedruckt(MitReise(), "click:AuswahlAlleMonate1,click:BarLargeButton_Open,click:bbiDruck,click:btnJa,wait:3000,click:Bar_exit")
+        Assert.Contains("[ReportAbrechnung.ReportHeader] Name: | Max Mustermann | Personal-Nr.: | 4711", text)
+        Assert.Contains("Ende der Reise: | " & Ende & "  18:00 Uhr", text)
+        Assert.Contains("| REISEKOSTEN GESAMT | 327,00 € | 19,00 € | 308,00 € |", text)
+        Assert.Contains("[ReportEinzelaufstellung.ReportFooter] Summe | 327,00 €", text)
+        Assert.Contains("Montage der Anlage", text)
+        Assert.Contains("Seite 4 von 4", text)
+    End Sub
+
 End Class
