@@ -74,7 +74,7 @@ Module Driver
         Dim action As String = actions.Peek()
         Dim name As String = action.Substring(action.IndexOf(":"c) + 1)
         Dim value As String = Nothing
-        If Not action.StartsWith("click:") Then value = name.Substring(name.IndexOf("="c) + 1) : name = name.Substring(0, name.IndexOf("="c))
+        If name.Contains("="c) Then value = name.Substring(name.IndexOf("="c) + 1) : name = name.Substring(0, name.IndexOf("="c))
         Dim field As String = Nothing
         If name.Contains(".") Then field = name.Substring(name.IndexOf("."c) + 1) : name = name.Substring(0, name.IndexOf("."c))
         ' the newest window first, as the user acts in the dialog on top (the main window has grids and fields of its own)
