@@ -238,7 +238,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End Set
         End Property
         Public Sub ExpandAllGroups()
-            RefreshData()
+            ' without groups there is nothing to expand: an open editor keeps its text (CloseEditor follows)
+            If GroupCount > 0 Then RefreshData()
         End Sub
         Public Sub ClearGrouping()
             For Each c In Columns

@@ -778,7 +778,9 @@ Namespace DevExpress.XtraGrid.Views.Base
             SetSilently(ed, col, GetItemValue(_items(row), col.FieldName))
             _host = ed : _hostRow = row : _hostCol = col
             ed.Bounds = Grid.GetCellDisplayRectangle(GridColumnIndex(col), row, False)
-            AddHandler ed.Leave, Sub() CloseHosted(True)
+            AddHandler ed.Leave, Sub()
+                                     If _host Is ed Then CloseHosted(True)
+                                 End Sub
             AddHandler ed.KeyDown, Sub(s, k)
                                        If k.KeyCode = Keys.Enter OrElse k.KeyCode = Keys.Escape Then CloseHosted(k.KeyCode = Keys.Enter) : Grid.Focus()
                                    End Sub
