@@ -4,6 +4,8 @@
 ' actions, comma-separated, done in order: Yes/No/OK/Cancel/... answers the next message box;
 ' click:<name> clicks a control or bar item (a field of an open window) once it is visible and enabled;
 ' set:<name>=<text> types text into such a control (its EditValue, else its Text), set:<view>.<field>=<text> into a grid cell;
+' type:<name>=<text> enters it as a user does: focuses the field, sets it (a list editor opens its list and closes it
+' on that entry), then goes on to the next field (its Leave and Validating run); \, in a text keeps a comma;
 ' in a file dialog set:fileNameComboBox=<path>,click:openSaveButton picks a file, in a folder dialog
 ' set:folderBrowserTreeView=<path>,click:okButton a folder;
 ' wait waits until no modal window is open, wait:<ms> lets the program work that long before the next action;
@@ -26,7 +28,7 @@ Module Driver
     End Function
 
     Private Sub StartActing()
-        actions = New Queue(Of String)(Environment.GetEnvironmentVariable("ACTIONS").Split(New Char() {","c}, StringSplitOptions.RemoveEmptyEntries))
+        actions = New Queue(Of String)(Environment.GetEnvironmentVariable("ACTIONS").Replace("\,", vbNullChar).Split(New Char() {","c}, StringSplitOptions.RemoveEmptyEntries).Select(Function(a) a.Replace(vbNullChar, ",")))
         Dim timer As New Timer With {.Interval = 150}
         AddHandler timer.Tick, AddressOf Act
         timer.Start()
@@ -55,11 +57,11 @@ Module Driver
             Return
         End If
         If actions.Count > 0 AndAlso actions.Peek() = "exit" Then Console.WriteLine("EXIT") : Environment.Exit(0)
-        If actions.Count = 0 OrElse Not (actions.Peek().StartsWith("click:") OrElse actions.Peek().StartsWith("set:")) Then Return
+        If actions.Count = 0 OrElse Not (actions.Peek().StartsWith("click:") OrElse actions.Peek().StartsWith("set:") OrElse actions.Peek().StartsWith("type:")) Then Return
         Dim action As String = actions.Peek()
         Dim name As String = action.Substring(action.IndexOf(":"c) + 1)
         Dim value As String = Nothing
-        If action.StartsWith("set:") Then value = name.Substring(name.IndexOf("="c) + 1) : name = name.Substring(0, name.IndexOf("="c))
+        If Not action.StartsWith("click:") Then value = name.Substring(name.IndexOf("="c) + 1) : name = name.Substring(0, name.IndexOf("="c))
         Dim field As String = Nothing
         If name.Contains(".") Then field = name.Substring(name.IndexOf("."c) + 1) : name = name.Substring(0, name.IndexOf("."c))
         ' the newest window first, as the user acts in the dialog on top (the main window has grids and fields of its own)
@@ -100,7 +102,16 @@ Module Driver
             End If
             If value IsNot Nothing Then
                 Dim edit As PropertyInfo = If(If(target.GetType().GetProperty("EditValue"), target.GetType().GetProperty("SelectedPath")), target.GetType().GetProperty("Text"))
+                If action.StartsWith("type:") Then target.Focus()
                 edit.SetValue(target, value, Nothing)
+                If action.StartsWith("type:") Then
+                    If target.GetType().GetMethod("ShowPopup", Type.EmptyTypes) IsNot Nothing Then target.ShowPopup() : target.ClosePopup()
+                    Dim nextOne As Control = target
+                    Do
+                        nextOne = f.GetNextControl(nextOne, True)
+                    Loop Until nextOne Is Nothing OrElse Not target.Contains(nextOne) AndAlso nextOne.CanSelect
+                    nextOne?.Focus()
+                End If
                 Return
             End If
             Dim click As MethodInfo = target.GetType().GetMethod("PerformClick", Type.EmptyTypes)
