@@ -755,7 +755,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             e.Cancel = a.Cancel
             If a.Cancel OrElse ColumnOf(e.ColumnIndex).ColumnEdit Is Nothing OrElse TypeOf ColumnOf(e.ColumnIndex).ColumnEdit Is RepositoryItemCheckEdit Then Return
             e.Cancel = True
-            Grid.BeginInvoke(New Action(Of Integer, GridColumn)(AddressOf ShowHosted), e.RowIndex, ColumnOf(e.ColumnIndex))
+            ' ShowEditor has the editor at once (ActiveEditor), the grid's own edit start after its event
+            If _showNow Then ShowHosted(e.RowIndex, ColumnOf(e.ColumnIndex)) Else Grid.BeginInvoke(New Action(Of Integer, GridColumn)(AddressOf ShowHosted), e.RowIndex, ColumnOf(e.ColumnIndex))
         End Sub
 
         ' The column's own editor (ColumnEdit.CreateEditor()) edits the cell, so its events reach the program;
@@ -763,6 +764,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private _host As Global.DevExpress.XtraEditors.BaseEdit
         Private _hostRow As Integer
         Private _hostCol As GridColumn
+        Private _showNow As Boolean
         Private Sub SetSilently(ed As Global.DevExpress.XtraEditors.BaseEdit, col As GridColumn, v As Object)
             col.ColumnEdit.BeginInit()
             Try
@@ -796,6 +798,8 @@ Namespace DevExpress.XtraGrid.Views.Base
                 RaiseEvent ValidatingEditor(Me, a)
                 If a.Valid Then SetRowCellValue(_hostRow, _hostCol, a.Value)
             End If
+            ' a posted editor loses the focus, so that its Leave handlers run (as the program's RepKurs_Leave)
+            If commit AndAlso ed.ContainsFocus AndAlso Grid IsNot Nothing AndAlso Grid.CanFocus Then Grid.Focus()
             ed.Visible = False
             If Grid IsNot Nothing AndAlso Grid.IsHandleCreated Then Grid.BeginInvoke(New MethodInvoker(Sub() ed.Dispose())) Else ed.Dispose()
         End Sub
@@ -1019,7 +1023,12 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim g = Grid
             If g Is Nothing OrElse g.CurrentCell Is Nothing Then Return
             If Not g.Focused AndAlso g.CanFocus Then g.Focus()
-            g.BeginEdit(True)
+            _showNow = True
+            Try
+                g.BeginEdit(True)
+            Finally
+                _showNow = False
+            End Try
         End Sub
         Public Function UpdateCurrentRow() As Boolean
             If Not PostEditor() Then Return False

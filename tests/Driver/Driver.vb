@@ -102,16 +102,19 @@ Module Driver
             End If
             If value IsNot Nothing Then
                 Dim edit As PropertyInfo = If(If(target.GetType().GetProperty("EditValue"), target.GetType().GetProperty("SelectedPath")), target.GetType().GetProperty("Text"))
-                If action.StartsWith("type:") Then target.Focus()
-                edit.SetValue(target, value, Nothing)
-                If action.StartsWith("type:") Then
-                    If target.GetType().GetMethod("ShowPopup", Type.EmptyTypes) IsNot Nothing Then target.ShowPopup() : target.ClosePopup()
-                    Dim nextOne As Control = target
-                    Do
-                        nextOne = f.GetNextControl(nextOne, True)
-                    Loop Until nextOne Is Nothing OrElse Not target.Contains(nextOne) AndAlso nextOne.CanSelect
-                    nextOne?.Focus()
-                End If
+                ' after this tick, as a click, so that a window the new value opens finds the timer running
+                f.BeginInvoke(New MethodInvoker(Sub()
+                                                If action.StartsWith("type:") Then target.Focus()
+                                                edit.SetValue(target, value, Nothing)
+                                                If action.StartsWith("type:") Then
+                                                    If target.GetType().GetMethod("ShowPopup", Type.EmptyTypes) IsNot Nothing Then target.ShowPopup() : target.ClosePopup()
+                                                    Dim nextOne As Control = target
+                                                    Do
+                                                        nextOne = f.GetNextControl(nextOne, True)
+                                                    Loop Until nextOne Is Nothing OrElse Not target.Contains(nextOne) AndAlso nextOne.CanSelect
+                                                    nextOne?.Focus()
+                                                End If
+                                            End Sub))
                 Return
             End If
             Dim click As MethodInfo = target.GetType().GetMethod("PerformClick", Type.EmptyTypes)
