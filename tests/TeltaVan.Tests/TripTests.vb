@@ -29,7 +29,7 @@ Public Class TripTests
     End Sub
 
     ' The program's data sets on copies of the templates, and a trip form (not shown) holding the trip's dates.
-    Private Shared Function Trip(ByVal beginn As Date, ByVal ende As Date, Optional ByVal art As Integer = 1) As Integer
+    Friend Shared Function Trip(ByVal beginn As Date, ByVal ende As Date, Optional ByVal art As Integer = 1) As Integer
         Static loaded As Boolean
         If Not loaded Then
             Program.Installed()
