@@ -793,13 +793,13 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim ed = _host
             If ed Is Nothing Then Return
             _host = Nothing
+            ' a posted editor loses the focus first: it takes its typed text, and its Leave handlers run (as RepKurs_Leave)
+            If commit AndAlso ed.ContainsFocus AndAlso Grid IsNot Nothing AndAlso Grid.CanFocus Then Grid.Focus()
             If commit AndAlso _hostRow < _items.Count AndAlso Not Object.Equals(ed.EditValue, GetItemValue(_items(_hostRow), _hostCol.FieldName)) Then
                 Dim a As New BaseContainerValidateEditorEventArgs(ed.EditValue)
                 RaiseEvent ValidatingEditor(Me, a)
                 If a.Valid Then SetRowCellValue(_hostRow, _hostCol, a.Value)
             End If
-            ' a posted editor loses the focus, so that its Leave handlers run (as the program's RepKurs_Leave)
-            If commit AndAlso ed.ContainsFocus AndAlso Grid IsNot Nothing AndAlso Grid.CanFocus Then Grid.Focus()
             ed.Visible = False
             If Grid IsNot Nothing AndAlso Grid.IsHandleCreated Then Grid.BeginInvoke(New MethodInvoker(Sub() ed.Dispose())) Else ed.Dispose()
         End Sub

@@ -95,7 +95,11 @@ Module Driver
                     If grid.EditingControl IsNot Nothing Then
                         grid.EditingControl.Text = value
                     Else ' the grid hosts the column's own editor once it has shown it
-                        f.BeginInvoke(New MethodInvoker(Sub() target.ActiveEditor.Text = value))
+                        ' typed into its text box, as a user types (a list editor then takes the entry its text begins)
+                        f.BeginInvoke(New MethodInvoker(Sub()
+                                                            Dim typed As TextBox = DirectCast(target.ActiveEditor, Control).Controls.OfType(Of TextBox)().FirstOrDefault()
+                                                            If typed IsNot Nothing Then typed.Text = value Else target.ActiveEditor.Text = value
+                                                        End Sub))
                     End If
                 End If
                 Return
