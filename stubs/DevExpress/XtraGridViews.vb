@@ -755,7 +755,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             e.Cancel = a.Cancel
             If a.Cancel OrElse ColumnOf(e.ColumnIndex).ColumnEdit Is Nothing OrElse TypeOf ColumnOf(e.ColumnIndex).ColumnEdit Is RepositoryItemCheckEdit Then Return
             e.Cancel = True
-            Grid.BeginInvoke(New Action(Of Integer, GridColumn)(AddressOf ShowHosted), e.RowIndex, ColumnOf(e.ColumnIndex))
+            ' ShowEditor has the editor at once (ActiveEditor), the grid's own edit start after its event
+            If _showNow Then ShowHosted(e.RowIndex, ColumnOf(e.ColumnIndex)) Else Grid.BeginInvoke(New Action(Of Integer, GridColumn)(AddressOf ShowHosted), e.RowIndex, ColumnOf(e.ColumnIndex))
         End Sub
 
         ' The column's own editor (ColumnEdit.CreateEditor()) edits the cell, so its events reach the program;
@@ -763,6 +764,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private _host As Global.DevExpress.XtraEditors.BaseEdit
         Private _hostRow As Integer
         Private _hostCol As GridColumn
+        Private _showNow As Boolean
         Private Sub SetSilently(ed As Global.DevExpress.XtraEditors.BaseEdit, col As GridColumn, v As Object)
             col.ColumnEdit.BeginInit()
             Try
@@ -778,7 +780,9 @@ Namespace DevExpress.XtraGrid.Views.Base
             SetSilently(ed, col, GetItemValue(_items(row), col.FieldName))
             _host = ed : _hostRow = row : _hostCol = col
             ed.Bounds = Grid.GetCellDisplayRectangle(GridColumnIndex(col), row, False)
-            AddHandler ed.Leave, Sub() CloseHosted(True)
+            AddHandler ed.Leave, Sub()
+                                     If _host Is ed Then CloseHosted(True)
+                                 End Sub
             AddHandler ed.KeyDown, Sub(s, k)
                                        If k.KeyCode = Keys.Enter OrElse k.KeyCode = Keys.Escape Then CloseHosted(k.KeyCode = Keys.Enter) : Grid.Focus()
                                    End Sub
@@ -789,6 +793,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim ed = _host
             If ed Is Nothing Then Return
             _host = Nothing
+            ' a posted editor loses the focus first: it takes its typed text, and its Leave handlers run (as RepKurs_Leave)
+            If commit AndAlso ed.ContainsFocus AndAlso Grid IsNot Nothing AndAlso Grid.CanFocus Then Grid.Focus()
             If commit AndAlso _hostRow < _items.Count AndAlso Not Object.Equals(ed.EditValue, GetItemValue(_items(_hostRow), _hostCol.FieldName)) Then
                 Dim a As New BaseContainerValidateEditorEventArgs(ed.EditValue)
                 RaiseEvent ValidatingEditor(Me, a)
@@ -1017,7 +1023,12 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim g = Grid
             If g Is Nothing OrElse g.CurrentCell Is Nothing Then Return
             If Not g.Focused AndAlso g.CanFocus Then g.Focus()
-            g.BeginEdit(True)
+            _showNow = True
+            Try
+                g.BeginEdit(True)
+            Finally
+                _showNow = False
+            End Try
         End Sub
         Public Function UpdateCurrentRow() As Boolean
             If Not PostEditor() Then Return False

@@ -4,6 +4,8 @@
 ' actions, comma-separated, done in order: Yes/No/OK/Cancel/... answers the next message box;
 ' click:<name> clicks a control or bar item (a field of an open window) once it is visible and enabled;
 ' set:<name>=<text> types text into such a control (its EditValue, else its Text), set:<view>.<field>=<text> into a grid cell;
+' type:<name>=<text> enters it as a user does: focuses the field, sets it (a list editor opens its list and closes it
+' on that entry), then goes on to the next field (its Leave and Validating run); \, in a text keeps a comma;
 ' in a file dialog set:fileNameComboBox=<path>,click:openSaveButton picks a file, in a folder dialog
 ' set:folderBrowserTreeView=<path>,click:okButton a folder;
 ' show:<view>.<field> writes that field of each row a grid view shows as SHOW|<view>.<field>|<value>;<value>...;
@@ -31,7 +33,7 @@ Module Driver
     End Function
 
     Private Sub StartActing()
-        actions = New Queue(Of String)(Environment.GetEnvironmentVariable("ACTIONS").Split(New Char() {","c}, StringSplitOptions.RemoveEmptyEntries))
+        actions = New Queue(Of String)(Environment.GetEnvironmentVariable("ACTIONS").Replace("\,", vbNullChar).Split(New Char() {","c}, StringSplitOptions.RemoveEmptyEntries).Select(Function(a) a.Replace(vbNullChar, ",")))
         Dim timer As New Timer With {.Interval = 150}
         AddHandler timer.Tick, AddressOf Act
         timer.Start()
@@ -70,7 +72,7 @@ Module Driver
             Return
         End If
         If actions.Count > 0 AndAlso actions.Peek() = "exit" Then Console.WriteLine("EXIT") : Environment.Exit(0)
-        If actions.Count = 0 OrElse Not {"click:", "set:", "show:", "key:"}.Any(Function(a) actions.Peek().StartsWith(a)) Then Return
+        If actions.Count = 0 OrElse Not {"click:", "set:", "show:", "key:", "type:"}.Any(Function(a) actions.Peek().StartsWith(a)) Then Return
         Dim action As String = actions.Peek()
         Dim name As String = action.Substring(action.IndexOf(":"c) + 1)
         Dim value As String = Nothing
@@ -112,7 +114,11 @@ Module Driver
                     If grid.EditingControl IsNot Nothing Then
                         grid.EditingControl.Text = value
                     Else ' the grid hosts the column's own editor once it has shown it
-                        f.BeginInvoke(New MethodInvoker(Sub() target.ActiveEditor.Text = value))
+                        ' typed into its text box, as a user types (a list editor then takes the entry its text begins)
+                        f.BeginInvoke(New MethodInvoker(Sub()
+                                                            Dim typed As TextBox = DirectCast(target.ActiveEditor, Control).Controls.OfType(Of TextBox)().FirstOrDefault()
+                                                            If typed IsNot Nothing Then typed.Text = value Else target.ActiveEditor.Text = value
+                                                        End Sub))
                     End If
                 End If
                 Return
@@ -123,7 +129,19 @@ Module Driver
             End If
             If value IsNot Nothing Then
                 Dim edit As PropertyInfo = If(If(target.GetType().GetProperty("EditValue"), target.GetType().GetProperty("SelectedPath")), target.GetType().GetProperty("Text"))
-                edit.SetValue(target, value, Nothing)
+                ' after this tick, as a click, so that a window the new value opens finds the timer running
+                f.BeginInvoke(New MethodInvoker(Sub()
+                                                If action.StartsWith("type:") Then target.Focus()
+                                                edit.SetValue(target, value, Nothing)
+                                                If action.StartsWith("type:") Then
+                                                    If target.GetType().GetMethod("ShowPopup", Type.EmptyTypes) IsNot Nothing Then target.ShowPopup() : target.ClosePopup()
+                                                    Dim nextOne As Control = target
+                                                    Do
+                                                        nextOne = f.GetNextControl(nextOne, True)
+                                                    Loop Until nextOne Is Nothing OrElse Not target.Contains(nextOne) AndAlso nextOne.CanSelect
+                                                    nextOne?.Focus()
+                                                End If
+                                            End Sub))
                 Return
             End If
             Dim click As MethodInfo = target.GetType().GetMethod("PerformClick", Type.EmptyTypes)
