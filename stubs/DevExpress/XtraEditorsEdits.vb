@@ -981,6 +981,18 @@ Namespace DevExpress.XtraEditors
             _typed = True
         End Sub
 
+        ' A text given in code picks the row that shows it, as typing does.
+        Public Overrides Property Text As String
+            Get
+                Return MyBase.Text
+            End Get
+            Set(value As String)
+                Dim dm = If(Properties.DisplayMember = "", Properties.ValueMember, Properties.DisplayMember)
+                Dim row = Properties.GetRows().Cast(Of Object)().FirstOrDefault(Function(r) Convert.ToString(Properties.GetFieldValue(r, dm)) = value)
+                If row Is Nothing Then MyBase.Text = value Else EditValue = Properties.GetFieldValue(row, Properties.ValueMember)
+            End Set
+        End Property
+
         ' Typed text picks the first row whose display text starts with it; empty text clears the value.
         Private Sub CommitTyped()
             If Not _typed Then Return

@@ -238,6 +238,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End Set
         End Property
         Public Sub ExpandAllGroups()
+            ' das offene Feld bleibt gültig: sein Wert wird vor dem Neuaufbau übernommen
+            PostEditor()
             RefreshData()
         End Sub
         Public Sub ClearGrouping()
@@ -247,6 +249,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             RefreshData()
         End Sub
         Public Sub CollapseAllGroups()
+            PostEditor()
             RefreshData()
         End Sub
         Friend Overrides ReadOnly Property Editable As Boolean

@@ -93,7 +93,11 @@ Module Driver
                     If grid.EditingControl IsNot Nothing Then
                         grid.EditingControl.Text = value
                     Else ' the grid hosts the column's own editor once it has shown it
-                        f.BeginInvoke(New MethodInvoker(Sub() target.ActiveEditor.Text = value))
+                        Dim typeIn As MethodInvoker = Nothing
+                        typeIn = Sub()
+                                     If target.ActiveEditor Is Nothing Then grid.BeginEdit(True) : f.BeginInvoke(typeIn) Else target.ActiveEditor.Text = value
+                                 End Sub
+                        f.BeginInvoke(typeIn)
                     End If
                 End If
                 Return
