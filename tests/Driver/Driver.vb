@@ -104,7 +104,8 @@ Module Driver
             End If
             If value IsNot Nothing Then
                 Dim edit As PropertyInfo = If(If(target.GetType().GetProperty("EditValue"), target.GetType().GetProperty("SelectedPath")), target.GetType().GetProperty("Text"))
-                edit.SetValue(target, value, Nothing)
+                ' after this tick, as a click: a window that the new value opens finds the timer running
+                f.BeginInvoke(New MethodInvoker(Sub() edit.SetValue(target, value, Nothing)))
                 Return
             End If
             Dim click As MethodInfo = target.GetType().GetMethod("PerformClick", Type.EmptyTypes)
