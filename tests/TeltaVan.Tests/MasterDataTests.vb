@@ -27,7 +27,8 @@ Public Class MasterDataTests
             "click:BarButton_stamm_zielorte,click:BarNeu,set:GridView1.Zielort=Paris,set:GridView1.LandID=Frankreich,click:BarSpeichern,click:BarSchließen," &
             "click:bbiKostenstelle1,click:BarNeu,set:GridView1.Bez=Vertrieb,set:GridView1.Kuerzel=VT,set:GridView1.KstNr=100,click:BarSave,click:BarClose," &
             "click:BarButton_stamm_Fremdwa,click:BarNeu,set:GridView1.Code=GBP,set:GridView1.Bezeichnung=Pfund,click:BarSave,click:BarClose," &
-            "click:BarButton_psch_verpflegung,set:gültigAb=01.01.2020,set:AuswahlLand=Deutschland,set:GridView1.Firma=30,click:btn_ok" & SaveOnExit, rc)
+            "click:BarButton_psch_verpflegung,set:gültigAb=01.01.2020,set:AuswahlLand=Deutschland,set:GridView1.Firma=30,click:btn_ok," &
+            "click:BarButton_psch_fahrtkosten,set:gültigAb=01.01.2020,set:GridView1.PschkmFI=1,click:btn_ok,click:BarButton_psch_übernacht,set:gültigAb=01.01.2020,set:GridView1.Firma=80,click:btn_ok" & SaveOnExit, rc)
         ' no box but the first start's question and the delete question
         Assert.Equal(2, seen.Split(CChar(vbLf)).Count(Function(l) l.StartsWith("MSG|")))
         Assert.Equal("Hans Muster|HM|Arbeitnehmer|1", Program.Query(Company, "SELECT Name, Kürzel, MitarbeiterArt, aktiv FROM Mitarbeiter"))
@@ -39,6 +40,9 @@ Public Class MasterDataTests
         Assert.Equal("Pfund|0", Program.Query(Company, "SELECT Bezeichnung, Aktiv FROM Waehrung WHERE Code='GBP'"))
         ' company rate 30 for Germany from 2020 (statutory 14): 16 taxed directly
         Assert.Equal("1|30|16", Program.Query(Company, "SELECT LandID, Verpflegungspauschale1, direktbesteuert1 FROM VerpflegungFI WHERE gültigAb LIKE '2020-01-01%'"))
+        ' company km rate of the first vehicle kind, company lodging rate of the first country
+        Assert.Equal("Fahrrad|1|0", Program.Query(Company, "SELECT Fahrzeugart, kmPauschale, AufschlagProMitgenommenerPerson FROM FahrtkostenpauschalenFI WHERE gültigAb LIKE '2020-01-01%'"))
+        Assert.Equal("1|80", Program.Query(Company, "SELECT LandID, Übernachtungspauschale FROM ÜbernachtungFI WHERE gültigAb LIKE '2020-01-01%'"))
     End Sub
 
     <Fact>
