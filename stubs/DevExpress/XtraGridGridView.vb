@@ -238,8 +238,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End Set
         End Property
         Public Sub ExpandAllGroups()
-            ' without groups there is nothing to expand: an open editor keeps its text (CloseEditor follows)
-            If GroupCount > 0 Then RefreshData()
+            ' ohne Gruppen bleibt das offene Feld stehen (CloseEditor folgt); sonst wird sein Wert vor dem Neuaufbau übernommen
+            If GroupCount > 0 Then PostEditor() : RefreshData()
         End Sub
         Public Sub ClearGrouping()
             For Each c In Columns
@@ -248,6 +248,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             RefreshData()
         End Sub
         Public Sub CollapseAllGroups()
+            PostEditor()
             RefreshData()
         End Sub
         Friend Overrides ReadOnly Property Editable As Boolean

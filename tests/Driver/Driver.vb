@@ -114,11 +114,14 @@ Module Driver
                     If grid.EditingControl IsNot Nothing Then
                         grid.EditingControl.Text = value
                     Else ' the grid hosts the column's own editor once it has shown it
-                        ' typed into its text box, as a user types (a list editor then takes the entry its text begins)
-                        f.BeginInvoke(New MethodInvoker(Sub()
-                                                            Dim typed As TextBox = DirectCast(target.ActiveEditor, Control).Controls.OfType(Of TextBox)().FirstOrDefault()
-                                                            If typed IsNot Nothing Then typed.Text = value Else target.ActiveEditor.Text = value
-                                                        End Sub))
+                        ' once it is there, typed into its text box, as a user types (a list editor then takes the entry its text begins)
+                        Dim typeIn As MethodInvoker = Nothing
+                        typeIn = Sub()
+                                     If target.ActiveEditor Is Nothing Then grid.BeginEdit(True) : f.BeginInvoke(typeIn) : Return
+                                     Dim typed As TextBox = DirectCast(target.ActiveEditor, Control).Controls.OfType(Of TextBox)().FirstOrDefault()
+                                     If typed IsNot Nothing Then typed.Text = value Else target.ActiveEditor.Text = value
+                                 End Sub
+                        f.BeginInvoke(typeIn)
                     End If
                 End If
                 Return
