@@ -1,4 +1,4 @@
-' Stand-in for the missing part of the trip form Reisen: fill and save routines of the trip's pages.
+﻿' Stand-in for the missing part of the trip form Reisen: fill and save routines of the trip's pages.
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraBars
 Imports DevExpress.XtraGrid.Views.Base
@@ -724,14 +724,19 @@ Partial Public Class Reisen
         Kennzeichen.Properties.DataSource = CreateDT("aktiv = true", "Kennzeichen", DSFahrzeuge)
     End Sub
 
-    ' Kilometer abgleichen wie btn_km_Click: mit Tachoständen ist die Gesamtstrecke fest, sonst dienstlich + privat
+    ' Kilometer abgleichen wie btn_km_Click: mit Tachoständen ist die Gesamtstrecke fest, sonst dienstlich + privat;
+    ' das eben eingegebene Feld bleibt, das andere nimmt den Rest
     Private Sub Kilometer_Changed(ByVal sender As Object, ByVal e As EventArgs) Handles kmDienstlich.Validating, kmPrivat.Validating, Tachoanfang.Leave, Tachoende.Leave
         Try
             Dim dienstlich As Integer = Math.Abs(CInt(toDec(kmDienstlich.Text))), privat As Integer = CInt(toDec(kmPrivat.Text))
             If Tachoanfang.Text <> "" And Tachoende.Text <> "" Then
                 Dim gesamt As Integer = Math.Max(0, CInt(toDec(Tachoende.Text)) - CInt(toDec(Tachoanfang.Text)))
                 kmGesamt.Text = gesamt
-                If dienstlich + privat > gesamt Then dienstlich = gesamt - privat Else privat = gesamt - dienstlich
+                If sender Is kmPrivat OrElse sender IsNot kmDienstlich AndAlso dienstlich + privat > gesamt Then
+                    privat = Math.Min(privat, gesamt) : dienstlich = gesamt - privat
+                Else
+                    dienstlich = Math.Min(dienstlich, gesamt) : privat = gesamt - dienstlich
+                End If
             Else
                 kmGesamt.Text = dienstlich + privat
             End If
