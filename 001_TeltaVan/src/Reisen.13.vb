@@ -269,6 +269,26 @@ Partial Public Class Reisen
         If Not bInTeilFüllen AndAlso e.Column IsNot Nothing AndAlso (e.Column.FieldName = "_von" Or e.Column.FieldName = "_bis") Then TätigkeitsberichtZeiten()
     End Sub
 
+    ' Tätigkeitsbericht: nur Tage im Reisezeitraum (wie bei der Beköstigung)
+    Private Sub TätigkeitsberichtGridView_ValidatingEditor(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.BaseContainerValidateEditorEventArgs) Handles TätigkeitsberichtGridView.ValidatingEditor
+        If TätigkeitsberichtGridView.FocusedColumn Is Nothing OrElse TätigkeitsberichtGridView.FocusedColumn.FieldName <> "Datum" OrElse Not IsDate(e.Value) Then Exit Sub
+        If CDate(e.Value).Date < CDate(BeginnDatum.EditValue).Date Or CDate(e.Value).Date > CDate(EndeDatum.EditValue).Date Then
+            e.Valid = False
+            e.ErrorText = "Das gewählte Datum liegt nicht im Reisezeitraum."
+            XtraMessageBox.Show(Me, e.ErrorText)
+        End If
+    End Sub
+
+    ' Ein Vorschuss ändert gleich die Auswertung
+    Private Sub VorschüsseGridView_CellValueChanged(ByVal sender As Object, ByVal e As CellValueChangedEventArgs) Handles VorschüsseGridView.CellValueChanged
+        If e.Column IsNot Nothing AndAlso e.Column.FieldName = "BetragBrutto" Then auswertungBerechnen()
+    End Sub
+
+    ' Der Haken blendet die Seite Tätigkeitsbericht ein oder aus
+    Private Sub Tätigkeitsbericht_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Tätigkeitsbericht.CheckedChanged
+        If ReiseID <> 0 Then tabsEinblenden()
+    End Sub
+
     Private Sub BeköstigungGridView_CellValueChanged(ByVal sender As Object, ByVal e As CellValueChangedEventArgs) Handles BeköstigungGridView.CellValueChanged
         If bInTeilFüllen Then Exit Sub
         If e.Column Is Nothing OrElse e.Column.FieldName.StartsWith("_") OrElse e.Column.FieldName = "verrechnet" Then

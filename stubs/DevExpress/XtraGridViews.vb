@@ -765,6 +765,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private _hostRow As Integer
         Private _hostCol As GridColumn
         Private _showNow As Boolean
+        Private _validatingCol As GridColumn
         Private Sub SetSilently(ed As Global.DevExpress.XtraEditors.BaseEdit, col As GridColumn, v As Object)
             col.ColumnEdit.BeginInit()
             Try
@@ -797,7 +798,13 @@ Namespace DevExpress.XtraGrid.Views.Base
             If commit AndAlso ed.ContainsFocus AndAlso Grid IsNot Nothing AndAlso Grid.CanFocus Then Grid.Focus()
             If commit AndAlso _hostRow < _items.Count AndAlso Not Object.Equals(ed.EditValue, GetItemValue(_items(_hostRow), _hostCol.FieldName)) Then
                 Dim a As New BaseContainerValidateEditorEventArgs(ed.EditValue)
-                RaiseEvent ValidatingEditor(Me, a)
+                ' while it is validated, the editor's column is the focused one (the grid's cell may have moved on)
+                _validatingCol = _hostCol
+                Try
+                    RaiseEvent ValidatingEditor(Me, a)
+                Finally
+                    _validatingCol = Nothing
+                End Try
                 If a.Valid Then SetRowCellValue(_hostRow, _hostCol, a.Value)
             End If
             ed.Visible = False
@@ -1045,6 +1052,7 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Public Property FocusedColumn As GridColumn
             Get
+                If _validatingCol IsNot Nothing Then Return _validatingCol
                 If Grid Is Nothing OrElse Grid.CurrentCell Is Nothing Then Return Nothing
                 Return ColumnOf(Grid.CurrentCell.ColumnIndex)
             End Get

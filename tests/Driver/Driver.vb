@@ -108,7 +108,12 @@ Module Driver
                 If shown Is Nothing OrElse target.FocusedRowHandle < 0 Then Console.WriteLine("NOCELL|" & field) : Return
                 grid.CurrentCell = grid.Rows(target.FocusedRowHandle).Cells(shown.Index)
                 If TypeOf grid.CurrentCell Is DataGridViewCheckBoxCell Then
-                    grid.CurrentCell.Value = CBool(value)
+                    ' ticked as a user ticks it: the edited value changes and the cell is dirty (the view validates and posts it)
+                    grid.BeginEdit(True)
+                    If CBool(If(grid.CurrentCell.EditedFormattedValue, False)) <> CBool(value) Then
+                        DirectCast(grid.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = CBool(value)
+                        grid.NotifyCurrentCellDirty(True)
+                    End If
                 Else
                     grid.BeginEdit(True)
                     If grid.EditingControl IsNot Nothing Then
