@@ -1,4 +1,4 @@
-﻿' Stand-in for the missing part of the trip form Reisen: fill and save routines of the trip's pages.
+' Stand-in for the missing part of the trip form Reisen: fill and save routines of the trip's pages.
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraBars
 Imports DevExpress.XtraGrid.Views.Base
