@@ -279,22 +279,6 @@ Namespace Global.System.Data.OleDb
         Protected Overrides Function GetParameter(parameterName As String) As DbParameter
             Return _list(IndexOf(parameterName))
         End Function
-        Public Shadows Property Item(index As Integer) As OleDbParameter
-            Get
-                Return _list(index)
-            End Get
-            Set(v As OleDbParameter)
-                _list(index) = v
-            End Set
-        End Property
-        Public Shadows Property Item(name As String) As OleDbParameter
-            Get
-                Return _list(IndexOf(name))
-            End Get
-            Set(v As OleDbParameter)
-                _list(IndexOf(name)) = v
-            End Set
-        End Property
         Public Overrides Function IndexOf(value As Object) As Integer
             Return _list.IndexOf(TryCast(value, OleDbParameter))
         End Function
@@ -349,9 +333,6 @@ Namespace Global.System.Data.OleDb
         Private _text As String = ""
 
         Public Sub New()
-        End Sub
-        Public Sub New(cmdText As String)
-            _text = If(cmdText, "")
         End Sub
         Public Sub New(cmdText As String, connection As OleDbConnection)
             _text = If(cmdText, "") : _conn = connection
@@ -411,9 +392,6 @@ Namespace Global.System.Data.OleDb
             Dim r = Run()
             If r.FieldCount > 0 AndAlso r.Read() Then Return r.GetValue(0)
             Return Nothing
-        End Function
-        Public Shadows Function ExecuteReader() As OleDbDataReader
-            Return Run()
         End Function
         Protected Overrides Function ExecuteDbDataReader(behavior As CommandBehavior) As DbDataReader
             Dim r = Run()
@@ -798,8 +776,6 @@ Namespace Global.System.Data.OleDb
 
         Public Property ConflictOption As ConflictOption = ConflictOption.CompareAllSearchableValues
 
-        Public Sub New()
-        End Sub
         Public Sub New(adapter As OleDbDataAdapter)
             DataAdapter = adapter
         End Sub
