@@ -1,12 +1,7 @@
 ' Stands in for the ADODB COM library (msado15.dll): the Fields/Field pair that CDO.Configuration exposes.
 Namespace Global.ADODB
     Public Class Field
-        Public ReadOnly Name As String
         Public Property Value As Object
-
-        Friend Sub New(ByVal name As String)
-            Me.Name = name
-        End Sub
     End Class
 
     Public Class Fields
@@ -16,7 +11,7 @@ Namespace Global.ADODB
             Get
                 Dim f As Field = Nothing
                 If Not _items.TryGetValue(name, f) Then
-                    f = New Field(name)
+                    f = New Field
                     _items(name) = f
                 End If
                 Return f
