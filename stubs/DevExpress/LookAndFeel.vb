@@ -21,8 +21,6 @@ Namespace DevExpress.LookAndFeel
 
     Public Class DefaultLookAndFeel
         Inherits Component
-        Public Sub New()
-        End Sub
         Public Sub New(container As IContainer)
             If container IsNot Nothing Then container.Add(Me)
         End Sub
