@@ -193,7 +193,7 @@ Namespace DevExpress.Utils
     ' Colours, font, image and text layout of a control part; setting a value switches its Use option on, as in DevExpress.
     Public Class AppearanceObject
         Public Event Changed As EventHandler
-        Private _back, _back2, _fore, _border As Color
+        Private _back, _back2, _fore As Color
         Private _font As Font
         Private _image As Image
         Public ReadOnly Property Options As New AppearanceOptions
@@ -232,15 +232,6 @@ Namespace DevExpress.Utils
             Set(value As Color)
                 _fore = value
                 Options.UseForeColor = Not value.IsEmpty
-            End Set
-        End Property
-        Public Property BorderColor As Color
-            Get
-                Return _border
-            End Get
-            Set(value As Color)
-                _border = value
-                Options.UseBorderColor = Not value.IsEmpty
             End Set
         End Property
         ' Unset, the font is the default one (as in DevExpress), so New Font(appearance.Font, style) works.
@@ -284,14 +275,8 @@ Namespace DevExpress.Utils
     End Class
 
     Public Class KeyShortcut
-        Public ReadOnly Property Key As Keys
-        Public Sub New()
-            Me.New(Keys.None)
-        End Sub
         Public Sub New(key As Keys)
-            Me.Key = key
         End Sub
-        Public Shared ReadOnly Property Empty As New KeyShortcut(Keys.None)
     End Class
 
     ' ---- Super tooltips: shown as the plain text of their items in a WinForms ToolTip ----
@@ -360,8 +345,6 @@ Namespace DevExpress.Utils
 
     Public Class DefaultToolTipController
         Inherits Component
-        Public Sub New()
-        End Sub
         Public Sub New(container As IContainer)
             If container IsNot Nothing Then container.Add(Me)
         End Sub
@@ -371,12 +354,6 @@ Namespace DevExpress.Utils
             End Get
         End Property
         Public Sub SetAllowHtmlText(c As Object, value As DefaultBoolean)
-        End Sub
-        Public Sub SetToolTip(c As Control, text As String)
-            DefaultController.SetToolTip(c, text)
-        End Sub
-        Public Sub SetSuperTip(c As Control, tip As SuperToolTip)
-            DefaultController.SetSuperTip(c, tip)
         End Sub
     End Class
 
@@ -390,8 +367,6 @@ Namespace DevExpress.Utils
         Inherits Component
         Implements ISupportInitialize
         Public ReadOnly Property Images As New List(Of Image)
-        Public Sub New()
-        End Sub
         Public Sub New(container As IContainer)
             If container IsNot Nothing Then container.Add(Me)
         End Sub
