@@ -30,15 +30,6 @@ Namespace DevExpress.XtraBars.Ribbon
 
     Public Class RibbonPageGroupEventArgs
         Inherits EventArgs
-        Private ReadOnly _group As RibbonPageGroup
-        Public Sub New(group As RibbonPageGroup)
-            _group = group
-        End Sub
-        Public ReadOnly Property PageGroup As RibbonPageGroup
-            Get
-                Return _group
-            End Get
-        End Property
     End Class
 
     ' A group of a ribbon page: a ToolStrip of its links with the caption (and caption button) below.
@@ -92,7 +83,7 @@ Namespace DevExpress.XtraBars.Ribbon
         End Property
 
         Protected Overridable Sub OnCaptionButtonClick()
-            RaiseEvent CaptionButtonClick(Me, New RibbonPageGroupEventArgs(Me))
+            RaiseEvent CaptionButtonClick(Me, New RibbonPageGroupEventArgs())
         End Sub
 
         Friend Function Build() As Control
@@ -332,8 +323,6 @@ Namespace DevExpress.XtraBars.Ribbon
         Public ReadOnly Property MenuAppearance As New MenuAppearance()
         Public Property BottomPaneControlContainer As Object
         Public Property RightPaneControlContainer As Object
-        Public Sub New()
-        End Sub
         Public Sub New(container As IContainer)
             MyBase.New(container)
         End Sub
