@@ -71,18 +71,13 @@ Namespace DevExpress.XtraBars
 
     Public Class ItemClickEventArgs
         Inherits EventArgs
-        Private ReadOnly _item As BarItem, _link As BarItemLink
-        Public Sub New(item As BarItem, link As BarItemLink)
-            _item = item : _link = link
+        Private ReadOnly _item As BarItem
+        Public Sub New(item As BarItem)
+            _item = item
         End Sub
         Public ReadOnly Property Item As BarItem
             Get
                 Return _item
-            End Get
-        End Property
-        Public ReadOnly Property Link As BarItemLink
-            Get
-                Return _link
             End Get
         End Property
     End Class
@@ -316,7 +311,7 @@ Namespace DevExpress.XtraBars
             If Not _enabled Then Return
             Dim m = If(link IsNot Nothing, link.Manager, _manager)
             If m IsNot Nothing Then m.PressedLink = link
-            RaiseEvent ItemClick(If(CObj(m), Me), New ItemClickEventArgs(Me, link))
+            RaiseEvent ItemClick(If(CObj(m), Me), New ItemClickEventArgs(Me))
         End Sub
 
         Friend Function IsShown(link As BarItemLink) As Boolean
@@ -472,7 +467,7 @@ Namespace DevExpress.XtraBars
                 If _checked = value Then Return
                 _checked = value
                 UpdateViews()
-                RaiseEvent CheckedChanged(If(CObj(Manager), Me), New ItemClickEventArgs(Me, Nothing))
+                RaiseEvent CheckedChanged(If(CObj(Manager), Me), New ItemClickEventArgs(Me))
             End Set
         End Property
 
@@ -716,11 +711,6 @@ Namespace DevExpress.XtraBars
             _links = New BarItemLinkCollection(Me)
             _info = New LinksInfo(_links)
         End Sub
-        Public ReadOnly Property ItemLinks As BarItemLinkCollection
-            Get
-                Return _links
-            End Get
-        End Property
         Public ReadOnly Property LinksPersistInfo As LinksInfo
             Get
                 Return _info
