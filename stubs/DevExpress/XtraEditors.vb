@@ -153,10 +153,8 @@ Namespace DevExpress.XtraEditors
 
     Public Class XtraScrollableControl
         Inherits Panel
-        Public ReadOnly Property Appearance As New AppearanceObject
         Public Sub New()
             AutoScroll = True
-            AppearanceLink.Link(Appearance, Me)
         End Sub
     End Class
 
@@ -380,8 +378,6 @@ Namespace DevExpress.XtraEditors
         Private _visible As Boolean = True
         Public ReadOnly Property ButtonType As NavigatorButtonType
         Public Property ImageIndex As Integer = -1
-        Public Property Hint As String = ""
-        Public Property Tag As Object
         Public Sub New(type As NavigatorButtonType)
             ButtonType = type
         End Sub
@@ -408,7 +404,6 @@ Namespace DevExpress.XtraEditors
     Public Class NavigatorButtonsBase
         Public Event Changed As EventHandler
         Public ReadOnly Property ButtonByType As New Dictionary(Of NavigatorButtonType, NavigatorButton)
-        Public Property ImageList As Object
         Public Sub New()
             For Each t As NavigatorButtonType In [Enum].GetValues(GetType(NavigatorButtonType))
                 If t = NavigatorButtonType.Custom Then Continue For
@@ -417,36 +412,6 @@ Namespace DevExpress.XtraEditors
                 ButtonByType(t) = b
             Next
         End Sub
-        Public ReadOnly Property First As NavigatorButton
-            Get
-                Return ButtonByType(NavigatorButtonType.First)
-            End Get
-        End Property
-        Public ReadOnly Property PrevPage As NavigatorButton
-            Get
-                Return ButtonByType(NavigatorButtonType.PrevPage)
-            End Get
-        End Property
-        Public ReadOnly Property Prev As NavigatorButton
-            Get
-                Return ButtonByType(NavigatorButtonType.Prev)
-            End Get
-        End Property
-        Public ReadOnly Property [Next] As NavigatorButton
-            Get
-                Return ButtonByType(NavigatorButtonType.Next)
-            End Get
-        End Property
-        Public ReadOnly Property NextPage As NavigatorButton
-            Get
-                Return ButtonByType(NavigatorButtonType.NextPage)
-            End Get
-        End Property
-        Public ReadOnly Property Last As NavigatorButton
-            Get
-                Return ButtonByType(NavigatorButtonType.Last)
-            End Get
-        End Property
         Public ReadOnly Property Append As NavigatorButton
             Get
                 Return ButtonByType(NavigatorButtonType.Append)
@@ -455,11 +420,6 @@ Namespace DevExpress.XtraEditors
         Public ReadOnly Property Remove As NavigatorButton
             Get
                 Return ButtonByType(NavigatorButtonType.Remove)
-            End Get
-        End Property
-        Public ReadOnly Property Edit As NavigatorButton
-            Get
-                Return ButtonByType(NavigatorButtonType.Edit)
             End Get
         End Property
         Public ReadOnly Property EndEdit As NavigatorButton
