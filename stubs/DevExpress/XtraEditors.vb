@@ -341,7 +341,7 @@ Namespace DevExpress.XtraEditors
                 Return
             End If
             _items(ice.Index).SetState(ice.NewValue)
-            RaiseEvent ItemCheck(Me, New Controls.ItemCheckEventArgs(ice.Index, ice.NewValue))
+            RaiseEvent ItemCheck(Me, New Controls.ItemCheckEventArgs())
         End Sub
     End Class
 

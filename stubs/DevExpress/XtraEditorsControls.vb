@@ -96,14 +96,6 @@ Namespace DevExpress.XtraEditors.Controls
         Broken
     End Enum
 
-    Public Enum PopupCloseMode
-        Normal
-        Cancel
-        Immediate
-        CloseUpKey
-        ButtonClick
-    End Enum
-
     ' A list that reports every change through CollectionChanged.
     Public Class NotifyCollection(Of T)
         Inherits OwnedCollection(Of T)
@@ -139,11 +131,7 @@ Namespace DevExpress.XtraEditors.Controls
         Private _image As Image
         Public Property Width As Integer = -1
         Public Property IsLeft As Boolean
-        Public Property ImageLocation As ImageLocation
-        Public Property Appearance As AppearanceObject = New SerializableAppearanceObject
         Public Property ToolTip As String = ""
-        Public Property Tag As Object
-        Public Property SuperTip As SuperToolTip
 
         Public Sub New()
         End Sub
@@ -162,22 +150,13 @@ Namespace DevExpress.XtraEditors.Controls
                        enableImageTransparency As Boolean)
             Me.New(kind)
             _caption = If(caption, "") : Me.Width = width : _enabled = enabled : _visible = visible
-            Me.IsLeft = isLeft : Me.ImageLocation = imageLocation : _image = image
-            If appearance IsNot Nothing Then Me.Appearance = appearance
-            Me.ToolTip = If(toolTip, "") : Me.Tag = tag : Me.SuperTip = superTip
+            Me.IsLeft = isLeft : _image = image
+            Me.ToolTip = If(toolTip, "")
         End Sub
 
         Private Sub Chg()
             RaiseEvent Changed(Me, EventArgs.Empty)
         End Sub
-        Public Property Kind As ButtonPredefines
-            Get
-                Return _kind
-            End Get
-            Set(value As ButtonPredefines)
-                _kind = value : Chg()
-            End Set
-        End Property
         Public Property Caption As String
             Get
                 Return _caption
@@ -257,10 +236,8 @@ Namespace DevExpress.XtraEditors.Controls
 
     Public Class ChangingEventArgs
         Inherits CancelEventArgs
-        Public ReadOnly Property OldValue As Object
         Public Property NewValue As Object
-        Public Sub New(oldValue As Object, newValue As Object)
-            Me.OldValue = oldValue
+        Public Sub New(newValue As Object)
             Me.NewValue = newValue
         End Sub
     End Class
@@ -270,21 +247,15 @@ Namespace DevExpress.XtraEditors.Controls
         Inherits EventArgs
         Public Property Value As Object
         Public Property AcceptValue As Boolean
-        Public ReadOnly Property CloseMode As PopupCloseMode
-        Public Sub New(value As Object, acceptValue As Boolean, closeMode As PopupCloseMode)
+        Public Sub New(value As Object, acceptValue As Boolean)
             Me.Value = value
             Me.AcceptValue = acceptValue
-            Me.CloseMode = closeMode
         End Sub
     End Class
     Public Delegate Sub CloseUpEventHandler(sender As Object, e As CloseUpEventArgs)
 
     Public Class ClosedEventArgs
         Inherits EventArgs
-        Public ReadOnly Property CloseMode As PopupCloseMode
-        Public Sub New(closeMode As PopupCloseMode)
-            Me.CloseMode = closeMode
-        End Sub
     End Class
     Public Delegate Sub ClosedEventHandler(sender As Object, e As ClosedEventArgs)
 
@@ -297,16 +268,9 @@ Namespace DevExpress.XtraEditors.Controls
             Me.Value = value
         End Sub
     End Class
-    Public Delegate Sub BaseContainerValidateEditorEventHandler(sender As Object, e As BaseContainerValidateEditorEventArgs)
 
     Public Class ItemCheckEventArgs
         Inherits EventArgs
-        Public ReadOnly Property Index As Integer
-        Public ReadOnly Property State As CheckState
-        Public Sub New(index As Integer, state As CheckState)
-            Me.Index = index
-            Me.State = state
-        End Sub
     End Class
     Public Delegate Sub ItemCheckEventHandler(sender As Object, e As ItemCheckEventArgs)
 
@@ -318,8 +282,6 @@ Namespace DevExpress.XtraEditors.Controls
         Public Property Alignment As HorzAlignment
         Public Property SortOrder As DevExpress.Data.ColumnSortOrder
         Public ReadOnly Property FormatInfo As New FormatInfo
-        Public Sub New()
-        End Sub
         Public Sub New(fieldName As String)
             Me.FieldName = fieldName
             Caption = fieldName
@@ -349,22 +311,6 @@ Namespace DevExpress.XtraEditors.Controls
             Me.New(fieldName, caption, width, formatType, formatString, visible, alignment)
             Me.SortOrder = sortOrder
         End Sub
-        Public Property FormatType As FormatType
-            Get
-                Return FormatInfo.FormatType
-            End Get
-            Set(value As FormatType)
-                FormatInfo.FormatType = value
-            End Set
-        End Property
-        Public Property FormatString As String
-            Get
-                Return FormatInfo.FormatString
-            End Get
-            Set(value As String)
-                FormatInfo.FormatString = value
-            End Set
-        End Property
     End Class
 
     Public Class LookUpColumnInfoCollection
@@ -380,8 +326,6 @@ Namespace DevExpress.XtraEditors.Controls
         Public Property Value As Object
         Public Property Description As String = ""
         Public Property Enabled As Boolean = True
-        Public Sub New()
-        End Sub
         Public Sub New(value As Object, description As String)
             Me.Value = value
             Me.Description = description
@@ -415,7 +359,6 @@ Namespace DevExpress.XtraEditors.Controls
         Friend StateChanged As Action(Of CheckedListBoxItem)
         Private _state As CheckState
         Public Property Value As Object
-        Public Property Description As String
         Public Property Enabled As Boolean = True
         Public Property CheckState As CheckState
             Get
@@ -430,17 +373,12 @@ Namespace DevExpress.XtraEditors.Controls
         Friend Sub SetState(value As CheckState)
             _state = value
         End Sub
-        Public Sub New()
-        End Sub
-        Public Sub New(value As Object)
-            Me.Value = value
-        End Sub
         Public Sub New(value As Object, checkState As CheckState)
             Me.Value = value
             Me.CheckState = checkState
         End Sub
         Public Overrides Function ToString() As String
-            Return If(String.IsNullOrEmpty(Description), Convert.ToString(Value), Description)
+            Return Convert.ToString(Value)
         End Function
     End Class
 
@@ -452,9 +390,6 @@ Namespace DevExpress.XtraEditors.Controls
         End Sub
         Public Overloads Sub Add(value As Object, state As CheckState, enabled As Boolean)
             Add(New CheckedListBoxItem(value, state) With {.Enabled = enabled})
-        End Sub
-        Public Overloads Sub Add(value As Object, isChecked As Boolean)
-            Add(New CheckedListBoxItem(value, isChecked))
         End Sub
     End Class
 

@@ -99,7 +99,7 @@ Namespace DevExpress.XtraEditors
                 If Not fromUser Then UpdateDisplay()
                 Return True
             End If
-            Dim a As New ChangingEventArgs(_value, v)
+            Dim a As New ChangingEventArgs(v)
             _props.RaiseEditValueChanging(Me, a)
             If a.Cancel Then
                 UpdateDisplay()
@@ -539,36 +539,36 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Public Sub ClosePopup()
-            ClosePopup(True, PopupCloseMode.Normal)
+            ClosePopup(True)
         End Sub
 
         Public Sub CancelPopup()
-            ClosePopup(False, PopupCloseMode.Cancel)
+            ClosePopup(False)
         End Sub
 
-        Protected Sub ClosePopup(accept As Boolean, mode As PopupCloseMode)
+        Protected Sub ClosePopup(accept As Boolean)
             If Not IsPopupOpen Then Return
             Dim v = If(accept, GetPopupValue(_host.Control), _value)
             _closing = True
             _dd.Close()
             _closing = False
-            FinishClose(v, accept, mode)
+            FinishClose(v, accept)
         End Sub
 
-        Private Sub FinishClose(v As Object, accept As Boolean, mode As PopupCloseMode)
-            Dim e As New CloseUpEventArgs(v, accept, mode)
+        Private Sub FinishClose(v As Object, accept As Boolean)
+            Dim e As New CloseUpEventArgs(v, accept)
             Properties.RaiseCloseUp(Me, e)
             If e.AcceptValue Then SetEditValue(e.Value, False)
-            Properties.RaiseClosed(Me, New ClosedEventArgs(mode))
+            Properties.RaiseClosed(Me, New ClosedEventArgs())
             If Box.CanFocus Then Box.Focus()
         End Sub
 
         Private Sub DropDownClosed(sender As Object, e As ToolStripDropDownClosedEventArgs)
             If _closing Then Return
             If AcceptOnOuterClose Then
-                FinishClose(GetPopupValue(_host.Control), True, PopupCloseMode.Immediate)
+                FinishClose(GetPopupValue(_host.Control), True)
             Else
-                FinishClose(_value, False, PopupCloseMode.Cancel)
+                FinishClose(_value, False)
             End If
         End Sub
 
@@ -603,9 +603,9 @@ Namespace DevExpress.XtraEditors
         Protected Sub HookPopupKeys(c As Control)
             AddHandler c.KeyDown, Sub(s, e)
                                       If e.KeyCode = Keys.Enter Then
-                                          ClosePopup(True, PopupCloseMode.Normal) : e.Handled = True
+                                          ClosePopup(True) : e.Handled = True
                                       ElseIf e.KeyCode = Keys.Escape Then
-                                          ClosePopup(False, PopupCloseMode.Cancel) : e.Handled = True
+                                          ClosePopup(False) : e.Handled = True
                                       End If
                                   End Sub
         End Sub
@@ -668,7 +668,7 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Function CreatePopupControl() As Control
             Dim mc As New MonthCalendar With {.MaxSelectionCount = 1}
-            AddHandler mc.DateSelected, Sub(s, e) ClosePopup(True, PopupCloseMode.Normal)
+            AddHandler mc.DateSelected, Sub(s, e) ClosePopup(True)
             HookPopupKeys(mc)
             Return mc
         End Function
@@ -830,7 +830,7 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Function CreatePopupControl() As Control
             Dim lb As New ListBox With {.IntegralHeight = False, .BorderStyle = BorderStyle.FixedSingle}
-            AddHandler lb.MouseClick, Sub(s, e) If lb.IndexFromPoint(e.Location) >= 0 Then ClosePopup(True, PopupCloseMode.Normal)
+            AddHandler lb.MouseClick, Sub(s, e) If lb.IndexFromPoint(e.Location) >= 0 Then ClosePopup(True)
             HookPopupKeys(lb)
             Return lb
         End Function
@@ -1031,7 +1031,7 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Function CreatePopupControl() As Control
             Dim lv As New ListView With {.View = View.Details, .FullRowSelect = True, .MultiSelect = False, .HideSelection = False}
-            AddHandler lv.MouseClick, Sub(s, e) If lv.GetItemAt(e.X, e.Y) IsNot Nothing Then ClosePopup(True, PopupCloseMode.Normal)
+            AddHandler lv.MouseClick, Sub(s, e) If lv.GetItemAt(e.X, e.Y) IsNot Nothing Then ClosePopup(True)
             HookPopupKeys(lv)
             Return lv
         End Function
