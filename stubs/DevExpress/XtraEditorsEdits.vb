@@ -191,9 +191,6 @@ Namespace DevExpress.XtraEditors
             If Inner IsNot Nothing Then Inner.Select() Else MyBase.Select()
         End Sub
 
-        Public Overridable Sub SelectAll()
-        End Sub
-
         Public Overridable Sub DeselectAll()
         End Sub
 
@@ -296,10 +293,6 @@ Namespace DevExpress.XtraEditors
                 EditValue = v
             End Set
         End Property
-
-        Public Overrides Sub SelectAll()
-            Box.SelectAll()
-        End Sub
 
         Public Overrides Sub DeselectAll()
             Box.DeselectAll()
@@ -624,18 +617,6 @@ Namespace DevExpress.XtraEditors
                 Return DirectCast(MyBase.Properties, RepositoryItemDateEdit)
             End Get
         End Property
-
-        Public Custom Event DateTimeChanged As EventHandler
-            AddHandler(value As EventHandler)
-                AddHandler Properties.DateTimeChanged, value
-            End AddHandler
-            RemoveHandler(value As EventHandler)
-                RemoveHandler Properties.DateTimeChanged, value
-            End RemoveHandler
-            RaiseEvent(sender As Object, e As EventArgs)
-                Properties.RaiseDateTimeChanged(sender, e)
-            End RaiseEvent
-        End Event
 
         Public Property DateTime As Date
             Get
@@ -1376,10 +1357,6 @@ Namespace DevExpress.XtraEditors
                 EditValue = Math.Max(Properties.Minimum, Math.Min(Properties.Maximum, value))
             End Set
         End Property
-
-        Public Sub PerformStep()
-            Position += Properties.Step
-        End Sub
 
 
         Protected Overrides Sub ApplyProperties()
