@@ -116,7 +116,6 @@ Namespace DevExpress.XtraEditors.Repository
         Private _border As BorderStyles
         Protected Initializing As Integer
         Public Property Name As String = ""
-        Public Property Tag As Object
         Public Property AutoHeight As Boolean = True
         Public Property AllowFocused As Boolean = True
         Public Property UseParentBackground As Boolean
@@ -340,7 +339,6 @@ Namespace DevExpress.XtraEditors.Repository
         Public Event SelectedIndexChanged As EventHandler
         Public ReadOnly Property Items As New ComboBoxItemCollection
         Public Property DropDownRows As Integer = 7
-        Public Property Sorted As Boolean
         Public Sub New()
             AddHandler Items.CollectionChanged, AddressOf OnSubChanged
         End Sub
