@@ -32,7 +32,6 @@ Namespace DevExpress.XtraGrid
     Public Class GridColumnSummaryItem
         Public Property SummaryType As SummaryItemType = SummaryItemType.None
         Public Property DisplayFormat As String = ""
-        Public Property FieldName As String = ""
     End Class
 
     Public Class StyleFormatCondition
@@ -92,14 +91,6 @@ Namespace DevExpress.XtraGrid
                 Item.Enabled = value
             End Set
         End Property
-        Public Property Hint As String
-            Get
-                Return Item.ToolTipText
-            End Get
-            Set(value As String)
-                Item.ToolTipText = value
-            End Set
-        End Property
     End Class
     Public Class GridControlNavigatorButtons
         Public ReadOnly Property First As GridNavigatorButton
@@ -142,7 +133,6 @@ Namespace DevExpress.XtraGrid
         Inherits UserControl
         Implements ISupportInitialize
         Public Const InvalidRowHandle As Integer = Integer.MinValue
-        Public Const NewItemRowHandle As Integer = Integer.MinValue + 1
         Public Const AutoFilterRowHandle As Integer = Integer.MinValue + 2
         Friend ReadOnly Grid As New DataGridView With {.Dock = DockStyle.Fill, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False,
             .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .EditMode = DataGridViewEditMode.EditOnKeystrokeOrF2,
@@ -206,11 +196,6 @@ Namespace DevExpress.XtraGrid
                 Return _main
             End Get
         End Property
-        Public ReadOnly Property DefaultView As BaseView
-            Get
-                Return _main
-            End Get
-        End Property
         Public ReadOnly Property LookAndFeel As DevExpress.LookAndFeel.UserLookAndFeel
             Get
                 Return DevExpress.LookAndFeel.UserLookAndFeel.Default
@@ -263,9 +248,7 @@ End Namespace
 
 Namespace DevExpress.XtraGrid.Design
     Public Class XViewsPrinting
-        Public ReadOnly Property Grid As GridControl
         Public Sub New(grid As GridControl, preview As Boolean)
-            Me.Grid = grid
         End Sub
     End Class
 End Namespace
