@@ -62,12 +62,9 @@ Namespace DevExpress.XtraGrid.Columns
         Public Sub New()
         End Sub
         Public Sub New(type As ColumnFilterType, value As Object, filterString As String, displayText As String)
-            Me.Type = type : Me.Value = value : Me.FilterString = If(filterString, "") : Me.DisplayText = displayText
+            Me.FilterString = If(filterString, "")
         End Sub
-        Public ReadOnly Property Type As ColumnFilterType
-        Public ReadOnly Property Value As Object
         Public ReadOnly Property FilterString As String = ""
-        Public ReadOnly Property DisplayText As String
     End Class
 
     Public Class GridColumn
@@ -168,11 +165,6 @@ Namespace DevExpress.XtraGrid.Columns
                 _filter = If(value, New ColumnFilterInfo) : If View IsNot Nothing Then View.RefreshData()
             End Set
         End Property
-        Public ReadOnly Property AbsoluteIndex As Integer
-            Get
-                Return If(View Is Nothing, -1, View.Columns.IndexOf(Me))
-            End Get
-        End Property
         Friend Sub EditChanged()
             If View IsNot Nothing Then View.ApplyReadOnly(Me)
         End Sub
@@ -187,7 +179,6 @@ Namespace DevExpress.XtraGrid.Columns
     Public Class GridColumnCollection
         Inherits OwnedCollection(Of GridColumn)
         Private ReadOnly _view As ColumnView
-        Friend GroupCount As Integer
         Public Sub New(view As ColumnView)
             _view = view
         End Sub
