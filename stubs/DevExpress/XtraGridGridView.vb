@@ -13,20 +13,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
         RowFocus
         RowFullFocus
     End Enum
-    Public Enum GridMenuType
-        User
-        Column
-        Group
-        Summary
-        Row
-    End Enum
-
     Public Class InitNewRowEventArgs
         Inherits EventArgs
-        Public Sub New(rowHandle As Integer)
-            Me.RowHandle = rowHandle
-        End Sub
-        Public ReadOnly Property RowHandle As Integer
     End Class
     Public Class RowStyleEventArgs
         Inherits EventArgs
@@ -38,23 +26,19 @@ Namespace DevExpress.XtraGrid.Views.Grid
     End Class
     Public Class RowCellStyleEventArgs
         Inherits EventArgs
-        Public Sub New(rowHandle As Integer, column As GridColumn, cellValue As Object, appearance As AppearanceObject)
-            Me.RowHandle = rowHandle : Me.Column = column : Me.CellValue = cellValue : Me.Appearance = appearance
+        Public Sub New(rowHandle As Integer, column As GridColumn, appearance As AppearanceObject)
+            Me.RowHandle = rowHandle : Me.Column = column : Me.Appearance = appearance
         End Sub
         Public ReadOnly Property RowHandle As Integer
         Public ReadOnly Property Column As GridColumn
-        Public ReadOnly Property CellValue As Object
         Public ReadOnly Property Appearance As AppearanceObject
     End Class
     Public Class GridMenuEventArgs
         Inherits EventArgs
-        Public Sub New(menuType As GridMenuType, point As Point, hitInfo As GridHitInfo)
-            Me.MenuType = menuType : Me.Point = point : Me.HitInfo = hitInfo
+        Public Sub New(point As Point)
+            Me.Point = point
         End Sub
-        Public ReadOnly Property MenuType As GridMenuType
         Public ReadOnly Property Point As Point
-        Public ReadOnly Property HitInfo As GridHitInfo
-        Public Property Allow As Boolean = True
     End Class
 
     Public Class GridOptionsBase
@@ -195,13 +179,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
     End Class
     Public Class GridViewAppearances
         Public ReadOnly Property FocusedCell As New AppearanceObject
-        Public ReadOnly Property FocusedRow As New AppearanceObject
         Public ReadOnly Property SelectedRow As New AppearanceObject
         Public ReadOnly Property OddRow As New AppearanceObject
-        Public ReadOnly Property EvenRow As New AppearanceObject
-        Public ReadOnly Property Row As New AppearanceObject
-        Public ReadOnly Property HeaderPanel As New AppearanceObject
-        Public ReadOnly Property FooterPanel As New AppearanceObject
     End Class
 
     Public Class GridView
@@ -245,10 +224,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             For Each c In Columns
                 c.GroupIndex = -1
             Next
-            RefreshData()
-        End Sub
-        Public Sub CollapseAllGroups()
-            PostEditor()
             RefreshData()
         End Sub
         Friend Overrides ReadOnly Property Editable As Boolean
@@ -301,7 +276,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 If fc.Matches(GetRowCellValue(rowHandle, fc.Column)) Then CopyAppearance(fc.Appearance, a)
             Next
             RaiseEvent RowStyle(Me, New RowStyleEventArgs(rowHandle, a))
-            RaiseEvent RowCellStyle(Me, New RowCellStyleEventArgs(rowHandle, col, value, a))
+            RaiseEvent RowCellStyle(Me, New RowCellStyleEventArgs(rowHandle, col, a))
             RaiseEvent CustomDrawCell(Me, New RowCellCustomDrawEventArgs(rowHandle, col, value, GetDisplayText(col, value), a))
         End Sub
         Private Shared Sub CopyAppearance(src As AppearanceObject, dst As AppearanceObject)
@@ -316,9 +291,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private Sub OnGridMouseDown(sender As Object, e As MouseEventArgs)
             If e.Button <> MouseButtons.Right Then Return
             Dim pt = _grid.PointToClient(_grid.Grid.PointToScreen(e.Location))
-            Dim hi = CalcHitInfo(pt)
-            Dim t = If(hi.InColumn, GridMenuType.Column, If(hi.InRow, GridMenuType.Row, GridMenuType.User))
-            RaiseEvent ShowGridMenu(Me, New GridMenuEventArgs(t, pt, hi))
+            RaiseEvent ShowGridMenu(Me, New GridMenuEventArgs(pt))
         End Sub
         Public Function CalcHitInfo(pt As Point) As GridHitInfo
             Dim hi As New GridHitInfo
@@ -341,9 +314,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End Select
             Return hi
         End Function
-        Public Function CalcHitInfo(x As Integer, y As Integer) As GridHitInfo
-            Return CalcHitInfo(New Point(x, y))
-        End Function
     End Class
 End Namespace
 
@@ -364,26 +334,6 @@ Namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
         Public ReadOnly Property InRow As Boolean
             Get
                 Return HitTest = GridHitTest.RowCell OrElse HitTest = GridHitTest.RowIndicator
-            End Get
-        End Property
-        Public ReadOnly Property InRowCell As Boolean
-            Get
-                Return HitTest = GridHitTest.RowCell
-            End Get
-        End Property
-        Public ReadOnly Property InColumn As Boolean
-            Get
-                Return HitTest = GridHitTest.Column
-            End Get
-        End Property
-        Public ReadOnly Property InColumnPanel As Boolean
-            Get
-                Return HitTest = GridHitTest.Column OrElse HitTest = GridHitTest.ColumnPanel
-            End Get
-        End Property
-        Public ReadOnly Property IsValid As Boolean
-            Get
-                Return HitTest <> GridHitTest.None
             End Get
         End Property
     End Class

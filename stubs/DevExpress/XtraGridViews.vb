@@ -985,7 +985,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                 UpdateGridRow(h)
             End If
             ChangeFocus(h, True)
-            RaiseEvent InitNewRow(Me, New DevExpress.XtraGrid.Views.Grid.InitNewRowEventArgs(h))
+            RaiseEvent InitNewRow(Me, New DevExpress.XtraGrid.Views.Grid.InitNewRowEventArgs())
             UpdateGridRow(h)
             ' the form's editors show the values the new row was given
             Dim cm = FormPosition()
