@@ -277,7 +277,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Next
             RaiseEvent RowStyle(Me, New RowStyleEventArgs(rowHandle, a))
             RaiseEvent RowCellStyle(Me, New RowCellStyleEventArgs(rowHandle, col, a))
-            RaiseEvent CustomDrawCell(Me, New RowCellCustomDrawEventArgs(rowHandle, col, value, GetDisplayText(col, value), a))
+            RaiseEvent CustomDrawCell(Me, New RowCellCustomDrawEventArgs(col, a))
         End Sub
         Private Shared Sub CopyAppearance(src As AppearanceObject, dst As AppearanceObject)
             If src.BackColor <> Color.Empty Then dst.BackColor = src.BackColor

@@ -9,11 +9,6 @@ Imports DevExpress.XtraEditors.Controls
 Namespace DevExpress.XtraGrid.Views.Base
     Public Class FocusedRowChangedEventArgs
         Inherits EventArgs
-        Public Sub New(prevFocusedRowHandle As Integer, focusedRowHandle As Integer)
-            Me.PrevFocusedRowHandle = prevFocusedRowHandle : Me.FocusedRowHandle = focusedRowHandle
-        End Sub
-        Public ReadOnly Property PrevFocusedRowHandle As Integer
-        Public ReadOnly Property FocusedRowHandle As Integer
     End Class
     Public Class CellValueChangedEventArgs
         Inherits EventArgs
@@ -26,33 +21,27 @@ Namespace DevExpress.XtraGrid.Views.Base
     End Class
     Public Class RowAllowEventArgs
         Inherits EventArgs
-        Public Sub New(rowHandle As Integer, allow As Boolean)
-            Me.RowHandle = rowHandle : Me.Allow = allow
+        Public Sub New(allow As Boolean)
+            Me.Allow = allow
         End Sub
-        Public ReadOnly Property RowHandle As Integer
         Public Property Allow As Boolean
     End Class
     Public Class RowCellCustomDrawEventArgs
         Inherits EventArgs
-        Public Sub New(rowHandle As Integer, column As GridColumn, cellValue As Object, displayText As String, appearance As AppearanceObject)
-            Me.RowHandle = rowHandle : Me.Column = column : Me.CellValue = cellValue : Me.DisplayText = displayText : Me.Appearance = appearance
+        Public Sub New(column As GridColumn, appearance As AppearanceObject)
+            Me.Column = column : Me.Appearance = appearance
         End Sub
-        Public ReadOnly Property RowHandle As Integer
         Public ReadOnly Property Column As GridColumn
-        Public ReadOnly Property CellValue As Object
-        Public Property DisplayText As String
         Public ReadOnly Property Appearance As AppearanceObject
-        Public Property Handled As Boolean
     End Class
     Public Class CustomColumnSortEventArgs
         Inherits EventArgs
-        Public Sub New(column As GridColumn, value1 As Object, value2 As Object, sortOrder As ColumnSortOrder)
-            Me.Column = column : Me.Value1 = value1 : Me.Value2 = value2 : Me.SortOrder = sortOrder
+        Public Sub New(column As GridColumn, value1 As Object, value2 As Object)
+            Me.Column = column : Me.Value1 = value1 : Me.Value2 = value2
         End Sub
         Public ReadOnly Property Column As GridColumn
         Public ReadOnly Property Value1 As Object
         Public ReadOnly Property Value2 As Object
-        Public ReadOnly Property SortOrder As ColumnSortOrder
         Public Property Result As Integer
         Public Property Handled As Boolean
     End Class
@@ -77,8 +66,6 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Property Name As String = ""
         Public Event DoubleClick As EventHandler
         Public Event Click As EventHandler
-        Public Event KeyDown As KeyEventHandler
-        Public Event GotFocus As EventHandler
         Public Property GridControl As GridControl
             Get
                 Return _grid
@@ -102,14 +89,6 @@ Namespace DevExpress.XtraGrid.Views.Base
         Friend Sub RaiseClick(e As EventArgs)
             RaiseEvent Click(Me, e)
         End Sub
-        Friend Sub RaiseKeyDown(e As KeyEventArgs)
-            RaiseEvent KeyDown(Me, e)
-        End Sub
-        Friend Sub RaiseGotFocus(e As EventArgs)
-            RaiseEvent GotFocus(Me, e)
-        End Sub
-        Public Overridable Sub RefreshData()
-        End Sub
         Friend Overridable Sub Attach()
         End Sub
     End Class
@@ -127,12 +106,10 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public ReadOnly Property ActiveFilter As ViewFilter
         Public Event FocusedRowChanged(sender As Object, e As FocusedRowChangedEventArgs)
         Public Event CellValueChanged(sender As Object, e As CellValueChangedEventArgs)
-        Public Event CellValueChanging(sender As Object, e As CellValueChangedEventArgs)
         Public Event InitNewRow(sender As Object, e As DevExpress.XtraGrid.Views.Grid.InitNewRowEventArgs)
         Public Event ValidatingEditor(sender As Object, e As BaseContainerValidateEditorEventArgs)
         Public Event BeforeLeaveRow(sender As Object, e As RowAllowEventArgs)
         Public Event CustomColumnSort(sender As Object, e As CustomColumnSortEventArgs)
-        Public Event ShowingEditor(sender As Object, e As CancelEventArgs)
 
         Public Sub New()
             Columns = New GridColumnCollection(Me)
@@ -189,11 +166,6 @@ Namespace DevExpress.XtraGrid.Views.Base
                 Return If(_host, If(Grid Is Nothing, Nothing, Grid.EditingControl))
             End Get
         End Property
-        Public ReadOnly Property IsEditing As Boolean
-            Get
-                Return _host IsNot Nothing OrElse Grid IsNot Nothing AndAlso Grid.IsCurrentCellInEditMode
-            End Get
-        End Property
 
         ' ---- binding ----
         Friend Sub SetList(list As IList)
@@ -224,7 +196,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             RefreshData()
         End Sub
 
-        Public Overrides Sub RefreshData()
+        Public Sub RefreshData()
             If Grid IsNot Nothing AndAlso _inGrid > 0 AndAlso Grid.IsHandleCreated Then
                 If Not _refreshPending Then _refreshPending = True : Grid.BeginInvoke(New MethodInvoker(AddressOf RefreshData))
                 Return
@@ -278,7 +250,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             _items = _items.OrderBy(Function(x) x, Comparer(Of Object).Create(
                 Function(a, b)
                     For Each s In sorts
-                        Dim r = CompareValues(s.Column, GetItemValue(a, s.Column.FieldName), GetItemValue(b, s.Column.FieldName), s.SortOrder)
+                        Dim r = CompareValues(s.Column, GetItemValue(a, s.Column.FieldName), GetItemValue(b, s.Column.FieldName))
                         If r <> 0 Then Return If(s.SortOrder = ColumnSortOrder.Descending, -r, r)
                     Next
                     Return 0
@@ -291,9 +263,9 @@ Namespace DevExpress.XtraGrid.Views.Base
             If TypeOf _list Is DataView Then Return DirectCast(_list, DataView).Table
             Return Nothing
         End Function
-        Private Function CompareValues(col As GridColumn, v1 As Object, v2 As Object, order As ColumnSortOrder) As Integer
+        Private Function CompareValues(col As GridColumn, v1 As Object, v2 As Object) As Integer
             If col.SortMode = ColumnSortMode.Custom Then
-                Dim e As New CustomColumnSortEventArgs(col, v1, v2, order)
+                Dim e As New CustomColumnSortEventArgs(col, v1, v2)
                 RaiseEvent CustomColumnSort(Me, e)
                 If e.Handled Then Return e.Result
             End If
@@ -377,9 +349,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim drv = TryCast(GetRow(rowHandle), DataRowView)
             Return If(drv Is Nothing, Nothing, drv.Row)
         End Function
-        Public Function GetFocusedRow() As Object
-            Return GetRow(_focused)
-        End Function
         Public Function GetFocusedDataRow() As DataRow
             Return GetDataRow(_focused)
         End Function
@@ -390,21 +359,9 @@ Namespace DevExpress.XtraGrid.Views.Base
             If column Is Nothing Then Return Nothing
             Return GetItemValue(GetRow(rowHandle), column.FieldName)
         End Function
-        Public Function GetFocusedRowCellValue(fieldName As String) As Object
-            Return GetRowCellValue(_focused, fieldName)
-        End Function
-        Public Function GetFocusedRowCellValue(column As GridColumn) As Object
-            Return GetRowCellValue(_focused, column)
-        End Function
-        Public Function GetRowCellDisplayText(rowHandle As Integer, fieldName As String) As String
-            Return GetRowCellDisplayText(rowHandle, Columns(fieldName))
-        End Function
         Public Function GetRowCellDisplayText(rowHandle As Integer, column As GridColumn) As String
             If column Is Nothing Then Return ""
             Return GetDisplayText(column, GetRowCellValue(rowHandle, column))
-        End Function
-        Public Function GetFocusedRowCellDisplayText(column As GridColumn) As String
-            Return GetRowCellDisplayText(_focused, column)
         End Function
         Public Sub SetRowCellValue(rowHandle As Integer, fieldName As String, value As Object)
             SetRowCellValue(rowHandle, Columns(fieldName), value, fieldName)
@@ -424,12 +381,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Try
             UpdateGridRow(rowHandle)
             If column IsNot Nothing Then RaiseEvent CellValueChanged(Me, New CellValueChangedEventArgs(rowHandle, column, value))
-        End Sub
-        Public Sub SetFocusedRowCellValue(column As GridColumn, value As Object)
-            SetRowCellValue(_focused, column, value)
-        End Sub
-        Public Sub SetFocusedRowCellValue(fieldName As String, value As Object)
-            SetRowCellValue(_focused, fieldName, value)
         End Sub
 
         ' ---- display text ----
@@ -522,8 +473,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             AddHandler g.DataError, Sub(s, e) e.ThrowException = False
             AddHandler g.DoubleClick, Sub(s, e) RaiseDoubleClick(e)
             AddHandler g.Click, Sub(s, e) RaiseClick(e)
-            AddHandler g.KeyDown, Sub(s, e) RaiseKeyDown(e)
-            AddHandler g.GotFocus, Sub(s, e) RaiseGotFocus(e)
             AttachMore(g)
         End Sub
         Friend Overridable Sub AttachMore(g As DataGridView)
@@ -703,7 +652,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             If _fill > 0 OrElse Grid.CurrentCell Is Nothing Then Return
             Dim col = ColumnOf(Grid.CurrentCell.ColumnIndex)
             If TypeOf Grid.CurrentCell Is DataGridViewCheckBoxCell AndAlso Grid.IsCurrentCellDirty Then
-                RaiseEvent CellValueChanging(Me, New CellValueChangedEventArgs(_focused, col, Grid.CurrentCell.EditedFormattedValue))
                 ' a check editor posts at once: its value is validated before the cell takes it
                 Dim a As New BaseContainerValidateEditorEventArgs(Grid.CurrentCell.EditedFormattedValue)
                 RaiseEvent ValidatingEditor(Me, a)
@@ -745,15 +693,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Sub
         Private Sub OnCellBeginEdit(sender As Object, e As DataGridViewCellCancelEventArgs)
             If _fill > 0 Then Return
-            Dim a As New CancelEventArgs
-            _inGrid += 1
-            Try
-                RaiseEvent ShowingEditor(Me, a)
-            Finally
-                _inGrid -= 1
-            End Try
-            e.Cancel = a.Cancel
-            If a.Cancel OrElse ColumnOf(e.ColumnIndex).ColumnEdit Is Nothing OrElse TypeOf ColumnOf(e.ColumnIndex).ColumnEdit Is RepositoryItemCheckEdit Then Return
+            If ColumnOf(e.ColumnIndex).ColumnEdit Is Nothing OrElse TypeOf ColumnOf(e.ColumnIndex).ColumnEdit Is RepositoryItemCheckEdit Then Return
             e.Cancel = True
             ' ShowEditor has the editor at once (ActiveEditor), the grid's own edit start after its event
             If _showNow Then ShowHosted(e.RowIndex, ColumnOf(e.ColumnIndex)) Else Grid.BeginInvoke(New Action(Of Integer, GridColumn)(AddressOf ShowHosted), e.RowIndex, ColumnOf(e.ColumnIndex))
@@ -816,7 +756,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             _inGrid += 1
             Try
                 If _focused >= 0 AndAlso _focused < _items.Count Then
-                    Dim a As New RowAllowEventArgs(_focused, True)
+                    Dim a As New RowAllowEventArgs(True)
                     RaiseEvent BeforeLeaveRow(Me, a)
                     If Not a.Allow OrElse Not CommitRow(_focused) Then
                         Grid.BeginInvoke(New Action(Of Integer)(AddressOf RevertFocus), _focused)
@@ -861,7 +801,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                 If value = _focused OrElse value < 0 AndAlso value <> GridControl.InvalidRowHandle Then Return
                 If value >= _items.Count Then value = _items.Count - 1
                 If _focused >= 0 AndAlso _focused <> value Then
-                    Dim a As New RowAllowEventArgs(_focused, True)
+                    Dim a As New RowAllowEventArgs(True)
                     RaiseEvent BeforeLeaveRow(Me, a)
                     If Not a.Allow Then Return
                     Dim item = GetRow(value)
@@ -890,10 +830,9 @@ Namespace DevExpress.XtraGrid.Views.Base
                 End If
             End If
             If value = _focused Then Return
-            Dim prev = _focused
             _focused = value
             SyncPosition()
-            RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prev, value))
+            RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs())
         End Sub
         ' As DevExpress: the focused row is the position of the form's CurrencyManager, so editors bound to the same source show it.
         Private Sub SyncPosition()
@@ -945,19 +884,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim h = _items.IndexOf(_list(listSourceRowIndex))
             Return If(h < 0, GridControl.InvalidRowHandle, h)
         End Function
-        Public Function GetVisibleIndex(rowHandle As Integer) As Integer
-            Return If(IsValidRowHandle(rowHandle), rowHandle, -1)
-        End Function
-        Public Function GetDataSourceRowIndex(rowHandle As Integer) As Integer
-            Dim item = GetRow(rowHandle)
-            Return If(item Is Nothing OrElse _list Is Nothing, -1, _list.IndexOf(item))
-        End Function
         Public Function IsGroupRow(rowHandle As Integer) As Boolean
             Return rowHandle < 0 AndAlso rowHandle > GridControl.AutoFilterRowHandle
-        End Function
-        Public Function IsNewItemRow(rowHandle As Integer) As Boolean
-            Dim drv = TryCast(GetRow(rowHandle), DataRowView)
-            Return drv IsNot Nothing AndAlso drv.IsNew
         End Function
 
         Public Sub AddNewRow()
@@ -1046,9 +974,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim drv = TryCast(GetRow(_focused), DataRowView)
             If drv IsNot Nothing AndAlso (drv.IsNew OrElse drv.IsEdit) Then drv.CancelEdit() : RefreshData()
         End Sub
-        Public Sub RefreshRow(rowHandle As Integer)
-            UpdateGridRow(rowHandle)
-        End Sub
 
         Public Property FocusedColumn As GridColumn
             Get
@@ -1082,9 +1007,6 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Sub SelectAll()
             If Grid IsNot Nothing Then Grid.SelectAll()
         End Sub
-        Public Sub ClearSelection()
-            If Grid IsNot Nothing Then Grid.ClearSelection()
-        End Sub
         Public Function GetSelectedRows() As Integer()
             If Grid Is Nothing Then Return If(_focused >= 0, {_focused}, New Integer() {})
             Dim l As New List(Of Integer)
@@ -1100,14 +1022,6 @@ Namespace DevExpress.XtraGrid.Views.Base
                 Return GetSelectedRows().Length
             End Get
         End Property
-        Public Sub ClearSorting()
-            SortInfo.Clear()
-        End Sub
-        Public Sub BeginUpdate()
-        End Sub
-        Public Sub EndUpdate()
-            RefreshData()
-        End Sub
 
         ' ---- export and layout ----
         Private Sub ExportText(path As String, sep As String, header As Boolean)
@@ -1120,25 +1034,13 @@ Namespace DevExpress.XtraGrid.Views.Base
                 Next
             End Using
         End Sub
-        Public Sub ExportToText(filePath As String)
-            ExportText(filePath, vbTab, True)
-        End Sub
         Public Sub ExportToText(filePath As String, separator As String)
             ExportText(filePath, separator, True)
-        End Sub
-        Public Sub ExportToCsv(filePath As String)
-            ExportText(filePath, ";", True)
         End Sub
         Public Sub ExportToXls(filePath As String)
             ExportText(filePath, vbTab, True)
         End Sub
-        Public Sub ExportToXlsx(filePath As String)
-            ExportText(filePath, vbTab, True)
-        End Sub
         Public Sub ExportToPdf(filePath As String)
-            ExportText(filePath, vbTab, True)
-        End Sub
-        Public Sub ExportToHtml(filePath As String)
             ExportText(filePath, vbTab, True)
         End Sub
 
