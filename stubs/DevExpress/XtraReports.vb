@@ -162,10 +162,8 @@ Namespace DevExpress.XtraReports.UI
         Public Property Padding As PaddingInfo
         Public Property TextAlignment As TextAlignment
         Public Property KeepTogether As Boolean
-        Public Property CanGrow As Boolean = True
         Public Property CanShrink As Boolean
         Public Property WordWrap As Boolean = True
-        Public Property StyleName As String = ""
         Public Property OddStyleName As String = ""
         Public Property EvenStyleName As String = ""
         Public ReadOnly Property ParentStyleUsing As New StyleUsing
@@ -299,8 +297,6 @@ Namespace DevExpress.XtraReports.UI
     End Class
 
     Public Class GroupField
-        Public Sub New()
-        End Sub
         Public Sub New(fieldName As String)
             Me.New(fieldName, XRColumnSortOrder.Ascending)
         End Sub
@@ -424,30 +420,12 @@ Namespace DevExpress.XtraReports.UI
             Return _document
         End Function
 
-        Public Sub Print()
-            PrintingSystem.Print()
-        End Sub
-
         Public Function PrintDialog() As DialogResult
             Return PrintingSystem.PrintDlg()
         End Function
 
-        Public Sub ShowPreview()
-            PrintingSystem.Print()
-            PreviewForm().Show()
-        End Sub
-
-        Public Sub ShowPreviewDialog()
-            PrintingSystem.Print()
-            PreviewForm().ShowDialog()
-        End Sub
-
         Public Sub ShowDesigner()
             PreviewForm().Show()
-        End Sub
-
-        Public Sub ShowDesignerDialog()
-            PreviewForm().ShowDialog()
         End Sub
 
         Private Function PreviewForm() As DevExpress.XtraPrinting.Preview.PrintPreviewFormEx
@@ -459,21 +437,6 @@ Namespace DevExpress.XtraReports.UI
 
         Public Sub ExportToPdf(path As String)
             PrintingSystem.ExportToPdf(path)
-        End Sub
-        Public Sub ExportToPdf(stream As System.IO.Stream)
-            PrintingSystem.ExportToPdf(stream)
-        End Sub
-        Public Sub ExportToXls(path As String)
-            PrintingSystem.ExportToXls(path)
-        End Sub
-        Public Sub ExportToRtf(path As String)
-            PrintingSystem.ExportToRtf(path)
-        End Sub
-        Public Sub ExportToHtml(path As String)
-            PrintingSystem.ExportToHtml(path)
-        End Sub
-        Public Sub ExportToText(path As String)
-            PrintingSystem.ExportToText(path)
         End Sub
     End Class
 
