@@ -93,7 +93,7 @@ Namespace DevExpress.Utils
 
     Public Class AppearanceOptions
         Friend Owner As AppearanceObject
-        Private _b, _f, _fo, _t, _i, _bc As Boolean
+        Private _b, _f, _fo, _t, _i As Boolean
         Private Sub Chg()
             If Owner IsNot Nothing Then Owner.OnChanged()
         End Sub
@@ -135,14 +135,6 @@ Namespace DevExpress.Utils
             End Get
             Set(value As Boolean)
                 _i = value : Chg()
-            End Set
-        End Property
-        Public Property UseBorderColor As Boolean
-            Get
-                Return _bc
-            End Get
-            Set(value As Boolean)
-                _bc = value : Chg()
             End Set
         End Property
     End Class
