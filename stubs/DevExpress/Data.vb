@@ -14,7 +14,6 @@ Namespace DevExpress.Data
         DateTime
         [String]
         [Boolean]
-        [Object]
     End Enum
 
     Public Enum SummaryItemType
