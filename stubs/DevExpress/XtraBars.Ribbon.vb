@@ -10,15 +10,12 @@ Namespace DevExpress.XtraBars.Ribbon
         [Default] = 0
         Large = 1
         SmallWithText = 2
-        SmallWithoutText = 4
         All = 7
     End Enum
 
     Public Enum ShowPageHeadersMode
         [Default]
-        Show
         Hide
-        ShowOnMultiplePages
     End Enum
 
     ' The manager of a ribbon's items: the sender of their ItemClick.
