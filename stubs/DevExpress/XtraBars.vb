@@ -32,25 +32,18 @@ Namespace DevExpress.XtraBars
         Top
         Right
         Bottom
-        Standalone
     End Enum
 
     <Flags>
     Public Enum BarCanDockStyle
-        Floating = 1
-        Left = 2
         Top = 4
-        Right = 8
         Bottom = 16
-        Standalone = 32
         All = 63
     End Enum
 
     Public Enum BarItemCaptionAlignment
         Bottom
-        Left
         Right
-        Top
     End Enum
 
     Public Enum BarButtonStyle
@@ -62,9 +55,7 @@ Namespace DevExpress.XtraBars
 
     Public Enum MenuDrawMode
         [Default]
-        SmallImagesText
         LargeImagesText
-        LargeImagesTextDescription
     End Enum
 
     Public Delegate Sub ItemClickEventHandler(sender As Object, e As ItemClickEventArgs)
