@@ -9,15 +9,9 @@ Namespace DevExpress.XtraEditors
 
     Public Enum ImageLocation
         [Default]
-        TopLeft
         TopCenter
-        TopRight
-        MiddleLeft
         MiddleCenter
         MiddleRight
-        BottomLeft
-        BottomCenter
-        BottomRight
     End Enum
 
     Public Enum LabelAutoSizeMode
@@ -29,22 +23,16 @@ Namespace DevExpress.XtraEditors
 
     Public Enum LineLocation
         [Default]
-        Left
-        Right
-        Top
         Bottom
-        Center
     End Enum
 
     Public Enum LabelLineOrientation
         [Default]
         Horizontal
-        Vertical
     End Enum
 
     Public Enum NavigatorButtonsTextLocation
         None
-        Begin
         Center
         [End]
     End Enum
