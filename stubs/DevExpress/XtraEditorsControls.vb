@@ -34,9 +34,6 @@ Namespace DevExpress.XtraEditors.Controls
         [Default]
         NoBorder
         Simple
-        Flat
-        HotFlat
-        UltraFlat
         Style3D
         Office2003
     End Enum
@@ -49,23 +46,8 @@ Namespace DevExpress.XtraEditors.Controls
 
     Public Enum CheckStyles
         Standard
-        Radio
         UserDefined
-        Style1
-        Style2
-        Style3
-        Style4
-        Style5
-        Style6
-        Style7
-        Style8
-        Style9
-        Style10
-        Style11
-        Style12
-        Style13
         Style14
-        Style15
         Style16
     End Enum
 
@@ -78,8 +60,6 @@ Namespace DevExpress.XtraEditors.Controls
     Public Enum SearchMode
         OnlyInPopup
         AutoComplete
-        AutoFilter
-        AutoSearch
     End Enum
 
     Public Enum PictureSizeMode
