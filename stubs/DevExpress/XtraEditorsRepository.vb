@@ -12,15 +12,10 @@ Namespace DevExpress.XtraEditors.Mask
         DateTime
         DateTimeAdvancingCaret
         Numeric
-        RegEx
-        Regular
-        Simple
-        Custom
     End Enum
 
     Public Enum AutoCompleteType
         [Default]
-        None
         Strong
         Optimistic
     End Enum
