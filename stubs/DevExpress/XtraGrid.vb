@@ -8,7 +8,6 @@ Imports DevExpress.XtraGrid.Views.Base
 Namespace DevExpress.XtraGrid
     Public Enum ColumnSortMode
         [Default]
-        Value
         DisplayText
         Custom
     End Enum
@@ -26,7 +25,6 @@ Namespace DevExpress.XtraGrid
         Greater
         GreaterOrEqual
         LessOrEqual
-        Expression
     End Enum
 
     Public Class GridColumnSummaryItem
