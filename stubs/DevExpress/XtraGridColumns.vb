@@ -11,9 +11,7 @@ Namespace DevExpress.XtraGrid.Columns
     End Enum
     Public Enum ColumnFilterType
         None
-        Value
         Custom
-        AutoFilter
     End Enum
 
     Public Class OptionsColumn
