@@ -11,7 +11,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         None
         CellFocus
         RowFocus
-        RowFullFocus
     End Enum
     Public Class InitNewRowEventArgs
         Inherits EventArgs
