@@ -8,7 +8,6 @@ Namespace DevExpress.XtraReports
     Public Enum ScriptLanguage
         CSharp
         VisualBasic
-        JScript
     End Enum
 
 End Namespace
@@ -33,7 +32,6 @@ Namespace DevExpress.XtraReports.UI
     Public Enum XRColumnSortOrder
         None
         Ascending
-        Descending
     End Enum
 
     Public Class XRControlCollection
