@@ -137,13 +137,10 @@ Namespace DevExpress.XtraEditors.Controls
         Private Sub Chg()
             RaiseEvent Changed(Me, EventArgs.Empty)
         End Sub
-        Public Property Caption As String
+        Public ReadOnly Property Caption As String
             Get
                 Return _caption
             End Get
-            Set(value As String)
-                _caption = If(value, "") : Chg()
-            End Set
         End Property
         Public Property Enabled As Boolean
             Get
@@ -153,21 +150,15 @@ Namespace DevExpress.XtraEditors.Controls
                 _enabled = value : Chg()
             End Set
         End Property
-        Public Property Visible As Boolean
+        Public ReadOnly Property Visible As Boolean
             Get
                 Return _visible
             End Get
-            Set(value As Boolean)
-                _visible = value : Chg()
-            End Set
         End Property
-        Public Property Image As Image
+        Public ReadOnly Property Image As Image
             Get
                 Return _image
             End Get
-            Set(value As Image)
-                _image = value : Chg()
-            End Set
         End Property
         Public ReadOnly Property Index As Integer
             Get
