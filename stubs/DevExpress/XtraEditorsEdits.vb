@@ -618,13 +618,10 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
 
-        Public Property DateTime As Date
+        Public ReadOnly Property DateTime As Date
             Get
                 Return ValueAsDate()
             End Get
-            Set(value As Date)
-                EditValue = value
-            End Set
         End Property
 
         Private Function InRange(d As Date) As Boolean
@@ -944,13 +941,10 @@ Namespace DevExpress.XtraEditors
         End Function
 
 
-        Public Property ItemIndex As Integer
+        Public ReadOnly Property ItemIndex As Integer
             Get
                 Return Properties.GetDataSourceRowIndex(Properties.ValueMember, _value)
             End Get
-            Set(value As Integer)
-                EditValue = Properties.GetDataSourceValue(Properties.ValueMember, value)
-            End Set
         End Property
 
         Protected Overrides ReadOnly Property ShowsEditText As Boolean
@@ -1415,13 +1409,10 @@ Namespace DevExpress.XtraEditors
             Return tb
         End Function
 
-        Public Property Value As Integer
+        Public ReadOnly Property Value As Integer
             Get
                 Return CInt(_value)
             End Get
-            Set(value As Integer)
-                EditValue = value
-            End Set
         End Property
 
         Protected Overrides Sub ApplyProperties()
