@@ -639,13 +639,10 @@ Namespace DevExpress.XtraEditors.Repository
         Private _min As Integer
         Private _max As Integer = 100
         Public Property [Step] As Integer = 10
-        Public Property Minimum As Integer
+        Public ReadOnly Property Minimum As Integer
             Get
                 Return _min
             End Get
-            Set(value As Integer)
-                _min = value : OnPropertiesChanged()
-            End Set
         End Property
         Public Property Maximum As Integer
             Get
