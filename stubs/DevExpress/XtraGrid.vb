@@ -166,13 +166,10 @@ Namespace DevExpress.XtraGrid
                 _ds = value : BindView()
             End Set
         End Property
-        Public Property DataMember As String
+        Public ReadOnly Property DataMember As String
             Get
                 Return _dm
             End Get
-            Set(value As String)
-                _dm = If(value, "") : BindView()
-            End Set
         End Property
         Public Property MainView As BaseView
             Get
