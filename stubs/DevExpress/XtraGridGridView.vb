@@ -92,21 +92,15 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 SetValue(_footer, value)
             End Set
         End Property
-        Public Property ColumnAutoWidth As Boolean
+        Public ReadOnly Property ColumnAutoWidth As Boolean
             Get
                 Return _autoWidth
             End Get
-            Set(value As Boolean)
-                SetValue(_autoWidth, value)
-            End Set
         End Property
-        Public Property ShowColumnHeaders As Boolean
+        Public ReadOnly Property ShowColumnHeaders As Boolean
             Get
                 Return _headers
             End Get
-            Set(value As Boolean)
-                SetValue(_headers, value)
-            End Set
         End Property
     End Class
     Public Class GridOptionsSelection
