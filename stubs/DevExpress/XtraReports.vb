@@ -187,22 +187,16 @@ Namespace DevExpress.XtraReports.UI
             End Set
         End Property
 
-        Public Property Left As Integer
+        Public ReadOnly Property Left As Integer
             Get
                 Return Location.X
             End Get
-            Set(value As Integer)
-                Location = New Point(value, Location.Y)
-            End Set
         End Property
 
-        Public Property Top As Integer
+        Public ReadOnly Property Top As Integer
             Get
                 Return Location.Y
             End Get
-            Set(value As Integer)
-                Location = New Point(Location.X, value)
-            End Set
         End Property
 
         ' Children for the search and the renderer: controls, and bands of a report or detail report.
