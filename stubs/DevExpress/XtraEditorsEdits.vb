@@ -99,7 +99,7 @@ Namespace DevExpress.XtraEditors
                 If Not fromUser Then UpdateDisplay()
                 Return True
             End If
-            Dim a As New ChangingEventArgs(_value, v)
+            Dim a As New ChangingEventArgs(v)
             _props.RaiseEditValueChanging(Me, a)
             If a.Cancel Then
                 UpdateDisplay()
@@ -189,9 +189,6 @@ Namespace DevExpress.XtraEditors
 
         Public Shadows Sub [Select]()
             If Inner IsNot Nothing Then Inner.Select() Else MyBase.Select()
-        End Sub
-
-        Public Overridable Sub SelectAll()
         End Sub
 
         Public Overridable Sub DeselectAll()
@@ -296,10 +293,6 @@ Namespace DevExpress.XtraEditors
                 EditValue = v
             End Set
         End Property
-
-        Public Overrides Sub SelectAll()
-            Box.SelectAll()
-        End Sub
 
         Public Overrides Sub DeselectAll()
             Box.DeselectAll()
@@ -539,36 +532,36 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Public Sub ClosePopup()
-            ClosePopup(True, PopupCloseMode.Normal)
+            ClosePopup(True)
         End Sub
 
         Public Sub CancelPopup()
-            ClosePopup(False, PopupCloseMode.Cancel)
+            ClosePopup(False)
         End Sub
 
-        Protected Sub ClosePopup(accept As Boolean, mode As PopupCloseMode)
+        Protected Sub ClosePopup(accept As Boolean)
             If Not IsPopupOpen Then Return
             Dim v = If(accept, GetPopupValue(_host.Control), _value)
             _closing = True
             _dd.Close()
             _closing = False
-            FinishClose(v, accept, mode)
+            FinishClose(v, accept)
         End Sub
 
-        Private Sub FinishClose(v As Object, accept As Boolean, mode As PopupCloseMode)
-            Dim e As New CloseUpEventArgs(v, accept, mode)
+        Private Sub FinishClose(v As Object, accept As Boolean)
+            Dim e As New CloseUpEventArgs(v, accept)
             Properties.RaiseCloseUp(Me, e)
             If e.AcceptValue Then SetEditValue(e.Value, False)
-            Properties.RaiseClosed(Me, New ClosedEventArgs(mode))
+            Properties.RaiseClosed(Me, New ClosedEventArgs())
             If Box.CanFocus Then Box.Focus()
         End Sub
 
         Private Sub DropDownClosed(sender As Object, e As ToolStripDropDownClosedEventArgs)
             If _closing Then Return
             If AcceptOnOuterClose Then
-                FinishClose(GetPopupValue(_host.Control), True, PopupCloseMode.Immediate)
+                FinishClose(GetPopupValue(_host.Control), True)
             Else
-                FinishClose(_value, False, PopupCloseMode.Cancel)
+                FinishClose(_value, False)
             End If
         End Sub
 
@@ -603,9 +596,9 @@ Namespace DevExpress.XtraEditors
         Protected Sub HookPopupKeys(c As Control)
             AddHandler c.KeyDown, Sub(s, e)
                                       If e.KeyCode = Keys.Enter Then
-                                          ClosePopup(True, PopupCloseMode.Normal) : e.Handled = True
+                                          ClosePopup(True) : e.Handled = True
                                       ElseIf e.KeyCode = Keys.Escape Then
-                                          ClosePopup(False, PopupCloseMode.Cancel) : e.Handled = True
+                                          ClosePopup(False) : e.Handled = True
                                       End If
                                   End Sub
         End Sub
@@ -625,25 +618,10 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
 
-        Public Custom Event DateTimeChanged As EventHandler
-            AddHandler(value As EventHandler)
-                AddHandler Properties.DateTimeChanged, value
-            End AddHandler
-            RemoveHandler(value As EventHandler)
-                RemoveHandler Properties.DateTimeChanged, value
-            End RemoveHandler
-            RaiseEvent(sender As Object, e As EventArgs)
-                Properties.RaiseDateTimeChanged(sender, e)
-            End RaiseEvent
-        End Event
-
-        Public Property DateTime As Date
+        Public ReadOnly Property DateTime As Date
             Get
                 Return ValueAsDate()
             End Get
-            Set(value As Date)
-                EditValue = value
-            End Set
         End Property
 
         Private Function InRange(d As Date) As Boolean
@@ -668,7 +646,7 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Function CreatePopupControl() As Control
             Dim mc As New MonthCalendar With {.MaxSelectionCount = 1}
-            AddHandler mc.DateSelected, Sub(s, e) ClosePopup(True, PopupCloseMode.Normal)
+            AddHandler mc.DateSelected, Sub(s, e) ClosePopup(True)
             HookPopupKeys(mc)
             Return mc
         End Function
@@ -830,7 +808,7 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Function CreatePopupControl() As Control
             Dim lb As New ListBox With {.IntegralHeight = False, .BorderStyle = BorderStyle.FixedSingle}
-            AddHandler lb.MouseClick, Sub(s, e) If lb.IndexFromPoint(e.Location) >= 0 Then ClosePopup(True, PopupCloseMode.Normal)
+            AddHandler lb.MouseClick, Sub(s, e) If lb.IndexFromPoint(e.Location) >= 0 Then ClosePopup(True)
             HookPopupKeys(lb)
             Return lb
         End Function
@@ -963,13 +941,10 @@ Namespace DevExpress.XtraEditors
         End Function
 
 
-        Public Property ItemIndex As Integer
+        Public ReadOnly Property ItemIndex As Integer
             Get
                 Return Properties.GetDataSourceRowIndex(Properties.ValueMember, _value)
             End Get
-            Set(value As Integer)
-                EditValue = Properties.GetDataSourceValue(Properties.ValueMember, value)
-            End Set
         End Property
 
         Protected Overrides ReadOnly Property ShowsEditText As Boolean
@@ -1031,7 +1006,7 @@ Namespace DevExpress.XtraEditors
 
         Protected Overrides Function CreatePopupControl() As Control
             Dim lv As New ListView With {.View = View.Details, .FullRowSelect = True, .MultiSelect = False, .HideSelection = False}
-            AddHandler lv.MouseClick, Sub(s, e) If lv.GetItemAt(e.X, e.Y) IsNot Nothing Then ClosePopup(True, PopupCloseMode.Normal)
+            AddHandler lv.MouseClick, Sub(s, e) If lv.GetItemAt(e.X, e.Y) IsNot Nothing Then ClosePopup(True)
             HookPopupKeys(lv)
             Return lv
         End Function
@@ -1377,10 +1352,6 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
-        Public Sub PerformStep()
-            Position += Properties.Step
-        End Sub
-
 
         Protected Overrides Sub ApplyProperties()
             Bar.Minimum = Math.Min(Properties.Minimum, Properties.Maximum)
@@ -1438,13 +1409,10 @@ Namespace DevExpress.XtraEditors
             Return tb
         End Function
 
-        Public Property Value As Integer
+        Public ReadOnly Property Value As Integer
             Get
                 Return CInt(_value)
             End Get
-            Set(value As Integer)
-                EditValue = value
-            End Set
         End Property
 
         Protected Overrides Sub ApplyProperties()

@@ -12,15 +12,10 @@ Namespace DevExpress.XtraEditors.Mask
         DateTime
         DateTimeAdvancingCaret
         Numeric
-        RegEx
-        Regular
-        Simple
-        Custom
     End Enum
 
     Public Enum AutoCompleteType
         [Default]
-        None
         Strong
         Optimistic
     End Enum
@@ -116,7 +111,6 @@ Namespace DevExpress.XtraEditors.Repository
         Private _border As BorderStyles
         Protected Initializing As Integer
         Public Property Name As String = ""
-        Public Property Tag As Object
         Public Property AutoHeight As Boolean = True
         Public Property AllowFocused As Boolean = True
         Public Property UseParentBackground As Boolean
@@ -340,7 +334,6 @@ Namespace DevExpress.XtraEditors.Repository
         Public Event SelectedIndexChanged As EventHandler
         Public ReadOnly Property Items As New ComboBoxItemCollection
         Public Property DropDownRows As Integer = 7
-        Public Property Sorted As Boolean
         Public Sub New()
             AddHandler Items.CollectionChanged, AddressOf OnSubChanged
         End Sub
@@ -646,13 +639,10 @@ Namespace DevExpress.XtraEditors.Repository
         Private _min As Integer
         Private _max As Integer = 100
         Public Property [Step] As Integer = 10
-        Public Property Minimum As Integer
+        Public ReadOnly Property Minimum As Integer
             Get
                 Return _min
             End Get
-            Set(value As Integer)
-                _min = value : OnPropertiesChanged()
-            End Set
         End Property
         Public Property Maximum As Integer
             Get

@@ -8,7 +8,6 @@ Imports DevExpress.XtraGrid.Views.Base
 Namespace DevExpress.XtraGrid
     Public Enum ColumnSortMode
         [Default]
-        Value
         DisplayText
         Custom
     End Enum
@@ -26,13 +25,11 @@ Namespace DevExpress.XtraGrid
         Greater
         GreaterOrEqual
         LessOrEqual
-        Expression
     End Enum
 
     Public Class GridColumnSummaryItem
         Public Property SummaryType As SummaryItemType = SummaryItemType.None
         Public Property DisplayFormat As String = ""
-        Public Property FieldName As String = ""
     End Class
 
     Public Class StyleFormatCondition
@@ -92,14 +89,6 @@ Namespace DevExpress.XtraGrid
                 Item.Enabled = value
             End Set
         End Property
-        Public Property Hint As String
-            Get
-                Return Item.ToolTipText
-            End Get
-            Set(value As String)
-                Item.ToolTipText = value
-            End Set
-        End Property
     End Class
     Public Class GridControlNavigatorButtons
         Public ReadOnly Property First As GridNavigatorButton
@@ -142,7 +131,6 @@ Namespace DevExpress.XtraGrid
         Inherits UserControl
         Implements ISupportInitialize
         Public Const InvalidRowHandle As Integer = Integer.MinValue
-        Public Const NewItemRowHandle As Integer = Integer.MinValue + 1
         Public Const AutoFilterRowHandle As Integer = Integer.MinValue + 2
         Friend ReadOnly Grid As New DataGridView With {.Dock = DockStyle.Fill, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False,
             .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .EditMode = DataGridViewEditMode.EditOnKeystrokeOrF2,
@@ -178,13 +166,10 @@ Namespace DevExpress.XtraGrid
                 _ds = value : BindView()
             End Set
         End Property
-        Public Property DataMember As String
+        Public ReadOnly Property DataMember As String
             Get
                 Return _dm
             End Get
-            Set(value As String)
-                _dm = If(value, "") : BindView()
-            End Set
         End Property
         Public Property MainView As BaseView
             Get
@@ -202,11 +187,6 @@ Namespace DevExpress.XtraGrid
             End Set
         End Property
         Public ReadOnly Property FocusedView As BaseView
-            Get
-                Return _main
-            End Get
-        End Property
-        Public ReadOnly Property DefaultView As BaseView
             Get
                 Return _main
             End Get
@@ -263,9 +243,7 @@ End Namespace
 
 Namespace DevExpress.XtraGrid.Design
     Public Class XViewsPrinting
-        Public ReadOnly Property Grid As GridControl
         Public Sub New(grid As GridControl, preview As Boolean)
-            Me.Grid = grid
         End Sub
     End Class
 End Namespace
