@@ -670,6 +670,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                 UpdateGridRow(e.RowIndex) : Return
             End If
             _hasPushed = False
+            Dim was = GetItemValue(_items(e.RowIndex), col.FieldName)
             _inGrid += 1
             Try
                 _busy += 1
@@ -681,7 +682,8 @@ Namespace DevExpress.XtraGrid.Views.Base
                     _busy -= 1
                 End Try
                 RaiseEvent CellValueChanged(Me, New CellValueChangedEventArgs(e.RowIndex, col, v))
-                If TypeOf col.ColumnEdit Is RepositoryItemCheckEdit Then
+                ' the check editor's events come once per change of the value (the grid commits the same value again)
+                If TypeOf col.ColumnEdit Is RepositoryItemCheckEdit AndAlso Not ValuesEqual(was, v) Then
                     Dim ed = col.ColumnEdit.CreateEditor()
                     SetSilently(ed, col, Not CBool(If(IsDBNull(v) OrElse v Is Nothing, False, v)))
                     ed.EditValue = v
