@@ -496,12 +496,12 @@ Public Class Kontierungsdaten
 
         Try
             With _gridview
-                ' Die fokussierte Zeile deselektieren
-                .UnselectRow(.FocusedRowHandle)
-
-                ' SelectRow and DeleteSelectedRows need MultiSelect. The rows are deleted in one
+                ' UnselectRow, SelectRow and DeleteSelectedRows need MultiSelect. The rows are deleted in one
                 ' call after the loop, so row handles do not shift while the loop runs.
                 .OptionsSelection.MultiSelect = True
+
+                ' Die fokussierte Zeile deselektieren
+                .UnselectRow(.FocusedRowHandle)
 
                 ' Die gefilterten Zeilen in der Grafik selektieren
                 For j As Integer = 0 To .RowCount - 1
