@@ -62,7 +62,7 @@ Public Module Hilfsfunktionen
         Return "#" & CDate(datum).ToString("MM\/dd\/yyyy", CultureInfo.InvariantCulture) & "#"
     End Function
 
-    ' Länder mit Pauschalen gültig ab dem Datum; ohne Datum alle Länder, für die es Pauschalen gibt
+    ' Länder, deren Pauschalen am Datum gelten; ohne Datum alle Länder, für die es Pauschalen gibt
     Public Function Laender(ByVal gueltigAb As String) As DataTable
         Dim dt As New DataTable("LND")
         Dim conn As New OleDbConnection(ConnPauschalen)
@@ -72,7 +72,7 @@ Public Module Hilfsfunktionen
         If gueltigAb = "" Then
             sql &= " WHERE(P.LandID Is Not Null And Name Is Not null)"
         Else
-            sql &= " WHERE(P.gültigAB >= ? And Name Is Not null)"
+            sql &= " WHERE(P.gültigAB <= ? And Name Is Not null)"
             cmd.Parameters.AddWithValue("@gueltigAb", CDate(gueltigAb))
         End If
         sql &= " group by L.Name, L.WaeISOCode, L.Waehrung, L.LandISO2 order by IIf(Min(L.LandID)=1,Min(L.LandID),Name)"

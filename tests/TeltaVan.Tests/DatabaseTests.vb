@@ -111,7 +111,7 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub CountryListsFollowTheAllowancesValidFromTheYear()
+    Public Sub CountryListsHoldTheCountriesWhoseAllowancesAreInForce()
         ' all countries, Germany (LandID 1) first, the rest by name with umlauts beside their letters
         DBDaten.CreatePauschalen()
         Dim names = Function(t As DataTable) t.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Name"))).ToList()
@@ -120,12 +120,9 @@ Public Class DatabaseTests
         Assert.Equal("Deutschland", all(0))
         Assert.True(all.IndexOf("Niederlande") < all.IndexOf("Österreich") AndAlso all.IndexOf("Österreich") < all.IndexOf("Polen"))
         Assert.Equal(all, names(Laender("")))
-        ' from 2021 only the countries with rates from then on: Germany's last rates are from 2020
-        DBDaten.RefreshLänderListe(2021)
-        Dim from2021 As List(Of String) = names(DBDaten.DSPauschalen.Tables("LND"))
-        Assert.Equal(all.Skip(1), from2021)
-        Assert.Equal(from2021, names(Laender("01.01.2021")))
-        Assert.Equal(all, names(Laender("01.01.2020")))
+        ' on a date, the countries with rates in force then: Germany's from 2010 on, the others' from 2021 on
+        Assert.Equal(all, names(Laender("01.07.2026")))
+        Assert.Equal({"Deutschland"}, names(Laender("31.12.2020")))
     End Sub
 
     <Fact>
