@@ -28,8 +28,15 @@ Module Driver
         ' The program runs in a domain of its own, so that it is the entry assembly there and its .config is read.
         Dim program As String = Path.GetFullPath(Environment.GetEnvironmentVariable("PROGRAM"))
         Dim domain As AppDomain = AppDomain.CreateDomain("program", Nothing, New AppDomainSetup With {.ApplicationBase = Path.GetDirectoryName(program), .ConfigurationFile = program & ".config"})
+        ' Its command line names the program, not the driver, as when it is started itself: Mono's
+        ' Application.ExecutablePath is its first entry, whose file version the program reads as its own.
+        mono_runtime_set_main_args(args.Length + 1, {program}.Concat(args).ToArray())
         domain.DoCallBack(AddressOf StartActing)
         Return domain.ExecuteAssembly(program, args)
+    End Function
+
+    <Runtime.InteropServices.DllImport("__Internal")>
+    Private Function mono_runtime_set_main_args(ByVal argc As Integer, ByVal argv() As String) As Integer
     End Function
 
     Private Sub StartActing()

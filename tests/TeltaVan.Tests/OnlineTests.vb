@@ -63,7 +63,7 @@ Public Class OnlineTests
                                       "c=ssl.SSLContext(ssl.PROTOCOL_TLS_SERVER);c.load_cert_chain(sys.argv[2],sys.argv[3]);s.socket=c.wrap_socket(s.socket,server_side=True);s.serve_forever()", web, cert, key)
         Try
             seen = tv.Run("TeltaVan.exe", "click:bbiHilfeUpdate,click:BarButton_hilfe_hilfe,OK," &
-                          "click:BarButton_hilfe_updates,click:btn_check,click:btn_downloadinstall,Yes,OK", rc)
+                          "click:BarButton_hilfe_updates,click:btn_check,click:btn_downloadinstall,OK", rc)
         Finally
             srv.Kill()
         End Try
