@@ -18,18 +18,22 @@ Public Class AccountingTests
 
     <Fact>
     Public Sub KontierungAccountsATripAndExportsItToTheChosenFile()
-        ' a trip without status is closed at start, its booking month is its end
-        Dim tv As Program = WithAccounts("INSERT INTO Reisen (ReiseID, Reisender, ReisenderArt, BeginnDatum, EndeDatum, Kilometergeld, Belegnummer) VALUES (1, 'Hans', 1, '2021-03-02', '2021-03-04', 30, 'R1')")
+        ' a trip without status is closed at start, its booking month is its end; a trip to Prague (LandID 189) with a meal
+        ' allowance, whose account row "alle neu" adds when its trips are there
+        Dim tv As Program = WithAccounts("INSERT INTO Reisen (ReiseID, Reisender, ReisenderArt, BeginnDatum, EndeDatum, Kilometergeld, Belegnummer) VALUES " &
+            "(1, 'Hans', 1, '2021-03-02', '2021-03-04', 30, 'R1'), (2, 'Hans', 1, '2021-03-10', '2021-03-10', 0, 'R2');" &
+            "INSERT INTO ReisenPauschalen (ReiseID, Datum, LandID, AnzahlStunden, Verpflegungspauschale, Übernachtungspauschale) VALUES (2, '2021-03-10', 189, 10, 24, 0)")
         Dim file As String = Path.Combine(tv.Folder, "fibu.csv")
         Dim rc As Integer
-        Dim seen As String = tv.Run("TeltaVan.exe", "click:BarButton_Kont_kont,click:Kontieren,set:Monat=03.2021,set:Mitarbeiter=Hans,click:Kontieren,click:btn_fibuexport," &
+        Dim seen As String = tv.Run("TeltaVan.exe", "click:BarButton_Kont_bearbeiten,click:btn_rka_alleneu,Yes,click:btn_AN_skr03,Yes,click:btn_ok," &
+            "click:BarButton_Kont_kont,click:Kontieren,set:Monat=03.2021,set:Mitarbeiter=Hans,click:Kontieren,click:btn_fibuexport," &
             "set:MonatVon=01.03.2021,set:MonatBis=01.03.2021,click:btn_datei,set:fileNameComboBox=" & file & ",click:openSaveButton,click:btn_export,click:btn_ok,exit", rc)
         Assert.Contains("MSG||Bitte wählen Sie erst einen Abrechnungsmonat und einen Mitarbeiter!", seen)
-        Assert.Contains("MSG||Es wurden 1 Buchungen automatisch kontiert.", seen)
-        Assert.Contains("MSG|Fibu-Export|1 Buchungen aus 1 Reisen wurden exportiert:", seen)
-        ' the travel costs on the SKR03 account against the employee's payout account, the trip marked as exported
-        Assert.Equal("4663|1740|30|1", Program.Query(Company, "SELECT Gegenkonto, Auszahlungskonto, KontAuszahlung, FibuExport FROM Reisen"))
-        Assert.Equal("30,00;S;4663;1740;;0403;TRK-R1;""Hans Fahrtkosten"";;", IO.File.ReadAllLines(file)(1))
+        Assert.Contains("MSG||Es wurden 2 Buchungen automatisch kontiert.", seen)
+        Assert.Contains("MSG|Fibu-Export|2 Buchungen aus 2 Reisen wurden exportiert:", seen)
+        ' the travel costs and the meal allowance on their SKR03 accounts against the employee's payout account, the trip marked as exported
+        Assert.Equal("4663|1740|30|1", Program.Query(Company, "SELECT Gegenkonto, Auszahlungskonto, KontAuszahlung, FibuExport FROM Reisen WHERE ReiseID=1"))
+        Assert.Equal({"30,00;S;4663;1740;;0403;TRK-R1;""Hans Fahrtkosten"";;", "24,00;S;4664;1740;;1003;TRK-R2;""Hans VMA-Pauschale Tschechische Republik"";;"}, IO.File.ReadAllLines(file).Skip(1))
     End Sub
 
     <Fact>

@@ -26,8 +26,8 @@ Public Class MasterDataTests
             "click:BarButton_stamm_zahlung,click:BarDelete,Yes,click:BarNeu,set:GridView1.Zahlungsart=Scheck,set:GridView1.dienstlich=True,click:BarSpeichern,click:BarSchließen," &
             "click:BarButton_stamm_zielorte,click:BarNeu,set:GridView1.Zielort=Paris,set:GridView1.LandID=Frankreich,click:BarSpeichern,click:BarSchließen," &
             "click:bbiKostenstelle1,click:BarNeu,set:GridView1.Bez=Vertrieb,set:GridView1.Kuerzel=VT,set:GridView1.KstNr=100,click:BarSave,click:BarClose," &
-            "click:BarButton_stamm_Fremdwa,click:BarNeu,set:GridView1.Code=GBP,set:GridView1.Bezeichnung=Pfund,click:BarSave,click:BarClose," &
-            "click:BarButton_psch_verpflegung,set:gültigAb=01.01.2020,set:AuswahlLand=Deutschland,set:GridView1.Firma=30,click:btn_ok," &
+            "click:BarButton_stamm_Fremdwa,click:BarNeu,set:GridView1.Code=GBP,set:GridView1.Bezeichnung=Pfund,set:GridView1.Aktiv=True,click:BarSave,click:BarClose," &
+            "click:BarButton_psch_verpflegung,set:gültigAb=01.07.2026,set:AuswahlLand=Deutschland,set:GridView1.Firma=30,click:btn_ok," &
             "click:BarButton_psch_fahrtkosten,set:gültigAb=01.01.2020,set:GridView1.PschkmFI=1,click:btn_ok,click:BarButton_psch_übernacht,set:gültigAb=01.01.2020,set:GridView1.Firma=80,click:btn_ok" & SaveOnExit, rc)
         ' no box but the first start's question and the delete question
         Assert.Equal(2, seen.Split(CChar(vbLf)).Count(Function(l) l.StartsWith("MSG|")))
@@ -37,9 +37,9 @@ Public Class MasterDataTests
         Assert.Equal("Kreditkarte privat=0,Firmenkreditkarte=1,Rechnung an Firma=1,Scheck=1", Program.Query(Company, "SELECT group_concat(Zahlungsart || '=' || dienstlich) FROM Zahlungsarten"))
         Assert.Equal("Paris|58", Program.Query(Company, "SELECT Zielort, LandID FROM Zielorte"))
         Assert.Equal("Vertrieb|VT|100", Program.Query(Company, "SELECT Bez, Kuerzel, KstNr FROM Kost1"))
-        Assert.Equal("Pfund|0", Program.Query(Company, "SELECT Bezeichnung, Aktiv FROM Waehrung WHERE Code='GBP'"))
-        ' company rate 30 for Germany from 2020 (statutory 14): 16 taxed directly
-        Assert.Equal("1|30|16", Program.Query(Company, "SELECT LandID, Verpflegungspauschale1, direktbesteuert1 FROM VerpflegungFI WHERE gültigAb LIKE '2020-01-01%'"))
+        Assert.Equal("Pfund|1", Program.Query(Company, "SELECT Bezeichnung, Aktiv FROM Waehrung WHERE Code='GBP'"))
+        ' company rate 30 for Germany from July 2026 (statutory 14, in force since 2020): 16 taxed directly
+        Assert.Equal("1|30|16", Program.Query(Company, "SELECT LandID, Verpflegungspauschale1, direktbesteuert1 FROM VerpflegungFI WHERE gültigAb LIKE '2026-07-01%'"))
         ' company km rate of the first vehicle kind, company lodging rate of the first country
         Assert.Equal("Fahrrad|1|0", Program.Query(Company, "SELECT Fahrzeugart, kmPauschale, AufschlagProMitgenommenerPerson FROM FahrtkostenpauschalenFI WHERE gültigAb LIKE '2020-01-01%'"))
         Assert.Equal("1|80", Program.Query(Company, "SELECT LandID, Übernachtungspauschale FROM ÜbernachtungFI WHERE gültigAb LIKE '2020-01-01%'"))
@@ -67,7 +67,7 @@ Public Class MasterDataTests
             "click:BarButton_Mo_ausführen,set:Monat=03.2026,click:btn_ok," &
             "click:BarButton_einstell_backup,set:Folder=" & folder & ",set:chkZippen=True,click:btn_cancel,Yes,OK,exit", rc)
         ' SKR03 account of the employees' travel costs from SKR.rkdb
-        Assert.Equal("Fahrtkosten|4663", Program.Query(Company, "SELECT Reisekostenart, Gegenkonto FROM Kontierungsdaten WHERE ReisenderArt=1"))
+        Assert.Equal("Fahrtkosten|4663" & vbLf & "Verrechnete Sachbezüge|8590", Program.Query(Company, "SELECT Reisekostenart, Gegenkonto FROM Kontierungsdaten WHERE ReisenderArt=1"))
         Assert.Equal("03.2026", Program.Query(Company, "SELECT Wert FROM Einstellungen WHERE Einstellung='AbgeschlossenBis'"))
         ' the zip is named after the company file and the time (parts not padded); the plain copy is gone
         Dim backup As String = Directory.GetFiles(folder).Single()
