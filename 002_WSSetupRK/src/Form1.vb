@@ -11,8 +11,8 @@ Public Class Form1
     Private bInst As Boolean = True
     Private cDBVersion As String
     Public Const REGISTRY_EINTRAG As String = "Software\JalsaVel\Reisekosten_NET20_10"
-    Private SEncryptionKey As String = "ENCRYPTION_KEY_PLACEHOLDER"
-    Private IV() As Byte = {&H25, &H29, &H93, &H27, &H52, &HFD, &HAE, &HBC}
+    Private SEncryptionKey As String = "YOUR_ENCRYPTION_KEY"
+    Private IV() As Byte = {&H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0}
     Private mkey() As Byte = {}
     Private cComm As String
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -4,7 +4,7 @@
 ' the Windows registry does.
 Imports Microsoft.Win32
 
-Namespace EncrDeskRep
+Namespace Global.EncrDeskRep
 
     Public Class CReg
 
