@@ -69,7 +69,7 @@ Partial Public Class Setup
             If newDlg.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Dim blub As New Process
                 'Update ausgeführt
-                Process.Start((Windows.Forms.Application.StartupPath) & "\Reisekosten6.exe") 'Programm neu starten
+                Process.Start((Windows.Forms.Application.StartupPath) & IO.Path.DirectorySeparatorChar & "Reisekosten6.exe") 'Programm neu starten
                 End
             Else
                 ' Declining the upgrade always ends the program, so the database is never used by
