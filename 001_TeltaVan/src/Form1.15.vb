@@ -25,7 +25,7 @@ Partial Public Class Form1
 
     Private Sub BarButton_hilfe_fernbetreuung_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButton_hilfe_fernbetreuung.ItemClick
         Try
-            Dim sFile As String = Daten.PhysDBPath & "\system\pcvisit.exe"
+            Dim sFile As String = Daten.PhysDBPath & "\System\pcvisit.exe"
             If System.IO.File.Exists(sFile) = True Then
                 System.Diagnostics.Process.Start(sFile)
             End If
@@ -375,7 +375,7 @@ Partial Public Class Form1
         Try
             Dim downloadFrom As Net.WebClient = New Net.WebClient
             Dim FromURI As New Uri("https://updates.example/downloads/pcvisit.exe")
-            Dim ToFile As String = Daten.PhysDBPath & "\system\pcvisit.exe"
+            Dim ToFile As String = Daten.PhysDBPath & "\System\pcvisit.exe"
             Dim myWebProxy As Net.WebProxy
             myWebProxy = New Net.WebProxy
             myWebProxy = Net.WebProxy.GetDefaultProxy
