@@ -50,10 +50,11 @@ Public Class Program
         Return answer
     End Function
 
-    ' Runs exe through the driver with the user's actions; returns what the driver saw (message boxes, clicks).
-    Public Function Run(ByVal exe As String, ByVal actions As String, ByRef exitCode As Integer, Optional ByVal arguments As String = "") As String
+    ' Runs exe through the driver with the user's actions; returns what the driver saw (message boxes, clicks). The
+    ' driver runs from the program's folder: this program's, or another one it was copied into.
+    Public Function Run(ByVal exe As String, ByVal actions As String, ByRef exitCode As Integer, Optional ByVal arguments As String = "", Optional ByVal inFolder As String = Nothing) As String
         Dim info As New ProcessStartInfo("mono", "Driver.exe " & arguments)
-        info.WorkingDirectory = Folder
+        info.WorkingDirectory = If(inFolder, Folder)
         info.UseShellExecute = False
         info.RedirectStandardOutput = True
         info.EnvironmentVariables("HOME") = Home
@@ -67,6 +68,27 @@ Public Class Program
         p.WaitForExit()
         exitCode = p.ExitCode
         Return output.Result
+    End Function
+
+    ' A program that a run started by itself and that no driver acts in (found by its name and this HOME): ended once
+    ' done() holds, or after a minute; returns whether done() held.
+    Public Function EndStarted(ByVal exe As String, ByVal done As Func(Of Boolean)) As Boolean
+        Dim held As Boolean = False
+        For i As Integer = 1 To 120
+            Threading.Thread.Sleep(500)
+            Try
+                held = done()
+            Catch ' what done() reads may be written just then
+            End Try
+            If held Then Exit For
+        Next
+        For Each d As String In Directory.GetDirectories("/proc").Where(Function(x) Char.IsDigit(Path.GetFileName(x)(0)))
+            Try
+                If File.ReadAllText(d & "/cmdline").Contains(exe) AndAlso File.ReadAllText(d & "/environ").Contains("HOME=" & Home & vbNullChar) Then Process.GetProcessById(CInt(Path.GetFileName(d))).Kill()
+            Catch
+            End Try
+        Next
+        Return held
     End Function
 
     ' A value the program wrote to its registry (Mono keeps it in files: HKEY_CURRENT_USER under HOME,

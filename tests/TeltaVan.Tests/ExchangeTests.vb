@@ -79,10 +79,12 @@ Public Class ExchangeTests
     Public Sub OldCompanyDatabasesAreBackedUpAndMigrated()
         Dim tv As Program = Muster()
         Dim rc As Integer
-        ' an older DB version: the update steps run on a backup copy's original
-        Program.Query(Company, "UPDATE Optionen SET DBVersion='00006.00001.00009'")
+        ' an older DB version: the update steps run on a backup copy's original; the program then starts itself again
+        ' (Reisekosten6.exe, not driven) to its main window, whose loading writes WriteTest into the company
+        Program.Query(Company, "UPDATE Optionen SET DBVersion='00006.00001.00009'; DELETE FROM Einstellungen WHERE Einstellung='WriteTest'")
+        Dim restart As Threading.Tasks.Task(Of Boolean) = Threading.Tasks.Task.Run(Function() tv.EndStarted("Reisekosten6.exe", Function() Setting(Company, "WriteTest") = "ok"))
         Dim seen As String = tv.Run("TeltaVan.exe", "click:btn_ok,click:btn_ok,OK", rc)
-        StopRestart(tv)
+        Assert.True(restart.Result)
         Assert.Contains("Die Datenbank wurde erfolgreich aktualisiert", seen)
         Assert.Equal("00006.00001.00016", Program.Query(Company, "SELECT DBVersion FROM Optionen"))
         Dim backup As String = Directory.GetFiles(Program.Data, "Muster_BackUp.rkdb", SearchOption.AllDirectories).Single()
@@ -96,17 +98,6 @@ Public Class ExchangeTests
         Assert.Equal("Max Muster|Berlin", Program.Query(Company, "SELECT Reisender, Zielort FROM Reisen"))
         Assert.Equal("Muster GmbH", Setting(Company, "FirmendatenFirma"))
         Assert.Single(Directory.GetFiles(Program.Data, "Muster_BackUp.rkdb", SearchOption.AllDirectories))
-    End Sub
-
-    ' After a migration the program starts itself again (Reisekosten6.exe); that start is not driven here.
-    Private Shared Sub StopRestart(ByVal tv As Program)
-        For Each d As String In Directory.GetDirectories("/proc").Where(Function(x) Char.IsDigit(Path.GetFileName(x)(0)))
-            Try
-                Dim cmd As String = File.ReadAllText(d & "/cmdline")
-                If cmd.Contains(tv.Folder) AndAlso cmd.Contains("Reisekosten6.exe") Then Process.GetProcessById(CInt(Path.GetFileName(d))).Kill()
-            Catch
-            End Try
-        Next
     End Sub
 
     <Fact>

@@ -51,16 +51,9 @@ Public Class OnlineTests
         File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ReisekostenSetup6.exe"), Path.Combine(downloads, "ReisekostenSetup6.msi"))
         File.WriteAllText(Path.Combine(downloads, "Update.txt"), "ReisekostenSetup;6.2.0;ReisekostenSetup6.msi;ReisekostenSetup6.msi" & vbCrLf)
         File.WriteAllText(Path.Combine(downloads, "Reisekosten6.pdf"), "%PDF-1.4")
-        ' The update server's certificate, trusted by Mono for this user.
-        Dim cert As String = Path.Combine(web, "cert.pem"), key As String = Path.Combine(web, "key.pem")
-        Process.Start("openssl", "req -x509 -newkey rsa:2048 -nodes -days 2 -subj /CN=www.vendor-app.example -addext subjectAltName=DNS:www.vendor-app.example -keyout " & key & " -out " & cert).WaitForExit()
-        Dim sync As New ProcessStartInfo("cert-sync", "--user --quiet " & cert) With {.UseShellExecute = False}
-        sync.EnvironmentVariables("HOME") = tv.Home
-        Process.Start(sync).WaitForExit()
         Dim rc As Integer
         Dim seen As String
-        Dim srv As Process = Server(443, "import sys,ssl,functools,http.server as h;s=h.ThreadingHTTPServer(('127.0.0.1',443),functools.partial(h.SimpleHTTPRequestHandler,directory=sys.argv[1]));" &
-                                      "c=ssl.SSLContext(ssl.PROTOCOL_TLS_SERVER);c.load_cert_chain(sys.argv[2],sys.argv[3]);s.socket=c.wrap_socket(s.socket,server_side=True);s.serve_forever()", web, cert, key)
+        Dim srv As Process = Https(tv, web, "www.vendor-app.example")
         Try
             seen = tv.Run("TeltaVan.exe", "click:bbiHilfeUpdate,click:BarButton_hilfe_hilfe,OK," &
                           "click:BarButton_hilfe_updates,click:btn_check,click:btn_downloadinstall,Yes,OK", rc)
@@ -73,6 +66,37 @@ Public Class OnlineTests
         Assert.True(File.Exists(Program.Data & "/Updates/Version_6_2_0/ReisekostenSetup6.msi"))
         Assert.Contains("msiexec: ", seen)
         Assert.Contains("""TARGETDIR=" & tv.Folder & """ ""ALLUSERS=True"" ""SETUPRK=True""", seen)
+    End Sub
+
+    ' An HTTPS server on 127.0.0.1:443 for host (mapped to 127.0.0.1 in /etc/hosts), serving web, with a certificate
+    ' that Mono trusts for the user of tv.
+    Private Shared Function Https(ByVal tv As Program, ByVal web As String, ByVal host As String) As Process
+        Dim cert As String = Path.Combine(web, "cert.pem"), key As String = Path.Combine(web, "key.pem")
+        Process.Start("openssl", "req -x509 -newkey rsa:2048 -nodes -days 2 -subj /CN=" & host & " -addext subjectAltName=DNS:" & host & " -keyout " & key & " -out " & cert).WaitForExit()
+        Dim sync As New ProcessStartInfo("cert-sync", "--user --quiet " & cert) With {.UseShellExecute = False}
+        sync.EnvironmentVariables("HOME") = tv.Home
+        Process.Start(sync).WaitForExit()
+        Return Server(443, "import sys,ssl,functools,http.server as h;s=h.ThreadingHTTPServer(('127.0.0.1',443),functools.partial(h.SimpleHTTPRequestHandler,directory=sys.argv[1]));" &
+                      "c=ssl.SSLContext(ssl.PROTOCOL_TLS_SERVER);c.load_cert_chain(sys.argv[2],sys.argv[3]);s.socket=c.wrap_socket(s.socket,server_side=True);s.serve_forever()", web, cert, key)
+    End Function
+
+    <Fact>
+    Public Sub RemoteSupportToolIsDownloadedToSystemAndRunFromThere()
+        Dim tv As Program = Firma()
+        Dim web As String = Ordner()
+        Directory.CreateDirectory(Path.Combine(web, "downloads"))
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "pcvisit.exe"), Path.Combine(web, "downloads", "pcvisit.exe"))
+        Dim rc As Integer
+        Dim seen As String
+        Dim srv As Process = Https(tv, web, "updates.example")
+        Try
+            seen = tv.Run("TeltaVan.exe", "click:bbiFernwUpdate,click:BarButton_hilfe_fernbetreuung,wait:1000,exit", rc)
+        Finally
+            srv.Kill()
+        End Try
+        Assert.Equal(File.ReadAllBytes(Path.Combine(web, "downloads", "pcvisit.exe")), File.ReadAllBytes(Program.Data & "/System/pcvisit.exe"))
+        Assert.Contains("pcvisit: started as ", seen)
+        Assert.DoesNotContain("Exception", seen)
     End Sub
 
     <Fact>

@@ -1,3 +1,5 @@
+' WSSetupRK as the install lays it (alone, in TeltaVan's data folder's System directory) and as TeltaVan starts it.
+<Collection("TeltaVan")>
 Public Class WSSetupTests
     Implements IClassFixture(Of UpdateServer)
 
@@ -11,7 +13,7 @@ Public Class WSSetupTests
     End Sub
 
     Private Function NewClient() As Program
-        Return New Program("WSSetupRK.exe", "EncrDeskRep.dll")
+        Return New Program("WSSetupRK.exe")
     End Function
 
     <Fact>
@@ -27,17 +29,35 @@ Public Class WSSetupTests
     End Sub
 
     <Fact>
-    Public Sub InstallRunsSetupAndRegistersClient()
-        Dim client As Program = NewClient()
-        File.Copy(Path.Combine(server.Downloads, Setup), Path.Combine(client.Folder, Setup))
+    Public Sub InstallRunsSetupAndRegistersTheDataFolderThatTeltaVanThenStartsOn()
+        Dim tv As Program = Program.Installed()
+        File.Copy(Path.Combine(server.Downloads, Setup), Program.Data & "/System/" & Setup)
+        File.Copy(Path.Combine(tv.Folder, "Driver.exe"), Program.Data & "/System/Driver.exe")
         Dim rc As Integer
-        Dim seen As String = client.Run("WSSetupRK.exe", "", rc)
+        Dim seen As String = tv.Run("WSSetupRK.exe", "", rc, "", Program.Data & "/System")
         Assert.Equal(0, rc)
         Assert.Contains("msiexec:", seen)
-        Dim lanPath As String = client.RegistryValue("LanPath")
-        Assert.False(String.IsNullOrEmpty(lanPath))
-        Assert.NotEqual(Path.GetDirectoryName(client.Folder), lanPath)
-        Assert.False(String.IsNullOrEmpty(client.RegistryValue("AppVers")))
+        Assert.Equal(Program.Data, New TeltaVan.crypto().Decrypt(tv.RegistryValue("LanPath")))
+        Assert.Equal("1", New TeltaVan.crypto().Decrypt(tv.RegistryValue("AppVers")))
+        ' the network start on that path: the first company is made there, the main window closed and the company saved
+        seen = tv.Run("TeltaVan.exe", "OK,set:Firma=Muster GmbH,click:btn_ok,click:AppMenu_btnBeenden,set:txt_name=Muster,click:btn_ok", rc)
+        Assert.DoesNotContain("Fehler", seen)
+        Assert.Equal("Muster GmbH", Program.Query(Program.Data & "/Muster.rkdb", "SELECT Wert FROM Einstellungen WHERE Einstellung='FirmendatenFirma'"))
+    End Sub
+
+    <Fact>
+    Public Sub WorkstationUpdateOfTeltaVanRunsWSSetupRKToFetchTheSetup()
+        Dim tv As Program = Program.Installed()
+        File.WriteAllText(Program.Data & "/System/" & Setup, "alt")
+        File.WriteAllText(Program.Data & "/System/WSUpdateVers.xml", "<NewDataSet><Table1><Version>6.1.9</Version></Table1></NewDataSet>")
+        ' WSSetupRK, started by TeltaVan and not driven, is ended once it has the setup (it then shows where it saved it)
+        Dim fetched = Threading.Tasks.Task.Run(Function() tv.EndStarted("WSSetupRK.exe", Function() File.ReadAllBytes(Program.Data & "/System/" & Setup).Length = New FileInfo(Path.Combine(server.Downloads, Setup)).Length))
+        Dim rc As Integer
+        Dim seen As String = tv.Run("TeltaVan.exe", "OK,Yes,set:Firma=Muster GmbH,click:btn_ok,click:AppMenu_btnBeenden,set:txt_name=Muster,click:btn_ok", rc)
+        Assert.True(fetched.Result)
+        Assert.Contains("MSG|Workstation-Update|Ihr Workstation-Setup muss aktualisiert werden!", seen)
+        Assert.Equal(File.ReadAllBytes(Path.Combine(server.Downloads, Setup)), File.ReadAllBytes(Program.Data & "/System/" & Setup))
+        Assert.True(File.Exists(Program.Data & "/Muster.rkdb"))
     End Sub
 
     <Fact>
