@@ -468,6 +468,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             AddHandler g.CellBeginEdit, AddressOf OnCellBeginEdit
             AddHandler g.CurrentCellChanged, AddressOf OnCurrentCellChanged
             AddHandler g.CurrentCellDirtyStateChanged, AddressOf OnDirtyStateChanged
+            ' Mono's grid raises no dirty state: a check box posts on the click that toggles it
+            AddHandler g.CellContentClick, AddressOf OnDirtyStateChanged
             AddHandler g.ColumnHeaderMouseClick, AddressOf OnHeaderClick
             AddHandler g.EditingControlShowing, AddressOf OnEditingControlShowing
             AddHandler g.DataError, Sub(s, e) e.ThrowException = False
@@ -651,7 +653,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private Sub OnDirtyStateChanged(sender As Object, e As EventArgs)
             If _fill > 0 OrElse Grid.CurrentCell Is Nothing Then Return
             Dim col = ColumnOf(Grid.CurrentCell.ColumnIndex)
-            If TypeOf Grid.CurrentCell Is DataGridViewCheckBoxCell AndAlso Grid.IsCurrentCellDirty Then
+            If TypeOf Grid.CurrentCell Is DataGridViewCheckBoxCell AndAlso Grid.IsCurrentCellInEditMode Then
                 ' a check editor posts at once: its value is validated before the cell takes it
                 Dim a As New BaseContainerValidateEditorEventArgs(Grid.CurrentCell.EditedFormattedValue)
                 RaiseEvent ValidatingEditor(Me, a)
@@ -670,6 +672,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                 UpdateGridRow(e.RowIndex) : Return
             End If
             _hasPushed = False
+            Dim was = GetItemValue(_items(e.RowIndex), col.FieldName)
             _inGrid += 1
             Try
                 _busy += 1
@@ -681,7 +684,8 @@ Namespace DevExpress.XtraGrid.Views.Base
                     _busy -= 1
                 End Try
                 RaiseEvent CellValueChanged(Me, New CellValueChangedEventArgs(e.RowIndex, col, v))
-                If TypeOf col.ColumnEdit Is RepositoryItemCheckEdit Then
+                ' the check editor's events come once per change of the value (the grid commits the same value again)
+                If TypeOf col.ColumnEdit Is RepositoryItemCheckEdit AndAlso Not ValuesEqual(was, v) Then
                     Dim ed = col.ColumnEdit.CreateEditor()
                     SetSilently(ed, col, Not CBool(If(IsDBNull(v) OrElse v Is Nothing, False, v)))
                     ed.EditValue = v

@@ -108,11 +108,9 @@ Module Driver
                 If shown Is Nothing OrElse target.FocusedRowHandle < 0 Then Console.WriteLine("NOCELL|" & field) : Return
                 grid.CurrentCell = grid.Rows(target.FocusedRowHandle).Cells(shown.Index)
                 If TypeOf grid.CurrentCell Is DataGridViewCheckBoxCell Then
-                    ' ticked as a user ticks it: the edited value changes and the cell is dirty (the view validates and posts it)
-                    grid.BeginEdit(True)
+                    ' clicked as a user clicks it: the grid toggles the box and raises CellContentClick (the view validates and posts it)
                     If CBool(If(grid.CurrentCell.EditedFormattedValue, False)) <> CBool(value) Then
-                        DirectCast(grid.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = CBool(value)
-                        grid.NotifyCurrentCellDirty(True)
+                        GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, New Object() {New DataGridViewCellEventArgs(grid.CurrentCell.ColumnIndex, grid.CurrentCell.RowIndex)})
                     End If
                 Else
                     grid.BeginEdit(True)
