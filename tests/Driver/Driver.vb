@@ -8,7 +8,8 @@
 ' on that entry), then goes on to the next field (its Leave and Validating run); \, in a text keeps a comma;
 ' in a file dialog set:fileNameComboBox=<path>,click:openSaveButton picks a file, in a folder dialog
 ' set:folderBrowserTreeView=<path>,click:okButton a folder;
-' show:<view>.<field> writes that field of each row a grid view shows as SHOW|<view>.<field>|<value>;<value>...;
+' show:<view>.<field> writes that field of each row a grid view shows as SHOW|<view>.<field>|<value>;<value>...
+' (show:<name> the text a field shows);
 ' input:<text> types text into an input box (Interaction.InputBox, a plain form) and clicks its OK;
 ' a save dialog's overwrite question is a message box (Yes); key:<name>=<keys> sends keys (e.g. Alt+Control+Shift+D)
 ' to the window holding <name>, as its KeyDown sees them with KeyPreview;
@@ -97,7 +98,7 @@ Module Driver
             actions.Dequeue()
             Console.WriteLine(action.Replace(":", "|"))
             If action.StartsWith("show:") Then
-                Console.WriteLine("SHOW|" & name & "." & field & "|" & String.Join(";", Enumerable.Range(0, CInt(target.RowCount)).Select(Function(i) CStr(target.GetRowCellValue(i, field)))))
+                Console.WriteLine("SHOW|" & action.Substring(5) & "|" & If(field Is Nothing, CStr(target.Text), String.Join(";", Enumerable.Range(0, CInt(target.RowCount)).Select(Function(i) CStr(target.GetRowCellValue(i, field))))))
                 Return
             End If
             If field IsNot Nothing Then
