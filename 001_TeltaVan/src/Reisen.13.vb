@@ -374,6 +374,11 @@ Partial Public Class Reisen
         End Try
     End Sub
 
+    ' Die Länderliste eines Tages öffnet sich nur bei Reisen ins Ausland (wie die Länderauswahl der Reise)
+    Private Sub PauschalenLandLookUp1_QueryPopUp(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles PauschalenLandLookUp1.QueryPopUp
+        e.Cancel = (toStr(ReiseArt.EditValue) <> "2")
+    End Sub
+
     ' Nach Wechsel des Landes die Pauschalen des Tages mit dem neuen Land berechnen
     Private Sub PauschGridAnzeige_NeuesLand()
         PauschGridAnzeige()
@@ -474,6 +479,20 @@ Partial Public Class Reisen
         End Try
     End Sub
 
+    ' Häkchen und Zuzahlung zählen sofort: Editor übernehmen, Zeile abschließen, Summen neu (wie PauschalenCheckEdit1)
+    Private Sub BeköstEditor_EditValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles BeköstFrühstückCheck.EditValueChanged, BeköstMittagessenCheck.EditValueChanged, _
+            BeköstAbendessenCheck.EditValueChanged, BeköstVerrechnetCheck.EditValueChanged, BeköstZuzahlung.EditValueChanged
+        Try
+            Dim view As ColumnView = BeköstigungGrid.FocusedView
+            If Not view.PostEditor() = True Or Not view.UpdateCurrentRow() = True Then Exit Sub
+            BeköstigungChange = True
+            BeköstigungSummen()
+            auswertungBerechnen()
+        Catch ex As Exception
+            XtraMessageBox.Show(Me, ex.ToString, ex.Source)
+        End Try
+    End Sub
+
 #End Region
 
 #Region "Belege"
@@ -511,6 +530,12 @@ Partial Public Class Reisen
         Catch ex As Exception
             XtraMessageBox.Show(Me, ex.ToString, ex.Source)
         End Try
+    End Sub
+
+    ' Die Abzüge ändern die Zwischensumme gleich bei der Eingabe
+    Private Sub AbzugW_EditValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles AbzugFrühstückW.EditValueChanged, AbzugSonstigesW.EditValueChanged
+        If bInBelChange OrElse Not Belegfelder.Visible Then Exit Sub
+        Zwischensumme.EditValue = toDec(BruttoW.EditValue) - toDec(AbzugFrühstückW.EditValue) - toDec(AbzugSonstigesW.EditValue)
     End Sub
 
     Private Sub btn_belege_delete_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_belege_delete.Click

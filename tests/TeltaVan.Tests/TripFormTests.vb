@@ -91,6 +91,18 @@ Public Class TripFormTests
         Assert.Equal("162.5", Program.Query(Company, "SELECT Belege FROM Reisen"))
     End Sub
 
+    ' A co-payment typed for a ticked breakfast counts before its cell is left (the trip saved from the ribbon has the
+    ' cut 20 % of 28 less 2), and a receipt's deduction changes its subtotal as it is typed.
+    <Fact>
+    Public Sub MealCoPaymentAndReceiptDeductionCountAtOnce()
+        Dim tv As Program = Muster()
+        Dim seen As String = tv.Run("TeltaVan.exe", NewTrip(10, 8, "Berlin") & "click:btn_fahtkosten,click:btn_ok_pauschalen," &
+            "set:BeköstigungGridView._Frühstück=True,set:BeköstigungGridView._Zuzahlung=2,wait:500,click:bbiSave,click:btn_ok_beköst," &
+            "click:btn_belege_neu,set:BruttoW=100,set:AbzugSonstigesW=10,wait:300,show:Zwischensumme,exit", 0)
+        Assert.Contains("SHOW|Zwischensumme|90,00", seen)
+        Assert.Equal("3.6", Program.Query(Company, "SELECT VerpflPauschKuerzung FROM Reisen"))
+    End Sub
+
     <Fact>
     Public Sub KilometreCostAddsPassengersAndPrefersTheCompanyRate()
         ' 2013: 0,30 per km and 0,02 per passenger km for a car
