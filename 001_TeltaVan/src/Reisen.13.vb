@@ -646,33 +646,43 @@ Partial Public Class Reisen
         Return view.UpdateCurrentRow()
     End Function
 
-    ' Der Tag nach dem letzten erfassten Tag der Reise, sonst der Reisebeginn
-    Private Function NächsterTag(ByVal ds As DataSet) As Date
-        Dim d As Date = CDate(BeginnDatum.EditValue).Date
+    ' Der Tag nach dem letzten erfassten Tag der Reise, sonst der Reisebeginn; liegt er nach dem Reiseende: Hinweis, False
+    Private Function NächsterTag(ByVal ds As DataSet, ByRef d As Date) As Boolean
+        d = CDate(BeginnDatum.EditValue).Date
         For Each r As DataRow In ds.Tables(0).Select("ReiseID = " & ReiseID & " AND Datum IS NOT NULL")
             If CDate(r("Datum")).Date >= d Then d = CDate(r("Datum")).Date.AddDays(1)
         Next
-        Return d
+        If d <= CDate(EndeDatum.EditValue).Date Then Return True
+        XtraMessageBox.Show(Me, "Das gewählte Datum liegt nicht im Reisezeitraum.")
+        Return False
     End Function
+
+    ' Nach dem Neuladen einer Seite die Zeile des Tages d markieren
+    Private Sub TagMarkieren(ByVal view As ColumnView, ByVal d As Date)
+        For i As Integer = 0 To view.RowCount - 1
+            If IsDate(view.GetRowCellValue(i, "Datum")) AndAlso CDate(view.GetRowCellValue(i, "Datum")).Date = d Then view.FocusedRowHandle = i : Exit For
+        Next
+    End Sub
 
     Private Sub Neu_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_belege_neu.Click, btn_psch_neu.Click, btn_beköst_neu.Click, btn_mitfahrer_neu.Click, btn_vorschuss_neu.Click, btn_ttb_neu.Click
         Try
+            Dim d As Date
             Select Case CType(sender, Control).Name
                 Case "btn_belege_neu"
                     Dim arten As DataTable = Belegart.Properties.DataSource
                     If NeueZeile(BelegeGridView, "Datum", CDate(BeginnDatum.EditValue).Date, "Art", IIf(arten.Rows.Count > 0, arten.Rows(0)("Belegart"), ""), "Waehrung", "EUR", "Kurs", 1, _
                                  "BetragBrutto", 0, "BetragBruttoW", 0, "Vorsteuer", 0, "VorsteuerProzent", 0, "AbzugFrühstück", 0, "AbzugSonstiges", 0) Then BelegeGridView_Click(BelegeGridView, e)
                 Case "btn_psch_neu"
-                    If NeueZeile(PauschalenGridView, "Datum", NächsterTag(DSReisen_Pauschalen), "LandID", ReiseLand(), "inaktiv", False) Then PauschGridAnzeige() : PauschalenSpeichern()
+                    If NächsterTag(DSReisen_Pauschalen, d) AndAlso NeueZeile(PauschalenGridView, "Datum", d, "LandID", ReiseLand(), "inaktiv", False) Then PauschGridAnzeige() : PauschalenSpeichern() : TagMarkieren(PauschalenGridView, d)
                 Case "btn_beköst_neu"
-                    If NeueZeile(BeköstigungGridView, "Datum", NächsterTag(DSReisen_Beköst), "Frühstück", 0, "Mittagessen", 0, "Abendessen", 0, "Zuzahlung", 0, _
-                                 "FrühstückIsTrue", 0, "MittagessenIsTrue", 0, "AbendessenIsTrue", 0, "verrechnet", False) Then BeköstigungChange = True : BeköstigungSpeichern()
+                    If NächsterTag(DSReisen_Beköst, d) AndAlso NeueZeile(BeköstigungGridView, "Datum", d, "Frühstück", 0, "Mittagessen", 0, "Abendessen", 0, "Zuzahlung", 0, _
+                                 "FrühstückIsTrue", 0, "MittagessenIsTrue", 0, "AbendessenIsTrue", 0, "verrechnet", False) Then BeköstigungChange = True : BeköstigungSpeichern() : TagMarkieren(BeköstigungGridView, d)
                 Case "btn_mitfahrer_neu"
                     NeueZeile(MitfahrerGridview, "AnzahlMitfahrer", 1, "AnzahlKM", CInt(toDec(kmDienstlich.Text)))
                 Case "btn_vorschuss_neu"
                     NeueZeile(VorschüsseGridView, "Datum", Date.Today, "BetragBrutto", 0)
                 Case "btn_ttb_neu"
-                    NeueZeile(TätigkeitsberichtGridView, "Datum", NächsterTag(DSReisen_TtBericht))
+                    If NächsterTag(DSReisen_TtBericht, d) Then NeueZeile(TätigkeitsberichtGridView, "Datum", d)
             End Select
         Catch ex As Exception
             XtraMessageBox.Show(Me, ex.ToString, ex.Source)

@@ -103,6 +103,20 @@ Public Class TripFormTests
         Assert.Equal("3.6", Program.Query(Company, "SELECT VerpflPauschKuerzung FROM Reisen"))
     End Sub
 
+    ' "New" on the allowance and meal pages adds no day past the trip's end, and the new day is the focused row
+    ' (the delete after it takes the new day, not the first).
+    <Fact>
+    Public Sub NewDaysStayWithinTheTripAndTheNewOneIsFocused()
+        Dim tv As Program = Muster()
+        Dim seen As String = tv.Run("TeltaVan.exe", NewTrip(10, 8, "Berlin") & "click:btn_fahtkosten,click:btn_psch_neu,click:btn_ok_pauschalen," &
+            "click:btn_beköst_deleteall,Yes,click:btn_beköst_neu,click:btn_beköst_neu,click:btn_beköst_delete,Yes," &
+            "click:btn_beköst_neu,click:btn_beköst_neu,click:btn_beköst_neu,click:BarLarge_save,exit", 0)
+        Assert.Equal(2, Split(seen, "MSG||Das gewählte Datum liegt nicht im Reisezeitraum.").Length - 1)
+        Dim days As String = String.Join(vbLf, {10, 9, 8}.Select(Function(d) Date.Today.AddDays(-d).ToString("yyyy-MM-dd")))
+        Assert.Equal(days, Program.Query(Company, "SELECT date(Datum) FROM ReisenPauschalen ORDER BY Datum"))
+        Assert.Equal(days, Program.Query(Company, "SELECT date(Datum) FROM ReisenBeköstigung ORDER BY Datum"))
+    End Sub
+
     <Fact>
     Public Sub KilometreCostAddsPassengersAndPrefersTheCompanyRate()
         ' 2013: 0,30 per km and 0,02 per passenger km for a car
