@@ -73,6 +73,14 @@ Public Class TripListTests
         Assert.Equal("1|abgeschlossen", Trips("gesperrt, x_status"))
     End Sub
 
+    ' Deleted after the list's filters were used, the trip takes its allowance and meal rows along.
+    <Fact>
+    Public Sub TripDeletedAfterTheListFiltersLeavesNoRowsBehind()
+        Dim tv As Program = WithTrip()
+        tv.Run("TeltaVan.exe", "click:AuswahlMonatMinus1,click:AuswahlMonatPlus,click:bbiOffen,click:bbiBezahlt,click:bbiAlle,click:BarLargeButton_delete,OK,wait:500,exit", 0)
+        Assert.Equal("0|0|0|0", Program.Query(Company, "SELECT (SELECT Count(*) FROM Reisen), (SELECT Count(*) FROM ReisenBelege), (SELECT Count(*) FROM ReisenPauschalen), (SELECT Count(*) FROM ReisenBeköstigung)"))
+    End Sub
+
     <Fact>
     Public Sub ListFiltersByMonthTravellerAndPaymentAndATripIsMarkedPaid()
         Dim tv As Program = WithTrip()
