@@ -468,6 +468,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             AddHandler g.CellBeginEdit, AddressOf OnCellBeginEdit
             AddHandler g.CurrentCellChanged, AddressOf OnCurrentCellChanged
             AddHandler g.CurrentCellDirtyStateChanged, AddressOf OnDirtyStateChanged
+            ' Mono's grid raises no dirty state: a check box posts on the click that toggles it
+            AddHandler g.CellContentClick, AddressOf OnDirtyStateChanged
             AddHandler g.ColumnHeaderMouseClick, AddressOf OnHeaderClick
             AddHandler g.EditingControlShowing, AddressOf OnEditingControlShowing
             AddHandler g.DataError, Sub(s, e) e.ThrowException = False
@@ -651,7 +653,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private Sub OnDirtyStateChanged(sender As Object, e As EventArgs)
             If _fill > 0 OrElse Grid.CurrentCell Is Nothing Then Return
             Dim col = ColumnOf(Grid.CurrentCell.ColumnIndex)
-            If TypeOf Grid.CurrentCell Is DataGridViewCheckBoxCell AndAlso Grid.IsCurrentCellDirty Then
+            If TypeOf Grid.CurrentCell Is DataGridViewCheckBoxCell AndAlso Grid.IsCurrentCellInEditMode Then
                 ' a check editor posts at once: its value is validated before the cell takes it
                 Dim a As New BaseContainerValidateEditorEventArgs(Grid.CurrentCell.EditedFormattedValue)
                 RaiseEvent ValidatingEditor(Me, a)

@@ -8,7 +8,8 @@
 ' on that entry), then goes on to the next field (its Leave and Validating run); \, in a text keeps a comma;
 ' in a file dialog set:fileNameComboBox=<path>,click:openSaveButton picks a file, in a folder dialog
 ' set:folderBrowserTreeView=<path>,click:okButton a folder;
-' show:<view>.<field> writes that field of each row a grid view shows as SHOW|<view>.<field>|<value>;<value>...;
+' show:<view>.<field> writes that field of each row a grid view shows as SHOW|<view>.<field>|<value>;<value>...
+' (show:<name> the text a field shows);
 ' input:<text> types text into an input box (Interaction.InputBox, a plain form) and clicks its OK;
 ' a save dialog's overwrite question is a message box (Yes); key:<name>=<keys> sends keys (e.g. Alt+Control+Shift+D)
 ' to the window holding <name>, as its KeyDown sees them with KeyPreview;
@@ -104,7 +105,7 @@ Module Driver
             actions.Dequeue()
             Console.WriteLine(action.Replace(":", "|"))
             If action.StartsWith("show:") Then
-                Console.WriteLine("SHOW|" & name & "." & field & "|" & String.Join(";", Enumerable.Range(0, CInt(target.RowCount)).Select(Function(i) CStr(target.GetRowCellValue(i, field)))))
+                Console.WriteLine("SHOW|" & action.Substring(5) & "|" & If(field Is Nothing, CStr(target.Text), String.Join(";", Enumerable.Range(0, CInt(target.RowCount)).Select(Function(i) CStr(target.GetRowCellValue(i, field))))))
                 Return
             End If
             If field IsNot Nothing Then
@@ -115,11 +116,9 @@ Module Driver
                 If shown Is Nothing OrElse target.FocusedRowHandle < 0 Then Console.WriteLine("NOCELL|" & field) : Return
                 grid.CurrentCell = grid.Rows(target.FocusedRowHandle).Cells(shown.Index)
                 If TypeOf grid.CurrentCell Is DataGridViewCheckBoxCell Then
-                    ' ticked as a user ticks it: the edited value changes and the cell is dirty (the view validates and posts it)
-                    grid.BeginEdit(True)
+                    ' clicked as a user clicks it: the grid toggles the box and raises CellContentClick (the view validates and posts it)
                     If CBool(If(grid.CurrentCell.EditedFormattedValue, False)) <> CBool(value) Then
-                        DirectCast(grid.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = CBool(value)
-                        grid.NotifyCurrentCellDirty(True)
+                        GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, New Object() {New DataGridViewCellEventArgs(grid.CurrentCell.ColumnIndex, grid.CurrentCell.RowIndex)})
                     End If
                 Else
                     grid.BeginEdit(True)

@@ -91,6 +91,32 @@ Public Class TripFormTests
         Assert.Equal("162.5", Program.Query(Company, "SELECT Belege FROM Reisen"))
     End Sub
 
+    ' A co-payment typed for a ticked breakfast counts before its cell is left (the trip saved from the ribbon has the
+    ' cut 20 % of 28 less 2), and a receipt's deduction changes its subtotal as it is typed.
+    <Fact>
+    Public Sub MealCoPaymentAndReceiptDeductionCountAtOnce()
+        Dim tv As Program = Muster()
+        Dim seen As String = tv.Run("TeltaVan.exe", NewTrip(10, 8, "Berlin") & "click:btn_fahtkosten,click:btn_ok_pauschalen," &
+            "set:BeköstigungGridView._Frühstück=True,set:BeköstigungGridView._Zuzahlung=2,wait:500,click:bbiSave,click:btn_ok_beköst," &
+            "click:btn_belege_neu,set:BruttoW=100,set:AbzugSonstigesW=10,wait:300,show:Zwischensumme,exit", 0)
+        Assert.Contains("SHOW|Zwischensumme|90,00", seen)
+        Assert.Equal("3.6", Program.Query(Company, "SELECT VerpflPauschKuerzung FROM Reisen"))
+    End Sub
+
+    ' "New" on the allowance and meal pages adds no day past the trip's end, and the new day is the focused row
+    ' (the delete after it takes the new day, not the first).
+    <Fact>
+    Public Sub NewDaysStayWithinTheTripAndTheNewOneIsFocused()
+        Dim tv As Program = Muster()
+        Dim seen As String = tv.Run("TeltaVan.exe", NewTrip(10, 8, "Berlin") & "click:btn_fahtkosten,click:btn_psch_neu,click:btn_ok_pauschalen," &
+            "click:btn_beköst_deleteall,Yes,click:btn_beköst_neu,click:btn_beköst_neu,click:btn_beköst_delete,Yes," &
+            "click:btn_beköst_neu,click:btn_beköst_neu,click:btn_beköst_neu,click:BarLarge_save,exit", 0)
+        Assert.Equal(2, Split(seen, "MSG||Das gewählte Datum liegt nicht im Reisezeitraum.").Length - 1)
+        Dim days As String = String.Join(vbLf, {10, 9, 8}.Select(Function(d) Date.Today.AddDays(-d).ToString("yyyy-MM-dd")))
+        Assert.Equal(days, Program.Query(Company, "SELECT date(Datum) FROM ReisenPauschalen ORDER BY Datum"))
+        Assert.Equal(days, Program.Query(Company, "SELECT date(Datum) FROM ReisenBeköstigung ORDER BY Datum"))
+    End Sub
+
     <Fact>
     Public Sub KilometreCostAddsPassengersAndPrefersTheCompanyRate()
         ' 2013: 0,30 per km and 0,02 per passenger km for a car
