@@ -474,9 +474,22 @@ Partial Public Class Reisen
                                   End Sub) Then Exit Sub
             BeköstigungChange = True
             BeköstigungSpeichern()
+            KürzungenNeu()
         Catch ex As Exception
             XtraMessageBox.Show(Me, ex.ToString, ex.Source)
         End Try
+    End Sub
+
+    ' Kürzung jedes Tages aus seiner Beköstigung neu, wie eine Änderung im Raster sie setzt; ein Tag ohne Beköstigung hat keine
+    Private Sub KürzungenNeu()
+        If bVor2014 Then Exit Sub
+        For i As Integer = 0 To PauschalenGridView.RowCount - 1
+            PauschalenGridView.SetRowCellValue(i, "VerpflPauschKuerzung", 0)
+        Next
+        For i As Integer = 0 To BeköstigungGridView.RowCount - 1
+            SetVerpflPauschaleKuerzung(i, BeköstigungGridView.GetRowCellValue(i, "Datum"))
+        Next
+        PauschalenSpeichern()
     End Sub
 
     ' Häkchen und Zuzahlung zählen sofort: Editor übernehmen, Zeile abschließen, Summen neu (wie PauschalenCheckEdit1)
@@ -710,6 +723,7 @@ Partial Public Class Reisen
             Next
             BeköstigungChange = BeköstigungChange Or ds Is DSReisen_Beköst
             speichern()
+            If n.StartsWith("btn_beköst") Then KürzungenNeu()
         Catch ex As Exception
             XtraMessageBox.Show(Me, ex.ToString, ex.Source)
         End Try

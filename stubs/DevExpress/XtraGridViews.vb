@@ -740,19 +740,21 @@ Namespace DevExpress.XtraGrid.Views.Base
             _host = Nothing
             ' a posted editor loses the focus first: it takes its typed text, and its Leave handlers run (as RepKurs_Leave)
             If commit AndAlso ed.ContainsFocus AndAlso Grid IsNot Nothing AndAlso Grid.CanFocus Then Grid.Focus()
-            If commit AndAlso _hostRow < _items.Count AndAlso Not Object.Equals(ed.EditValue, GetItemValue(_items(_hostRow), _hostCol.FieldName)) Then
-                Dim a As New BaseContainerValidateEditorEventArgs(ed.EditValue)
-                ' while it is validated, the editor's column is the focused one (the grid's cell may have moved on)
-                _validatingCol = _hostCol
-                Try
-                    RaiseEvent ValidatingEditor(Me, a)
-                Finally
-                    _validatingCol = Nothing
-                End Try
-                If a.Valid Then SetRowCellValue(_hostRow, _hostCol, a.Value)
-            End If
+            If commit Then PostHosted(ed)
             ed.Visible = False
             If Grid IsNot Nothing AndAlso Grid.IsHandleCreated Then Grid.BeginInvoke(New MethodInvoker(Sub() ed.Dispose())) Else ed.Dispose()
+        End Sub
+        Private Sub PostHosted(ed As Global.DevExpress.XtraEditors.BaseEdit)
+            If _hostRow >= _items.Count OrElse Object.Equals(ed.EditValue, GetItemValue(_items(_hostRow), _hostCol.FieldName)) Then Return
+            Dim a As New BaseContainerValidateEditorEventArgs(ed.EditValue)
+            ' while it is validated, the editor's column is the focused one (the grid's cell may have moved on)
+            _validatingCol = _hostCol
+            Try
+                RaiseEvent ValidatingEditor(Me, a)
+            Finally
+                _validatingCol = Nothing
+            End Try
+            If a.Valid Then SetRowCellValue(_hostRow, _hostCol, a.Value)
         End Sub
         Private Sub OnCurrentCellChanged(sender As Object, e As EventArgs)
             If _fill > 0 OrElse Grid.CurrentCell Is Nothing OrElse Grid.CurrentCell.RowIndex = _focused Then Return
@@ -945,15 +947,20 @@ Namespace DevExpress.XtraGrid.Views.Base
                 DeleteRow(_items.IndexOf(it))
             Next
         End Sub
+        ' the open editor's value goes into the row; the editor stays open (CloseEditor closes it)
         Public Function PostEditor() As Boolean
+            If _host IsNot Nothing Then PostHosted(_host) : Return True
+            Return CloseGridEditor()
+        End Function
+        Public Sub CloseEditor()
             CloseHosted(True)
+            CloseGridEditor()
+        End Sub
+        Private Function CloseGridEditor() As Boolean
             Dim g = Grid
             If g Is Nothing OrElse Not g.IsCurrentCellInEditMode Then Return True
             Return g.EndEdit()
         End Function
-        Public Sub CloseEditor()
-            PostEditor()
-        End Sub
         Public Sub HideEditor()
             CloseHosted(False)
             If Grid IsNot Nothing AndAlso Grid.IsCurrentCellInEditMode Then Grid.CancelEdit() : Grid.EndEdit()

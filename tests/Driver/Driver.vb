@@ -5,7 +5,8 @@
 ' click:<name> clicks a control or bar item (a field of an open window) once it is visible and enabled;
 ' set:<name>=<text> types text into such a control (its EditValue, else its Text), set:<view>.<field>=<text> into a grid cell;
 ' type:<name>=<text> enters it as a user does: focuses the field, sets it (a list editor opens its list and closes it
-' on that entry), then goes on to the next field (its Leave and Validating run); \, in a text keeps a comma;
+' on that entry), then goes on to the next field (its Leave and Validating run); type:<view>.<field>=<text> sends
+' the text key by key into that grid cell's editor; \, in a text keeps a comma;
 ' in a file dialog set:fileNameComboBox=<path>,click:openSaveButton picks a file, in a folder dialog
 ' set:folderBrowserTreeView=<path>,click:okButton a folder;
 ' show:<view>.<field> writes that field of each row a grid view shows as SHOW|<view>.<field>|<value>;<value>...
@@ -130,7 +131,17 @@ Module Driver
                         typeIn = Sub()
                                      If target.ActiveEditor Is Nothing Then grid.BeginEdit(True) : f.BeginInvoke(typeIn) : Return
                                      Dim typed As TextBox = DirectCast(target.ActiveEditor, Control).Controls.OfType(Of TextBox)().FirstOrDefault()
-                                     If typed IsNot Nothing Then typed.Text = value Else target.ActiveEditor.Text = value
+                                     If typed Is Nothing Then target.ActiveEditor.Text = value : Return
+                                     If Not action.StartsWith("type:") Then typed.Text = value : Return
+                                     ' type: key by key, each key (WM_CHAR) to the control that has the focus then
+                                     typed.Focus() : typed.SelectAll()
+                                     Dim getFocus As MethodInfo = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethod("GetFocus", BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic)
+                                     For Each c As Char In value
+                                         Dim focus As IntPtr = CType(getFocus.Invoke(Nothing, Nothing), IntPtr)
+                                         Dim has As Control = Control.FromHandle(focus)
+                                         has?.GetType().GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(has, New Object() {Message.Create(focus, &H102, New IntPtr(AscW(c)), IntPtr.Zero)})
+                                         Application.DoEvents()
+                                     Next
                                  End Sub
                         f.BeginInvoke(typeIn)
                     End If

@@ -91,16 +91,37 @@ Public Class TripFormTests
         Assert.Equal("162.5", Program.Query(Company, "SELECT Belege FROM Reisen"))
     End Sub
 
-    ' A co-payment typed for a ticked breakfast counts before its cell is left (the trip saved from the ribbon has the
-    ' cut 20 % of 28 less 2), and a receipt's deduction changes its subtotal as it is typed.
+    ' A co-payment typed key by key for a ticked breakfast counts whole before its cell is left (the cut is 20 % of 28
+    ' less 3,50, and the trip saved from the ribbon has it), and a receipt's deduction changes its subtotal as it is typed.
     <Fact>
     Public Sub MealCoPaymentAndReceiptDeductionCountAtOnce()
         Dim tv As Program = Muster()
         Dim seen As String = tv.Run("TeltaVan.exe", NewTrip(10, 8, "Berlin") & "click:btn_fahtkosten,click:btn_ok_pauschalen," &
-            "set:BeköstigungGridView._Frühstück=True,set:BeköstigungGridView._Zuzahlung=2,wait:500,click:bbiSave,click:btn_ok_beköst," &
+            "set:BeköstigungGridView._Frühstück=True,type:BeköstigungGridView._Zuzahlung=3\,5,wait:500,show:BeköstigungGridView.Zuzahlung," &
+            "show:AuswertungKuerzung,click:bbiSave,click:btn_ok_beköst," &
             "click:btn_belege_neu,set:BruttoW=100,set:AbzugSonstigesW=10,wait:300,show:Zwischensumme,exit", 0)
+        Assert.Contains("SHOW|BeköstigungGridView.Zuzahlung|3,5;", seen)
+        Assert.Contains("SHOW|AuswertungKuerzung|- 2,10", seen)
         Assert.Contains("SHOW|Zwischensumme|90,00", seen)
-        Assert.Equal("3.6", Program.Query(Company, "SELECT VerpflPauschKuerzung FROM Reisen"))
+        Assert.Equal("2.1", Program.Query(Company, "SELECT VerpflPauschKuerzung FROM Reisen"))
+    End Sub
+
+    ' A day's cut goes with its meals: deleting the first day's meals (breakfast and lunch less 0,50, at most that day's
+    ' 14,00) leaves no cut, and after "alle neu" the second day's dinner (11,20) is gone too; the saved trip has only the
+    ' breakfast then ticked (5,60) when it is saved and closed.
+    <Fact>
+    Public Sub MealCutsFollowTheMealsLeftAfterDeleteAndAllNew()
+        Dim tv As Program = Muster()
+        Dim seen As String = tv.Run("TeltaVan.exe", NewTrip(10, 8, "Berlin") & "click:btn_fahtkosten,click:btn_ok_pauschalen," &
+            "set:BeköstigungGridView._Frühstück=True,set:BeköstigungGridView._Mittagessen=True,type:BeköstigungGridView._Zuzahlung=0\,5," &
+            "wait:300,show:AuswertungKuerzung,click:btn_beköst_delete,Yes,wait:300,show:AuswertungKuerzung," &
+            "set:BeköstigungGridView._Abendessen=True,wait:300,show:AuswertungKuerzung,click:btn_beköst_alleneu,Yes," &
+            "set:BeköstigungGridView._Frühstück=True,wait:300,click:BarLarge_save,exit", 0)
+        Assert.Contains("SHOW|AuswertungKuerzung|- 14,00 €" & vbLf & "click|btn_beköst_delete", seen)
+        Assert.Contains("SHOW|AuswertungKuerzung|- 0,00 €" & vbLf & "set|BeköstigungGridView._Abendessen", seen)
+        Assert.Contains("SHOW|AuswertungKuerzung|- 11,20 €" & vbLf & "click|btn_beköst_alleneu", seen)
+        Assert.Equal("5.6", Program.Query(Company, "SELECT VerpflPauschKuerzung FROM Reisen"))
+        Assert.Equal("5.6" & vbLf & "0" & vbLf & "0", Program.Query(Company, "SELECT VerpflPauschKuerzung FROM ReisenPauschalen ORDER BY Datum"))
     End Sub
 
     ' "New" on the allowance and meal pages adds no day past the trip's end, and the new day is the focused row
