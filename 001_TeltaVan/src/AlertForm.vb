@@ -30,11 +30,11 @@ Public Class AlertForm
             strSupport &= "Folgende Meldung wurde angezeigt:" & vbNewLine & vbNewLine
             strSupport &= Me.Source.Text.ToString & vbNewLine & vbNewLine
             strSupport &= "Meldung: " & CStr(Me.Mess.Text.ToString) & vbNewLine & vbNewLine
-            ' A mailto body takes %0A as its line break, so each CRLF is replaced.
-            strSupport = Replace(strSupport, vbNewLine, "%0A")
+            ' A mailto body takes %0A as its line break, so each CRLF becomes LF and the body is percent-encoded.
+            strSupport = Uri.EscapeDataString(Replace(strSupport, vbNewLine, vbLf))
 
             ' Any failure starting the mail program is swallowed; the form still closes with OK.
-            System.Diagnostics.Process.Start("mailto:" & Setup.Support & "?subject=" & Setup.SupportSubject & "&body=" & strSupport)
+            System.Diagnostics.Process.Start("mailto:" & Setup.Support & "?subject=" & Uri.EscapeDataString(Setup.SupportSubject.ToString) & "&body=" & strSupport)
         Catch
         End Try
 
