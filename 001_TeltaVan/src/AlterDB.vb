@@ -13,6 +13,7 @@ Public Class AlterDB
     Private mcsProvider_ziel As String
     Private bAltesUpdate As Boolean = False
     Private cDBVersion As String
+    Private msBackupPath As String = ""
 
     Public Sub New(ByVal NeuesSQLUpdate As Boolean, ByVal DBVersion As String)
         MyBase.New()
@@ -91,6 +92,9 @@ Public Class AlterDB
                     IO.File.Move(Daten.PhysDB, backupPath & _RKDB.ToString & "_BackUp.rkdb")
                 Catch ex2 As Exception
                     XtraMessageBox.Show(Me, "Diese Datenbank kann nicht beschrieben werden! Bitte prüfen Sie die Lese- und Schreibrechte auf den DB-Ordner." & vbCrLf & vbCrLf & ex2.ToString)
+                    btn_ok.Enabled = True
+                    btn_kill.Enabled = True
+                    Me.ControlBox = True
                     Exit Sub
                 End Try
 
@@ -341,7 +345,7 @@ Public Class AlterDB
                                                         dr_RK(FieldName) = Me.ProductVersion.ToString
                                                     End If
                                                 Catch exF As Exception
-                                                    Stop
+                                                    If System.Diagnostics.Debugger.IsAttached Then Stop
                                                 End Try
 
                                             Next
@@ -463,6 +467,7 @@ Public Class AlterDB
                 If UpdateErrorCounter = 0 Then
                     Dim cSetup As New Setup
                     cDBVersion = cSetup.GetVersion
+                    msBackupPath = backupPath
                     DoSQLUpdate("")
                 ElseIf UpdateErrorCounter > 0 Then
                     DevExpress.XtraEditors.XtraMessageBox.Show(Me, "Die Datenbank wurde nicht erfolgreich aktualisiert." & vbCrLf & vbCrLf & "Eine Sicherheitskopie wurde erstellt in: " & vbCrLf & backupPath & _RKDB.ToString & "_BackUp.rkdb" & vbCrLf & vbCrLf & "Das Programm muß jetzt neu gestartet werden, um es erneut zu versuchen.", "Datenaktualisierung nicht erfolgreich!")
@@ -525,8 +530,13 @@ Public Class AlterDB
                 IO.File.Copy(Daten.PhysDB, Backuppath & _RKDB.ToString & "_BackUp.rkdb")
             Catch ex2 As Exception
                 XtraMessageBox.Show(Me, "Diese Datenbank kann nicht beschrieben werden! Bitte prüfen Sie die Lese- und Schreibrechte auf den DB-Ordner." & vbCrLf & vbCrLf & ex2.ToString)
+                btn_ok.Enabled = True
+                btn_kill.Enabled = True
+                Me.ControlBox = True
                 Exit Sub
             End Try
+        Else
+            Backuppath = msBackupPath
         End If
         PB1.Position = 40
         Application.DoEvents()
