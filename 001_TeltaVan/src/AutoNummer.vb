@@ -38,8 +38,8 @@ Public Class AutoNummer
     End Sub
 
     ''' <summary>
-    ''' A failed number conversion only shows a message. Saving still goes on, and any value written
-    ''' before the failing one stays stored.
+    ''' A failed number conversion shows a message and stops saving before any value is written.
+    ''' The dialog stays open.
     ''' </summary>
     Private Sub SimpleButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton1.Click
         Try
@@ -48,17 +48,19 @@ Public Class AutoNummer
             Dim intaux As Integer
             Try
 
+                Dim intLfd As Integer = CInt(txt_lfd.Text)
+                intaux = CInt(txStellen.Text)
+
                 setKonfigMandant("FirmendatenFibuBeleg", txFibuBeleg.Text)
 
-                intaux = CInt(txt_lfd.Text)
-                setKonfigMandant("LfdAutoNummer", intaux)
+                setKonfigMandant("LfdAutoNummer", intLfd)
 
-                intaux = CInt(txStellen.Text)
                 setKonfigMandant("AutoNummerStellen", intaux)
 
             Catch ex As Exception
                 DevExpress.XtraEditors.XtraMessageBox.Show("Sie können nur numerische Werte bei der lfd. Nummer / Anzahl Stellen eingeben!")
                 txt_lfd.Focus()
+                Return
             End Try
             If CheckEdit1.Checked = True Then
                 ' This returns with the dialog still open, but the prefix and numbers above have
