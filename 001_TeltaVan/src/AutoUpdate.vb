@@ -198,6 +198,12 @@ Public Module AutoUpdate
                         Return VersData(1).Trim.ToString
                     End If
                 Next
+                Try
+                    oPB.Close()
+                Catch ex As System.Threading.ThreadAbortException
+
+                End Try
+                Return ""
             Else
                 ' Kein Upgrade
                 Try
@@ -283,6 +289,7 @@ Public Module AutoUpdate
                 Dim strLine As String
 
                 Dim strSetupPfad As String = ""
+                Dim strInstallDatei As String = ""
                 For Each strLine In UpgradeData
                     VersData = Split(strLine, ";")
                     Dim bUpgrade As Boolean = False
@@ -311,6 +318,7 @@ Public Module AutoUpdate
                              LCase(strSetupPfad & "\" & Replace(VersData(2), "../", "", 1, -1, CompareMethod.Binary)).EndsWith(".zip") Then
                             ExtractUpdate(strSetupPfad & "\" & Replace(VersData(2), "../", "", 1, -1, CompareMethod.Binary), strSetupPfad)
                         End If
+                        strInstallDatei = strSetupPfad & "\" & Replace(VersData(3), "../", "", 1, -1, CompareMethod.Binary)
                     End If   ' end IF bupgrad
 
                     Try
@@ -321,12 +329,12 @@ Public Module AutoUpdate
                     End Try
 
 
-                    DevExpress.XtraEditors.XtraMessageBox.Show( _
-                      "Der Download wurde gespeichert: " & vbCrLf & strSetupPfad & "\" & Replace(VersData(3), "../", "", 1, -1, CompareMethod.Binary))
+                    If bUpgrade Then DevExpress.XtraEditors.XtraMessageBox.Show( _
+                      "Der Download wurde gespeichert: " & vbCrLf & strInstallDatei)
                 Next
 
-                If install Then
-                    Installieren(strSetupPfad & "\" & Replace(VersData(3), "../", "", 1, -1, CompareMethod.Binary))
+                If install AndAlso strInstallDatei <> "" Then
+                    Installieren(strInstallDatei)
                 End If
 
                 bWasChanged = True
