@@ -120,9 +120,8 @@ Public Class Backup
         Dim backupName As String
 
         Try
-            ' Parts are not zero-padded, so month 3, day 5 at 9:07 gives the year followed by
-            ' "35-97". Two backups in the same minute get the same name.
-            backupName = Date.Now.Year.ToString & Date.Now.Month.ToString & Date.Now.Day.ToString & "-" & Date.Now.Hour.ToString & Date.Now.Minute.ToString
+            ' Parts are zero-padded and include the seconds, taken from a single point in time.
+            backupName = Date.Now.ToString("yyyyMMdd-HHmmss")
             If Folder.Text = "" Then
                 DevExpress.XtraEditors.XtraMessageBox.Show(Me, "Sie müssen einen Sicherungsordner angeben!")
                 Return False
@@ -136,12 +135,11 @@ Public Class Backup
 
 
                 'BAckupzippen holen
-                blnBackupZippen = Einstellungen.getKonfigurationProgramm("BackupZip", "HKCU")
+                blnBackupZippen = Me.chkZippen.Checked.ToString
                 'hier können die Daten ZIP gesichert werden.
 
                 If blnBackupZippen <> "" AndAlso CType(blnBackupZippen, Boolean) Then
-                    ' This reads the saved BackupZip setting, not the checkbox, so an unsaved tick
-                    ' has no effect here. The database is first copied under a fixed name without
+                    ' This reads the checkbox on the form, like the folder. The database is first copied under a fixed name without
                     ' a time stamp, and the archive is built from that copy.
                     FileCopy(Daten.PhysDB, syncfolder & "\" & _RKDB.ToString & ".rkdb")
                     ZipLib.CreateArchive(syncfolder & "\" & _RKDB.ToString & backupName & ".zip", syncfolder & "\" & _RKDB.ToString & ".rkdb")

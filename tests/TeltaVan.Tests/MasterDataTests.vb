@@ -69,9 +69,9 @@ Public Class MasterDataTests
         ' SKR03 account of the employees' travel costs from SKR.rkdb
         Assert.Equal("Fahrtkosten|4663" & vbLf & "Verrechnete Sachbezüge|8590", Program.Query(Company, "SELECT Reisekostenart, Gegenkonto FROM Kontierungsdaten WHERE ReisenderArt=1"))
         Assert.Equal("03.2026", Program.Query(Company, "SELECT Wert FROM Einstellungen WHERE Einstellung='AbgeschlossenBis'"))
-        ' the zip is named after the company file and the time (parts not padded); the plain copy is gone
+        ' the zip is named after the company file and the time (zero-padded, with seconds); the plain copy is gone
         Dim backup As String = Directory.GetFiles(folder).Single()
-        Assert.Matches("/Muster" & Now.Year & Now.Month & Now.Day & "-\d{1,4}\.zip$", backup)
+        Assert.Matches("/Muster" & Now.ToString("yyyyMMdd") & "-\d{6}\.zip$", backup)
         Assert.Contains("Muster.rkdb", Process.Start(New ProcessStartInfo("unzip", "-l " & backup) With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd())
         Assert.Equal("True", tv.RegistryValue("BackupZip"))
         ' reopening March leaves the company closed through February
