@@ -165,7 +165,7 @@ Public Class Belegarten
                 If .FocusedColumn.FieldName = "Belegart" Then
                     Dim vs As Integer = 0
                     For i As Integer = 0 To .RowCount - 1
-                        If e.Value.ToString() = .GetRowCellValue(.GetVisibleRowHandle(i), "Belegart").ToString() Then vs = vs + 1
+                        If .GetVisibleRowHandle(i) <> .FocusedRowHandle AndAlso e.Value.ToString() = .GetRowCellValue(.GetVisibleRowHandle(i), "Belegart").ToString() Then vs = vs + 1
                     Next
 
                     If e.Value.ToString() = "Fahrtkosten" Then
@@ -174,8 +174,8 @@ Public Class Belegarten
                         e.ErrorText = "Dieser Belegtext ist geschützt! Mit Esc können Sie die Eingabe rückgängig machen."
                     End If
 
-                    ' Rejected when more than one visible row holds the entered text.
-                    If vs > 1 Then
+                    ' Rejected when another visible row holds the entered text.
+                    If vs > 0 Then
                         ValiErr = True
                         e.Valid = False
                         e.ErrorText = "Diese Belegart existiert bereits! Mit Esc können Sie die Eingabe rückgängig machen."
@@ -191,7 +191,13 @@ Public Class Belegarten
     Private Sub Belegarten_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview lets the form see Escape first. While an edit is rejected, Escape only
         ' reverts the cell; otherwise it discards all changes and closes.
-        If e.KeyData = Keys.Escape And ValiErr = False Then btn_cancel_Click(Me, EventArgs.Empty)
+        If e.KeyData = Keys.Escape Then
+            If ValiErr = False Then
+                btn_cancel_Click(Me, EventArgs.Empty)
+            Else
+                ValiErr = False
+            End If
+        End If
     End Sub
 
     Private Sub RepBelegart_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles RepBelegart.Leave
