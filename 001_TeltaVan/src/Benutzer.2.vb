@@ -204,8 +204,8 @@ Partial Public Class Benutzer
                 Case 1
                     filter = filter & " and InPro = true "
                 Case 2, 3
-                    filter = filter & " and InPro = true "
-                    filter = filter & " or InKontierung = true "
+                    filter = filter & " and (InPro = true "
+                    filter = filter & " or InKontierung = true) "
             End Select
 
             'Zugriffsrechte
@@ -218,12 +218,11 @@ Partial Public Class Benutzer
             Zugriff = _Zugriff_RK.Text.ToString
             For Each row As DataRow In dsRechte.Tables(0).Rows
                 ' "Vollzugriff" ticks every right. Otherwise a right is ticked when its MC code
-                ' occurs anywhere in the access text. InStr returns 0 when the code is not found,
-                ' and returns 1 when MC is empty, so such rows are ticked.
+                ' is one of the comma-separated codes in the access text.
                 If Zugriff = "Vollzugriff" Then
                     row("CheckPT") = True
                 Else
-                    If InStr(Zugriff, row("MC").ToString) >= 1 Then
+                    If Array.IndexOf(Split(Replace(Zugriff, " ", ""), ","), row("MC").ToString) >= 0 Then
                         row("CheckPT") = True
                     Else
                         row("CheckPT") = False
