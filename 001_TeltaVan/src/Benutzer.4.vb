@@ -107,11 +107,10 @@ Partial Public Class Benutzer
             If Not (View.PostEditor() And View.UpdateCurrentRow()) Then Exit Sub
             Dim values As String = ""
             With GridView2
-                For i As Integer = 0 To .RowCount - 1
-                    ' The loop counts only the rows the view currently shows, read in display
-                    ' order.
-                    If CBool(.GetRowCellValue(.GetVisibleRowHandle(i), .Columns("CheckPT"))) = True Then
-                        values = values & .GetRowCellValue(.GetVisibleRowHandle(i), .Columns("MC")).ToString & ", "
+                For Each row As DataRow In dsRechte.Tables(0).Rows
+                    ' The loop counts every data row, including rows the view's filter hides.
+                    If CBool(row("CheckPT")) = True Then
+                        values = values & row("MC").ToString & ", "
                     End If
                 Next
             End With
@@ -132,9 +131,9 @@ Partial Public Class Benutzer
         Try
             Dim values As String = ""
             With GridView2
-                For i As Integer = 0 To .RowCount - 1
-                    If CBool(.GetRowCellValue(.GetVisibleRowHandle(i), .Columns("CheckPT"))) = True Then
-                        values = values & .GetRowCellValue(.GetVisibleRowHandle(i), .Columns("MC")).ToString & ", "
+                For Each row As DataRow In dsRechte.Tables(0).Rows
+                    If CBool(row("CheckPT")) = True Then
+                        values = values & row("MC").ToString & ", "
                     End If
                 Next
             End With
@@ -178,7 +177,7 @@ Partial Public Class Benutzer
                 For Each row As DataRow In dsRechte.Tables(0).Rows
                     If _rechte = "Vollzugriff" Then
                         row("CheckPT") = True
-                    ElseIf InStr(_rechte, row("MC").ToString) >= 1 Then
+                    ElseIf Array.IndexOf(Split(Replace(_rechte, " ", ""), ","), row("MC").ToString) >= 0 Then
                         row("CheckPT") = True
                     Else
                         row("CheckPT") = False
@@ -190,7 +189,7 @@ Partial Public Class Benutzer
                 ' focused user row.
                 If chkPermanent.Checked = True Then
                     GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("RechteVon"), BenutzerJump.EditValue)
-                    CType(GridView1.DataSource, DataView)(GridView1.FocusedRowHandle).Row.Item("RechteVon") = BenutzerJump.EditValue
+                    GridView1.GetDataRow(GridView1.FocusedRowHandle).Item("RechteVon") = BenutzerJump.EditValue
                 End If
             End If
         Catch ex As Exception
@@ -225,8 +224,8 @@ Partial Public Class Benutzer
                 Me._x_owner.Text = ""
                 For i As Integer = 0 To .Items.Count - 1
                     If .Items.Item(i).CheckState = CheckState.Checked Then
-                        ' Each name keeps a trailing ", ". SetCheckOwner matches by substring, so
-                        ' the separator does no harm there.
+                        ' Each name keeps a trailing ", ". SetCheckOwner splits on the separator,
+                        ' so it does no harm there.
                         Me._x_owner.Text = Me._x_owner.Text & .Items.Item(i).Value.ToString & ", "
                     End If
                 Next
@@ -240,8 +239,8 @@ Partial Public Class Benutzer
         Try
             With Me.Owner
                 For i As Integer = 0 To .Items.Count - 1
-                    ' An item is checked when its name occurs anywhere in _x_owner.
-                    If InStr(Me._x_owner.Text.ToString, .Items.Item(i).Value.ToString) >= 1 Then
+                    ' An item is checked when its name is one of the names listed in _x_owner.
+                    If Array.IndexOf(Split(Me._x_owner.Text.ToString, ", "), .Items.Item(i).Value.ToString) >= 0 Then
                         .Items.Item(i).CheckState = CheckState.Checked
                     Else
                         .Items.Item(i).CheckState = CheckState.Unchecked
@@ -376,7 +375,7 @@ Partial Public Class Benutzer
     Private Sub SetRechtVon()
         Try
             With GridView1
-                Dim _RV As String = CType(.DataSource, DataView)(.FocusedRowHandle).Row.Item("RechteVon").ToString
+                Dim _RV As String = .GetDataRow(.FocusedRowHandle).Item("RechteVon").ToString
                 ' Rights taken from another user stay locked in the grid while RechteVon is set.
                 If _RV <> "" Then
                     BenutzerJump.EditValue = _RV
@@ -400,14 +399,14 @@ Partial Public Class Benutzer
         If chkPermanent.Checked Then
             If toStr(BenutzerJump.EditValue) <> "" Then
                 GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("RechteVon"), BenutzerJump.EditValue)
-                CType(GridView1.DataSource, DataView)(GridView1.FocusedRowHandle).Row.Item("RechteVon") = BenutzerJump.EditValue
+                GridView1.GetDataRow(GridView1.FocusedRowHandle).Item("RechteVon") = BenutzerJump.EditValue
             End If
         Else
             ' Turning off permanent copying clears both the selected source user and the stored
             ' RechteVon.
             BenutzerJump.EditValue = ""
             GridView1.SetRowCellValue(GridView1.FocusedRowHandle, GridView1.Columns("RechteVon"), "")
-            CType(GridView1.DataSource, DataView)(GridView1.FocusedRowHandle).Row.Item("RechteVon") = ""
+            GridView1.GetDataRow(GridView1.FocusedRowHandle).Item("RechteVon") = ""
         End If
         ' SetRechtVon may set chkPermanent again. Checking it with no user selected leaves
         ' RechteVon empty, so the box is unchecked again by this call.
