@@ -101,7 +101,7 @@ Module Berechnungen
                                     If HourEndLater < dr2("EndeUhrzeit") Then
                                         HourEndLater = EndeOtherReise
                                         GesamtReiseId = dr2("ReiseId")
-                                        GesamtLand = DBDaten.DSZielorte.Tables(0).Select("Zielort = '" & dr2("Zielort") & "'")(0)("LandID")
+                                        GesamtLand = DBDaten.DSZielorte.Tables(0).Select("Zielort = '" & Replace(dr2("Zielort").ToString, "'", "''") & "'")(0)("LandID")
                                     End If
                                     anzahlStunden = anzahlStunden + anzahlstundenVorher
 
@@ -560,7 +560,7 @@ Module Berechnungen
                 _AbzugProzent += IIf(CType(drBeköst(0)("AbendessenIsTrue"), Decimal) > 0, 40, 0)
                 If _ZuzahlungsBetrag > ((_Verpflegungspauschale3 * _AbzugProzent) / 100) Then
                     'als Betrag auszahlen
-                    Return _Verpflegungspauschale3
+                    Return 0
                 Else
                     If _vp > ((_Verpflegungspauschale3 * _AbzugProzent) / 100) Then
                         Return ((_Verpflegungspauschale3 * _AbzugProzent) / 100) - _ZuzahlungsBetrag

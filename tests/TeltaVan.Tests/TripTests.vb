@@ -96,6 +96,9 @@ Public Class TripTests
         Dim f, m, a As Decimal
         TeltaVan.Berechnungen.berechneBeköstigung(#3/4/2025#, f, m, a)
         Assert.Equal("2.3/4.4/4.4", (f & "/" & m & "/" & a).Replace(",", "."))
+        ' a payment above the meals' cut leaves no cut
+        r("Zuzahlung") = 20
+        Assert.Equal("24h 28/20/0", Day(id, #3/4/2025#))
     End Sub
 
     <Fact>
