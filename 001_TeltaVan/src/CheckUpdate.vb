@@ -36,6 +36,7 @@ Public Class CheckUpdate
         tt = New Thread(AddressOf CheckOnline)
         tt.IsBackground = True
         tt.Priority = System.Threading.ThreadPriority.Lowest
+        tt.SetApartmentState(ApartmentState.STA)
         tt.Start()
     End Sub
 
@@ -51,12 +52,12 @@ Public Class CheckUpdate
             Dim txt As String = AutoUpdate.CheckAutoFiles("")
             If txt <> "" Then
                 If txt.StartsWith("Fehler") Then
+                    RunOnUi(AddressOf Close)
                     Try
                         System.Threading.Thread.Sleep(1)
                         tt.Abort()
                     Catch
                     End Try
-                    Me.Close()
 
                 Else
                     Dim fm As New CheckUpdateDownload
@@ -67,7 +68,7 @@ Public Class CheckUpdate
                         ' check without action.
                         If fm._art = 2 Then
                             If UpgradeKosten Then
-                                If XtraMessageBox.Show(Me, "Hinweis auf kostenpflichtiges Upgrade: Wollen Sie wirklich das Upgrade auf die neue Programmversion installieren lassen?" & vbNewLine & _
+                                If XtraMessageBox.Show("Hinweis auf kostenpflichtiges Upgrade: Wollen Sie wirklich das Upgrade auf die neue Programmversion installieren lassen?" & vbNewLine & _
                                                        "Mit der Installation wird Ihre bisherige Installation überschrieben." & vbNewLine & _
                                                        "Ohne gültigen Lizenzkey kann die neue Version 30 Tage lang kostenfrei genutzt werden." & vbNewLine & _
                                                        "Wollen Sie die Upgradeinstallation jetzt starten?", "Download und Installation...", MessageBoxButtons.YesNo) <> Windows.Forms.DialogResult.Yes Then Exit Sub
@@ -83,36 +84,48 @@ Public Class CheckUpdate
                             End If
                         End If
                     Else
+                        RunOnUi(AddressOf Close)
                         Try
                             System.Threading.Thread.Sleep(1)
                             tt.Abort()
                         Catch
                         End Try
-                        Me.Close()
                     End If
 
                 End If
 
             Else
+                RunOnUi(AddressOf Close)
                 Try
                     System.Threading.Thread.Sleep(1)
                     tt.Abort()
                 Catch
                 End Try
-                Me.Close()
             End If
-            btn_cancel.Enabled = True
-            btn_check.Enabled = True
+            RunOnUi(AddressOf EnableButtons)
         Catch ex As Exception
+            RunOnUi(AddressOf Close)
             Try
                 System.Threading.Thread.Sleep(1)
                 tt.Abort()
             Catch
             End Try
-            Me.Close()
         End Try
 
 
+    End Sub
+
+    Private Sub RunOnUi(ByVal m As MethodInvoker)
+        If Me.InvokeRequired Then
+            Me.BeginInvoke(m)
+        Else
+            m()
+        End If
+    End Sub
+
+    Private Sub EnableButtons()
+        btn_cancel.Enabled = True
+        btn_check.Enabled = True
     End Sub
 
 
