@@ -146,7 +146,7 @@ Public Class DatenPfad
     Private Function SetDB() As Boolean
         If GoDB Is Nothing Then GoDB = New DataAccess
         Try
-            Dim WinSave As New SaveReiseAuto
+            Using WinSave As New SaveReiseAuto
             Dim _ok As Boolean
             WinSave.txt_name.Text = _RKDB.ToString
 
@@ -185,7 +185,7 @@ Public Class DatenPfad
                     End If
                     _ok = False
                     If ConnLog = True Then
-                        Dim _login As New LoginApp(True)
+                        Using _login As New LoginApp(True)
                         _login.ProgrammCombo.Enabled = False
                         _login.PWD.Focus()
                         If _login.ShowDialog = DialogResult.OK Then
@@ -198,6 +198,7 @@ Public Class DatenPfad
 
                             End Try
                         End If
+                        End Using
                     Else
                         ' Without the user system the session runs as the administrator with full
                         ' access.
@@ -227,6 +228,7 @@ Public Class DatenPfad
             Else
                 Return False
             End If
+            End Using
         Catch ex As Exception
             DevExpress.XtraEditors.XtraMessageBox.Show(Me, ex.ToString, ex.Source)
 
