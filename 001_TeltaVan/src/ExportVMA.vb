@@ -5,22 +5,24 @@ Imports DevExpress
 
 Public Class ExportVMA
 
+    Private rows2 As String = ""
+
     Private Sub ExportVMA_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim dsss As New DataSetHelper
         Dim dta As DataTable = dsss.SelectDistinct("DistinctMitarbeiter", DBDaten.DSReisen.Tables(0), "Reisender")
-        Dim rows2 As String = ""
+        rows2 = ""
         For Each rrr As DataRow In dta.Rows
             If ConnLog Then
                 ' Users who are not administrators only see travellers named in their Owner
                 ' string, or themselves.
                 If Not UserLog.IstAdmin Then
-                    If InStr(UserLog.Owner.ToString, rrr("Reisender").ToString) >= 1 Then
+                    If Array.IndexOf(Split(UserLog.Owner.ToString, ", "), rrr("Reisender").ToString) >= 0 Then
                         Mitarbeiter.Properties.Items.Add(rrr("Reisender"))
-                        rows2 &= "'" & rrr("Reisender").ToString & "',"
+                        rows2 &= "'" & Replace(rrr("Reisender").ToString, "'", "''") & "',"
                     Else
                         If rrr("Reisender").ToString = UserLog.Reisender.ToString Then
                             Mitarbeiter.Properties.Items.Add(rrr("Reisender"))
-                            rows2 &= "'" & rrr("Reisender").ToString & "',"
+                            rows2 &= "'" & Replace(rrr("Reisender").ToString, "'", "''") & "',"
                         End If
                     End If
                 Else
@@ -93,13 +95,21 @@ Public Class ExportVMA
                     sFilterMitarbeiter &= " AND Reisen.Reisender IS NOT NULL "
                 End If
 
+                If ConnLog AndAlso Not UserLog.IstAdmin Then
+                    sFilter &= " AND Reisen.Reisender IN (" & rows2 & "'') "
+                    sFilterMitarbeiter &= " AND Reisen.Reisender IN (" & rows2 & "'') "
+                End If
+
                 Dim cnn As New OleDb.OleDbConnection(ConnReisen)
                 daexport = New OleDb.OleDbDataAdapter("SELECT Count(ReiseID) AS anzahlExportierte FROM Reisen WHERE " & sFilter, cnn)
                 ds = New DataSet
                 ds.Clear()
                 cnn.Open()
-                daexport.Fill(ds)
-                cnn.Close()
+                Try
+                    daexport.Fill(ds)
+                Finally
+                    cnn.Close()
+                End Try
                 If ds.Tables(0).Rows.Count > 0 Then
                     anzahlExportierte = ds.Tables(0).Rows(0)("anzahlExportierte")
                 End If
@@ -125,7 +135,7 @@ Public Class ExportVMA
                 dsReisen = New DataSet()
                 dsReisen = DBDaten.CreateDS(ConnReisen, "SELECT * FROM Reisen WHERE " & sFilter & " ORDER BY Reisender, BeginnDatum, BeginnUhrzeit, EndeDatum, EndeUhrzeit")
                 ' The file is written in the system's ANSI code page, not in UTF-8.
-                Dim stm As New IO.StreamWriter(sFile, False, System.Text.Encoding.Default)
+                Using stm As New IO.StreamWriter(sFile, False, System.Text.Encoding.Default)
                 Dim Data As String
                 Dim Trennzeich As String = ";"
                 Dim Land As Integer
@@ -169,7 +179,7 @@ Public Class ExportVMA
 
                 Next
                 stm.Flush()
-                stm.Close()
+                End Using
 
                 XtraMessageBox.Show(Me, "Export erfolgreich abgeschlossen!", "Export VMA", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Catch exp As Exception
@@ -212,7 +222,7 @@ Public Class ExportVMA
     ''' counts into VMA6, VMA14 and VMA24 of drR. It returns the allowance amount for those counts.
     ''' </summary>
     Private Function BerechnePausch(ByRef dsR As DataSet, ByRef drR As DataRow, ByRef dsAlle As DataSet, ByVal iLand As Integer) As Decimal
-        Dim StundenGesamt As Integer = 0
+        Dim StundenGesamt As Double = 0
         Dim VerpflegungTag As Double
 
         Dim BeginnAktuell As Date
@@ -388,9 +398,9 @@ Public Class ExportVMA
                                     Case Is >= 8
                                         drR("VMA6") = toDec(drR("VMA6")) + 1
                                     Case Else
-                                        drR("VMA6") = 0
-                                        drR("VMA14") = 0
-                                        drR("VMA24") = 0
+                                        drR("VMA6") = toDec(drR("VMA6"))
+                                        drR("VMA14") = toDec(drR("VMA14"))
+                                        drR("VMA24") = toDec(drR("VMA24"))
                                 End Select
                             End If
                     Loop Until EndeAktuelTemp = CDate(EndeAktuell.ToShortDateString)
