@@ -242,16 +242,16 @@ Public Class Fahrzeuge
                     Dim iEmpty As Integer = 0
 
                     For i As Integer = 0 To .RowCount - 1
-                        If Not .IsGroupRow(.GetVisibleRowHandle(i)) And .RowCount > 0 Then
+                        If Not .IsGroupRow(.GetVisibleRowHandle(i)) And .RowCount > 0 And .GetVisibleRowHandle(i) <> .FocusedRowHandle Then
                             If e.Value.ToString = .GetRowCellValue(.GetVisibleRowHandle(i), "Kennzeichen").ToString Then
                                 iEmpty += 1
                             End If
                         End If
                     Next
 
-                    ' One matching row is tolerated; the edit is rejected only when two or more
-                    ' visible rows hold the entered plate.
-                    If iEmpty > 1 Then
+                    ' The edited row itself is skipped; the edit is rejected when any other
+                    ' visible row holds the entered plate.
+                    If iEmpty > 0 Then
                         ' Set so that Esc undoes the rejected edit instead of closing the dialog.
                         ValiErr = True
                         e.Valid = False
@@ -272,6 +272,8 @@ Public Class Fahrzeuge
         ' pending, Esc is left to the editor.
         If e.KeyData = Keys.Escape And ValiErr = False Then
             btn_cancel_Click(Me, System.EventArgs.Empty)
+        ElseIf e.KeyData = Keys.Escape Then
+            ValiErr = False
         End If
 
     End Sub
