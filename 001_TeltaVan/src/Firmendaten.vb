@@ -4,6 +4,7 @@ Public Class Firmendaten
     ''' hidden and Escape is ignored.
     ''' </summary>
     Public _mustset As Boolean = False
+    Private _logoLoadFailed As Boolean = False
     Private Sub Firmendaten_Load( _
     ByVal sender As System.Object, _
     ByVal e As System.EventArgs) _
@@ -23,6 +24,7 @@ Public Class Firmendaten
             PLZ.Text = getKonfigMandant("FirmendatenPLZ")
             Ort.Text = getKonfigMandant("FirmendatenOrt")
 
+            _logoLoadFailed = False
             Try
                 ' The logo is loaded only outside the private edition; a load failure is swallowed
                 ' so the text fields still appear.
@@ -30,7 +32,7 @@ Public Class Firmendaten
                     FirmenLogo.EditValue = getKonfigFirmenDatenLogo("FirmendatenFirmenlogo")
                 End If
             Catch
-
+                _logoLoadFailed = True
             End Try
 
             ' Shrinking the group to 201 cuts off the logo, which starts at y=215, and the form is
@@ -77,7 +79,7 @@ Public Class Firmendaten
                 setKonfigMandant("FirmendatenPLZ", PLZ.Text.ToString())
                 setKonfigMandant("FirmendatenOrt", Ort.Text.ToString())
 
-                ' An empty logo clears the stored logo; a set one is also shown on the main
+                ' An empty logo clears the stored logo unless it failed to load; a set one is also shown on the main
                 ' window, which hides its picture if assigning fails.
                 If Not FirmenLogo.EditValue Is Nothing Then
                     setKonfigFirmenDatenLogo("FirmendatenFirmenlogo", FirmenLogo.EditValue)
@@ -88,7 +90,7 @@ Public Class Firmendaten
                         MainForm.PictureEdit2.Visible = False
                     End Try
 
-                Else
+                ElseIf Not _logoLoadFailed Then
                     setKonfigFirmenDatenLogo("FirmendatenFirmenlogo", Nothing)
                 End If
 
