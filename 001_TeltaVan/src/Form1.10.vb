@@ -59,8 +59,11 @@ Partial Public Class Form1
                 Dim DataSet As New DataSet
                 DataSet.Clear()
                 sqlConn.Open()
-                DtAdaptExp.Fill(DataSet)
-                sqlConn.Close()
+                Try
+                    DtAdaptExp.Fill(DataSet)
+                Finally
+                    sqlConn.Close()
+                End Try
                 ' Only DBVersion from the first Optionen row is read; a file without Optionen rows
                 ' is refused.
                 If DataSet.Tables(0).Rows.Count > 0 Then
@@ -82,8 +85,11 @@ Partial Public Class Form1
                 Dim DataSetImp As New DataSet
                 DataSetImp.Clear()
                 sqlConn.Open()
-                DtAdaptImp.Fill(DataSetImp)
-                sqlConn.Close()
+                Try
+                    DtAdaptImp.Fill(DataSetImp)
+                Finally
+                    sqlConn.Close()
+                End Try
                 If DataSetImp.Tables(0).Rows.Count > 0 Then
                     ' A Count query returns one row even for an empty table, so a file without
                     ' trips reaches the check below with zero.
@@ -119,6 +125,7 @@ Partial Public Class Form1
                         blMitarbeiterExist = False
                     End If
                 Catch ex As Exception
+                    sqlConn.Close()
                     blMitarbeiterExist = False
                 End Try
                 ' Settings are offered only when the user has ImExpEinstell and the source file
@@ -168,6 +175,7 @@ Partial Public Class Form1
                                 End If
                             Next
                         Catch ex As Exception
+                            sqlConn.Close()
                             ' A failure here is shown but does not stop the rest of the settings
                             ' import.
                             XtraMessageBox.Show(Me, ex.ToString, ex.Source)
@@ -207,6 +215,7 @@ Partial Public Class Form1
                                 blZielorteExist = False
                             End If
                         Catch ex As Exception
+                            sqlConn.Close()
                             blZielorteExist = False
                         End Try
                         ' Zielorte was already emptied with the other settings tables, so when the
@@ -230,6 +239,7 @@ Partial Public Class Form1
                                 blStartorteExist = False
                             End If
                         Catch ex As Exception
+                            sqlConn.Close()
                             blStartorteExist = False
                         End Try
                         ' Unlike the tables emptied above, Startorte, Passtabelle and Entfernungen
@@ -255,6 +265,7 @@ Partial Public Class Form1
                                 blPasstabelleExist = False
                             End If
                         Catch ex As Exception
+                            sqlConn.Close()
                             blPasstabelleExist = False
                         End Try
                         If blPasstabelleExist Then
@@ -277,6 +288,7 @@ Partial Public Class Form1
                                 blEntfernungenExist = False
                             End If
                         Catch ex As Exception
+                            sqlConn.Close()
                             blEntfernungenExist = False
                         End Try
                         If blEntfernungenExist Then
@@ -332,6 +344,7 @@ Partial Public Class Form1
         ' The dialog result is not used.
         If FormReiseExport.ShowDialog() = DialogResult.OK Then
         End If
+        FormReiseExport.Dispose()
     End Sub
 
     Private Sub Mitarbeiter_EditValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -349,11 +362,11 @@ Partial Public Class Form1
                 FocRH = CInt(.GetRowCellValue(.FocusedRowHandle, "ReiseID"))
 
                 If ConnLog Then
-                    ' Access rule when logged in: the trip opens if the user's Owner string
-                    ' contains the traveller name anywhere (a substring, not an exact match), or
+                    ' Access rule when logged in: the trip opens if the traveller name is one of
+                    ' the names listed in the user's Owner string, or
                     ' the user holds ReiGenehmigen, or the traveller equals UserLog.Reisender.
                     ' Without ConnLog there is no check at all.
-                    If InStr(UserLog.Owner.ToString, .GetRowCellValue(.FocusedRowHandle, "Reisender").ToString()) < 1 _
+                    If Array.IndexOf(Split(UserLog.Owner.ToString, ", "), .GetRowCellValue(.FocusedRowHandle, "Reisender").ToString()) < 0 _
                     Then
                         If Not CheckZugriff("ReiGenehmigen") Then
                             If .GetRowCellValue(.FocusedRowHandle, "Reisender").ToString() <> UserLog.Reisender.ToString _
@@ -424,6 +437,7 @@ Partial Public Class Form1
                         Dim ReiseAntrForm = New ReiseAntrag(0)
                         If ReiseAntrForm.ShowDialog() = DialogResult.OK Then
                         End If
+                        ReiseAntrForm.Dispose()
                     End If
                 Else 'OHNE Antragsverfahren
                     'Reisekostenabrechnung direkt anlegen
@@ -462,7 +476,7 @@ Partial Public Class Form1
 
                     If ConnLog Then
                         ' Same access rule as opening a trip by double-click; keep both in step.
-                        If InStr(UserLog.Owner.ToString, .GetRowCellValue(.FocusedRowHandle, "Reisender").ToString()) < 1 _
+                        If Array.IndexOf(Split(UserLog.Owner.ToString, ", "), .GetRowCellValue(.FocusedRowHandle, "Reisender").ToString()) < 0 _
                         Then
                             If Not CheckZugriff("ReiGenehmigen") Then
                                 If .GetRowCellValue(.FocusedRowHandle, "Reisender").ToString() <> UserLog.Reisender.ToString _
