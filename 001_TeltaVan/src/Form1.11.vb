@@ -42,6 +42,7 @@ Partial Public Class Form1
         Result = dlg.ShowDialog
         If Result = Windows.Forms.DialogResult.OK Then
         End If
+        dlg.Dispose()
 
     End Sub
 
@@ -52,6 +53,7 @@ Partial Public Class Form1
         Result = dlg.ShowDialog
         If Result = Windows.Forms.DialogResult.OK Then
         End If
+        dlg.Dispose()
     End Sub
 
     Private Sub BarButton_Einstell_desktop_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButton_Einstell_desktop.ItemClick
@@ -151,6 +153,7 @@ Partial Public Class Form1
                         ReiseForm.ShowDialog()
 
                     End If
+                    dlg.Dispose()
 
                 End If
             Catch
@@ -181,10 +184,10 @@ Partial Public Class Form1
                     'Zugriffrechte prüfen
                     If ConnLog Then
                         ' Access rule, checked only when ConnLog is set. The user may open the
-                        ' trip if the traveller's name occurs anywhere in UserLog.Owner (InStr
-                        ' returns 0 when it is not found), or if the user has the ReiGenehmigen
+                        ' trip if the traveller's name is one of the names listed in UserLog.Owner,
+                        ' or if the user has the ReiGenehmigen
                         ' right, or if the traveller is the user's own Reisender.
-                        If InStr(UserLog.Owner.ToString, .GetRowCellValue(.FocusedRowHandle, "Reisender").ToString) < 1 Then
+                        If Array.IndexOf(Split(UserLog.Owner.ToString, ", "), .GetRowCellValue(.FocusedRowHandle, "Reisender").ToString) < 0 Then
                             If Not DBDaten.CheckZugriff("ReiGenehmigen") Then
                                 If .GetRowCellValue(.FocusedRowHandle, "Reisender").ToString <> UserLog.Reisender.ToString Then
                                     XtraMessageBox.Show(Me, "Für diese Reisekostenabrechnung haben Sie keine Berechtigung!")
@@ -245,6 +248,7 @@ Partial Public Class Form1
         Result = dlg.ShowDialog
         If Result = Windows.Forms.DialogResult.OK Then
         End If
+        dlg.Dispose()
     End Sub
 
     Private Sub Form1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -293,30 +297,30 @@ Partial Public Class Form1
 
                 ' Only settings rows with these four prefixes are exported. 'Version%' is included
                 ' here, while import does not bring it back in.
-                sqlExecute("SELECT * INTO Einstellungen IN '" & strDBPasswort & "' FROM Einstellungen WHERE Einstellung Like 'Firmendaten%' or Einstellung like 'Version%' OR Einstellung Like 'Benutzersystem%' OR Einstellung Like 'RKAntragsverfahren%'", ConnReisen)
-                sqlExecute("SELECT * INTO Optionen IN '" & strDBPasswort & "' FROM Optionen", ConnReisen)
-                sqlExecute("SELECT * INTO Belegarten IN '" & strDBPasswort & "' FROM Belegarten", ConnReisen)
-                sqlExecute("SELECT * INTO Kontierungsdaten IN '" & strDBPasswort & "' FROM Kontierungsdaten", ConnReisen)
-                sqlExecute("SELECT * INTO Mitarbeiter IN '" & strDBPasswort & "' FROM Mitarbeiter", ConnReisen)
-                sqlExecute("SELECT * INTO Fahrzeuge IN '" & strDBPasswort & "' FROM Fahrzeuge", ConnReisen)
-                sqlExecute("SELECT * INTO Zahlungsarten IN '" & strDBPasswort & "' FROM Zahlungsarten", ConnReisen)
+                sqlExecute("SELECT * INTO Einstellungen IN """ & strDBPasswort & """ FROM Einstellungen WHERE Einstellung Like 'Firmendaten%' or Einstellung like 'Version%' OR Einstellung Like 'Benutzersystem%' OR Einstellung Like 'RKAntragsverfahren%'", ConnReisen)
+                sqlExecute("SELECT * INTO Optionen IN """ & strDBPasswort & """ FROM Optionen", ConnReisen)
+                sqlExecute("SELECT * INTO Belegarten IN """ & strDBPasswort & """ FROM Belegarten", ConnReisen)
+                sqlExecute("SELECT * INTO Kontierungsdaten IN """ & strDBPasswort & """ FROM Kontierungsdaten", ConnReisen)
+                sqlExecute("SELECT * INTO Mitarbeiter IN """ & strDBPasswort & """ FROM Mitarbeiter", ConnReisen)
+                sqlExecute("SELECT * INTO Fahrzeuge IN """ & strDBPasswort & """ FROM Fahrzeuge", ConnReisen)
+                sqlExecute("SELECT * INTO Zahlungsarten IN """ & strDBPasswort & """ FROM Zahlungsarten", ConnReisen)
 
 
-                sqlExecute("SELECT * INTO ÜbernachtungFI IN '" & strDBPasswort & "' FROM ÜbernachtungFI", ConnReisen)
-                sqlExecute("SELECT * INTO VerpflegungFI IN '" & strDBPasswort & "' FROM VerpflegungFI", ConnReisen)
-                sqlExecute("SELECT * INTO FahrtkostenpauschalenFI IN '" & strDBPasswort & "' FROM FahrtkostenpauschalenFI", ConnReisen)
+                sqlExecute("SELECT * INTO ÜbernachtungFI IN """ & strDBPasswort & """ FROM ÜbernachtungFI", ConnReisen)
+                sqlExecute("SELECT * INTO VerpflegungFI IN """ & strDBPasswort & """ FROM VerpflegungFI", ConnReisen)
+                sqlExecute("SELECT * INTO FahrtkostenpauschalenFI IN """ & strDBPasswort & """ FROM FahrtkostenpauschalenFI", ConnReisen)
 
-                sqlExecute("SELECT * INTO Zielorte IN '" & strDBPasswort & "' FROM Zielorte", ConnReisen)
-                sqlExecute("SELECT * INTO Startorte IN '" & strDBPasswort & "' FROM Startorte", ConnReisen)
-                sqlExecute("SELECT * INTO Passtabelle IN '" & strDBPasswort & "' FROM Passtabelle", ConnReisen)
-                sqlExecute("SELECT * INTO Entfernungen IN '" & strDBPasswort & "' FROM Entfernungen", ConnReisen)
+                sqlExecute("SELECT * INTO Zielorte IN """ & strDBPasswort & """ FROM Zielorte", ConnReisen)
+                sqlExecute("SELECT * INTO Startorte IN """ & strDBPasswort & """ FROM Startorte", ConnReisen)
+                sqlExecute("SELECT * INTO Passtabelle IN """ & strDBPasswort & """ FROM Passtabelle", ConnReisen)
+                sqlExecute("SELECT * INTO Entfernungen IN """ & strDBPasswort & """ FROM Entfernungen", ConnReisen)
 
-                sqlExecute("SELECT * INTO Waehrung IN '" & strDBPasswort & "' FROM Waehrung", ConnReisen)
-                sqlExecute("SELECT * INTO Tageskurse IN '" & strDBPasswort & "' FROM Tageskurse", ConnReisen)
+                sqlExecute("SELECT * INTO Waehrung IN """ & strDBPasswort & """ FROM Waehrung", ConnReisen)
+                sqlExecute("SELECT * INTO Tageskurse IN """ & strDBPasswort & """ FROM Tageskurse", ConnReisen)
 
 
-                sqlExecute("SELECT * INTO Kost1 IN '" & strDBPasswort & "' FROM Kost1", ConnReisen)
-                sqlExecute("SELECT * INTO Kost2 IN '" & strDBPasswort & "' FROM Kost2", ConnReisen)
+                sqlExecute("SELECT * INTO Kost1 IN """ & strDBPasswort & """ FROM Kost1", ConnReisen)
+                sqlExecute("SELECT * INTO Kost2 IN """ & strDBPasswort & """ FROM Kost2", ConnReisen)
                 XtraMessageBox.Show(Me, "Einstellungen erfolgreich exportiert.")
             End If
         Catch ex As Exception
@@ -359,9 +363,12 @@ Partial Public Class Form1
             dadTemp = New OleDbDataAdapter("SELECT * FROM Optionen", connTemp)
             dsTemp = New DataSet
             dsTemp.Clear()
-            connTemp.Open()
-            dadTemp.Fill(dsTemp)
-            connTemp.Close()
+            Try
+                connTemp.Open()
+                dadTemp.Fill(dsTemp)
+            Finally
+                connTemp.Close()
+            End Try
 
             ' An import file whose Optionen table has no rows is rejected before anything local is
             ' changed. Only the first row's DBVersion is read.
@@ -391,6 +398,7 @@ Partial Public Class Form1
             ' is read only for the version check and is not replaced.
             sqlExecute("DELETE * FROM Einstellungen WHERE Einstellung Like 'Firmendaten%' OR Einstellung Like 'Benutzersystem%' OR Einstellung Like 'RKAntragsverfahren%'", ConnReisen)
             sqlExecute("DELETE * FROM Belegarten", ConnReisen)
+            sqlExecute("DELETE * FROM Kontierungsdaten", ConnReisen)
             sqlExecute("DELETE * FROM Mitarbeiter", ConnReisen)
             sqlExecute("DELETE * FROM Fahrzeuge", ConnReisen)
             sqlExecute("DELETE * FROM Zahlungsarten", ConnReisen)
@@ -406,21 +414,22 @@ Partial Public Class Form1
             sqlExecute("DELETE * FROM Kost1", ConnReisen)
             sqlExecute("DELETE * FROM Kost2", ConnReisen)
 
-            sqlExecute("INSERT INTO Einstellungen SELECT * FROM Einstellungen IN '" & DBRKExportImport & "' WHERE Einstellung Like 'Firmendaten%' OR Einstellung Like 'Benutzersystem%' OR Einstellung Like 'RKAntragsverfahren%'", ConnReisen)
-            sqlExecute("INSERT INTO Belegarten SELECT * FROM Belegarten IN '" & DBRKExportImport & "'", ConnReisen)
-            sqlExecute("INSERT INTO Fahrzeuge SELECT * FROM Fahrzeuge IN '" & DBRKExportImport & "'", ConnReisen)
-            sqlExecute("INSERT INTO Mitarbeiter SELECT * FROM Mitarbeiter IN '" & DBRKExportImport & "'", ConnReisen)
-            sqlExecute("INSERT INTO Zahlungsarten SELECT * FROM Zahlungsarten IN '" & DBRKExportImport & "'", ConnReisen)
+            sqlExecute("INSERT INTO Einstellungen SELECT * FROM Einstellungen IN """ & DBRKExportImport & """ WHERE Einstellung Like 'Firmendaten%' OR Einstellung Like 'Benutzersystem%' OR Einstellung Like 'RKAntragsverfahren%'", ConnReisen)
+            sqlExecute("INSERT INTO Belegarten SELECT * FROM Belegarten IN """ & DBRKExportImport & """", ConnReisen)
+            sqlExecute("INSERT INTO Kontierungsdaten SELECT * FROM Kontierungsdaten IN """ & DBRKExportImport & """", ConnReisen)
+            sqlExecute("INSERT INTO Fahrzeuge SELECT * FROM Fahrzeuge IN """ & DBRKExportImport & """", ConnReisen)
+            sqlExecute("INSERT INTO Mitarbeiter SELECT * FROM Mitarbeiter IN """ & DBRKExportImport & """", ConnReisen)
+            sqlExecute("INSERT INTO Zahlungsarten SELECT * FROM Zahlungsarten IN """ & DBRKExportImport & """", ConnReisen)
 
-            sqlExecute("INSERT INTO ÜbernachtungFI SELECT * FROM ÜbernachtungFI IN '" & DBRKExportImport & "'", ConnReisen)
-            sqlExecute("INSERT INTO VerpflegungFI SELECT * FROM VerpflegungFI IN '" & DBRKExportImport & "'", ConnReisen)
-            sqlExecute("INSERT INTO FahrtkostenpauschalenFI SELECT * FROM FahrtkostenpauschalenFI IN '" & DBRKExportImport & "'", ConnReisen)
+            sqlExecute("INSERT INTO ÜbernachtungFI SELECT * FROM ÜbernachtungFI IN """ & DBRKExportImport & """", ConnReisen)
+            sqlExecute("INSERT INTO VerpflegungFI SELECT * FROM VerpflegungFI IN """ & DBRKExportImport & """", ConnReisen)
+            sqlExecute("INSERT INTO FahrtkostenpauschalenFI SELECT * FROM FahrtkostenpauschalenFI IN """ & DBRKExportImport & """", ConnReisen)
 
-            sqlExecute("INSERT INTO Waehrung SELECT * FROM Waehrung IN '" & DBRKExportImport & "'", ConnReisen)
-            sqlExecute("INSERT INTO Tageskurse SELECT * FROM Tageskurse IN '" & DBRKExportImport & "'", ConnReisen)
+            sqlExecute("INSERT INTO Waehrung SELECT * FROM Waehrung IN """ & DBRKExportImport & """", ConnReisen)
+            sqlExecute("INSERT INTO Tageskurse SELECT * FROM Tageskurse IN """ & DBRKExportImport & """", ConnReisen)
 
-            sqlExecute("INSERT INTO Kost1 SELECT * FROM Kost1 IN '" & DBRKExportImport & "'", ConnReisen)
-            sqlExecute("INSERT INTO Kost2 SELECT * FROM Kost2 IN '" & DBRKExportImport & "'", ConnReisen)
+            sqlExecute("INSERT INTO Kost1 SELECT * FROM Kost1 IN """ & DBRKExportImport & """", ConnReisen)
+            sqlExecute("INSERT INTO Kost2 SELECT * FROM Kost2 IN """ & DBRKExportImport & """", ConnReisen)
 
             ' Zielorte, Startorte, Passtabelle and Entfernungen are replaced only if the table can
             ' be read from the import file. If that read throws, the flag stays False and the
@@ -439,12 +448,13 @@ Partial Public Class Form1
                     Exit Try
                 End If
             Catch ex As Exception
+                connTemp.Close()
                 blZie = False
             End Try
             If blZie Then
                 sqlExecute("DELETE * FROM Zielorte", ConnReisen)
                 System.Threading.Thread.Sleep(50)
-                sqlExecute("INSERT INTO Zielorte SELECT * FROM Zielorte IN '" & DBRKExportImport & "'", ConnReisen)
+                sqlExecute("INSERT INTO Zielorte SELECT * FROM Zielorte IN """ & DBRKExportImport & """", ConnReisen)
             End If
 
             Dim blSta As Boolean = False
@@ -461,12 +471,13 @@ Partial Public Class Form1
                     Exit Try
                 End If
             Catch ex As Exception
+                connTemp.Close()
                 blSta = False
             End Try
             If blSta Then
                 sqlExecute("DELETE * FROM Startorte", ConnReisen)
                 System.Threading.Thread.Sleep(50)
-                sqlExecute("INSERT INTO Startorte SELECT * FROM Startorte IN '" & DBRKExportImport & "'", ConnReisen)
+                sqlExecute("INSERT INTO Startorte SELECT * FROM Startorte IN """ & DBRKExportImport & """", ConnReisen)
             End If
 
             Dim blPa As Boolean = False
@@ -483,12 +494,13 @@ Partial Public Class Form1
                     Exit Try
                 End If
             Catch ex As Exception
+                connTemp.Close()
                 blPa = False
             End Try
             If blPa Then
                 sqlExecute("DELETE * FROM Passtabelle", ConnReisen)
                 System.Threading.Thread.Sleep(50)
-                sqlExecute("INSERT INTO Passtabelle SELECT * FROM Passtabelle IN '" & DBRKExportImport & "'", ConnReisen)
+                sqlExecute("INSERT INTO Passtabelle SELECT * FROM Passtabelle IN """ & DBRKExportImport & """", ConnReisen)
             End If
 
             Dim blEnt As Boolean = False
@@ -505,12 +517,13 @@ Partial Public Class Form1
                     Exit Try
                 End If
             Catch ex As Exception
+                connTemp.Close()
                 blEnt = False
             End Try
             If blEnt Then
                 sqlExecute("DELETE * FROM Entfernungen", ConnReisen)
                 System.Threading.Thread.Sleep(50)
-                sqlExecute("INSERT INTO Entfernungen SELECT * FROM Entfernungen IN '" & DBRKExportImport & "'", ConnReisen)
+                sqlExecute("INSERT INTO Entfernungen SELECT * FROM Entfernungen IN """ & DBRKExportImport & """", ConnReisen)
             End If
 
 
@@ -530,6 +543,7 @@ Partial Public Class Form1
         Result = dlg.ShowDialog
         If Result = Windows.Forms.DialogResult.OK Then
         End If
+        dlg.Dispose()
     End Sub
 
 End Class
