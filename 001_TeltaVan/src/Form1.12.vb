@@ -15,17 +15,18 @@ Partial Public Class Form1
             If UserLog.UserName = "Administrator" Then
             Else
                 If Daten.ConnLog Then
-                    Dim LogFm As New LoginApp(False)
+                    Using LogFm As New LoginApp(False)
                     LogFm.ProgrammCombo.Enabled = False
                     LogFm.PWD.Focus()
                     If LogFm.ShowDialog() = DialogResult.OK Then
-                        ok_flag = True
+                        ok_flag = CheckZugriff("BBS")
 
                         StatusLogin.Caption = UserLog.UserName & " " & UserLog.Kürzel.ToString()
                         Call Me.Form1_Load(Me, System.EventArgs.Empty)
                     Else
                         Exit Sub
                     End If
+                    End Using
                 Else
                     UserLog.IsLogged = True
                     UserLog.UserName = "Administrator"
@@ -40,6 +41,7 @@ Partial Public Class Form1
                 If BenutzerFM.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
                 End If
+                BenutzerFM.Dispose()
             End If
         Catch ex As Exception
             Call DBDaten.Alert(ex.ToString, "Formular: " & Me.Name.ToString)
