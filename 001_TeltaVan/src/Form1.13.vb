@@ -503,8 +503,8 @@ Partial Public Class Form1
 
                 Me.RibbonPageGroup_Einstellungen.Visible = False
             End If
-            ' This check runs after ImExpReise, so BarButton_Rei_Import ends up following ReiNeu.
-            ' It is shown with that right and hidden without it, whatever ImExpReise decided.
+            ' This check runs after ImExpReise, so BarButton_Rei_Import also depends on ReiNeu.
+            ' It is shown only with both rights and hidden without ReiNeu.
             If CheckZugriff("ReiNeu") = True Then
 
                 Me.BarButton_Rei_neu.Visibility = DevExpress.XtraBars.BarItemVisibility.Always
@@ -517,7 +517,7 @@ Partial Public Class Form1
 
                 Me.Cont_Copy.Visible = True
 
-                Me.BarButton_Rei_Import.Visibility = DevExpress.XtraBars.BarItemVisibility.Always
+                If CheckZugriff("ImExpReise") = True Then Me.BarButton_Rei_Import.Visibility = DevExpress.XtraBars.BarItemVisibility.Always
             Else
                 Me.BarButton_Rei_neu.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
                 Me.BarLargeButton_neuereise.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
