@@ -153,11 +153,11 @@ Partial Public Class Form1
             SupportBody = SupportBody & CheckVersionOK
             SupportBody = SupportBody & vbCrLf & vbCrLf & Setup.SupportBody.ToString
 
-            ' A mailto body cannot hold raw line breaks, so each CRLF becomes %0A. "Lizenz: X"
-            ' followed by two breaks becomes "Lizenz: X%0A%0A".
-            SupportBody = Replace(SupportBody, vbCrLf, "%0A")
+            ' A mailto body cannot hold raw line breaks or reserved characters, so each CRLF becomes
+            ' LF and the body is percent-encoded. "Lizenz: X" followed by two breaks becomes "Lizenz%3A%20X%0A%0A".
+            SupportBody = Uri.EscapeDataString(Replace(SupportBody, vbCrLf, vbLf))
 
-            System.Diagnostics.Process.Start("mailto:" & Setup.Support & "?subject=" & Setup.SupportSubject & "&body=" & SupportBody)
+            System.Diagnostics.Process.Start("mailto:" & Setup.Support & "?subject=" & Uri.EscapeDataString(Setup.SupportSubject.ToString) & "&body=" & SupportBody)
 
         Catch exp As Exception
             XtraMessageBox.Show(Me, exp.ToString, exp.Source)
@@ -359,7 +359,7 @@ Partial Public Class Form1
     Private Sub BarButton_allemonate_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButton_allemonate.ItemClick
         Try
             ' With no value the month editor holds no month, which selects all months.
-            BarEdit_datum.EditValue = Nothing
+            AuswahlDatum1.EditValue = Nothing
 
         Catch exp As Exception
             DBDaten.Alert(exp.ToString, "Formular: " & Me.Name.ToString)
@@ -392,11 +392,10 @@ Partial Public Class Form1
                     ' refused.
                     FocRHAntrag = CInt(.GetRowCellValue(.FocusedRowHandle, "ReiseID"))
 
-                    ' InStr returns 0 when Reisender does not occur in Owner, so Owner is matched
-                    ' as a substring. An empty Reisender makes InStr return 1, which counts as
-                    ' owned. Access is granted if the traveller is in Owner, or the user has the
+                    ' Owner is matched name by name (its entries end with ", "). An empty
+                    ' Reisender matches the empty last entry, which counts as owned. Access is granted if the traveller is in Owner, or the user has the
                     ' ReiGenehmigen right, or the row is the user's own Reisender.
-                    If InStr(UserLog.Owner.ToString(), .GetRowCellValue(.FocusedRowHandle, "Reisender").ToString) < 1 Then
+                    If Array.IndexOf(Split(UserLog.Owner.ToString(), ", "), .GetRowCellValue(.FocusedRowHandle, "Reisender").ToString) < 0 Then
                         If DBDaten.CheckZugriff("ReiGenehmigen") = False Then
                             If .GetRowCellValue(.FocusedRowHandle, "Reisender").ToString <> UserLog.Reisender.ToString Then
                                 XtraMessageBox.Show(Me, "Für diesen Reisekostenantrag haben Sie keine Berechtigung!")
@@ -422,17 +421,17 @@ Partial Public Class Form1
         Try
             Dim grid As DevExpress.XtraGrid.Views.Grid.GridView = Me.GridView2
             With grid
-                ' The same three-way access rule as on double-click, but here it runs before the
+                ' The same three-way access rule as on double-click, checked after the
                 ' group-row test.
-                If InStr(UserLog.Owner.ToString(), .GetRowCellValue(.FocusedRowHandle, "Reisender").ToString) < 1 Then
-                    If DBDaten.CheckZugriff("ReiGenehmigen") = False Then
-                        If .GetRowCellValue(.FocusedRowHandle, "Reisender").ToString <> UserLog.Reisender.ToString Then
-                            XtraMessageBox.Show(Me, "Für diesen Reisekostenantrag haben Sie keine Berechtigung!")
-                            Exit Sub
+                If Not .IsGroupRow(.FocusedRowHandle) = -1 And .DataRowCount > 0 Then
+                    If Array.IndexOf(Split(UserLog.Owner.ToString(), ", "), .GetRowCellValue(.FocusedRowHandle, "Reisender").ToString) < 0 Then
+                        If DBDaten.CheckZugriff("ReiGenehmigen") = False Then
+                            If .GetRowCellValue(.FocusedRowHandle, "Reisender").ToString <> UserLog.Reisender.ToString Then
+                                XtraMessageBox.Show(Me, "Für diesen Reisekostenantrag haben Sie keine Berechtigung!")
+                                Exit Sub
+                            End If
                         End If
                     End If
-                End If
-                If Not .IsGroupRow(.FocusedRowHandle) = -1 And .DataRowCount > 0 Then
                     FocRHAntrag = CInt(.GetRowCellValue(.FocusedRowHandle, "ReiseID"))
 
                     Dim UpdateFormular As ReiseAntrag = New ReiseAntrag(CInt(.GetRowCellValue(.FocusedRowHandle, "ReiseID")))
@@ -458,7 +457,7 @@ Partial Public Class Form1
                     ' As on double-click, the ID is kept even when access is refused below.
                     FocRHAntrag = CInt(.GetRowCellValue(.FocusedRowHandle, "ReiseID"))
 
-                    If InStr(UserLog.Owner.ToString(), .GetRowCellValue(.FocusedRowHandle, "Reisender").ToString) < 1 Then
+                    If Array.IndexOf(Split(UserLog.Owner.ToString(), ", "), .GetRowCellValue(.FocusedRowHandle, "Reisender").ToString) < 0 Then
                         If DBDaten.CheckZugriff("ReiGenehmigen") = False Then
                             If .GetRowCellValue(.FocusedRowHandle, "Reisender").ToString <> UserLog.Reisender.ToString Then
                                 XtraMessageBox.Show(Me, "Für diesen Reisekostenantrag haben Sie keine Berechtigung!")
