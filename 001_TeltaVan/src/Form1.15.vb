@@ -21,6 +21,7 @@ Partial Public Class Form1
         fo = New Entfernungen()
         If fo.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        fo.Dispose()
     End Sub
 
     Private Sub BarButton_hilfe_fernbetreuung_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButton_hilfe_fernbetreuung.ItemClick
@@ -30,6 +31,7 @@ Partial Public Class Form1
                 System.Diagnostics.Process.Start(sFile)
             End If
         Catch ex As Exception
+            XtraMessageBox.Show(Me, ex.ToString, ex.Source)
         End Try
     End Sub
 
@@ -160,6 +162,7 @@ Partial Public Class Form1
         fo = New Fremdwaehrung()
         If fo.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        fo.Dispose()
     End Sub
 
     Private Sub BarButton_stamm_Kurse_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButton_stamm_Kurse.ItemClick
@@ -167,6 +170,7 @@ Partial Public Class Form1
         fo = New Kurse()
         If fo.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        fo.Dispose()
     End Sub
 
     Private Sub Form1_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -230,6 +234,7 @@ Partial Public Class Form1
         fo = New Mitarbeiter()
         If fo.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        fo.Dispose()
     End Sub
 
     Private Sub RibbonPageGroup_Orte_CaptionButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.Ribbon.RibbonPageGroupEventArgs) Handles RibbonPageGroup_Orte.CaptionButtonClick
@@ -237,6 +242,7 @@ Partial Public Class Form1
         fo = New Zielorte()
         If fo.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        fo.Dispose()
     End Sub
 
     Private Sub RibbonPageGroup_Waehrungen_CaptionButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.Ribbon.RibbonPageGroupEventArgs) Handles RibbonPageGroup_Waehrungen.CaptionButtonClick
@@ -244,6 +250,7 @@ Partial Public Class Form1
         fo = New Kurse()
         If fo.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
+        fo.Dispose()
     End Sub
 
     Private Sub RibbonPageGroup_Kontierung_CaptionButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.Ribbon.RibbonPageGroupEventArgs) Handles RibbonPageGroup_Kontierung.CaptionButtonClick
@@ -380,6 +387,7 @@ Partial Public Class Form1
             myWebProxy = New Net.WebProxy
             myWebProxy = Net.WebProxy.GetDefaultProxy
             downloadFrom.Proxy = CType(myWebProxy, Net.IWebProxy)
+            PB = Nothing
             tt = New System.Threading.Thread(New Threading.ThreadStart(AddressOf StartFW))
             tt.IsBackground = True
             tt.Priority = System.Threading.ThreadPriority.Normal
@@ -410,9 +418,22 @@ Partial Public Class Form1
     End Sub
 
     Private Sub StopFW()
+        WartenAufLadebalken()
+        If PB IsNot Nothing AndAlso PB.IsHandleCreated Then
+            PB.Invoke(New System.Windows.Forms.MethodInvoker(AddressOf LadebalkenSchliessen))
+        End If
+        Application.DoEvents()
+    End Sub
+
+    Private Sub WartenAufLadebalken()
+        Do While tt IsNot Nothing AndAlso tt.IsAlive AndAlso (PB Is Nothing OrElse Not PB.IsHandleCreated)
+            System.Threading.Thread.Sleep(10)
+        Loop
+    End Sub
+
+    Private Sub LadebalkenSchliessen()
         PB.DialogResult = System.Windows.Forms.DialogResult.OK
         PB.Close()
-        Application.DoEvents()
     End Sub
 #End Region
 
@@ -463,6 +484,7 @@ Partial Public Class Form1
             Dim ToFile As String = Daten.PhysDBPath & "\System\" & Setup.Hilfe
             Proxy = Net.WebProxy.GetDefaultProxy
             downloadFrom.Proxy = CType(Proxy, Net.IWebProxy)
+            PB = Nothing
             tt = New System.Threading.Thread(New Threading.ThreadStart(AddressOf StartHelpUpd))
             tt.IsBackground = True
             tt.Priority = System.Threading.ThreadPriority.Normal
@@ -494,8 +516,10 @@ Partial Public Class Form1
     End Sub
 
     Private Sub StopHelpUpd()
-        PB.DialogResult = System.Windows.Forms.DialogResult.OK
-        PB.Close()
+        WartenAufLadebalken()
+        If PB IsNot Nothing AndAlso PB.IsHandleCreated Then
+            PB.Invoke(New System.Windows.Forms.MethodInvoker(AddressOf LadebalkenSchliessen))
+        End If
         Application.DoEvents()
     End Sub
 
