@@ -185,9 +185,9 @@ Partial Public Class Form1
             End If
             massage &= ControlChars.NewLine & "Lizenz: " & GetLizenzKey()
             massage &= ControlChars.NewLine & ControlChars.NewLine & "Ich bitte um ein Angebot für die Verlängerung meiner Lizenz!"
-            ' A mailto body cannot hold raw line breaks. Each CR+LF pair becomes one %0A, so
-            ' "abgelaufen." followed by a new line becomes "abgelaufen.%0ALizenz: ...".
-            massage = Replace(massage, ControlChars.NewLine, "%0A")
+            ' A mailto body cannot hold raw line breaks or reserved characters. Each CR+LF pair becomes
+            ' one LF and the body is percent-encoded, so "abgelaufen." followed by a new line becomes "abgelaufen.%0ALizenz%3A ...".
+            massage = Uri.EscapeDataString(Replace(massage, ControlChars.NewLine, vbLf))
             ' Opening the mailto link hands the prepared message to the default mail program.
             ' Nothing is sent from here.
             System.Diagnostics.Process.Start("mailto:" & Setup.Support & "?subject=Reisekosten Lizenz&body=" & massage)
@@ -217,9 +217,10 @@ Partial Public Class Form1
 
             Threading.Thread.Sleep(100)
 
+            Dim ladeBal As Ladebalken = Nothing
             Try
                 Cursor.Current = Cursors.WaitCursor
-                Dim ladeBal As New Ladebalken
+                ladeBal = New Ladebalken
                 ladeBal.PB1.Properties.Maximum = 6
                 ladeBal.PB1.Position = 0
                 ladeBal.Label1.Text = "Export wird vorbereitet..."
@@ -281,12 +282,14 @@ Partial Public Class Form1
                     sText = "Export der Datenbank nach " & sZipPath & " erfolgreich abgeschlossen."
                     XtraMessageBox.Show(sText, "Reisekosten", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Else
+                    ladeBal.Close()
                     Cursor.Current = Cursors.Default
                     XtraMessageBox.Show("Die Datenbank konnte nicht exportiert werden. Versuchen Sie es erneut.", "Reisekosten", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Windows.Forms.Application.DoEvents()
                 End If
 
             Catch ex As Exception
+                If ladeBal IsNot Nothing Then ladeBal.Close()
                 ' Each cleanup step has its own Try, so a file that was never created does not
                 ' stop the remaining deletes.
                 Try ' irgendwas hat nicht geklappt
@@ -345,9 +348,10 @@ Partial Public Class Form1
                     sText = "Das Programm wird anschließend beendet."
                     XtraMessageBox.Show(sText, "Reisekosten", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
+                    Dim ladeBal As Ladebalken = Nothing
                     Try
 
-                        Dim ladeBal As New Ladebalken
+                        ladeBal = New Ladebalken
                         ladeBal.PB1.Properties.Maximum = 5
                         ladeBal.PB1.Position = 0
                         ladeBal.Label1.Text = "Export-Datei wird extrahiert..."
@@ -422,6 +426,19 @@ Partial Public Class Form1
                         Application.Exit()
                         End
                     Catch oException As Exception
+                        If ladeBal IsNot Nothing Then ladeBal.Close()
+                        Try
+                            System.IO.File.Delete(Daten.PhysDBPath & "\RKSystemExp.zip")
+                        Catch
+                        End Try
+                        Try
+                            System.IO.File.Delete(Daten.PhysDBPath & "\RKTemplatesExp.zip")
+                        Catch
+                        End Try
+                        Try
+                            System.IO.File.Delete(Daten.PhysDBPath & "\RKDatenExp.zip")
+                        Catch
+                        End Try
                         XtraMessageBox.Show("Beim Import ist ein Fehler aufgetreten!" + ControlChars.NewLine + _
                         oException.Message, "Reisekosten", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
