@@ -109,16 +109,16 @@ Partial Public Class Form1
                 If Daten.ConnLog Then
                     If Not UserLog.IstAdmin Then
                         ' wenn der Mitarbeiter aus der Gruppe ist
-                        If InStr(UserLog.Owner.ToString(), rw("Reisender").ToString()) >= 1 Then
+                        If Array.IndexOf(Split(UserLog.Owner.ToString(), ", "), rw("Reisender").ToString()) >= 0 Then
                             MitarbeiterBarEditEdit.Items.Add(rw("Reisender"))
-                            straktreisende = straktreisende & "'" & rw("Reisender").ToString() & "',"
+                            straktreisende = straktreisende & "'" & Replace(rw("Reisender").ToString(), "'", "''") & "',"
                             biReisendeAusw = New DevExpress.XtraBars.BarButtonItem
                             AddHandler biReisendeAusw.ItemClick, AddressOf ReisendAuswClick
                             biReisendeAusw.Caption = rw("Reisender")
                             PopupMenuReisende.ItemLinks.Add(biReisendeAusw)
                         ElseIf rw("Reisender").ToString() = UserLog.Reisender.ToString() Then
                             MitarbeiterBarEditEdit.Items.Add(rw("Reisender"))
-                            straktreisende = straktreisende & "'" & rw("Reisender").ToString() & "',"
+                            straktreisende = straktreisende & "'" & Replace(rw("Reisender").ToString(), "'", "''") & "',"
                             biReisendeAusw = New DevExpress.XtraBars.BarButtonItem
                             AddHandler biReisendeAusw.ItemClick, AddressOf ReisendAuswClick
                             biReisendeAusw.Caption = rw("Reisender")
@@ -126,7 +126,7 @@ Partial Public Class Form1
                         End If
                     Else
                         MitarbeiterBarEditEdit.Items.Add(rw("Reisender"))
-                        straktreisende = straktreisende & "'" & rw("Reisender").ToString() & "',"
+                        straktreisende = straktreisende & "'" & Replace(rw("Reisender").ToString(), "'", "''") & "',"
                         biReisendeAusw = New DevExpress.XtraBars.BarButtonItem
                         AddHandler biReisendeAusw.ItemClick, AddressOf ReisendAuswClick
                         biReisendeAusw.Caption = rw("Reisender")
@@ -150,7 +150,7 @@ Partial Public Class Form1
                         ' user's own traveller.
                         _strreisende = " Reisender IN(" & Strings.Left(straktreisende, Len(straktreisende) - 1) & ")"
                     Catch
-                        _strreisende = " Reisender = '" & UserLog.Reisender.ToString() & "' "
+                        _strreisende = " Reisender = '" & Replace(UserLog.Reisender.ToString(), "'", "''") & "' "
                     End Try
 
                 Else
@@ -188,9 +188,9 @@ Partial Public Class Form1
             ' An empty caption or "alle" means no single-traveller filter.
             If Not Me.bbiReisendeAusw.Caption = "" And Not Me.bbiReisendeAusw.Caption = "alle" Then
                 If Daten1 = "" Then
-                    Daten1 = " Reisender='" & Me.bbiReisendeAusw.Caption & "'"
+                    Daten1 = " Reisender='" & Replace(Me.bbiReisendeAusw.Caption, "'", "''") & "'"
                 Else
-                    Daten1 = Daten1 & " AND Reisender='" & Me.bbiReisendeAusw.Caption & "'"
+                    Daten1 = Daten1 & " AND Reisender='" & Replace(Me.bbiReisendeAusw.Caption, "'", "''") & "'"
                 End If
             End If
 
@@ -291,7 +291,7 @@ Partial Public Class Form1
                         Sortierung = Sortierung & " AND BeginnUhrzeit =" & row("BeginnUhrzeit")
                         Sortierung = Sortierung & " AND EndeDatum ='" & row("EndeDatum") & "'"
                         Sortierung = Sortierung & " AND EndeUhrzeit =" & row("EndeUhrzeit")
-                        Sortierung = Sortierung & " AND Reisender ='" & row("Reisender") & "'"
+                        Sortierung = Sortierung & " AND Reisender ='" & Replace(row("Reisender").ToString(), "'", "''") & "'"
                         Sortierung = Sortierung & " AND Startort ='" & row("Startort") & "'"
                         Sortierung = Sortierung & " AND Zielort ='" & row("Zielort") & "'"
                         If DTR.Select(Sortierung).Length > 0 Then
@@ -311,7 +311,7 @@ Partial Public Class Form1
                 Dim objPersNr As Object
                 ' PersNr comes from the first employee whose Name equals the traveller. With no
                 ' match it is "".
-                objPersNr = DBDaten.DSMitarbeiter.Tables(0).Select("Name='" & row("Reisender") & "'")
+                objPersNr = DBDaten.DSMitarbeiter.Tables(0).Select("Name='" & row("Reisender").ToString().Replace("'", "''") & "'")
                 If Not IsNothing(objPersNr) Then
                     Dim rwnew As DataRow() = objPersNr
                     If rwnew.Length > 0 Then
@@ -369,7 +369,9 @@ Partial Public Class Form1
             ColKomp3 = New DataColumn()
             ColKomp4 = New DataColumn()
             ColKomp3.ColumnName = "BeginnKomp"
+            ColKomp3.DataType = _datum1.GetType()
             ColKomp4.ColumnName = "EndeKomp"
+            ColKomp4.DataType = _datum1.GetType()
             DTR.Columns.Add(ColKomp3)
             DTR.Columns.Add(ColKomp4)
 
@@ -404,6 +406,7 @@ Partial Public Class Form1
                 Euro = GridView1.GetRowCellDisplayText(GridView1.GetVisibleRowHandle(i), GridView1.Columns("Kosten"))
                 If InStr(LCase(Euro), "dm") >= 1 Then
                     XtraMessageBox.Show("Ihre Systemwährung ist noch auf DM eingestellt. Bitte ändern Sie das in den Systemeinstellungen.")
+                    Exit For
                 End If
             Next
             Me.SetBerechtigungen()
