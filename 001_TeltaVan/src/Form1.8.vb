@@ -241,10 +241,10 @@ Partial Public Class Form1
 
 
                                     ' The pattern matches the names DoBackup builds: company name,
-                                    ' "A", then year, month and day without zero padding, and "*"
-                                    ' for the time part. For 5 March 2024 and company "Muster" it
-                                    ' is "MusterA202435*.zip" or "MusterA202435*.rkdb".
-                                    Dim fisSpecificFiles() As System.IO.FileInfo = DirSpecificName.GetFiles(Variablen._RKDB.ToString & "A" & Date.Now.Year.ToString & Date.Now.Month.ToString & Date.Now.Day.ToString & "*" & _endung, System.IO.SearchOption.TopDirectoryOnly)
+                                    ' "A", then the zero-padded date, and "-*" for the time part.
+                                    ' For 5 March 2024 and company "Muster" it is
+                                    ' "MusterA20240305-*.zip" or "MusterA20240305-*.rkdb".
+                                    Dim fisSpecificFiles() As System.IO.FileInfo = DirSpecificName.GetFiles(Variablen._RKDB.ToString & "A" & Date.Now.ToString("yyyyMMdd") & "-*" & _endung, System.IO.SearchOption.TopDirectoryOnly)
 
                                     If fisSpecificFiles.Length > 0 Then
                                         For i As Integer = 0 To fisSpecificFiles.Length - 1
@@ -296,24 +296,22 @@ Partial Public Class Form1
     End Sub
     ''' <summary>
     ''' Returns the full path of the written backup. It returns "" if the backup folder is missing
-    ''' or the copy or archive step throws. Callers treat "" as no backup.
+    ''' or the copy or archive step fails. Callers treat "" as no backup.
     ''' </summary>
     Private Function DoBackup() As String
         Dim _Path As String
         Dim _zip As String = ""
 
-        ' The stamp has no zero padding. 5 March 2024 at 09:07 gives "202435-97", so a backup file
-        ' is named like "MusterA202435-97.rkdb".
-        Dim _Backup As String = Date.Now.Year.ToString & Date.Now.Month.ToString & Date.Now.Day.ToString & "-" & Date.Now.Hour.ToString & Date.Now.Minute.ToString
+        ' The stamp is zero-padded. 5 March 2024 at 09:07:30 gives "20240305-090730", so a backup
+        ' file is named like "MusterA20240305-090730.rkdb".
+        Dim _Backup As String = Date.Now.ToString("yyyyMMdd-HHmmss")
         Dim _backupPfad As String = Einstellungen.getKonfigurationProgramm("BackupPfad", "HKCU")
         Try
             If Not System.IO.Directory.Exists(_backupPfad) Then
                 XtraMessageBox.Show(Me, "Ihre Datenbanken konnten nicht gesichert werden. Bitte prüfen Sie den Sicherungs-Pfad: " & vbCrLf & _backupPfad)
                 Return ""
             End If
-            ' The backup date is stored before the copy runs. A copy that fails afterwards still
-            ' counts as a backup for the 7 and 30 day checks.
-            Einstellungen.setKonfigurationProgramm("BackupDatum", Date.Now, "HKCU")
+            ' The backup date is stored only after the copy or archive step succeeds.
 
             _zip = Einstellungen.getKonfigurationProgramm("BackupZip", "HKCU")
             If Not _zip = "" Then
@@ -324,16 +322,19 @@ Partial Public Class Form1
                     ' backup folder. That file is archived and then deleted, so only the zip
                     ' remains.
                     FileCopy(Daten.PhysDB, _backupPfad & "\" & Variablen._RKDB.ToString & ".rkdb")
-                    ZipLib.CreateArchive(_backupPfad & "\" & Variablen._RKDB.ToString & "A" & _Backup & ".zip", _backupPfad & "\" & Variablen._RKDB.ToString & ".rkdb")
+                    Dim _gezippt As Boolean = ZipLib.CreateArchive(_backupPfad & "\" & Variablen._RKDB.ToString & "A" & _Backup & ".zip", _backupPfad & "\" & Variablen._RKDB.ToString & ".rkdb")
 
                     My.Computer.FileSystem.DeleteFile(_backupPfad & "\" & Variablen._RKDB.ToString & ".rkdb")
+                    If Not _gezippt Then Return ""
                     _Path = _backupPfad & "\" & Variablen._RKDB.ToString & "A" & _Backup & ".zip"
+                    Einstellungen.setKonfigurationProgramm("BackupDatum", Date.Now, "HKCU")
                     Return _Path
                 End If
             End If
             FileCopy(Daten.PhysDB, _backupPfad & "\" & Variablen._RKDB.ToString & "A" & _Backup & ".rkdb")
 
             _Path = _backupPfad & "\" & Variablen._RKDB.ToString & "A" & _Backup & ".rkdb"
+            Einstellungen.setKonfigurationProgramm("BackupDatum", Date.Now, "HKCU")
             Return _Path
         Catch ex As Exception
             XtraMessageBox.Show(Me, ex.ToString, ex.Source)
