@@ -219,9 +219,9 @@ Partial Public Class Form1
             ' gives "Firma.rkdb_tmp.rkdb".
             If JRO.CompactDatabase(PhysDB, PhysDB & "_tmp.rkdb") Then
                 Threading.Thread.Sleep(50)
-            End If
 
-            DevExpress.XtraEditors.XtraMessageBox.Show(Me, "Datenbank wurde erfogreich komprimiert/gespeichert!")
+                DevExpress.XtraEditors.XtraMessageBox.Show(Me, "Datenbank wurde erfogreich komprimiert/gespeichert!")
+            End If
 
         Catch ex As Exception
             DevExpress.XtraEditors.XtraMessageBox.Show(Me, ex.ToString, ex.Source)
