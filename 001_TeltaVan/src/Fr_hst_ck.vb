@@ -32,8 +32,8 @@ Public Class Frühstück
                 ' Arrival and departure on the same day still count as one day. The 3rd to the 5th
                 ' gives 2 days.
                 If Abzugstage = 0 Then Abzugstage = 1
+                If IsNothing(AuswahlLand.EditValue) OrElse AuswahlLand.EditValue.ToString = "" Then AuswahlLand.EditValue = 1
                 LandID = AuswahlLand.EditValue
-                If LandID.ToString = "" Then LandID = 1 : AuswahlLand.EditValue = 1
                 ds = New DataSet : ds.Clear()
 
                 ' Only rates whose gültigAb is on or before the arrival date qualify. Sorted
@@ -47,12 +47,12 @@ Public Class Frühstück
                 ds.Tables.Add(dt)
 
                 If ds.Tables(0).Rows.Count > 0 Then
-                    Abzug = ds.Tables(0).Rows(0).Item("AbzugFrühstück")
+                    Abzug = IIf(IsDBNull(ds.Tables(0).Rows(0).Item("AbzugFrühstück")), 0, ds.Tables(0).Rows(0).Item("AbzugFrühstück"))
                     Abzug = IIf(IsDBNull(Abzug), 0, Abzug)
                     ' For LandID 1 the stored value is the daily deduction. For other countries it
                     ' is multiplied by Verpflegungspauschale3, e.g. 0.2 × 24 = 4.80 per day.
                     If LandID <> 1 Then
-                        Prozentsatz = ds.Tables(0).Rows(0).Item("Verpflegungspauschale3")
+                        Prozentsatz = IIf(IsDBNull(ds.Tables(0).Rows(0).Item("Verpflegungspauschale3")), 0, ds.Tables(0).Rows(0).Item("Verpflegungspauschale3"))
                         Prozentsatz = IIf(IsDBNull(Prozentsatz), 0, Prozentsatz)
                         Abzug = Prozentsatz * Abzug
                     End If
@@ -135,7 +135,7 @@ Public Class Frühstück
                 LandID = 1
                 Ds = New DataSet
                 Ds = CreateDS(ConnReisen, "Select * from Zielorte")
-                Rows = Ds.Tables(0).Select("Zielort = '" & ReiseForm.ZielortLookUp.EditValue & "'")
+                Rows = Ds.Tables(0).Select("Zielort = '" & Replace("" & ReiseForm.ZielortLookUp.EditValue, "'", "''") & "'")
                 For Each Row In Rows
                     LandID = Row("LandID")
                 Next
