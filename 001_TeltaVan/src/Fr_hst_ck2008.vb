@@ -68,7 +68,7 @@ Public Class Frühstück2008
 
                 Landwahl = CType(AuswahlLand.EditValue, Integer)
 
-                If Landwahl.ToString = "" Then
+                If toStr(AuswahlLand.EditValue) = "" Then
                     Landwahl = 1
                     AuswahlLand.EditValue = 1
                 End If
@@ -94,7 +94,7 @@ Public Class Frühstück2008
                 ' their previous contents.
                 If DSTemp.Tables(0).Rows.Count > 0 Then
 
-                    VerpflegungsPauschale = DSTemp.Tables(0).Rows(0).Item("Verpflegungspauschale3")
+                    VerpflegungsPauschale = IIf(IsDBNull(DSTemp.Tables(0).Rows(0).Item("Verpflegungspauschale3")), 0, DSTemp.Tables(0).Rows(0).Item("Verpflegungspauschale3"))
 
                     'Siehe dazu das BMF-Schreiben vom 20.Februar 2006.
                     'IV A 5- S2353-5/06
@@ -241,7 +241,7 @@ Public Class Frühstück2008
 
                 If DSTemp.Tables(0).Rows.Count > 0 Then
 
-                    VerpflegungsPauschale = DSTemp.Tables(0).Rows(0).Item("Verpflegungspauschale3")
+                    VerpflegungsPauschale = IIf(IsDBNull(DSTemp.Tables(0).Rows(0).Item("Verpflegungspauschale3")), 0, DSTemp.Tables(0).Rows(0).Item("Verpflegungspauschale3"))
 
                     'Siehe dazu das BMF-Schreiben vom 20.Februar 2006.
                     'IV A 5- S2353-5/06
