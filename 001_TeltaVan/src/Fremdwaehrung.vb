@@ -147,6 +147,7 @@ Public Class Fremdwaehrung
                 'Pruefen, ob Code nicht leer ist
                 Dim iCodeEmpty As Integer = 0
                 Dim iBezEmpty As Integer = 0
+                Dim iEURChanged As Integer = 0
                 For iRow As Integer = 0 To .RowCount - 1
                     If Not (.GetRowCellValue(.GetVisibleRowHandle(iRow), "Code")).ToString = "" Then
                     Else
@@ -156,6 +157,9 @@ Public Class Fremdwaehrung
                     Else
                         iBezEmpty = iBezEmpty + 1
                     End If
+                    If (.GetRowCellValue(.GetVisibleRowHandle(iRow), "Code")).ToString.ToUpper = "EUR" Then
+                        iEURChanged = iEURChanged + 1
+                    End If
                 Next
                 If iCodeEmpty > 0 Then
                     DevExpress.XtraEditors.XtraMessageBox.Show("Das Feld 'Code' darf nicht leer bleiben!")
@@ -163,6 +167,10 @@ Public Class Fremdwaehrung
                 End If
                 If iBezEmpty > 0 Then
                     DevExpress.XtraEditors.XtraMessageBox.Show("Das Feld 'Bezeichnung' darf nicht leer bleiben!")
+                    Exit Sub
+                End If
+                If iEURChanged > 0 Then
+                    DevExpress.XtraEditors.XtraMessageBox.Show("'EUR' ist als Währung ist geschüzt!")
                     Exit Sub
                 End If
                 'Daten in Datenbank updaten
@@ -239,9 +247,9 @@ Public Class Fremdwaehrung
                 If CStr(DirectCast(view, DevExpress.XtraGrid.Views.Base.ColumnView).FocusedColumn.FieldName) = "Code" Then
                     Dim iRows As Integer = 0
                     For iRow As Integer = 0 To .RowCount - 1
-                        ' Counts every visible row, the edited one included, whose stored Code
-                        ' equals the entered text. More than one match is rejected.
-                        If e.Value.ToString = (.GetRowCellValue(.GetVisibleRowHandle(iRow), "Code")).ToString Then
+                        ' Counts every other visible row, the edited one excluded, whose stored Code
+                        ' equals the entered text. Any match is rejected.
+                        If .GetVisibleRowHandle(iRow) <> .FocusedRowHandle AndAlso e.Value.ToString = (.GetRowCellValue(.GetVisibleRowHandle(iRow), "Code")).ToString Then
                             iRows += 1
                         End If
                     Next
@@ -252,7 +260,7 @@ Public Class Fremdwaehrung
                         e.Valid = False
                         e.ErrorText = "Dieser Währung ist geschützt! Mit Esc können Sie die Eingabe rückgängig machen."
                     End If
-                    If iRows > 1 Then
+                    If iRows > 0 Then
                         ValiErr = True
                         e.Valid = False
                         e.ErrorText = "Diese Währung existiert bereits! Mit Esc können Sie die Eingabe rückgängig machen."
@@ -269,6 +277,8 @@ Public Class Fremdwaehrung
         ' Esc discards all changes and closes.
         If e.KeyData = Windows.Forms.Keys.Escape And ValiErr = False Then
             btn_cancel_Click(Me, System.EventArgs.Empty)
+        ElseIf e.KeyData = Windows.Forms.Keys.Escape Then
+            ValiErr = False
         End If
     End Sub
 
