@@ -33,7 +33,7 @@ Partial Public Class Info
           "Dieses Produkt unterliegt dem Urheberrecht der Bundesrepublik Deutschland sowie internationalem Recht."
 
         Homepage.Text = Setup.LinkBestell
-        If Setup.Homepage <> "" Then Homepage.Cursor = Cursors.Hand
+        If Setup.LinkBestell <> "" Then Homepage.Cursor = Cursors.Hand
 
     End Sub
 
