@@ -94,7 +94,7 @@ Imports System.Security.AccessControl
             End Try
             Application.DoEvents()
             Dim M3 As New ProcessStartInfo(buffer.ToString() + "ngen.exe", _
-                """" + sArgs + """")
+                " install """ + sArgs + """")
             M3.WindowStyle = ProcessWindowStyle.Hidden
 
             Dim _M3Process As Process = Nothing
@@ -143,7 +143,7 @@ Imports System.Security.AccessControl
         Dim dSecurity As DirectorySecurity = dInfo.GetAccessControl()
         ' Add the FileSystemAccessRule to the security settings. 
         Dim accountInheritAce As InheritanceFlags = InheritanceFlags.ContainerInherit Or InheritanceFlags.ObjectInherit
-        Dim accountPropagationAce As PropagationFlags = PropagationFlags.InheritOnly
+        Dim accountPropagationAce As PropagationFlags = PropagationFlags.None
 
         Try
             dSecurity.AddAccessRule(New FileSystemAccessRule(Account, _
@@ -321,6 +321,7 @@ Imports System.Security.AccessControl
         Application.DoEvents()
         System.Threading.Thread.Sleep(20)
         Dim _rkCUEntry As RegistryKey = Registry.CurrentUser.OpenSubKey(REGISTRY_EINTRAG)
+        If Not _rkCUEntry Is Nothing Then _rkCUEntry.Close()
 
 
         If _rkCUEntry Is Nothing Then
@@ -355,8 +356,10 @@ Imports System.Security.AccessControl
                 ssource = "Software\JalsaVel\Reisekosten_NET20_09"
             End If
 
+            If Not _rkPrg Is Nothing Then _rkPrg.Close()
             Dim sRegData As Object = Nothing
             Dim __rkPrg As RegistryKey = Registry.CurrentUser.OpenSubKey(ssource)
+            If Not __rkPrg Is Nothing Then __rkPrg.Close()
             If Not __rkPrg Is Nothing Then
                 '2) Werte auslesen
 
@@ -526,7 +529,7 @@ Imports System.Security.AccessControl
 
             Return en.GetString(ms.ToArray())
         Catch ex As Exception
-            Return ex.Message()
+            Return ""
         End Try
     End Function
 
@@ -577,14 +580,14 @@ Imports System.Security.AccessControl
                     Dim sPath As String
                     If Not IsNothing(sLan) Then
                         sPath = Decrypt(sLan.ToString)
-                        If System.IO.Directory.Exists(sPath + "\Templates\") Then
+                        If sPath <> "" AndAlso System.IO.Directory.Exists(sPath + "\Templates\") Then
                             System.IO.Directory.Delete(sPath + "\Templates", True)
                         End If
 
                     End If
                     If Not IsNothing(sLocal) Then
                         sPath = Decrypt(sLocal.ToString)
-                        If System.IO.Directory.Exists(sPath + "\Templates\") Then
+                        If sPath <> "" AndAlso System.IO.Directory.Exists(sPath + "\Templates\") Then
                             System.IO.Directory.Delete(sPath + "\Templates", True)
                         End If
                     End If
