@@ -169,13 +169,14 @@ Public Class Kontierung
             End If
 
             Kontierungsgrid.DataSource = oKontierungen.Tables(0)
+            gespeichert = False
             KontierungsGridView.FocusedRowHandle = 0
             KontierungsGridView.SelectRow(0)
             If neuKontieren Then
                 kontierungGeändert = True
 
                 Dim AktuellKontiert As DataRow() = _
-                    DSKontierung.Tables(0).Select("(GegenkontoNeu Is Not Null OR AuszahlungskontoNeu Is Not Null OR SteuerschlüsselNeu Is Not Null) AND " & strwhere)
+                    oKontierungen.Tables(0).Select("GegenkontoNeu Is Not Null OR AuszahlungskontoNeu Is Not Null OR SteuerschlüsselNeu Is Not Null")
 
                 If AktuellKontiert.Length > 0 Then
                     XtraMessageBox.Show(Me, "Es wurden " & AktuellKontiert.Length.ToString & " Buchungen automatisch kontiert.")
@@ -200,11 +201,12 @@ Public Class Kontierung
                     Dim strTabelle As String
                     Dim intTabelleID As Integer
                     Dim ladeBalken As Ladebalken = New Ladebalken
-                    ladeBalken.PB1.Properties.Maximum = .RowCount
+                    ladeBalken.PB1.Properties.Maximum = .DataController.ListSourceRowCount
                     Dim iPos As Integer = 0
 
                     ladeBalken.Label1.Text = "Die Daten werden zugeordnet und gespeichert..."
                     ladeBalken.Show()
+                    Try
 
                     System.Windows.Forms.Application.DoEvents()
                     If ladeBalken.action Then
@@ -212,22 +214,22 @@ Public Class Kontierung
                         Dim rowIndex As Integer
 
 
-                        For rowIndex = 0 To (.RowCount - 1)
-                            strTabelle = .GetRowCellValue(.GetRowHandle(rowIndex), "Tabelle").ToString()
-                            intTabelleID = CInt(.GetRowCellValue(.GetRowHandle(rowIndex), "TabelleID"))
+                        For rowIndex = 0 To (.DataController.ListSourceRowCount - 1)
+                            strTabelle = .GetListSourceRowCellValue(rowIndex, "Tabelle").ToString()
+                            intTabelleID = CInt(.GetListSourceRowCellValue(rowIndex, "TabelleID"))
 
                             If intTabelleID.ToString() <> "" And intTabelleID <> 0 Then
                                 Select Case strTabelle
                                     Case "Belege"
-                                        sqlExecute("UPDATE [ReisenBelege] SET Auszahlungskonto=" & notIsNull(.GetRowCellValue(.GetRowHandle(rowIndex), "Auszahlungskonto").ToString()) & ", Gegenkonto=" & notIsNull(.GetRowCellValue(.GetRowHandle(rowIndex), "Gegenkonto").ToString()) & ", Steuerschlüssel=" & notIsNull(.GetRowCellValue(.GetRowHandle(rowIndex), "Steuerschlüssel").ToString()) & ", KontAuszahlung=" & toDecDBString(.GetRowCellValue(.GetRowHandle(rowIndex), "KontAuszahlung")) & " WHERE ID=" & intTabelleID, Daten.ConnReisen)
+                                        sqlExecute("UPDATE [ReisenBelege] SET Auszahlungskonto=" & notIsNull(.GetListSourceRowCellValue(rowIndex, "Auszahlungskonto").ToString()) & ", Gegenkonto=" & notIsNull(.GetListSourceRowCellValue(rowIndex, "Gegenkonto").ToString()) & ", Steuerschlüssel=" & notIsNull(.GetListSourceRowCellValue(rowIndex, "Steuerschlüssel").ToString()) & ", KontAuszahlung=" & toDecDBString(.GetListSourceRowCellValue(rowIndex, "KontAuszahlung")) & " WHERE ID=" & intTabelleID, Daten.ConnReisen)
                                     Case "Verpflegung"
-                                        sqlExecute("UPDATE [ReisenPauschalen] SET VPAuszahlungskonto=" & notIsNull(.GetRowCellValue(.GetRowHandle(rowIndex), "Auszahlungskonto").ToString()) & ", VPGegenkonto=" & notIsNull(.GetRowCellValue(.GetRowHandle(rowIndex), "Gegenkonto").ToString()) & ", VPSteuerschlüssel=" & notIsNull(.GetRowCellValue(.GetRowHandle(rowIndex), "Steuerschlüssel").ToString()) & ", VPKontAuszahlung=" & toDecDBString(.GetRowCellValue(.GetRowHandle(rowIndex), "KontAuszahlung")) & " WHERE ID=" & intTabelleID, Daten.ConnReisen)
+                                        sqlExecute("UPDATE [ReisenPauschalen] SET VPAuszahlungskonto=" & notIsNull(.GetListSourceRowCellValue(rowIndex, "Auszahlungskonto").ToString()) & ", VPGegenkonto=" & notIsNull(.GetListSourceRowCellValue(rowIndex, "Gegenkonto").ToString()) & ", VPSteuerschlüssel=" & notIsNull(.GetListSourceRowCellValue(rowIndex, "Steuerschlüssel").ToString()) & ", VPKontAuszahlung=" & toDecDBString(.GetListSourceRowCellValue(rowIndex, "KontAuszahlung")) & " WHERE ID=" & intTabelleID, Daten.ConnReisen)
                                     Case "Übernachtung"
-                                        sqlExecute("UPDATE [ReisenPauschalen] SET ÜPAuszahlungskonto=" & notIsNull(.GetRowCellValue(.GetRowHandle(rowIndex), "Auszahlungskonto").ToString()) & ", ÜPGegenkonto=" & notIsNull(.GetRowCellValue(.GetRowHandle(rowIndex), "Gegenkonto").ToString()) & ", ÜPSteuerschlüssel=" & notIsNull(.GetRowCellValue(.GetRowHandle(rowIndex), "Steuerschlüssel").ToString()) & ", ÜPKontAuszahlung=" & toDecDBString(.GetRowCellValue(.GetRowHandle(rowIndex), "KontAuszahlung")) & " WHERE ID=" & intTabelleID, Daten.ConnReisen)
+                                        sqlExecute("UPDATE [ReisenPauschalen] SET ÜPAuszahlungskonto=" & notIsNull(.GetListSourceRowCellValue(rowIndex, "Auszahlungskonto").ToString()) & ", ÜPGegenkonto=" & notIsNull(.GetListSourceRowCellValue(rowIndex, "Gegenkonto").ToString()) & ", ÜPSteuerschlüssel=" & notIsNull(.GetListSourceRowCellValue(rowIndex, "Steuerschlüssel").ToString()) & ", ÜPKontAuszahlung=" & toDecDBString(.GetListSourceRowCellValue(rowIndex, "KontAuszahlung")) & " WHERE ID=" & intTabelleID, Daten.ConnReisen)
                                     Case "Fahrtkosten"
-                                        sqlExecute("UPDATE Reisen SET Auszahlungskonto=" & notIsNull(.GetRowCellValue(.GetRowHandle(rowIndex), "Auszahlungskonto").ToString()) & ", Gegenkonto=" & notIsNull(.GetRowCellValue(.GetRowHandle(rowIndex), "Gegenkonto").ToString()) & ", Steuerschlüssel=" & notIsNull(.GetRowCellValue(.GetRowHandle(rowIndex), "Steuerschlüssel").ToString()) & ", KontAuszahlung=" & toDecDBString(.GetRowCellValue(.GetRowHandle(rowIndex), "KontAuszahlung")) & " WHERE ReiseID=" & intTabelleID, Daten.ConnReisen)
+                                        sqlExecute("UPDATE Reisen SET Auszahlungskonto=" & notIsNull(.GetListSourceRowCellValue(rowIndex, "Auszahlungskonto").ToString()) & ", Gegenkonto=" & notIsNull(.GetListSourceRowCellValue(rowIndex, "Gegenkonto").ToString()) & ", Steuerschlüssel=" & notIsNull(.GetListSourceRowCellValue(rowIndex, "Steuerschlüssel").ToString()) & ", KontAuszahlung=" & toDecDBString(.GetListSourceRowCellValue(rowIndex, "KontAuszahlung")) & " WHERE ReiseID=" & intTabelleID, Daten.ConnReisen)
                                     Case "Verrechnete Sachbezüge"
-                                        sqlExecute("UPDATE [ReisenBeköstigung] SET Auszahlungskonto=" & notIsNull(.GetRowCellValue(.GetRowHandle(rowIndex), "Auszahlungskonto").ToString()) & ", Gegenkonto=" & notIsNull(.GetRowCellValue(.GetRowHandle(rowIndex), "Gegenkonto").ToString()) & ", Steuerschlüssel=" & notIsNull(.GetRowCellValue(.GetRowHandle(rowIndex), "Steuerschlüssel").ToString()) & ", KontAuszahlung=" & toDecDBString(.GetRowCellValue(.GetRowHandle(rowIndex), "KontAuszahlung")) & " WHERE verrechnet = true and ID=" & intTabelleID, Daten.ConnReisen)
+                                        sqlExecute("UPDATE [ReisenBeköstigung] SET Auszahlungskonto=" & notIsNull(.GetListSourceRowCellValue(rowIndex, "Auszahlungskonto").ToString()) & ", Gegenkonto=" & notIsNull(.GetListSourceRowCellValue(rowIndex, "Gegenkonto").ToString()) & ", Steuerschlüssel=" & notIsNull(.GetListSourceRowCellValue(rowIndex, "Steuerschlüssel").ToString()) & ", KontAuszahlung=" & toDecDBString(.GetListSourceRowCellValue(rowIndex, "KontAuszahlung")) & " WHERE verrechnet = true and ID=" & intTabelleID, Daten.ConnReisen)
 
                                 End Select
                             End If
@@ -235,14 +237,15 @@ Public Class Kontierung
                             iPos = iPos + 1
 
                             ladeBalken.PB1.Position = iPos
-                            ladeBalken.Label1.Text = "Die Daten werden zugeordnet und gespeichert... " & "DS " & iPos & " von " & .RowCount
+                            ladeBalken.Label1.Text = "Die Daten werden zugeordnet und gespeichert... " & "DS " & iPos & " von " & .DataController.ListSourceRowCount
 
                             System.Windows.Forms.Application.DoEvents()
 
                         Next
                     End If
-
-                    ladeBalken.Close()
+                    Finally
+                        ladeBalken.Close()
+                    End Try
                     DBDaten.DSReisen_Belege = DBDaten.CreateDSReisen_Belege()
                     DBDaten.DSReisen_Pauschalen = DBDaten.DSReisen_Pauschalen
                     DBDaten.DSReisen = DBDaten.DSReisen
@@ -295,6 +298,7 @@ Public Class Kontierung
                     End If
                 End If
             End If
+            Kontierungsdaten.Dispose()
         Catch ex As Exception
             XtraMessageBox.Show(Me, ex.ToString(), ex.Source)
         End Try
@@ -304,7 +308,7 @@ Public Class Kontierung
     Private Sub btn_ok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_ok.Click
         Try
             If gespeichert = False AndAlso KontierungsGridView.RowCount > 0 Then
-                KontierungSpeichern()
+                If KontierungSpeichern() = False Then Exit Sub
             End If
 
             Me.Opacity = 0
@@ -313,6 +317,10 @@ Public Class Kontierung
         Catch ex As Exception
             XtraMessageBox.Show(Me, ex.ToString(), ex.Source)
         End Try
+    End Sub
+
+    Private Sub KontierungsGridView_CellValueChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles KontierungsGridView.CellValueChanged
+        gespeichert = False
     End Sub
 
     Private Sub btn_cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_cancel.Click
