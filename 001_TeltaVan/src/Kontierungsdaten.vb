@@ -6,6 +6,8 @@
 ''' </summary>
 Public Class Kontierungsdaten
 
+    Private kontierungsdatenGespeichert As Boolean
+
     Private Sub Kontierungsdaten_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Try
@@ -65,13 +67,13 @@ Public Class Kontierungsdaten
         Dim ds As DataSet
 
 
-        ' Each Belegart becomes an entry whose display text and Art are the same name and whose
-        ' LandID is 0.
+        ' Each Belegart becomes an entry whose display text (cut to 50 characters, as
+        ' _Reisekostenart is) and Art are its name and whose LandID is 0.
         For Each Beleg_Zeile In DBDaten.DSBelegarten.Tables(0).Rows
 
             RK_Zeile = RK.NewRow
 
-            RK_Zeile("RKart") = Beleg_Zeile("Belegart").ToString()
+            RK_Zeile("RKart") = Strings.Left(Beleg_Zeile("Belegart").ToString(), 50)
             RK_Zeile("LandID") = 0
             RK_Zeile("Art") = Beleg_Zeile("Belegart").ToString()
             RK.Rows.Add(RK_Zeile)
@@ -100,14 +102,14 @@ Public Class Kontierungsdaten
 
             Ü_Zeile = RK.NewRow
 
-            Ü_Zeile("RKart") = "VMA-Pauschale " & LND_Zeile("Name").ToString()
+            Ü_Zeile("RKart") = Strings.Left("VMA-Pauschale " & LND_Zeile("Name").ToString(), 50)
             Ü_Zeile("LandID") = LND_Zeile("LandID")
             Ü_Zeile("Art") = "VMA-Pauschale"
             RK.Rows.Add(Ü_Zeile)
 
             VMA_Zeile = RK.NewRow
 
-            VMA_Zeile("RKart") = "Ü-Pauschale " & LND_Zeile("Name").ToString()
+            VMA_Zeile("RKart") = Strings.Left("Ü-Pauschale " & LND_Zeile("Name").ToString(), 50)
             VMA_Zeile("LandID") = LND_Zeile("LandID")
             VMA_Zeile("Art") = "Ü-Pauschale"
             RK.Rows.Add(VMA_Zeile)
@@ -268,7 +270,7 @@ Public Class Kontierungsdaten
 
                         ' The display column gets the bare type, which equals the RKart of the
                         ' matching Belegart entry in the lookup list, so the lookup shows it.
-                        .SetRowCellValue(.FocusedRowHandle, .Columns("_Reisekostenart"), row("Art"))
+                        .SetRowCellValue(.FocusedRowHandle, .Columns("_Reisekostenart"), Strings.Left(row("Art").ToString(), 50))
                         .SetRowCellValue(.FocusedRowHandle, .Columns("VorsteuerProzent"), row("VorsteuerProzent"))
                         .SetRowCellValue(.FocusedRowHandle, .Columns("MaximumAutoBetrag"), 0)
                         .SetRowCellValue(.FocusedRowHandle, .Columns("Gegenkonto"), "")
@@ -532,13 +534,14 @@ Public Class Kontierungsdaten
 
     ''' <summary>
     ''' Writes one grid back to the database by replacing all stored rows of that ReisenderArt.
-    ''' Afterwards the in-memory table holds exactly the rows shown in the grid.
+    ''' Afterwards the in-memory table holds exactly the rows of the grid's data source.
     ''' </summary>
     Private Sub kontierungsdatenSpeichern(ByVal grid As DevExpress.XtraGrid.GridControl, ByVal _gridview As DevExpress.XtraGrid.Views.Grid.GridView, ByVal ReisenderArt As Integer)
 
         Dim drDelete As DataRow
         Dim dr As DataRow
         Dim i As Integer
+        kontierungsdatenGespeichert = False
         Try
             With _gridview
                 Dim _view As DevExpress.XtraGrid.Views.Base.ColumnView = CType(grid.FocusedView, DevExpress.XtraGrid.Views.Base.ColumnView)
@@ -556,7 +559,7 @@ Public Class Kontierungsdaten
                 For Each drDelete In DBDaten.DSKontierungsdaten.Tables(0).Select("ReisenderArt = " & ReisenderArt)
                     drDelete.Delete()
                 Next
-                For i = 0 To .RowCount - 1
+                For i = 0 To .DataController.ListSourceRowCount - 1
 
 
                     dr = DBDaten.DSKontierungsdaten.Tables(0).NewRow()
@@ -565,13 +568,13 @@ Public Class Kontierungsdaten
 
                     ' The stored key is the hidden Reisekostenart column. The display column
                     ' _Reisekostenart is never written back.
-                    dr("Reisekostenart") = Hilfsfunktionen.notNull(.GetRowCellValue(i, "Reisekostenart").ToString)
-                    dr("LandID") = Hilfsfunktionen.notNull(.GetRowCellValue(i, "LandID"))
-                    dr("VorsteuerProzent") = Hilfsfunktionen.notNull(.GetRowCellValue(i, "VorsteuerProzent"))
+                    dr("Reisekostenart") = Hilfsfunktionen.notNull(.GetListSourceRowCellValue(i, "Reisekostenart").ToString)
+                    dr("LandID") = Hilfsfunktionen.notNull(.GetListSourceRowCellValue(i, "LandID"))
+                    dr("VorsteuerProzent") = Hilfsfunktionen.notNull(.GetListSourceRowCellValue(i, "VorsteuerProzent"))
                     ' An empty Maximalbetrag is stored as 0, not as null.
-                    dr("MaximumAutoBetrag") = Hilfsfunktionen.notNull(IIf(.GetRowCellValue(i, "MaximumAutoBetrag").ToString = "", 0, .GetRowCellValue(i, "MaximumAutoBetrag")))
-                    dr("Gegenkonto") = Hilfsfunktionen.notNull(.GetRowCellValue(i, "Gegenkonto").ToString)
-                    dr("Steuerschlüssel") = Hilfsfunktionen.notNull(.GetRowCellValue(i, "Steuerschlüssel").ToString)
+                    dr("MaximumAutoBetrag") = Hilfsfunktionen.notNull(IIf(.GetListSourceRowCellValue(i, "MaximumAutoBetrag").ToString = "", 0, .GetListSourceRowCellValue(i, "MaximumAutoBetrag")))
+                    dr("Gegenkonto") = Hilfsfunktionen.notNull(.GetListSourceRowCellValue(i, "Gegenkonto").ToString)
+                    dr("Steuerschlüssel") = Hilfsfunktionen.notNull(.GetListSourceRowCellValue(i, "Steuerschlüssel").ToString)
 
                     DBDaten.DSKontierungsdaten.Tables(0).Rows.Add(dr)
                 Next
@@ -580,6 +583,8 @@ Public Class Kontierungsdaten
                 ' away every unsaved edit in both lists and rebinds the employee grid.
                 If DBDaten.Update_DSKontierungsdaten(True) = False Then
                     Call Kontierungsdaten_Load(Me, EventArgs.Empty)
+                Else
+                    kontierungsdatenGespeichert = True
                 End If
 
             End With
@@ -590,16 +595,18 @@ Public Class Kontierungsdaten
     End Sub
 
     ''' <summary>
-    ''' Saves both lists, then the employee payout accounts, and closes only if the last save
-    ''' succeeds. Errors inside kontierungsdatenSpeichern are shown and caught there, so the method
-    ''' still goes on to the employee save.
+    ''' Saves both lists, then the employee payout accounts, and closes only if every save
+    ''' succeeds. Errors inside kontierungsdatenSpeichern are shown and caught there, and the
+    ''' method then stops without closing.
     ''' </summary>
     Private Sub btn_ok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_ok.Click
 
         Try
 
             kontierungsdatenSpeichern(RKAGrid, RKAGridView, 1)
+            If Not kontierungsdatenGespeichert Then Exit Sub
             kontierungsdatenSpeichern(RKUGrid, RKUGridView, 2)
+            If Not kontierungsdatenGespeichert Then Exit Sub
 
             ' If this save fails, the form is reloaded from the database and stays open.
             If DBDaten.Update_DSMitarbeiter(True) = False Then
@@ -678,6 +685,7 @@ Public Class Kontierungsdaten
                 dsSL = DBDaten.CreateDS(Daten.ConnSKR, "Select * from SL order by Steuer")
             Catch ex As Exception
                 DBDaten.Alert("Die Datenbank 'SKR.rkdb' wurde in Ihrem Installationsordner " & Application.StartupPath & " nicht gefunden." & vbCrLf & "Bitte kontaktieren Sie den Support!", "SKR.rkdb wurde nicht gefunden")
+                Exit Sub
             End Try
 
 
@@ -714,7 +722,7 @@ Public Class Kontierungsdaten
                         ' For ordinary receipt types Reisekostenart holds the Belegart name
                         ' itself, so it matches DSBelegarten directly. Fahrtkosten and the
                         ' allowance rows usually find nothing here and drop to the fallback.
-                        drBelegArt = DBDaten.DSBelegarten.Tables(0).Select("Belegart = '" & CType(.GetRowCellValue(.GetRowHandle(j), "Reisekostenart").ToString, String) & "' and Kostenart IS NOT NULL")
+                        drBelegArt = DBDaten.DSBelegarten.Tables(0).Select("Belegart = '" & CType(.GetRowCellValue(.GetRowHandle(j), "Reisekostenart").ToString, String).Replace("'", "''") & "' and Kostenart IS NOT NULL")
                         If drBelegArt.Length > 0 Then
                             ' Kostenkonto aus Belegartentabelle gefunden. Gegenkonto aufgrund Kostenkonto+Kontenrahmen lesen 
                             Dim drGGKTO As DataRow()
@@ -797,6 +805,7 @@ Public Class Kontierungsdaten
                 dsSL = DBDaten.CreateDS(Daten.ConnSKR, "Select * from SL order by Steuer")
             Catch ex As Exception
                 DBDaten.Alert("Die Datenbank 'SKR.rkdb' wurde in Ihrem Installationsordner " & Application.StartupPath & " nicht gefunden." & vbCrLf & "Bitte kontaktieren Sie den Support!", "SKR.rkdb wurde nicht gefunden")
+                Exit Sub
             End Try
 
 
@@ -821,7 +830,7 @@ Public Class Kontierungsdaten
 
                         ' BelegenTabelle lesen
                         Dim drBelegArt As DataRow()
-                        drBelegArt = DBDaten.DSBelegarten.Tables(0).Select("Belegart = '" & CType(.GetRowCellValue(.GetRowHandle(j), "Reisekostenart").ToString, String) & "' and Kostenart IS NOT NULL")
+                        drBelegArt = DBDaten.DSBelegarten.Tables(0).Select("Belegart = '" & CType(.GetRowCellValue(.GetRowHandle(j), "Reisekostenart").ToString, String).Replace("'", "''") & "' and Kostenart IS NOT NULL")
                         If drBelegArt.Length > 0 Then
                             ' Kostenkonto aus Belegartentabelle gefunden. Gegenkonto aufgrund Kostenkonto+Kontenrahmen lesen 
                             Dim drGGKTO As DataRow()
@@ -890,6 +899,7 @@ Public Class Kontierungsdaten
                 dsSL = DBDaten.CreateDS(Daten.ConnSKR, "Select * from SL order by Steuer")
             Catch ex As Exception
                 DBDaten.Alert("Die Datenbank 'SKR.rkdb' wurde in Ihrem Installationsordner " & Application.StartupPath & " nicht gefunden." & vbCrLf & "Bitte kontaktieren Sie den Support!", "SKR.rkdb wurde nicht gefunden")
+                Exit Sub
             End Try
 
 
@@ -914,7 +924,7 @@ Public Class Kontierungsdaten
 
                         ' BelegenTabelle lesen
                         Dim drBelegArt As DataRow()
-                        drBelegArt = DBDaten.DSBelegarten.Tables(0).Select("Belegart = '" & CType(.GetRowCellValue(.GetRowHandle(j), "Reisekostenart").ToString, String) & "' and Kostenart IS NOT NULL")
+                        drBelegArt = DBDaten.DSBelegarten.Tables(0).Select("Belegart = '" & CType(.GetRowCellValue(.GetRowHandle(j), "Reisekostenart").ToString, String).Replace("'", "''") & "' and Kostenart IS NOT NULL")
                         If drBelegArt.Length > 0 Then
                             ' Kostenkonto aus Belegartentabelle gefunden. Gegenkonto aufgrund Kostenkonto+Kontenrahmen lesen 
                             Dim drGGKTO As DataRow()
@@ -984,6 +994,7 @@ Public Class Kontierungsdaten
                 dsSL = DBDaten.CreateDS(Daten.ConnSKR, "Select * from SL order by Steuer")
             Catch ex As Exception
                 DBDaten.Alert("Die Datenbank 'SKR.rkdb' wurde in Ihrem Installationsordner " & Application.StartupPath & " nicht gefunden." & vbCrLf & "Bitte kontaktieren Sie den Support!", "SKR.rkdb wurde nicht gefunden")
+                Exit Sub
             End Try
 
 
@@ -1008,7 +1019,7 @@ Public Class Kontierungsdaten
 
                         ' BelegenTabelle lesen
                         Dim drBelegArt As DataRow()
-                        drBelegArt = DBDaten.DSBelegarten.Tables(0).Select("Belegart = '" & CType(.GetRowCellValue(.GetRowHandle(j), "Reisekostenart").ToString, String) & "' and Kostenart IS NOT NULL")
+                        drBelegArt = DBDaten.DSBelegarten.Tables(0).Select("Belegart = '" & CType(.GetRowCellValue(.GetRowHandle(j), "Reisekostenart").ToString, String).Replace("'", "''") & "' and Kostenart IS NOT NULL")
                         If drBelegArt.Length > 0 Then
                             ' Kostenkonto aus Belegartentabelle gefunden. Gegenkonto aufgrund Kostenkonto+Kontenrahmen lesen 
                             Dim drGGKTO As DataRow()

@@ -26,4 +26,12 @@ Namespace DevExpress.Data
         None
     End Enum
 
+    ' A view's data controller: the rows of its data source, whether the view's filter shows them or not.
+    Public Class BaseGridController
+        Public ReadOnly Property ListSourceRowCount As Integer
+        Public Sub New(count As Integer)
+            ListSourceRowCount = count
+        End Sub
+    End Class
+
 End Namespace

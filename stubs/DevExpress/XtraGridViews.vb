@@ -352,6 +352,14 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Function GetFocusedDataRow() As DataRow
             Return GetDataRow(_focused)
         End Function
+        Public ReadOnly Property DataController As BaseGridController
+            Get
+                Return New BaseGridController(If(_list Is Nothing, 0, _list.Count))
+            End Get
+        End Property
+        Public Function GetListSourceRowCellValue(listSourceRowIndex As Integer, fieldName As String) As Object
+            Return GetItemValue(_list(listSourceRowIndex), fieldName)
+        End Function
         Public Function GetRowCellValue(rowHandle As Integer, fieldName As String) As Object
             Return GetItemValue(GetRow(rowHandle), fieldName)
         End Function
