@@ -187,10 +187,11 @@ Public Class Kostst2
                 Dim gleich As Integer = 0
                 Dim gleichnr As Integer = 0
                 Dim gleichKrz As Integer = 0
-                Dim x As Integer, y As Integer
+                Dim x As Integer, y As Integer, zeilen As Integer
 
                 For x = 0 To .RowCount - 1
                     If CType(.IsGroupRow(.GetVisibleRowHandle(x)), Integer) = -1 = False And .RowCount > 0 Then
+                        zeilen += 1
                         Try
                             ' A number that cannot be converted to Integer stops the whole check
                             ' with a message and returns False.
@@ -224,20 +225,20 @@ Public Class Kostst2
                 End If
 
                 ' Every row matches at least itself, so unique names give exactly one hit per row
-                ' and the sum equals RowCount. Any duplicate pushes it higher: with 3 rows, two
+                ' and the sum equals the number of data rows. Any duplicate pushes it higher: with 3 rows, two
                 ' named "A", the count is 2+2+1 = 5 > 3. This relies on the grid showing every row
                 ' of DSKost2.Tables(0).
-                If gleich > .RowCount Then
+                If gleich > zeilen Then
                     XtraMessageBox.Show("Doppelte Bezeichnungen sind nicht zugelassen!")
                     Return False
                 End If
 
-                If gleichnr > .RowCount Then
+                If gleichnr > zeilen Then
                     XtraMessageBox.Show("Doppelte Kostenstellen sind nicht zugelassen!")
                     Return False
                 End If
 
-                If gleichKrz > .RowCount Then
+                If gleichKrz > zeilen Then
                     XtraMessageBox.Show("Doppelte Kürzel sind nicht zugelassen!")
                     Return False
                 End If
