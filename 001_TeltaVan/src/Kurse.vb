@@ -208,6 +208,7 @@ Public Class Kurse
             Dim Fwaehrung As New Fremdwaehrung
             If Fwaehrung.ShowDialog = Windows.Forms.DialogResult.OK Then
             End If
+            Fwaehrung.Dispose()
             ' The currency list may have changed in the dialog, so the combo is rebuilt and
             ' selection returns to the first entry.
             SetDC()
@@ -295,7 +296,12 @@ Public Class Kurse
                     DevExpress.XtraEditors.XtraMessageBox.Show("Das Feld 'Kurs' darf nicht leer bleiben!")
                     Return False
                 End If
-                DBDaten.Update_DSTageskurse(False)
+                ' A failed save has replaced DSTageskurse with the stored rates, so the grid is
+                ' bound to them again and the dialog stays open.
+                If Not DBDaten.Update_DSTageskurse(False) Then
+                    KurseFüllen()
+                    Return False
+                End If
 
                 Return True
             End With
