@@ -20,7 +20,7 @@ Public Class KurseAbfrage
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
         Else
-            Me.DialogResult = Windows.Forms.DialogResult.Cancel
+            Me.DialogResult = Windows.Forms.DialogResult.None
         End If
     End Sub
 
@@ -82,7 +82,7 @@ Public Class KurseAbfrage
         If drGefunden.Length <= 0 Then
             lbHBetrag.Text = ""
         Else
-            txKurs.Text = FormatNumber(drGefunden(0).Item("Kurs"), 2)
+            txKurs.Text = CStr(drGefunden(0).Item("Kurs"))
             RechneEUR()
         End If
 
