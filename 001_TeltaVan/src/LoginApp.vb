@@ -11,6 +11,7 @@ Public Class LoginApp
     Dim tt As System.Threading.Thread
     Private _initload As Boolean = False
     Dim PB As New Ladebalken1()
+    Private _pbShown As New ManualResetEvent(False)
     Public Sub New(Optional ByVal _loadprogramm As Boolean = False)
 
         ' Dieser Aufruf ist für den Designer erforderlich.
@@ -22,16 +23,28 @@ Public Class LoginApp
     End Sub
 
     Public Sub StartPBTX()
-        PB = New Ladebalken1()
-        PB.Label1.Text = "Die Datenbank wird geladen." + vbNewLine + "Bitte haben Sie Geduld, dies kann einige Sekunden dauern..."
-        PB.ShowDialog()
+        Dim f As New Ladebalken1()
+        f.Label1.Text = "Die Datenbank wird geladen." + vbNewLine + "Bitte haben Sie Geduld, dies kann einige Sekunden dauern..."
+        AddHandler f.Shown, AddressOf PB_Shown
+        PB = f
+        f.ShowDialog()
+        f.Dispose()
         Application.DoEvents()
     End Sub
 
     Public Sub StopPBTX()
+        _pbShown.WaitOne()
+        PB.Invoke(New MethodInvoker(AddressOf ClosePB))
+        Application.DoEvents()
+    End Sub
+
+    Private Sub PB_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+        _pbShown.Set()
+    End Sub
+
+    Private Sub ClosePB()
         PB.DialogResult = Windows.Forms.DialogResult.OK
         PB.Close()
-        Application.DoEvents()
     End Sub
     Private Sub loginApp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
@@ -242,6 +255,7 @@ Public Class LoginApp
                 DBDaten.Update_DSBenutzer(True)
                 loginApp_Load(Me, System.EventArgs.Empty)
             End If
+            confpwd.Dispose()
         Catch ex As Exception
             Alert(ex.ToString, "Formular: " & Me.Name.ToString)
         End Try
@@ -257,6 +271,7 @@ Public Class LoginApp
 
                 DataAccess.WriteRecent(Daten.PhysDBPath + "\" + ProgrammCombo.SelectedItem.ToString())
                 DataAccess.CreateNewConn(Daten.PhysDBPath + "\" + ProgrammCombo.SelectedItem.ToString())
+                _pbShown.Reset()
                 tt = New System.Threading.Thread(New System.Threading.ThreadStart(AddressOf StartPBTX))
                 tt.IsBackground = True
                 tt.Priority = System.Threading.ThreadPriority.Lowest
@@ -268,7 +283,7 @@ Public Class LoginApp
                 Try
                     StopPBTX()
                 Catch ex As Exception
-
+                    Alert(ex.ToString, "Formular: " & Me.Name.ToString)
                 End Try
             End If
 
