@@ -117,5 +117,6 @@ Public Class MailData
             txt_from.Visible = False
             txt_from_name.Visible = False
         End If
+        mk.Dispose()
     End Sub
 End Class
