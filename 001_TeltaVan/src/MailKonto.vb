@@ -80,6 +80,7 @@ Public Class MailKonto
             Einstellungen.setKonfigMandant("EmailPasswort", c.Encrypt(ServerPassword.Text))
             If Not DBDaten.Update_DSEinstellungen(True) Then
                 MailKonto_Load(Me, System.EventArgs.Empty)
+                Exit Sub
             End If
             Me.Opacity = 0
             Me.DialogResult = Windows.Forms.DialogResult.OK
