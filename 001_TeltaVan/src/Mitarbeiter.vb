@@ -303,10 +303,14 @@ Public Class Mitarbeiter
                                 If rew.Length > 0 Then
                                     Dim r As DataRow
                                     For Each r In rew
-                                        Dim _t As String = CStr(r("x_owner"))
-                                        _t = _t.Replace(dr("Name", DataRowVersion.Original) & ",", _
-                                                        dr("Name", DataRowVersion.Current) & ",")
-                                        r("x_owner") = _t
+                                        Dim _teile() As String = CStr(r("x_owner")).Split(","c)
+                                        For _i As Integer = 0 To _teile.Length - 1
+                                            If _teile(_i).Trim() = CStr(dr("Name", DataRowVersion.Original)) Then
+                                                _teile(_i) = _teile(_i).Replace(CStr(dr("Name", DataRowVersion.Original)), _
+                                                                                CStr(dr("Name", DataRowVersion.Current)))
+                                            End If
+                                        Next
+                                        r("x_owner") = String.Join(",", _teile)
                                     Next
                                     Update_DSBenutzer(True)
                                 End If
@@ -364,15 +368,15 @@ Public Class Mitarbeiter
                         If Not .IsGroupRow(.GetVisibleRowHandle(Lauf)) Then
                             If .RowCount > 0 Then
                                 ' The typed value is compared with the cells as they are before
-                                ' this entry is posted. The focused row is still compared with its
-                                ' old value.
-                                If e.Value.ToString = .GetRowCellValue(.GetVisibleRowHandle(Lauf), "Name").ToString Then
+                                ' this entry is posted. The focused row itself is skipped.
+                                If .GetVisibleRowHandle(Lauf) <> .FocusedRowHandle AndAlso _
+                                   e.Value.ToString = .GetRowCellValue(.GetVisibleRowHandle(Lauf), "Name").ToString Then
                                     intAnz += 1
                                 End If
                             End If
                         End If
                     Next
-                    If intAnz > 1 Then
+                    If intAnz > 0 Then
                         ValiErr = True
                         e.Valid = False
                         e.ErrorText = "Dieser Mitarbeiter existiert bereits! Mit Esc können Sie die Eingabe rückgängig machen."
@@ -383,13 +387,14 @@ Public Class Mitarbeiter
                     For Lauf As Integer = 0 To .RowCount - 1
                         If Not .IsGroupRow(.GetVisibleRowHandle(Lauf)) Then
                             If .RowCount > 0 Then
-                                If e.Value.ToString = .GetRowCellValue(.GetVisibleRowHandle(Lauf), "Kürzel").ToString Then
+                                If .GetVisibleRowHandle(Lauf) <> .FocusedRowHandle AndAlso _
+                                   e.Value.ToString = .GetRowCellValue(.GetVisibleRowHandle(Lauf), "Kürzel").ToString Then
                                     intAnz += 1
                                 End If
                             End If
                         End If
                     Next
-                    If intAnz > 1 Then
+                    If intAnz > 0 Then
                         ValiErr = True
                         e.Valid = False
                         e.ErrorText = "Dieses Kürzel existiert bereits! Mit Esc können Sie die Eingabe rückgängig machen."
@@ -407,6 +412,8 @@ Public Class Mitarbeiter
         ' all changes and closes the window.
         If e.KeyData = Keys.Escape And ValiErr = False Then
             btn_cancel_Click(Me, EventArgs.Empty)
+        ElseIf e.KeyData = Keys.Escape Then
+            ValiErr = False
         End If
     End Sub
 
