@@ -25,8 +25,8 @@ Public Class Rechte
                 Case ProgrammVariante.Professional
                     StrZusatz &= " and InPro = true "
                 Case ProgrammVariante.ProfiOCR, ProgrammVariante.XRYProfi
-                    StrZusatz &= " and InPro = true "
-                    StrZusatz &= " or InKontierung = true "
+                    StrZusatz &= " and (InPro = true "
+                    StrZusatz &= " or InKontierung = true) "
             End Select
 
             dsRechte = New DataSet
@@ -41,9 +41,9 @@ Public Class Rechte
                 If str_rechte = "Vollzugriff" Then
                     row.Item("CheckPT") = True
                 Else
-                    ' A row is ticked when its MC code occurs anywhere in str_rechte; a Nothing
-                    ' str_rechte ticks none.
-                    If InStr((str_rechte), row.Item("MC").ToString) >= 1 Then
+                    ' A row is ticked when its MC code is one of the comma-separated entries in
+                    ' str_rechte; a Nothing str_rechte ticks none.
+                    If Not IsNothing(str_rechte) AndAlso Array.IndexOf(Array.ConvertAll(str_rechte.Split(","c), Function(s As String) s.Trim()), row.Item("MC").ToString) >= 0 Then
                         row.Item("CheckPT") = True
                     Else
                         row.Item("CheckPT") = False
