@@ -114,8 +114,11 @@ Partial Public Class ReiseAntrag
             mdacConn.Open()
 
             ' Fill the DataSet. 
-            mdacAdap.Fill(myDS, "ReiseID")
-            mdacConn.Close()
+            Try
+                mdacAdap.Fill(myDS, "ReiseID")
+            Finally
+                mdacConn.Close()
+            End Try
 
             If myDS.Tables(0).Rows.Count > 0 Then
                 ' The database maximum is used only while DSAntrag already holds rows. Otherwise 0
@@ -314,7 +317,7 @@ Partial Public Class ReiseAntrag
             End If
             Dim blnExport As Boolean
             ' The request is saved first so the printout matches the stored data.
-            ReiseSpeichern()
+            If Not ReiseSpeichern() Then Exit Sub
 
             blnExport = False
             ' A request with status "angelegt" is printed with the last argument set to True, and
