@@ -88,6 +88,7 @@ Partial Public Class ReiseAntrag
 
                     'Antrag
 
+                    If rptGesamtausdruck IsNot Nothing Then rptGesamtausdruck.Dispose()
                     rptGesamtausdruck = New ReportGesamtausdruckAntrag
 
                     Dim strLogo As String
@@ -213,7 +214,7 @@ Partial Public Class ReiseAntrag
             If ReiseID = 0 Then
 
             End If
-            ReiseSpeichern()
+            If ReiseSpeichern() = False Then Exit Sub
 
             Dim dtEmpfänger As New DataTable
             dtEmpfänger.Columns.Add("Email")
