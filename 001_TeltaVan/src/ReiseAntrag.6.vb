@@ -107,8 +107,9 @@ Partial Public Class ReiseAntrag
                     Me.Close()
                     Exit Sub
                 End If
-                ' If saving fails after the report was created, the form stays open with Opacity
-                ' still 0.
+                ' If saving fails after the report was created, the form stays open and is shown
+                ' again.
+                Opacity = 1
                 Exit Sub
             Else
                 Opacity = 0
@@ -247,7 +248,7 @@ Partial Public Class ReiseAntrag
     Private Sub bbiDelete_ItemClick(sender As Object, e As ItemClickEventArgs) Handles bbiDelete.ItemClick
         Try
             '------------------------------------------------------------------------------------
-            If InStr(UserLog.Owner.ToString, ExistRow.Item("Reisender").ToString) < 1 Then
+            If Array.IndexOf(Split(UserLog.Owner.ToString, ", "), ExistRow.Item("Reisender").ToString) < 0 Then
                 If Not DBDaten.CheckZugriff("ReiGenehmigen") Then
                     If Not (ExistRow.Item("Reisender").ToString = UserLog.Reisender.ToString) Then DevExpress.XtraEditors.XtraMessageBox.Show(Me, "Für diesen Reisekostenantrag haben Sie keine Berechtigung!") : Exit Sub
                 End If
