@@ -367,14 +367,14 @@ Partial Public Class Reisen
             ' Single quotes are doubled because the destination is embedded in a DataTable.Select
             ' filter. If there is no match, Land stays 1; if there are several, the last row's
             ' Landid wins.
-            For Each Row In DsOrte.Tables(0).Select("Zielort = '" & ZielortLookUp.EditValue.ToString.Replace("'", "''") & "'")
+            For Each Row In DsOrte.Tables(0).Select("Zielort = '" & Convert.ToString(ZielortLookUp.EditValue).Replace("'", "''") & "'")
                 zähler = zähler + 1
                 Land = Row.Item("Landid")
             Next
             If ReiseArt.EditValue = 2 Then
                 ' The change warning only applies to saved trips whose destination differs from
                 ' the stored row.
-                If Not ReiseID = 0& And Not ZielortLookUp.EditValue.ToString = ExistRow("Zielort").ToString Then
+                If Not ReiseID = 0& And Not Convert.ToString(ZielortLookUp.EditValue) = ExistRow("Zielort").ToString Then
                     XtraMessageBox.Show("Sie haben den Zielort geändert. Bitt überprüfen und erstellen Sie Ihre Pauschalen und Beköstigung evtl. neu!")
                 End If
                 AuswahlLand.EditValue = Land
