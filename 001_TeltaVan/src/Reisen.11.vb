@@ -43,7 +43,7 @@ Partial Public Class Reisen
                 End If
             End If
             With PauschalenGridView
-                If .RowCount > 0 Then
+                If .RowCount > 0 AndAlso ZielortLookUp.EditValue IsNot Nothing Then
                     Dim tempds6 As New DataSet
                     tempds6 = DBDaten.CreateDS(Daten.ConnReisen, "Select * from Zielorte")
 
@@ -189,7 +189,7 @@ Partial Public Class Reisen
 
             Dim zahl As Integer = 0
             Dim landid6 As Integer = 1
-            For Each ltr6 As DataRow In tempds5.Tables(0).Select("Zielort = '" & ZielortLookUp.EditValue.ToString.Replace("'", "''") & "'")
+            For Each ltr6 As DataRow In tempds5.Tables(0).Select("Zielort = '" & Convert.ToString(ZielortLookUp.EditValue).Replace("'", "''") & "'")
                 zahl += 1
                 landid6 = ltr6("Landid")
             Next
@@ -197,7 +197,7 @@ Partial Public Class Reisen
             ' appears only for a saved trip (ReiseID not 0) whose destination differs from
             ' ExistRow.
             If ReiseArt.EditValue = 2 Then
-                If Not ReiseID = 0 And Not ZielortLookUp.EditValue.ToString = ExistRow("Zielort").ToString Then
+                If Not ReiseID = 0 And Not Convert.ToString(ZielortLookUp.EditValue) = ExistRow("Zielort").ToString Then
                     XtraMessageBox.Show("Sie haben den Zielort geändert. Bitt überprüfen und erstellen Sie Ihre Pauschalen und Beköstigung evtl. neu!")
                 End If
                 AuswahlLand.EditValue = landid6
@@ -276,10 +276,10 @@ Partial Public Class Reisen
         Try
             Dim d1 As Date = _date1
             If Not _abg = "" Then
-                ' Forward steps only need to be later than the _abg date itself. With _abg on 15
-                ' March, a step to 16 March is accepted.
+                ' Forward steps must also pass the last day of the closed month. With _abg on 15
+                ' March, every March date is refused.
                 If _richtung = 0 Then
-                    If d1 > CDate(_abg) Then
+                    If d1 > CDate(System.DateTime.DaysInMonth(CDate(_abg).Year, CDate(_abg).Month) & "." & CDate(_abg).Month & "." & CDate(_abg).Year) Then
                         Buchungsmonat.EditValue = d1
                     End If
                 Else
@@ -364,12 +364,12 @@ Partial Public Class Reisen
             If DBDaten.DSEntfernung.Tables(0).Select("Startort = '" & Startort.Text.ToString.Replace("'", "''") & "' and Zielort = '" & ZielortLookUp.Text.ToString.Replace("'", "''") & "'").Length = 0 Then
                 ' landid stays 0 if the destination is missing from DSZielorte.
                 Dim landid As Integer = 0
-                For Each ltr As DataRow In DBDaten.DSZielorte.Tables(0).Select("Zielort = '" & ZielortLookUp.EditValue.ToString.Replace("'", "''") & "'")
+                For Each ltr As DataRow In DBDaten.DSZielorte.Tables(0).Select("Zielort = '" & Convert.ToString(ZielortLookUp.EditValue).Replace("'", "''") & "'")
                     landid = ltr("Landid")
                 Next
                 Dim Entfernugen As New Entfernungen
                 Entfernugen.Show()
-                Entfernugen.SetNeuEntfernt(Startort.Text.ToString, ZielortLookUp.EditValue.ToString, landid, CDbl(kmDienstlich.Text))
+                Entfernugen.SetNeuEntfernt(Startort.Text.ToString, Convert.ToString(ZielortLookUp.EditValue), landid, CDbl(kmDienstlich.Text))
             End If
         Catch ex As Exception
             DBDaten.Alert(ex.ToString, "Formular: " & Name.ToString)
