@@ -21,7 +21,7 @@ Partial Public Class Reisen
             Dim derKurs As Decimal
             If Belegfelder.Visible Then
                 derKurs = 1
-                If Waehrung.EditValue <> "EUR" Then
+                If Waehrung.EditValue <> "EUR" AndAlso Waehrung.Text <> "" Then
                     ' Rates are looked up by the receipt date and the currency code. Datum is
                     ' compared as text, using the short date string of the current culture.
                     rowsWaehrung = DBDaten.DSTageskurse.Tables(0).Select("Datum='" & CDate(Belegdatum.EditValue).ToShortDateString & "' AND Code='" & Waehrung.EditValue & "'")
@@ -60,13 +60,13 @@ Partial Public Class Reisen
                 Else
                     With BelegeGridView
                         ' For EUR the rate is always 1, so both euro fields just take the foreign
-                        ' amount.
+                        ' values.
                         .SetRowCellValue(.FocusedRowHandle, "Kurs", 1)
                         .SetRowCellValue(.FocusedRowHandle, "Waehrung", Waehrung.Text)
                     End With
 
                     Brutto.EditValue = FormatNumber(BruttoW.EditValue, 2)
-                    ZwischensummeEUR.EditValue = FormatNumber(BruttoW.EditValue, 2)
+                    ZwischensummeEUR.EditValue = FormatNumber(CDbl(BruttoW.EditValue) - CDbl(AbzugFrühstückW.EditValue) - CDbl(AbzugSonstigesW.EditValue), 2)
                 End If
             End If
 
@@ -310,7 +310,7 @@ Partial Public Class Reisen
             ' Rights are checked only when ConnLog is set. Deleting is allowed if Reisender
             ' appears in Owner, if the user has ReiGenehmigen, or if the user is the traveller.
             If Daten.ConnLog Then
-                If InStr(UserLog.Owner.ToString, ExistRow("Reisender").ToString) < 1 Then
+                If Array.IndexOf(Split(UserLog.Owner.ToString, ", "), ExistRow("Reisender").ToString) < 0 Then
                     If Not DBDaten.CheckZugriff("ReiGenehmigen") Then
                         If ExistRow("Reisender").ToString <> UserLog.Reisender.ToString Then
                             XtraMessageBox.Show(Me, "Für diese Reisekostenabrechnung haben Sie keine Berechtigung!")
@@ -375,6 +375,9 @@ Partial Public Class Reisen
 
                 ElseIf DBDaten.CheckZugriff("ReiZurueckCode") Then
                     ZurückChecken = True
+                ElseIf ConnLog Then
+                    ' Without the user system reopening stays open to everyone, as the button is.
+                    Exit Sub
                 End If
             End If
             If ZurückChecken Then
