@@ -121,7 +121,7 @@ Partial Public Class Reisen
                                 'Daten nicht kopieren:
                                 Case "reiseid", "gebucht", "gesperrt", "exportiert", "fibuexport", "x_antragnr", "x_antragdatum", "x_ersteller"
                                     'daten nicht kopieren
-                                Case "x_buchungsmonat", "x_abgeschlosssen", "beginndatum", "beginuhrzeit", "endedatum", "endeuhrzeit"
+                                Case "x_buchungsmonat", "x_abgeschlossen", "beginndatum", "beginnuhrzeit", "endedatum", "endeuhrzeit"
                                     'daten nicht kopieren
                                 Case "x_status"
                                     ExistRow.Item(c.ColumnName) = "angelegt"
@@ -159,10 +159,9 @@ Partial Public Class Reisen
 
 
                     ' Filtering only applies to new trips under ConnLog. A name is kept if it
-                    ' appears anywhere inside UserLog.Owner, since the match is by substring, or
-                    ' if it equals UserLog.Reisender.
+                    ' is one of the names listed in UserLog.Owner, or if it equals UserLog.Reisender.
                     For Each rowMIT As DataRow In DTMits.Rows
-                        If InStr(UserLog.Owner.ToString, rowMIT("Name").ToString) < 1 Then
+                        If Array.IndexOf(Split(UserLog.Owner.ToString, ", "), rowMIT("Name").ToString) < 0 Then
                             If Not rowMIT("Name").ToString = UserLog.Reisender.ToString Then
                                 rowMIT.Delete()
                             End If
