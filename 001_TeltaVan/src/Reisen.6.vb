@@ -28,12 +28,12 @@ Partial Public Class Reisen
                 EndeDatum.Properties.MinValue = Nothing
             End If
 
-            Me.Fahrzeugart.EditValue = IIf(IsDBNull(ExistRow.Item("Fahrzeugart").ToString), "KFZ", ExistRow.Item("Fahrzeugart").ToString)
-            Me.Kennzeichen.EditValue = IIf(IsDBNull(ExistRow.Item("KFZKennzeichen").ToString), "", ExistRow.Item("KFZKennzeichen").ToString)
+            Me.Fahrzeugart.EditValue = IIf(IsDBNull(ExistRow.Item("Fahrzeugart")), "KFZ", ExistRow.Item("Fahrzeugart").ToString)
+            Me.Kennzeichen.EditValue = IIf(IsDBNull(ExistRow.Item("KFZKennzeichen")), "", ExistRow.Item("KFZKennzeichen").ToString)
 
             ' Art 1 and 4 hide the country choice and lock the country column in the allowance
             ' grid; Art 2 shows both; for Art 3 only the radio group is synced.
-            If CInt(ExistRow.Item("Art")) = 1 Or CInt(ExistRow.Item("Art")) = 4 Or IsDBNull(CInt(ExistRow.Item("Art"))) Then
+            If IsDBNull(ExistRow.Item("Art")) OrElse CInt(ExistRow.Item("Art")) = 1 OrElse CInt(ExistRow.Item("Art")) = 4 Then
                 Me.AuswahlLand.Visible = False
                 Me.Label28.Visible = False
                 Me.PauschalenLandLookUp1.ReadOnly = True
@@ -129,7 +129,7 @@ Partial Public Class Reisen
                     If .GetRowCellValue(.GetRowHandle(i), "Datum").ToString = "" Then
                         XtraMessageBox.Show("In der Pauschalentabelle gibt es Einträge ohne Datum! Bitte berichtigen Sie die Daten.", "Fehlendes Datum", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Exit Sub
-                    ElseIf CDate(.GetRowCellValue(.GetRowHandle(i), "Datum")) > CDate(EndeDatum.EditValue) Then
+                    ElseIf CDate(.GetRowCellValue(.GetRowHandle(i), "Datum")) > CDate(EndeDatum.EditValue) OrElse CDate(.GetRowCellValue(.GetRowHandle(i), "Datum")) < CDate(BeginnDatum.EditValue).Date Then
                         XtraMessageBox.Show("In der Tabelle über Verpflegungsmehraufwand- und Übernachtungskostenpauschalen oder Beköstigungen" & vbCrLf & _
                                             "sind Daten außerhalb des Reisezeitraums enthalten. Bitte berichtigen Sie die Tabelle/n", _
                                             "Falsche Angaben", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -139,6 +139,7 @@ Partial Public Class Reisen
             End With
         Catch ex As Exception
             Alert(ex.ToString, "Formular: " & Me.Name.ToString)
+            Exit Sub
         End Try
         ReiseSchließen()
     End Sub
@@ -158,6 +159,7 @@ Partial Public Class Reisen
                 PauschalenSpeichern()
                 TätigkeitsberichtSpeichern()
                 VorschüsseSpeichern()
+                AuszahlungSpeichern()
 
                 ' Page data is saved before the trip record itself.
                 ReiseSpeichern(False)
