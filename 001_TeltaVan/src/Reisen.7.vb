@@ -155,6 +155,8 @@ Partial Public Class Reisen
         End Try
     End Sub
 
+    Private _fettSchrift As System.Drawing.Font
+
     ''' <summary>
     ''' Marks in bold any day whose entered allowance is below the computed rate. Errors are ignored
     ''' so painting never opens a message box.
@@ -172,7 +174,8 @@ Partial Public Class Reisen
                     Berechnungen.berechnePauschalenCheck(iLand, dDatum, dStunden, dPauschale)
 
                     If CDbl(.GetRowCellValue(e.RowHandle, .Columns("Verpflegungspauschale"))) < System.Convert.ToDouble(dPauschale) Then
-                        e.Appearance.Font = New System.Drawing.Font(view.Appearance.SelectedRow.Font, System.Drawing.FontStyle.Bold)
+                        If _fettSchrift Is Nothing Then _fettSchrift = New System.Drawing.Font(view.Appearance.SelectedRow.Font, System.Drawing.FontStyle.Bold)
+                        e.Appearance.Font = _fettSchrift
                         e.Appearance.ForeColor = System.Drawing.Color.Black
                     End If
                 End With
@@ -197,13 +200,12 @@ Partial Public Class Reisen
                     Else
                         Dim rowverpfl As DataRow
                         Dim countverpfl As Integer = 0
-                        ' One row already holding this date is accepted, and only more than one is
-                        ' rejected as a duplicate.
+                        ' Any other row already holding this date is rejected as a duplicate.
                         For Each rowverpfl In DBDaten.DSReisen_Pauschalen.Tables(0).Select("ReiseID=" & ReiseID & " AND Datum='" & e.Value & "'")
-                            countverpfl = countverpfl + 1
+                            If rowverpfl IsNot .GetDataRow(.FocusedRowHandle) Then countverpfl = countverpfl + 1
                         Next
 
-                        If countverpfl > 1 Then
+                        If countverpfl > 0 Then
                             e.Valid = False
                             e.ErrorText = "Das eingegebene Datum ist bereits vorhanden."
                             XtraMessageBox.Show(Me, "Das eingegebene Datum ist bereits vorhanden.")
@@ -266,13 +268,13 @@ Partial Public Class Reisen
 
                         Dim rowverpfl As DataRow
 
-                        ' Same rule as the allowance grid: only more than one row with the date is
+                        ' Same rule as the allowance grid: any other row with the date is
                         ' rejected.
                         For Each rowverpfl In DBDaten.DSReisen_Beköst.Tables(0).Select("ReiseID=" & ReiseID & " AND Datum='" & e.Value & "'")
-                            countverpfl = countverpfl + 1
+                            If rowverpfl IsNot .GetDataRow(.FocusedRowHandle) Then countverpfl = countverpfl + 1
                         Next
 
-                        If countverpfl > 1 Then
+                        If countverpfl > 0 Then
                             e.Valid = False
                             e.ErrorText = "Das eingegebene Datum ist bereits vorhanden."
                             XtraMessageBox.Show(Me, "Das eingegebene Datum ist bereits vorhanden.")
