@@ -27,7 +27,7 @@ Partial Public Class Reisen
     ''' <summary>
     ''' Builds the selected reports into one combined document and shows it in preview or hands it
     ''' to the print dialog. Returns False when no report is selected, when progress.action is
-    ''' False, or on an error while building.
+    ''' False, or on an error while saving or building.
     ''' </summary>
     Private Function reiseDrucken(Optional ByRef Abrechnung As Boolean = True, Optional ByRef Einzeldarstellung As Boolean = False, Optional ByRef Lohnsteuerbericht As Boolean = False, Optional ByRef Tätigkeitsbericht As Boolean = False, Optional ByRef Druckvorschau As Boolean = False, Optional ByRef bReiseSpeichern As Boolean = True) As Boolean
 
@@ -42,7 +42,7 @@ Partial Public Class Reisen
 
         Dim progress = New Ladebalken
 
-        ' All save errors are swallowed, and printing goes on with whatever was stored. One
+        ' A save error is shown and nothing is printed. One
         ' failing save skips every save after it in this block. The activity report is saved
         ' before the trip itself.
         Try
@@ -60,7 +60,9 @@ Partial Public Class Reisen
             VorschüsseSpeichern()
             AuszahlungSpeichern()
 
-        Catch
+        Catch ex As Exception
+            XtraMessageBox.Show(Me, ex.ToString, ex.Source)
+            Return False
         End Try
 
 
@@ -278,8 +280,8 @@ Partial Public Class Reisen
                             ' Only the part paid above the official rate counts as directly taxed.
                             ' For example, 45.00 paid against 30.00 official adds 15.00, and a
                             ' zero or negative difference adds nothing.
-                            Dim kmBez As Object = ExistRow("Kilometergeld") - ExistRow("KilometergeldOffiziell")
-                            Dim übBez As Object = ExistRow("Übernachtung") - ExistRow("übernachtungOffiziell")
+                            Dim kmBez As Object = If(IsDBNull(ExistRow("Kilometergeld")) OrElse IsDBNull(ExistRow("KilometergeldOffiziell")), 0, ExistRow("Kilometergeld") - ExistRow("KilometergeldOffiziell"))
+                            Dim übBez As Object = If(IsDBNull(ExistRow("Übernachtung")) OrElse IsDBNull(ExistRow("übernachtungOffiziell")), 0, ExistRow("Übernachtung") - ExistRow("übernachtungOffiziell"))
                             CType(.FindControl("Direktbesteuerung", True), XRLabel).Text = Format(IIf(IsDBNull(ExistRow("VerpflegungDirektbesteuert")), 0, ExistRow("VerpflegungDirektbesteuert")) + _
                                                                                                   IIf(kmBez > 0 And Not IsDBNull(kmBez), kmBez, 0) + _
                                                                                                   IIf(übBez > 0 And Not IsDBNull(übBez), übBez, 0), "Currency")
@@ -295,7 +297,7 @@ Partial Public Class Reisen
 
 
                             CType(.FindControl("Pauschalbesteuerung", True), XRLabel).Text = Format(IIf(IsDBNull(ExistRow("verpflegungPauschalbesteuert")), 0, ExistRow("verpflegungPauschalbesteuert")), "Currency")
-                            If ExistRow("verpflegungPauschalbesteuert") > 0 And Not IsDBNull(ExistRow("verpflegungPauschalbesteuert")) Then
+                            If Not IsDBNull(ExistRow("verpflegungPauschalbesteuert")) AndAlso ExistRow("verpflegungPauschalbesteuert") > 0 Then
                                 Lohnsteuerinfos = True
                             End If
 
