@@ -112,6 +112,7 @@ Partial Public Class ReisenDrucken
         Dim designer As New ReportDesigner
         If designer.ShowDialog = DialogResult.OK Then
         End If
+        designer.Dispose()
 
     End Sub
 End Class
