@@ -25,6 +25,7 @@ Public Class ReisenRoute
 
             PCRoute.Width = 635
         Catch
+            If txt_route.Text = "" Then txt_route.Text = "http://maps.google.de/maps?f=d&hl=de&geocode=&time=&date=&ttype=&saddr=_start&daddr=_ziel&sll=51.124213,10.546875&sspn=9.051759,20.214844&ie=UTF8&z=9&om=1"
         End Try
 
         txStartOrt.Text = cStart
