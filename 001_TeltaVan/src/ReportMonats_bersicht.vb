@@ -928,7 +928,7 @@ Public Class ReportMonatsübersicht
         Me.sum_kmpauschale.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
         XrSummary1.FormatString = "{0:c}"
         XrSummary1.IgnoreNullValues = True
-        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.sum_kmpauschale.Summary = XrSummary1
         Me.sum_kmpauschale.Text = "sum_kmpauschale"
         Me.sum_kmpauschale.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleRight
@@ -943,7 +943,7 @@ Public Class ReportMonatsübersicht
         Me.sum_verpflegung.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
         XrSummary2.FormatString = "{0:c}"
         XrSummary2.IgnoreNullValues = True
-        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.sum_verpflegung.Summary = XrSummary2
         Me.sum_verpflegung.Text = "sum_verpflegung"
         Me.sum_verpflegung.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleRight
@@ -958,7 +958,7 @@ Public Class ReportMonatsübersicht
         Me.sum_übernachtung.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
         XrSummary3.FormatString = "{0:c}"
         XrSummary3.IgnoreNullValues = True
-        XrSummary3.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary3.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.sum_übernachtung.Summary = XrSummary3
         Me.sum_übernachtung.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleRight
         Me.sum_übernachtung.Weight = 0.10495626822157435
@@ -1087,7 +1087,7 @@ Public Class ReportMonatsübersicht
             derA = 0
         End Try
         belege.Text = Format((dC - derA), "Currency")
-        _sBelege = _sBelege + CDec(dC)
+        _sBelege = _sBelege + CDec(dC - derA)
     End Sub
     Private Sub art_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles art.BeforePrint
         ' Maps 1 and 4 to IL, 2 to AL and 3 to B. An index outside 1 to 4 makes Choose return
