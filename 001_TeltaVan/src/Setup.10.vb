@@ -745,6 +745,8 @@ Partial Public Class Setup
             ' The caller receives False.
             XtraMessageBox.Show(ex.Message.ToString, "Update 6.0.40", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Update_6_0_40 = False
+        Finally
+            conn1.Close()
         End Try
     End Function
 
