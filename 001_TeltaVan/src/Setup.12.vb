@@ -512,6 +512,8 @@ Partial Public Class Setup
             ' reports the failure.
             XtraMessageBox.Show(exc.Message.ToString, "Update 6.0.46", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
+        Finally
+            conn2.Dispose()
         End Try
 
     End Function
