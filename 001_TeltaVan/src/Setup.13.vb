@@ -33,6 +33,8 @@ Partial Public Class Setup
             Dim cSQL As String
             Dim myDS As New System.Data.DataSet
             myCommand.Connection = myConnection
+            Dim myTransaction As System.Data.OleDb.OleDbTransaction = myConnection.BeginTransaction()
+            myCommand.Transaction = myTransaction
 
             cSQL = "SELECT * FROM Pauschalen WHERE gültigab = #1/1/2018#"
             ' CreateDS receives the full connection string and the query and returns the result as
@@ -383,6 +385,15 @@ Partial Public Class Setup
                 ' still run.
                 myExecute = True
             End If
+
+            ' The inserts run in one transaction, so a failure leaves no 2018 rows behind and a
+            ' later run adds them all.
+            If myExecute Then
+                myTransaction.Commit()
+            Else
+                myTransaction.Rollback()
+            End If
+
             ' An error while disposing is ignored so it cannot turn an applied update into a
             ' reported failure.
             Try
@@ -394,6 +405,8 @@ Partial Public Class Setup
         Catch myException As System.Exception
             XtraMessageBox.Show(myException.Message.ToString, "Update 6.1.3", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
+        Finally
+            myConnection.Dispose()
         End Try
     End Function
 
