@@ -42,6 +42,8 @@ Partial Public Class Setup
             Dim dsPauschalen As New DataSet
             Dim dr As DataRow
             myCMD.Connection = PConn
+            Dim tx As OleDbTransaction = PConn.BeginTransaction()
+            myCMD.Transaction = tx
 
             ' Any single row dated 1/1/2019 counts as the update being done, and then nothing here
             ' is inserted. This keeps a rerun from doubling the 2019 rates. Jet reads #m/d/yyyy#
@@ -508,6 +510,12 @@ Partial Public Class Setup
                 IsOK = True
             End If
 
+            If IsOK Then
+                tx.Commit()
+            Else
+                tx.Rollback()
+            End If
+
             ' A failure while disposing is swallowed so it cannot turn a successful update into a
             ' False result.
             Try
@@ -525,6 +533,8 @@ Partial Public Class Setup
             XtraMessageBox.Show(ex.Message.ToString, "Update 6.1.6", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Update_6_1_6 = False
             Exit Function
+        Finally
+            PConn.Dispose()
         End Try
     End Function
 

@@ -96,8 +96,12 @@ Namespace Global.System.Data.OleDb
         Public Overrides Sub ChangeDatabase(databaseName As String)
             Throw New NotSupportedException()
         End Sub
+        Public Shadows Function BeginTransaction() As OleDbTransaction
+            Return CType(BeginDbTransaction(IsolationLevel.ReadCommitted), OleDbTransaction)
+        End Function
         Protected Overrides Function BeginDbTransaction(isolationLevel As IsolationLevel) As DbTransaction
-            Throw New NotSupportedException()
+            If Sql Is Nothing Then Throw New InvalidOperationException("Die Verbindung ist nicht geöffnet.")
+            Return New OleDbTransaction(Me, Sql.BeginTransaction())
         End Function
         Protected Overrides Function CreateDbCommand() As DbCommand
             Return New OleDbCommand("", Me)
@@ -323,6 +327,42 @@ Namespace Global.System.Data.OleDb
                 Return _list
             End Get
         End Property
+    End Class
+
+    ' A local transaction: the SQLite transaction of the connection's file (rolled back when the connection closes first).
+    Public NotInheritable Class OleDbTransaction
+        Inherits DbTransaction
+        Private ReadOnly _conn As OleDbConnection
+        Private ReadOnly _tx As SqliteTransaction
+
+        Friend Sub New(conn As OleDbConnection, tx As SqliteTransaction)
+            _conn = conn : _tx = tx
+        End Sub
+        Public Shadows ReadOnly Property Connection As OleDbConnection
+            Get
+                Return _conn
+            End Get
+        End Property
+        Protected Overrides ReadOnly Property DbConnection As DbConnection
+            Get
+                Return _conn
+            End Get
+        End Property
+        Public Overrides ReadOnly Property IsolationLevel As IsolationLevel
+            Get
+                Return IsolationLevel.ReadCommitted
+            End Get
+        End Property
+        Public Overrides Sub Commit()
+            _tx.Commit()
+        End Sub
+        Public Overrides Sub Rollback()
+            _tx.Rollback()
+        End Sub
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing Then _tx.Dispose()
+            MyBase.Dispose(disposing)
+        End Sub
     End Class
 
     Public Class OleDbCommand
