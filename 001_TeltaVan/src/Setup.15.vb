@@ -482,6 +482,9 @@ Partial Public Class Setup
             ' Returning False here applies even when some inserts were already written before the
             ' exception.
             Update_6_1_9 = False
+        Finally
+            connP.Close()
+            connP.Dispose()
         End Try
     End Function
 
