@@ -48,8 +48,8 @@ Partial Public Class Setup
             ' 2021 rates exist yet.
             dssave = DBDaten.CreateDS(cConnPA & PhysPauschalen, sSQL)
             ' Any row dated 1/1/2021 counts as done, so a rerun inserts nothing and also skips the
-            ' meal-deduction entry. A partly finished earlier run is therefore never completed
-            ' here.
+            ' meal-deduction entry. A failed earlier run has rolled its rows back, so it is run
+            ' again in full.
             If dssave.Tables(0).Rows.Count = 0 Then
 
                 ' The dataset is emptied and replaced before the 2020 query reuses the same
@@ -69,6 +69,7 @@ Partial Public Class Setup
                     ' independent of each other.
                     sSQL = sSQL & " ORDER BY Länder.Name"
                     dssave = DBDaten.CreateDS(cConnPA & PhysPauschalen, sSQL)
+                    cmd.Transaction = connPA.BeginTransaction()
 
                     For Each row In dssave.Tables(0).Rows
 
@@ -416,9 +417,9 @@ Partial Public Class Setup
                         sSQL = sSQL & ")"
 
                         cmd.CommandText = sSQL
-                        ' The loop stops at the first failed insert. No transaction is opened in
-                        ' this method, so rows inserted before the failure stay in the table. On a
-                        ' later run, the 2021 check then finds them and skips the rest.
+                        ' The loop stops at the first failed insert. The inserts run in one
+                        ' transaction, so rows inserted before the failure are rolled back below
+                        ' and a later run starts again from the 2021 check.
                         bRetVal = comExecute(cmd)
                         If bRetVal = False Then
                             Exit For
@@ -436,6 +437,12 @@ Partial Public Class Setup
                     sSQL = "INSERT INTO [Pauschalen Beköstigung] (Id, GültigAb, Frühstück, Mittagessen, Abendessen) VALUES (15, '01/01/2021', 1.83, 3.47, 3.47)"
                     cmd.CommandText = sSQL
                     bRetVal = comExecute(cmd)
+                End If
+
+                If bRetVal = True Then
+                    cmd.Transaction.Commit()
+                Else
+                    cmd.Transaction.Rollback()
                 End If
 
             Else
@@ -458,6 +465,8 @@ Partial Public Class Setup
             ' the user and reported as a failed step.
             XtraMessageBox.Show(ex.Message.ToString, "Update 6.1.14", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
+        Finally
+            connPA.Close()
         End Try
 
     End Function
