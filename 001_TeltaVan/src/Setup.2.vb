@@ -53,7 +53,7 @@ Partial Public Class Setup
                 ' -4.80, -4.80 and +4.80, so the net is -4.80 beside the receipt row.
                 sqlStr &= " SELECT ReisenBelege.ReiseID, ReisenBelege.Datum, 0 AS LandID, ReisenBelege.Art, [BetragBrutto]-[AbzugSonstiges] AS Betrag, ReisenBelege.VorsteuerProzent AS VoSt,"
                 sqlStr &= " ReisenBelege.Auszahlungskonto, ReisenBelege.Gegenkonto, ReisenBelege.Steuerschlüssel, ReisenBelege.Belegnummer, 'Belege' AS Tabelle, ReisenBelege.ID AS TabelleID,"
-                sqlStr &= " ReisenBelege.KontAuszahlung FROM ReisenBelege; UNION SELECT ReisenBelege.ReiseID, ReisenBelege.Datum, 0 AS LandID,'Verpflegung - Kürzung Pauschale' AS Art,"
+                sqlStr &= " ReisenBelege.KontAuszahlung FROM ReisenBelege UNION SELECT ReisenBelege.ReiseID, ReisenBelege.Datum, 0 AS LandID,'Verpflegung - Kürzung Pauschale' AS Art,"
                 sqlStr &= " [AbzugFrühstück] * -1 AS Betrag,0  AS VoSt, ReisenBelege.Auszahlungskonto, ReisenBelege.Gegenkonto, ReisenBelege.Steuerschlüssel, ReisenBelege.Belegnummer,"
                 sqlStr &= " 'Belege' AS Tabelle, ReisenBelege.ID AS TabelleID, ReisenBelege.KontAuszahlung * -1 FROM ReisenBelege"
                 sqlStr &= " UNION "
@@ -161,6 +161,8 @@ Partial Public Class Setup
             XtraMessageBox.Show(ex.Message.ToString, "Update 6.0.18", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Update_6_0_18 = False
         End Try
+
+        Try : MyConn.Dispose() : Catch : End Try
 
     End Function
 
