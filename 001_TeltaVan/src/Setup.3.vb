@@ -687,6 +687,8 @@ Partial Public Class Setup
 			' the caller.
 			XtraMessageBox.Show(ex.Message.ToString, "Update 6.0.25", MessageBoxButtons.OK, MessageBoxIcon.Error)
 			Update_6_0_25 = False
+		Finally
+			cnnBase.Close()
 		End Try
 	End Function
 
