@@ -487,6 +487,8 @@ Partial Public Class Setup
             ' call above sits outside this Try, so a failure to open reaches the caller instead.
             XtraMessageBox.Show(ex.Message.ToString, "Update 6.0.26", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
+        Finally
+            Try : connPauschalen.Dispose() : Catch : End Try
         End Try
     End Function
 
