@@ -68,6 +68,13 @@ Partial Public Class Setup
             ' Any open, read or insert failure ends here and returns False.
             DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message.ToString, "Update 6.0.28", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
+            Try
+                If mycommand IsNot Nothing Then mycommand.Dispose()
+                If myconnection IsNot Nothing Then myconnection.Close()
+            Catch
+
+            End Try
+
             Return False
 
         End Try
