@@ -825,6 +825,9 @@ Partial Public Class Setup
             XtraMessageBox.Show(ex.Message.ToString, "Update 6.0.29", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Update_6_0_29 = False
 
+        Finally
+            If conn1 IsNot Nothing Then conn1.Close()
+
         End Try
 
 
