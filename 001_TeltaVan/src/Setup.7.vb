@@ -139,14 +139,15 @@ Partial Public Class Setup
                 strSQL = strSQL & " WHERE gültigab = #1/1/2014#"
                 myCmd.CommandText = strSQL
                 lret = DBDaten.comExecute(myCmd)
+            Else
+                lret = True
             End If
 
             If lret Then
                 ' Länder Bahamas, Irak, Komoren, Liberia, Somalia, Swasiland
                 strSQL = "SELECT * FROM Länder WHERE Name = 'Bahamas' OR Name = 'Irak' OR Name = 'Komoren' OR Name = 'Liberia' OR Name = 'Somalia' OR Name = 'Swasiland'"
-                ' This repeats until at least one listed country is found. Each pass closes and
-                ' reopens myConn and builds a new command on it, so the UPDATE below runs on the
-                ' reopened connection.
+                ' This runs once. It closes and reopens myConn and builds a new command on it,
+                ' so the UPDATE below runs on the reopened connection.
                 Do
                     myConn.Close()
                     myConn = New OleDbConnection
@@ -156,7 +157,7 @@ Partial Public Class Setup
                     myCmd = New OleDbCommand
                     myCmd.Connection = myConn
                     DS = DBDaten.CreateDS(strCon & PhysPauschalen, strSQL)
-                Loop Until DS.Tables(0).Rows.Count <> 0
+                Loop While False
 
                 ' alte ID's
                 s = ""
@@ -241,6 +242,7 @@ Partial Public Class Setup
             End If
             Try
                 myCmd.Dispose()
+                myConn.Close()
             Catch ex As Exception
 
             End Try
@@ -355,7 +357,7 @@ Partial Public Class Setup
                 myCmd = New OleDbCommand
                 myCmd.Connection = myConn
                 DS = DBDaten.CreateDS(strCon & PhysPauschalen, strSQL)
-            Loop Until DS.Tables(0).Rows.Count <> 0
+            Loop While False
             ' alte ID's
             strReisen = ""
             For Each myRow In DS.Tables(0).Rows
@@ -369,10 +371,15 @@ Partial Public Class Setup
             strSQL = strSQL & " WHERE gültigAB = #1/1/2014# AND LandID IN ("
             strSQL = strSQL & strReisen
             strSQL = strSQL & ")"
-            myCmd.CommandText = strSQL
-            lret = DBDaten.comExecute(myCmd)
+            If strReisen <> "" Then
+                myCmd.CommandText = strSQL
+                lret = DBDaten.comExecute(myCmd)
+            Else
+                lret = True
+            End If
             Try
                 myCmd.Dispose()
+                myConn.Close()
             Catch ex As Exception
 
             End Try
