@@ -28,11 +28,11 @@ Partial Public Class Setup
         Application.DoEvents()
         Cursor.Current = Cursors.WaitCursor
 
+        Dim conPhysPausch As System.Data.OleDb.OleDbConnection = Nothing
         Try
             Dim com As New OleDbCommand
             Dim bOK As Boolean
             Dim cSelect As String
-            Dim conPhysPausch As System.Data.OleDb.OleDbConnection
             Dim cConnection As String
             Dim ds As New DataSet
             Dim drPausch As DataRow
@@ -196,6 +196,8 @@ Partial Public Class Setup
             ' user and makes the step return False.
             XtraMessageBox.Show(ex.Message.ToString, "Update 6.0.36", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Update_6_0_36 = False
+        Finally
+            If conPhysPausch IsNot Nothing Then conPhysPausch.Dispose()
         End Try
 
     End Function
