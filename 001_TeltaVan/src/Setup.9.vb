@@ -217,8 +217,10 @@ Partial Public Class Setup
                     strSQL = strSQL & "0, 0,"
                     strSQL = strSQL & toDecDBString(0.2) & ")"
 
-                    cmd.CommandText = strSQL
-                    result = comExecute(cmd)
+                    If CreateDS(strConnPauschal & PhysPauschalen, "SELECT * FROM Pauschalen WHERE gültigAb = #1/1/2015# AND LandID = " & myData.Tables(0).Rows(0)("LandID")).Tables(0).Rows.Count = 0 Then
+                        cmd.CommandText = strSQL
+                        result = comExecute(cmd)
+                    End If
                 End If
                 myData.Clear()
                 myData.Dispose()
@@ -830,6 +832,8 @@ Partial Public Class Setup
             ' failed Open, a missing column in a DataRow lookup, or an empty table at Rows(0).
             XtraMessageBox.Show(ex.Message.ToString, "Update 6.0.39", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Update_6_0_39 = False
+        Finally
+            connPauschal.Dispose()
         End Try
 
     End Function 'Update_6_0_39
