@@ -171,6 +171,13 @@ Partial Public Class Setup
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message.ToString, "Update2 DBVersion", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return ""
+        Finally
+            Try
+                myCom.Dispose()
+                myOLEDBConn.Close()
+                myOLEDBConn.Dispose()
+            Catch
+            End Try
         End Try
 
     End Function
@@ -501,7 +508,7 @@ Partial Public Class Setup
                 ' The first branch books the gross amount less the other deductions, with the
                 ' receipt's input-tax rate.
                 cSQLStr = cSQLStr & " SELECT ReisenBelege.ReiseID, ReisenBelege.Datum, 0 AS LandID, ReisenBelege.Art, [BetragBrutto]-[AbzugSonstiges] AS Betrag, ReisenBelege.VorsteuerProzent AS VoSt, ReisenBelege.Auszahlungskonto, ReisenBelege.Gegenkonto, ReisenBelege.Steuerschlüssel, ReisenBelege.Belegnummer, 'Belege' AS Tabelle, ReisenBelege.ID AS TabelleID, ReisenBelege.KontAuszahlung"
-                cSQLStr = cSQLStr & " FROM ReisenBelege;"
+                cSQLStr = cSQLStr & " FROM ReisenBelege"
                 ' All four branches must list the same columns in the same order. Their different
                 ' Art labels keep UNION from merging rows across branches. The three breakfast
                 ' branches each yield one row per receipt, two of them negated together with
