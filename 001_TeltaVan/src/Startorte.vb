@@ -160,13 +160,13 @@ Public Class Startorte
 				Dim i As Integer
 				If (.FocusedColumn.FieldName = "Startort") Then
 					For i = 0 To .RowCount - 1
-						If Not (.IsGroupRow(.GetVisibleRowHandle(i))) And .RowCount > 0 Then
+						If Not (.IsGroupRow(.GetVisibleRowHandle(i))) And .RowCount > 0 And .GetVisibleRowHandle(i) <> .FocusedRowHandle Then
 							If (e.Value.ToString = .GetRowCellValue(.GetVisibleRowHandle(i), "Startort").ToString) Then
 								zeilenNr += 1
 							End If
 						End If
 					Next i
-					If (zeilenNr > 1) Then
+					If (zeilenNr > 0) Then
 						ValiErr = True
 						e.Valid = False
 						e.ErrorText = "Dieser Startort existiert bereits! Mit Esc können Sie die Eingabe rückgängig machen."
@@ -182,6 +182,8 @@ Public Class Startorte
 		' unless ValiErr is True.
 		If ((e.KeyData = Keys.Escape) And (ValiErr = False)) Then
 			btn_cancel_Click(Me, System.EventArgs.Empty)
+		ElseIf (e.KeyData = Keys.Escape) Then
+			ValiErr = False
 		End If
 	End Sub 'Mitarbeiter_KeyDown
 	Private Sub PauschalenLandLookUp1_EditValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) _
