@@ -171,13 +171,13 @@ Public Class Zahlungsarten
                     For index As Integer = 0 To .RowCount - 1
                         ' e.Value is the text still in the editor, compared against the values
                         ' already stored in every visible row.
-                        If e.Value.ToString = .GetRowCellValue(.GetVisibleRowHandle(index), "Zahlungsart").ToString Then
+                        If .GetVisibleRowHandle(index) <> .FocusedRowHandle AndAlso e.Value.ToString = .GetRowCellValue(.GetVisibleRowHandle(index), "Zahlungsart").ToString Then
                             CheckEingabe = CheckEingabe + 1
                         End If
                     Next
-                    ' Only more than one match is refused, so a row whose stored value already
-                    ' equals the entered text does not count against itself.
-                    If CheckEingabe > 1 Then
+                    ' The row being edited is skipped above, so any match is another row and
+                    ' is refused.
+                    If CheckEingabe > 0 Then
                         ValiErr = True
                         e.Valid = False
                         e.ErrorText = "Diese Zahlungsart existiert bereits! Mit Esc können Sie die Eingabe rückgängig machen."
@@ -195,6 +195,8 @@ Public Class Zahlungsarten
         ' KeyPreview lets the form see the key first.
         If (e.KeyData = Keys.Escape) And ValiErr = False Then
             btn_cancel_Click(Me, System.EventArgs.Empty)
+        ElseIf e.KeyData = Keys.Escape Then
+            ValiErr = False
         End If
     End Sub
 
