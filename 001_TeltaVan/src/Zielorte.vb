@@ -129,6 +129,10 @@ Public Class Zielorte
                 ' Posts the value still being typed, so it is included in the empty-field check.
                 .CloseEditor()
 
+                If bciLaender.Checked = False Then
+                    bciLaender.Checked = True
+                End If
+
                 Dim nullZiel As Integer = 0
 
                 For i As Integer = 0 To .RowCount - 1
@@ -199,15 +203,15 @@ Public Class Zielorte
 
                     For i As Integer = 0 To .RowCount - 1
                         If -CInt(.IsGroupRow(.GetVisibleRowHandle(i))) = False And .RowCount > 0 Then
-                            If e.Value.ToString = .GetRowCellValue(.GetVisibleRowHandle(i), "Zielort").ToString Then
+                            If .GetVisibleRowHandle(i) <> .FocusedRowHandle AndAlso e.Value.ToString = .GetRowCellValue(.GetVisibleRowHandle(i), "Zielort").ToString Then
                                 zielCount = zielCount + 1
                             End If
                         End If
                     Next
 
-                    ' The comparison is an exact, case-sensitive string match across all data
+                    ' The comparison is an exact, case-sensitive string match across all other data
                     ' rows.
-                    If zielCount > 1 Then
+                    If zielCount > 0 Then
                         ValiErr = True
                         e.Valid = False
                         e.ErrorText = "Dieser Zielort existiert bereits! Mit Esc können Sie die Eingabe rückgängig machen."
@@ -224,6 +228,8 @@ Public Class Zielorte
         ' pending, it first undoes the rejected entry.
         If e.KeyData = Keys.Escape And ValiErr = False Then
             btn_cancel_Click(Me, EventArgs.Empty)
+        ElseIf e.KeyData = Keys.Escape Then
+            ValiErr = False
         End If
     End Sub
 
