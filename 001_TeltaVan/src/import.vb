@@ -36,6 +36,7 @@ Module Import
             ImportDS.EnforceConstraints = False
 
             DBConnection.Open()
+            Try
             ReisenDA.Fill(ImportDS, "Reisen")
             Dim BekoestigungDA As New OleDbDataAdapter("SELECT * FROM [Reisen - Beköstigung]", DBConnection)
             BekoestigungDA.Fill(ImportDS, "Reisen - Beköstigung")
@@ -49,9 +50,12 @@ Module Import
             TaetigkeitsberichtDA.Fill(ImportDS, "Reisen - Tätigkeitsbericht")
             Dim VorschuesseDA As New OleDbDataAdapter("SELECT * FROM [Reisen - Vorschüsse]", DBConnection)
             VorschuesseDA.Fill(ImportDS, "Reisen - Vorschüsse")
-            DBConnection.Close()
+            Finally
+                DBConnection.Close()
+            End Try
 
             Dim myDialog As New Ladebalken
+            Try
             myDialog.PB1.Properties.Maximum = ImportDS.Tables("Reisen").Rows.Count
             Dim counter As Integer = 0
             Dim neueReiseID As Integer
@@ -67,6 +71,9 @@ Module Import
                     'Workaround wegen OleDb-bug:
                     'Transaktions-SQL-String erstellen und die fehlenden Daten pro Datensatz mit übergeben
                     neueReiseID = importReisetabelle("Reisen", "Reisen", ConnImport, DBPath, row("reiseID"), 0, "ReiseID", "ReiseID")
+                    If neueReiseID = 0 Then
+                        Exit Function
+                    End If
                     ' The child tables must be imported after the trip row, because they are
                     ' stored under the number that the trip-row call returned.
                     importReisetabelle("Reisen - Beköstigung", "ReisenBeköstigung", ConnImport, DBPath, row("reiseID"), neueReiseID, "ID", "")
@@ -83,7 +90,9 @@ Module Import
                 Next
             End If
 
-            myDialog.Close()
+            Finally
+                myDialog.Close()
+            End Try
             importiereReisen = True
 
         Catch ex As Exception
@@ -151,9 +160,11 @@ Module Import
                 MaxReiseID = neueID
                 ' The IN clause reads the source table straight from the file at DBPath. Single
                 ' quotes in the path are doubled so the literal stays closed, so a'b becomes a''b.
-                sqlExecute("INSERT INTO [" & Zieltabelle & "] (ReiseID, " & Zwischen_Feld & ") " & _
+                If Not sqlExecute("INSERT INTO [" & Zieltabelle & "] (ReiseID, " & Zwischen_Feld & ") " & _
                                 "SELECT " & neueID & ", " & SpaltenName & " FROM [" & tabelle & "] IN '" & Replace(DBPath, "'", "''") & "' " & _
-                                "WHERE ReiseID=" & reiseID, Daten.ConnReisen)
+                                "WHERE ReiseID=" & reiseID, Daten.ConnReisen) Then
+                    Return 0
+                End If
             Else
                 'alle weiteren Tabellen werden immer mit der vorher ermittelten, in der Hauptdatenbank neuveranlagten
                 sqlExecute("INSERT INTO [" & Zieltabelle & "] (ReiseID, " & Zwischen_Feld & ") " & _
@@ -187,8 +198,11 @@ Module Import
             MaxIDDS.Tables.Add("ReiseID")
             MaxIDDS.EnforceConstraints = False
             DBConnection.Open()
-            MaxID.Fill(MaxIDDS, "ReiseID")
-            DBConnection.Close()
+            Try
+                MaxID.Fill(MaxIDDS, "ReiseID")
+            Finally
+                DBConnection.Close()
+            End Try
             ' The DSReisen check decides between the queried maximum and 0. On any error the
             ' function returns 0.
             If MaxIDDS.Tables(0).Rows.Count > 0 Then
@@ -227,7 +241,7 @@ Module Import
             End If
         Catch ex As Exception
             sqlExecute = False
-            Verbindung.Close()
+            If Verbindung IsNot Nothing Then Verbindung.Close()
             Verbindung = Nothing
             XtraMessageBox.Show(ex.ToString, ex.Source)
         End Try
