@@ -238,6 +238,7 @@ Public Class pschUebernachtung
                         If e.Value.ToString <> "" Then
                             e.Valid = False
                             XtraMessageBox.Show("Bitte geben Sie mindestens eine 0 als Wert des Feldes ein oder lassen Sie das Feld leer!")
+                            Exit Sub
                         End If
                     End Try
                     'Steuerpflichtig berechnen: Firmenwert - Verpflegungsmehraufwendungen
