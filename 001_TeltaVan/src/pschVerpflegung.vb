@@ -230,8 +230,12 @@ Public Class pschVerpflegung
             e.Handled = True
             Dim text1 As String = e.Value1.ToString
             Dim text2 As String = e.Value2.ToString
-            If text1.ToString = "Deutschland" Then
-                e.Result = 0
+            If text1 = "Deutschland" And text2 <> "Deutschland" Then
+                e.Result = -1
+            ElseIf text2 = "Deutschland" And text1 <> "Deutschland" Then
+                e.Result = 1
+            Else
+                e.Result = String.Compare(text1, text2)
             End If
         End If
     End Sub
@@ -253,6 +257,8 @@ Public Class pschVerpflegung
                     Try
                         Auszahlung40b = CDec(e.Value)
                     Catch
+                        ValiErr = True
+                        e.Valid = False
                         XtraMessageBox.Show("Bitte geben Sie mindestens eine 0 als Wert des Feldes ein!")
                     End Try
                     If Auszahlung40b > SteuerplfPausch Then
@@ -281,6 +287,7 @@ Public Class pschVerpflegung
                         If e.Value.ToString <> "" Then
                             e.Valid = False
                             XtraMessageBox.Show("Bitte geben Sie mindestens eine 0 als Wert des Feldes ein oder lassen Sie das Feld leer!")
+                            Exit Sub
                         End If
                     End Try
                     If FirmaWert = 0 Then
@@ -294,6 +301,8 @@ Public Class pschVerpflegung
                     ' Steuerpfl is updated at once, so a following 40b entry is checked against
                     ' the new value.
                     .SetRowCellValue(.FocusedRowHandle, .Columns("Steuerpfl"), abzug)
+                    Auszahlung40b = CDec(.GetRowCellValue(.FocusedRowHandle, .Columns("40b")))
+                    If Auszahlung40b > abzug Then .SetRowCellValue(.FocusedRowHandle, .Columns("40b"), abzug)
                     ' The cell receives the two-decimal text, or "" when the input was empty.
                     e.Value = FirmaText
                     pauschalenGridGeändert = True
@@ -452,8 +461,12 @@ Public Class pschVerpflegung
 
     Private Sub pschVerpflegung_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview lets the form see Escape first. It cancels the dialog only while the last
-        ' validation passed.
-        If e.KeyData = Keys.Escape And ValiErr = False Then btn_cancel_Click(Me, EventArgs.Empty)
+        ' validation passed; after a refused entry it only clears the flag.
+        If e.KeyData = Keys.Escape And ValiErr = False Then
+            btn_cancel_Click(Me, EventArgs.Empty)
+        ElseIf e.KeyData = Keys.Escape Then
+            ValiErr = False
+        End If
     End Sub
 
     Private Sub AuswahlLand_EditValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles AuswahlLand.EditValueChanged
