@@ -205,6 +205,10 @@ Public Module AutoUpdate
                     Exit Function
                 End If
             Next
+            Try
+                tt.Abort()
+            Catch
+            End Try
         Catch ex As Exception
             Try
                 tt.Abort()
@@ -307,7 +311,7 @@ Public Module AutoUpdate
                     tt.Abort()
                 Catch
                 End Try
-                MessageBox.Show("Der Download wurde gespeichert: " & vbCrLf & TargetPath & "\" & Replace(LinkArr(3), "../", ""))
+                If Newversion Then MessageBox.Show("Der Download wurde gespeichert: " & vbCrLf & TargetPath & "\" & Replace(LinkArr(2), "../", ""))
             Next
             If install Then
                 Installieren(TargetPath & "\" & Replace(LinkArr(3), "../", ""))
@@ -318,7 +322,7 @@ Public Module AutoUpdate
                 tt.Abort()
             Catch
             End Try
-            UpdateFiles = True
+            UpdateFiles = False
             MessageBox.Show(m_ErrorMessage & vbCr & ex.Message & vbCr & "Assembly: " & AssemblyName, Application.ProductName)
             Exit Function
         End Try
