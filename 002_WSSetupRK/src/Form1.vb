@@ -125,14 +125,17 @@ Public Class Form1
 
         Try
             mkey = System.Text.Encoding.UTF8.GetBytes(Strings.Left(SEncryptionKey, 8))
-            Dim des As New DESCryptoServiceProvider
+            Using des As New DESCryptoServiceProvider
             Dim inputByteArray As Byte()
             inputByteArray = Encoding.UTF8.GetBytes(stringToEncrypt)
-            Dim ms As New MemoryStream
-            Dim cs As New CryptoStream(ms, des.CreateEncryptor(mkey, IV), CryptoStreamMode.Write)
+            Using ms As New MemoryStream
+            Using cs As New CryptoStream(ms, des.CreateEncryptor(mkey, IV), CryptoStreamMode.Write)
             cs.Write(inputByteArray, 0, inputByteArray.Length)
             cs.FlushFinalBlock()
             Return Convert.ToBase64String(ms.ToArray())
+            End Using
+            End Using
+            End Using
         Catch ex As Exception
             Return ex.Message
         End Try
