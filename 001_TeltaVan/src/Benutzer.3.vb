@@ -367,11 +367,12 @@ Partial Public Class Benutzer
                 Dim R As String = _Zugriff_RK.Text.ToString
                 For Each c As DataRow In dsRechte.Tables(0).Rows
                     ' "Vollzugriff" ticks every client. Otherwise a client is ticked when its MC
-                    ' text occurs anywhere in Zugriff_RK, so an empty Zugriff_RK clears every box.
+                    ' is one of the comma-separated codes in Zugriff_RK, so an empty Zugriff_RK
+                    ' clears every box.
                     If R = "Vollzugriff" Then
                         c.Item("CheckPT") = True
                     Else
-                        If InStr(R, c.Item("MC").ToString) >= 1 Then
+                        If Array.IndexOf(Split(Replace(R, " ", ""), ","), c.Item("MC").ToString) >= 0 Then
                             c.Item("CheckPT") = True
                         Else
                             c.Item("CheckPT") = False
