@@ -2874,8 +2874,8 @@ Module DBDaten
                 Case 1
                     PC += " and InPro = true "
                 Case 2, 3
-                    PC += " and InPro = true "
-                    PC += " or InKontierung = true "
+                    PC += " and (InPro = true "
+                    PC += " or InKontierung = true) "
             End Select
 
             ' Apostrophes in the function code are doubled so it stays one string literal inside
@@ -2889,9 +2889,9 @@ Module DBDaten
                     If UserLog.Zugriff = "Vollzugriff" Then
                         Return True
                     Else
-                        ' This is a substring test, so the code counts as granted wherever it
-                        ' occurs inside UserLog.Zugriff.
-                        If InStr(UserLog.Zugriff, strFunction) >= 1 Then
+                        ' The code counts as granted when it is one of the comma-separated codes
+                        ' in UserLog.Zugriff.
+                        If Array.IndexOf(Split(Replace(UserLog.Zugriff, " ", ""), ","), strFunction) >= 0 Then
                             Return True
                         Else
                             Return False

@@ -63,11 +63,17 @@ Public Class UserTests
         TeltaVan.UserLog.Zugriff = "ReiNeu, Mitarbeiter"
         Assert.True(TeltaVan.DBDaten.CheckZugriff("ReiNeu") And TeltaVan.DBDaten.CheckZugriff("Mitarbeiter"))
         Assert.False(TeltaVan.DBDaten.CheckZugriff("ReiLöschen"))
+        ' a code held only as part of another (UpdatesAuto) is not held
+        TeltaVan.UserLog.Zugriff = "UpdatesAuto"
+        Assert.False(TeltaVan.DBDaten.CheckZugriff("Updates"))
         TeltaVan.UserLog.Zugriff = "Vollzugriff"
         Assert.True(TeltaVan.DBDaten.CheckZugriff("ReiLöschen"))
         TeltaVan.UserLog.Zugriff = ""
         TeltaVan.UserLog.IstAdmin = True
         Assert.True(TeltaVan.DBDaten.CheckZugriff("ReiGenehmigen"))
+        Assert.False(TeltaVan.DBDaten.CheckZugriff("Gibtsnicht"))
+        ' the accounting variants add the accounting rights to the code's own row only
+        TeltaVan.Variablen.gl_programmVariante = 2
         Assert.False(TeltaVan.DBDaten.CheckZugriff("Gibtsnicht"))
         ' the standard variant offers no approval of requests, not even to the admin
         TeltaVan.Variablen.gl_programmVariante = 0
