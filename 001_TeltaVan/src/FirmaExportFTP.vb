@@ -216,7 +216,7 @@ Public Class FirmaExportFTP
                 End Try
                 Info += vbCrLf & vbCrLf & "Sie haben soeben folgende Datenbank an das solvero Rechenzentrum übertragen bekommen:" + vbCrLf + vbCrLf
                 Info = Info + Replace(myFilepath, ".rkdb", ".zip")
-                Info = Replace(Info, vbCrLf, "%0A")
+                Info = Uri.EscapeDataString(Replace(Info, vbCrLf, vbLf))
 
                 System.Diagnostics.Process.Start("mailto:" & Setup.Support & "?subject=Datenbankübertragung an das solvero Rechenzentrum&body=" + Info)
             Catch
