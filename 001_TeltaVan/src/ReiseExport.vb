@@ -257,29 +257,29 @@ Public Class ReiseExport
             ' and they get " - " names in the target.
             ReiseExportFTP.createNewDatabase(gl_ExportPfad)
 
-            sqlExecute("SELECT * INTO Reisen IN '" & gl_ExportPfad & "' FROM Reisen WHERE " & _select, Daten.ConnReisen)
+            sqlExecute("SELECT * INTO Reisen IN """ & gl_ExportPfad & """ FROM Reisen WHERE " & _select, Daten.ConnReisen)
 
-            sqlExecute("SELECT [ReisenBeköstigung].* INTO [Reisen - Beköstigung] IN '" & gl_ExportPfad & "' " _
+            sqlExecute("SELECT [ReisenBeköstigung].* INTO [Reisen - Beköstigung] IN """ & gl_ExportPfad & """ " _
             & "FROM [ReisenBeköstigung] INNER JOIN Reisen ON [ReisenBeköstigung].ReiseID=Reisen.ReiseID " _
             & " WHERE " & _select, Daten.ConnReisen)
 
-            sqlExecute("SELECT [ReisenBelege].* INTO [Reisen - Belege] IN '" & gl_ExportPfad & "' " _
+            sqlExecute("SELECT [ReisenBelege].* INTO [Reisen - Belege] IN """ & gl_ExportPfad & """ " _
             & "FROM [ReisenBelege] INNER JOIN Reisen ON [ReisenBelege].ReiseID=Reisen.ReiseID " _
             & " WHERE " & _select, Daten.ConnReisen)
 
-            sqlExecute("SELECT [ReisenMitfahrer].* INTO [Reisen - Mitfahrer] IN '" & gl_ExportPfad & "' " _
+            sqlExecute("SELECT [ReisenMitfahrer].* INTO [Reisen - Mitfahrer] IN """ & gl_ExportPfad & """ " _
             & "FROM [ReisenMitfahrer] INNER JOIN Reisen ON [ReisenMitfahrer].ReiseID=Reisen.ReiseID " _
             & " WHERE " & _select, Daten.ConnReisen)
 
-            sqlExecute("SELECT [ReisenPauschalen].* INTO [Reisen - Pauschalen] IN '" & gl_ExportPfad & "' " _
+            sqlExecute("SELECT [ReisenPauschalen].* INTO [Reisen - Pauschalen] IN """ & gl_ExportPfad & """ " _
             & "FROM [ReisenPauschalen] INNER JOIN Reisen ON [ReisenPauschalen].ReiseID=Reisen.ReiseID " _
             & " WHERE " & _select, Daten.ConnReisen)
 
-            sqlExecute("SELECT [ReisenTätigkeitsbericht].* INTO [Reisen - Tätigkeitsbericht] IN '" & gl_ExportPfad & "' " _
+            sqlExecute("SELECT [ReisenTätigkeitsbericht].* INTO [Reisen - Tätigkeitsbericht] IN """ & gl_ExportPfad & """ " _
             & "FROM [ReisenTätigkeitsbericht] INNER JOIN Reisen ON [ReisenTätigkeitsbericht].ReiseID=Reisen.ReiseID " _
             & " WHERE " & _select, Daten.ConnReisen)
 
-            sqlExecute("SELECT [ReisenVorschüsse].* INTO [Reisen - Vorschüsse] IN '" & gl_ExportPfad & "' " _
+            sqlExecute("SELECT [ReisenVorschüsse].* INTO [Reisen - Vorschüsse] IN """ & gl_ExportPfad & """ " _
             & "FROM [ReisenVorschüsse] INNER JOIN Reisen ON [ReisenVorschüsse].ReiseID=Reisen.ReiseID " _
             & " WHERE " & _select, Daten.ConnReisen)
 
@@ -288,40 +288,40 @@ Public Class ReiseExport
             If CheckZugriff("ImExpEinstell") AndAlso XtraMessageBox.Show(Me, "Möchten Sie die Einstellungen mit exportieren?", "Aktion bestätigen", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
 
                 '11.09.07 Gemeinsame Einstellungen mitnhemen
-                sqlExecute("SELECT * INTO Einstellungen IN '" & gl_ExportPfad & "' FROM Einstellungen WHERE Einstellung Like 'Firmendaten%' or Einstellung like 'Version%' OR Einstellung Like 'Benutzersystem%' OR Einstellung Like 'RKAntragsverfahren%'", Daten.ConnReisen)
+                sqlExecute("SELECT * INTO Einstellungen IN """ & gl_ExportPfad & """ FROM Einstellungen WHERE Einstellung Like 'Firmendaten%' or Einstellung like 'Version%' OR Einstellung Like 'Benutzersystem%' OR Einstellung Like 'RKAntragsverfahren%'", Daten.ConnReisen)
 
-                sqlExecute("SELECT * INTO Optionen IN '" & gl_ExportPfad & "' FROM Optionen", Daten.ConnReisen)
-                sqlExecute("SELECT * INTO Belegarten IN '" & gl_ExportPfad & "' FROM Belegarten", Daten.ConnReisen)
-
-
-                sqlExecute("SELECT * INTO Mitarbeiter IN '" & gl_ExportPfad & "' FROM Mitarbeiter", Daten.ConnReisen)
+                sqlExecute("SELECT * INTO Optionen IN """ & gl_ExportPfad & """ FROM Optionen", Daten.ConnReisen)
+                sqlExecute("SELECT * INTO Belegarten IN """ & gl_ExportPfad & """ FROM Belegarten", Daten.ConnReisen)
 
 
-                sqlExecute("SELECT * INTO Fahrzeuge IN '" & gl_ExportPfad & "' FROM Fahrzeuge", Daten.ConnReisen)
+                sqlExecute("SELECT * INTO Mitarbeiter IN """ & gl_ExportPfad & """ FROM Mitarbeiter", Daten.ConnReisen)
 
 
-                sqlExecute("SELECT * INTO Zahlungsarten IN '" & gl_ExportPfad & "' FROM Zahlungsarten", Daten.ConnReisen)
-
-                sqlExecute("SELECT * INTO ÜbernachtungFI IN '" & gl_ExportPfad & "' FROM ÜbernachtungFI", Daten.ConnReisen)
-                sqlExecute("SELECT * INTO VerpflegungFI IN '" & gl_ExportPfad & "' FROM VerpflegungFI", Daten.ConnReisen)
-                sqlExecute("SELECT * INTO FahrtkostenpauschalenFI IN '" & gl_ExportPfad & "' FROM FahrtkostenpauschalenFI", Daten.ConnReisen)
-
-                sqlExecute("SELECT * INTO Zielorte IN '" & gl_ExportPfad & "' FROM Zielorte", Daten.ConnReisen)
-                sqlExecute("SELECT * INTO Startorte IN '" & gl_ExportPfad & "' FROM Startorte", Daten.ConnReisen)
-                sqlExecute("SELECT * INTO Passtabelle IN '" & gl_ExportPfad & "' FROM Passtabelle", Daten.ConnReisen)
-                sqlExecute("SELECT * INTO Entfernungen IN '" & gl_ExportPfad & "' FROM Entfernungen", Daten.ConnReisen)
+                sqlExecute("SELECT * INTO Fahrzeuge IN """ & gl_ExportPfad & """ FROM Fahrzeuge", Daten.ConnReisen)
 
 
-                sqlExecute("SELECT * INTO Waehrung IN '" & gl_ExportPfad & "' FROM Waehrung", Daten.ConnReisen)
-                sqlExecute("SELECT * INTO Tageskurse IN '" & gl_ExportPfad & "' FROM Tageskurse", Daten.ConnReisen)
+                sqlExecute("SELECT * INTO Zahlungsarten IN """ & gl_ExportPfad & """ FROM Zahlungsarten", Daten.ConnReisen)
+
+                sqlExecute("SELECT * INTO ÜbernachtungFI IN """ & gl_ExportPfad & """ FROM ÜbernachtungFI", Daten.ConnReisen)
+                sqlExecute("SELECT * INTO VerpflegungFI IN """ & gl_ExportPfad & """ FROM VerpflegungFI", Daten.ConnReisen)
+                sqlExecute("SELECT * INTO FahrtkostenpauschalenFI IN """ & gl_ExportPfad & """ FROM FahrtkostenpauschalenFI", Daten.ConnReisen)
+
+                sqlExecute("SELECT * INTO Zielorte IN """ & gl_ExportPfad & """ FROM Zielorte", Daten.ConnReisen)
+                sqlExecute("SELECT * INTO Startorte IN """ & gl_ExportPfad & """ FROM Startorte", Daten.ConnReisen)
+                sqlExecute("SELECT * INTO Passtabelle IN """ & gl_ExportPfad & """ FROM Passtabelle", Daten.ConnReisen)
+                sqlExecute("SELECT * INTO Entfernungen IN """ & gl_ExportPfad & """ FROM Entfernungen", Daten.ConnReisen)
 
 
-                sqlExecute("SELECT * INTO Kost1 IN '" & gl_ExportPfad & "' FROM Kost1", Daten.ConnReisen)
-                sqlExecute("SELECT * INTO Kost2 IN '" & gl_ExportPfad & "' FROM Kost2", Daten.ConnReisen)
+                sqlExecute("SELECT * INTO Waehrung IN """ & gl_ExportPfad & """ FROM Waehrung", Daten.ConnReisen)
+                sqlExecute("SELECT * INTO Tageskurse IN """ & gl_ExportPfad & """ FROM Tageskurse", Daten.ConnReisen)
+
+
+                sqlExecute("SELECT * INTO Kost1 IN """ & gl_ExportPfad & """ FROM Kost1", Daten.ConnReisen)
+                sqlExecute("SELECT * INTO Kost2 IN """ & gl_ExportPfad & """ FROM Kost2", Daten.ConnReisen)
 
             Else
-                sqlExecute("SELECT * INTO Einstellungen IN '" & gl_ExportPfad & "' FROM Einstellungen WHERE Einstellung='Version'", Daten.ConnReisen)
-                sqlExecute("SELECT * INTO Optionen IN '" & gl_ExportPfad & "' FROM Optionen", Daten.ConnReisen)
+                sqlExecute("SELECT * INTO Einstellungen IN """ & gl_ExportPfad & """ FROM Einstellungen WHERE Einstellung='Version'", Daten.ConnReisen)
+                sqlExecute("SELECT * INTO Optionen IN """ & gl_ExportPfad & """ FROM Optionen", Daten.ConnReisen)
 
             End If
 
