@@ -298,72 +298,72 @@ Public Class ReiseExportFTP
                 If createNewDatabase(_tmpdir) = True Then
                 End If
             End If
-            sqlExecuteFTP("SELECT * INTO Reisen IN '" & _tmpdir & "' " &
+            sqlExecuteFTP("SELECT * INTO Reisen IN """ & _tmpdir & """ " &
                            "FROM Reisen WHERE " & strWhere, ConnReisen)
-            sqlExecuteFTP("SELECT [ReisenBeköstigung].* INTO [Reisen - Beköstigung] IN '" & _tmpdir & "' " &
+            sqlExecuteFTP("SELECT [ReisenBeköstigung].* INTO [Reisen - Beköstigung] IN """ & _tmpdir & """ " &
                            "FROM [ReisenBeköstigung] INNER JOIN Reisen ON [ReisenBeköstigung].ReiseID=Reisen.ReiseID WHERE " & strWhere, ConnReisen)
-            sqlExecuteFTP("SELECT [ReisenBelege].* INTO [Reisen - Belege] IN '" & _tmpdir & "' " &
+            sqlExecuteFTP("SELECT [ReisenBelege].* INTO [Reisen - Belege] IN """ & _tmpdir & """ " &
                            "FROM [ReisenBelege] INNER JOIN Reisen ON [ReisenBelege].ReiseID=Reisen.ReiseID WHERE " & strWhere, ConnReisen)
-            sqlExecuteFTP("SELECT [ReisenMitfahrer].* INTO [Reisen - Mitfahrer] IN '" & _tmpdir & "' " &
+            sqlExecuteFTP("SELECT [ReisenMitfahrer].* INTO [Reisen - Mitfahrer] IN """ & _tmpdir & """ " &
                            "FROM [ReisenMitfahrer] INNER JOIN Reisen ON [ReisenMitfahrer].ReiseID=Reisen.ReiseID WHERE " & strWhere, ConnReisen)
-            sqlExecuteFTP("SELECT [ReisenPauschalen].* INTO [Reisen - Pauschalen] IN '" & _tmpdir & "' " &
+            sqlExecuteFTP("SELECT [ReisenPauschalen].* INTO [Reisen - Pauschalen] IN """ & _tmpdir & """ " &
                            "FROM [ReisenPauschalen] INNER JOIN Reisen ON [ReisenPauschalen].ReiseID=Reisen.ReiseID WHERE " & strWhere, ConnReisen)
-            sqlExecuteFTP("SELECT [ReisenTätigkeitsbericht].* INTO [Reisen - Tätigkeitsbericht] IN '" & _tmpdir & "' " &
+            sqlExecuteFTP("SELECT [ReisenTätigkeitsbericht].* INTO [Reisen - Tätigkeitsbericht] IN """ & _tmpdir & """ " &
                            "FROM [ReisenTätigkeitsbericht] INNER JOIN Reisen ON [ReisenTätigkeitsbericht].ReiseID=Reisen.ReiseID WHERE " & strWhere, ConnReisen)
-            sqlExecuteFTP("SELECT [ReisenVorschüsse].* INTO [Reisen - Vorschüsse] IN '" & _tmpdir & "' " &
+            sqlExecuteFTP("SELECT [ReisenVorschüsse].* INTO [Reisen - Vorschüsse] IN """ & _tmpdir & """ " &
                            "FROM [ReisenVorschüsse] INNER JOIN Reisen ON [ReisenVorschüsse].ReiseID=Reisen.ReiseID WHERE " & strWhere, ConnReisen)
             If CheckEinstellungen.Checked = True Then
 
 
-                sqlExecuteFTP("SELECT * INTO Einstellungen IN '" & _tmpdir & "' " &
+                sqlExecuteFTP("SELECT * INTO Einstellungen IN """ & _tmpdir & """ " &
                              "FROM Einstellungen WHERE Einstellung Like 'Firmendaten%' or Einstellung like 'Version%' OR Einstellung Like 'Benutzersystem%' OR Einstellung Like 'RKAntragsverfahren%'", ConnReisen)
 
-                sqlExecuteFTP("SELECT * INTO Optionen IN '" & _tmpdir & "' " &
+                sqlExecuteFTP("SELECT * INTO Optionen IN """ & _tmpdir & """ " &
                               "FROM Optionen", ConnReisen)
 
-                sqlExecuteFTP("SELECT * INTO Belegarten IN '" & _tmpdir & "' " &
+                sqlExecuteFTP("SELECT * INTO Belegarten IN """ & _tmpdir & """ " &
                               "FROM Belegarten", ConnReisen)
-                sqlExecuteFTP("SELECT * INTO Mitarbeiter IN '" & _tmpdir & "' " &
+                sqlExecuteFTP("SELECT * INTO Mitarbeiter IN """ & _tmpdir & """ " &
                               "FROM Mitarbeiter", ConnReisen)
-                sqlExecuteFTP("SELECT * INTO Fahrzeuge IN '" & _tmpdir & "' " &
+                sqlExecuteFTP("SELECT * INTO Fahrzeuge IN """ & _tmpdir & """ " &
                               "FROM Fahrzeuge", ConnReisen)
-                sqlExecuteFTP("SELECT * INTO Zahlungsarten IN '" & _tmpdir & "' " &
+                sqlExecuteFTP("SELECT * INTO Zahlungsarten IN """ & _tmpdir & """ " &
                               "FROM Zahlungsarten", ConnReisen)
 
-                sqlExecuteFTP("SELECT * INTO ÜbernachtungFI IN '" & _tmpdir & "' " &
+                sqlExecuteFTP("SELECT * INTO ÜbernachtungFI IN """ & _tmpdir & """ " &
                               "FROM ÜbernachtungFI", ConnReisen)
-                sqlExecuteFTP("SELECT * INTO VerpflegungFI IN '" & _tmpdir & "' " &
+                sqlExecuteFTP("SELECT * INTO VerpflegungFI IN """ & _tmpdir & """ " &
                                "FROM VerpflegungFI", ConnReisen)
-                sqlExecuteFTP("SELECT * INTO FahrtkostenpauschalenFI IN '" & _tmpdir & "' " &
+                sqlExecuteFTP("SELECT * INTO FahrtkostenpauschalenFI IN """ & _tmpdir & """ " &
                                "FROM FahrtkostenpauschalenFI", ConnReisen)
-                sqlExecuteFTP("SELECT * INTO Zielorte IN '" & _tmpdir & "' " &
+                sqlExecuteFTP("SELECT * INTO Zielorte IN """ & _tmpdir & """ " &
                        "FROM Zielorte", ConnReisen)
 
-                sqlExecuteFTP("SELECT * INTO Startorte IN '" & _tmpdir & "' " &
+                sqlExecuteFTP("SELECT * INTO Startorte IN """ & _tmpdir & """ " &
                               "FROM Startorte", ConnReisen)
 
-                sqlExecuteFTP("SELECT * INTO Passtabelle IN '" & _tmpdir & "' " &
+                sqlExecuteFTP("SELECT * INTO Passtabelle IN """ & _tmpdir & """ " &
                               "FROM Passtabelle", ConnReisen)
 
-                sqlExecuteFTP("SELECT * INTO Entfernungen IN '" & _tmpdir & "' " &
+                sqlExecuteFTP("SELECT * INTO Entfernungen IN """ & _tmpdir & """ " &
                              "FROM Entfernungen", ConnReisen)
 
-                sqlExecuteFTP("SELECT * INTO Waehrung IN '" & _tmpdir & "' " &
+                sqlExecuteFTP("SELECT * INTO Waehrung IN """ & _tmpdir & """ " &
                              "FROM Waehrung", ConnReisen)
-                sqlExecuteFTP("SELECT * INTO Tageskurse IN '" & _tmpdir & "' " &
+                sqlExecuteFTP("SELECT * INTO Tageskurse IN """ & _tmpdir & """ " &
                                "FROM Tageskurse", ConnReisen)
 
-                sqlExecuteFTP("SELECT * INTO Kost1 IN '" & _tmpdir & "' " &
+                sqlExecuteFTP("SELECT * INTO Kost1 IN """ & _tmpdir & """ " &
                                "FROM Kost1", ConnReisen)
-                If sqlExecuteFTP("SELECT * INTO Kost2 IN '" & _tmpdir & "' " &
+                If sqlExecuteFTP("SELECT * INTO Kost2 IN """ & _tmpdir & """ " &
                               "FROM Kost2", ConnReisen) = True Then
 
 
                 End If
             Else
-                Import.sqlExecute("SELECT * INTO Einstellungen IN '" & _tmpdir & "' " &
+                Import.sqlExecute("SELECT * INTO Einstellungen IN """ & _tmpdir & """ " &
                                   "FROM Einstellungen WHERE Einstellung='Version' or Einstellung = 'FirmendatenFirma'", ConnReisen)
-                Import.sqlExecute("SELECT * INTO Optionen IN '" & _tmpdir & "' " &
+                Import.sqlExecute("SELECT * INTO Optionen IN """ & _tmpdir & """ " &
                                   "FROM Optionen", ConnReisen)
             End If
 
