@@ -235,6 +235,7 @@ Public Class FTPImportEinstellungen
                     Try
                         oda_Version.Fill(ds_Version)
                     Catch ex As Exception
+                        objADOconnection.Close()
                         DevExpress.XtraEditors.XtraMessageBox.Show("Es wurden keine Versionsinformationen gefunden." & vbNewLine & "Ein Import ist nur möglich, wenn die Importdatei Versionsinformationen enthält.")
                         PG1.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
                         LabWait.Visible = False
@@ -306,7 +307,7 @@ Public Class FTPImportEinstellungen
                             End If
 
                         Catch ex As Exception
-
+                            objADOconnection.Close()
                         End Try
                     End If
 
@@ -379,6 +380,7 @@ Public Class FTPImportEinstellungen
                             existZ = False
                         End If
                     Catch ex As Exception
+                        objADOconnection.Close()
                         'Table nicht vorhanden
                         existZ = False
                     End Try
@@ -403,6 +405,7 @@ Public Class FTPImportEinstellungen
                             existS = False
                         End If
                     Catch ex As Exception
+                        objADOconnection.Close()
                         'Table nicht vorhanden
                         existS = False
                     End Try
@@ -427,6 +430,7 @@ Public Class FTPImportEinstellungen
                         End If
 
                     Catch ex As Exception
+                        objADOconnection.Close()
                         'Table nicht vorhanden
                         existP = False
                     End Try
@@ -450,6 +454,7 @@ Public Class FTPImportEinstellungen
                             existE = False
                         End If
                     Catch ex As Exception
+                        objADOconnection.Close()
                         'Table nicht vorhanden
                         existE = False
                     End Try
