@@ -196,6 +196,7 @@ Public Class Kostst1
                 Dim dv3 As Integer
                 Dim i As Integer
                 Dim kstNr As Integer
+                Dim zeilen As Integer
 
                 'Prüfen ob Einträge leer oder doppelt sind
                 leer = 0
@@ -204,6 +205,7 @@ Public Class Kostst1
                 dv3 = 0
                 For i = 0 To .RowCount() - 1
                     If Not .IsGroupRow(.GetVisibleRowHandle(i)) = True = -1 And .RowCount > 0 Then
+                        zeilen += 1
                         Try
                             ' CInt throws on text, an empty cell or DBNull, so a non-numeric
                             ' number aborts the whole save.
@@ -237,19 +239,19 @@ Public Class Kostst1
                 End If
 
                 ' Each row's own value matches itself once, so with unique values the match count
-                ' equals RowCount; any duplicate pushes it higher. Example: three rows, two named
+                ' equals the number of data rows; any duplicate pushes it higher. Example: three rows, two named
                 ' alike, give 2 + 2 + 1 = 5 > 3.
-                If dv1 > .RowCount Then
+                If dv1 > zeilen Then
                     XtraMessageBox.Show("Doppelte Bezeichnungen sind nicht zugelassen!")
                     Return False
                 End If
 
-                If dv2 > .RowCount Then
+                If dv2 > zeilen Then
                     XtraMessageBox.Show("Doppelte Kostenstellen sind nicht zugelassen!")
                     Return False
                 End If
 
-                If dv3 > .RowCount Then
+                If dv3 > zeilen Then
                     XtraMessageBox.Show("Doppelte Kürzel sind nicht zugelassen!")
                     Return False
                 End If
