@@ -101,10 +101,9 @@ Partial Public Class ReiseAntrag
             Mdt.Columns.Add("Nutzung")
             If ReiseID = 0 Then
                 For Each m As DataRow In Mdt.Rows
-                    ' For a new request, only employees whose name occurs in UserLog.Owner, or who
-                    ' are UserLog.Reisender, stay selectable. The match is by substring, so any
-                    ' name contained in the Owner text is kept.
-                    If InStr(UserLog.Owner.ToString, m("Name").ToString) < 1 AndAlso m("Name").ToString <> UserLog.Reisender.ToString Then
+                    ' For a new request, only employees whose name is listed in UserLog.Owner, or who
+                    ' are UserLog.Reisender, stay selectable.
+                    If Array.IndexOf(Split(UserLog.Owner.ToString, ", "), m("Name").ToString) < 0 AndAlso m("Name").ToString <> UserLog.Reisender.ToString Then
                         m.Delete()
                     End If
                 Next

@@ -109,7 +109,7 @@ Public Class ReiseExportFTP
             For Each _dr As DataRow In _dtm.Rows
                 If ConnLog = True Then
                     If Not UserLog.IstAdmin Then
-                        If InStr(UserLog.Owner.ToString, _dr("Reisender").ToString) >= 1 Then
+                        If Array.IndexOf(Split(UserLog.Owner.ToString, ", "), _dr("Reisender").ToString) >= 0 Then
                             Me.Mitarbeiter.Properties.Items.Add(_dr.Item("Reisender"))
                             _strstring &= "'" & Replace(_dr("Reisender").ToString, "'", "''") & "',"
                         ElseIf _dr("Reisender").ToString = UserLog.Reisender.ToString Then
