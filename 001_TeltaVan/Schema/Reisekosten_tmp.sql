@@ -106,7 +106,7 @@ CREATE TABLE tmpLohnsteuerDruck (ID INTEGER PRIMARY KEY AUTOINCREMENT, Datum DAT
 CREATE TABLE tmpMainReport (ID INTEGER PRIMARY KEY AUTOINCREMENT, Reisekostenabrechung BIT DEFAULT 0,
   Einzeldarstellung BIT DEFAULT 0, Lohnsteuerbericht BIT DEFAULT 0, Tätigkeitsbericht BIT DEFAULT 0);
 
--- Saved queries (Setup.vb, Setup.2.vb, Setup.6.vb, Setup.8.vb at 6.1.16, written in SQLite's dialect)
+-- Saved queries (Setup.vb, Setup.Update_6_0_11_bis_6_0_20.vb, Setup.Update_6_0_29.vb, Setup.Update_6_0_36_und_6_0_38.vb at 6.1.16, written in SQLite's dialect)
 CREATE VIEW KontierungBelege AS
   SELECT ReiseID, Datum, 0 AS LandID, Art, BetragBrutto - AbzugSonstiges AS Betrag, VorsteuerProzent AS VoSt,
     Auszahlungskonto, Gegenkonto, Steuerschlüssel, Belegnummer, 'Belege' AS Tabelle, ID AS TabelleID, KontAuszahlung
@@ -191,7 +191,7 @@ CREATE VIEW Zusammenfassung AS
   ORDER BY CASE Kostenart WHEN 'Verpflegung' THEN 1 WHEN 'Kürzung Verpfl. Pausch.' THEN 2 WHEN 'Übernachtung' THEN 3
     ELSE 0 END;
 
--- One row per trip (Setup.8.vb 6.0.38, plus Zweck for the report); the trip columns are taken as they are
+-- One row per trip (Setup.Update_6_0_36_und_6_0_38.vb 6.0.38, plus Zweck for the report); the trip columns are taken as they are
 -- (one Reisen row per group), so they keep their declared types
 CREATE VIEW Monatsübersicht AS
   SELECT Reisen.ID, Reisen.ReiseID, Reisen.gebucht,
@@ -223,7 +223,7 @@ CREATE VIEW Monatsübersicht AS
     LEFT OUTER JOIN ReisenPauschalen ON Reisen.ReiseID = ReisenPauschalen.ReiseID
   GROUP BY Reisen.ReiseID;
 
--- Trips entered twice (same traveller, times and places); MaxReiseID is the later copy (Form1.7.vb)
+-- Trips entered twice (same traveller, times and places); MaxReiseID is the later copy (Form1.Reiseliste.vb)
 CREATE VIEW ReisenDublette AS
   SELECT MAX(ReiseID) AS MaxReiseID, MIN(ReiseID) AS MinReiseID, Reisender, BeginnDatum, BeginnUhrzeit, EndeDatum,
     EndeUhrzeit, Startort, Zielort

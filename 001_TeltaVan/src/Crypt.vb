@@ -1,4 +1,4 @@
-' Class Tools.Crypt.Crypt: holds the database password for import/export files (Form1.10 reads Crypt.General).
+' Class Tools.Crypt.Crypt: holds the database password for import/export files (Form1.ReiseBearbeiten reads Crypt.General).
 Namespace Tools.Crypt
 
     Public NotInheritable Class Crypt

@@ -1,5 +1,5 @@
 ' Im ersten Commit fehlende Berichtsklasse: Reiseantrag für die Mail, das Drucklayout von ReportAntrag
-' (dieselben Feldnamen, die ReiseAntrag.5.vb braucht) ohne Unterschriften.
+' (dieselben Feldnamen, die ReiseAntrag.DruckenGenehmigen.vb braucht) ohne Unterschriften.
 Public Class ReportAntragMail
     Inherits ReportAntrag
 

@@ -1,4 +1,4 @@
-' Im ersten Commit fehlende Berichtsklasse: Lohnsteuerbericht einer Reise, die Zeilen, die Reisen.9.vb in
+' Im ersten Commit fehlende Berichtsklasse: Lohnsteuerbericht einer Reise, die Zeilen, die Reisen.ReiseDrucken.vb in
 ' tmpLohnsteuerDruck schreibt, gelesen über die Abfrage Lohnsteuerbericht in DataSetLohnsteuerbericht.
 Public Class ReportLohnsteuerbericht
     Inherits AbfrageBericht
@@ -12,7 +12,7 @@ Public Class ReportLohnsteuerbericht
     End Sub
 
     Private Sub InitializeComponent()
-        ' Die Reiseangaben füllt Reisen.9.vb über FindControl
+        ' Die Reiseangaben füllt Reisen.ReiseDrucken.vb über FindControl
         Dim ReportHeader As New DevExpress.XtraReports.UI.ReportHeaderBand With {.Name = "ReportHeader", .Height = 180}
         ReportHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Titel("XrLabel1", " Lohnsteuerbericht", 0),
             Reiseangaben(25, "Belegnummer", "Beleg:"),
@@ -30,7 +30,7 @@ Public Class ReportLohnsteuerbericht
             Zelle("_Arbeitslohn", "", 0.12, "Lohnsteuerbericht.Arbeitslohn", "{0:c}"), Zelle("_Pauschal", "", 0.11, "Lohnsteuerbericht.Pauschal", "{0:c}"),
             Zelle("_Sachbezug", "", 0.11, "Lohnsteuerbericht.Sachbezug", "{0:c}"))))
 
-        ' Die Sachbezugszeilen blendet erst Reisen.9.vb ein, wenn es Sachbezüge gibt; Umbruch, wenn ein Bericht folgt
+        ' Die Sachbezugszeilen blendet erst Reisen.ReiseDrucken.vb ein, wenn es Sachbezüge gibt; Umbruch, wenn ein Bericht folgt
         Me.Umbruch = New DevExpress.XtraReports.UI.XRPageBreak With {.Name = "Umbruch", .Location = New Point(0, 70), .Visible = False}
         Dim ReportFooter As New DevExpress.XtraReports.UI.ReportFooterBand With {.Name = "ReportFooter", .Height = 80}
         ReportFooter.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {

@@ -1,5 +1,5 @@
 ' Im ersten Commit fehlende Berichtsklasse: Tätigkeitsbericht einer Reise aus der Abfrage tätigkeitsbericht
-' (Reisen.9.vb setzt OleDbSelectCommand1 auf die Zeilen der Reise, sortiert nach Datum, von, bis).
+' (Reisen.ReiseDrucken.vb setzt OleDbSelectCommand1 auf die Zeilen der Reise, sortiert nach Datum, von, bis).
 Public Class ReportTätigkeitsbericht
     Inherits AbfrageBericht
 
@@ -10,7 +10,7 @@ Public Class ReportTätigkeitsbericht
     End Sub
 
     Private Sub InitializeComponent()
-        ' Die Reiseangaben füllt Reisen.9.vb über FindControl
+        ' Die Reiseangaben füllt Reisen.ReiseDrucken.vb über FindControl
         Dim ReportHeader As New DevExpress.XtraReports.UI.ReportHeaderBand With {.Name = "ReportHeader", .Height = 180}
         ReportHeader.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Titel("XrLabel1", " Tätigkeitsbericht", 0),
             Reiseangaben(25, "Belegnummer", "Beleg:"),

@@ -1,5 +1,5 @@
 ' Im ersten Commit fehlende Berichtsklasse: Zusammenfassung der Reisekosten nach Kostenart, Vorsteuersatz und Konto
-' aus der Abfrage Zusammenfassung (Setup.6.vb) über tmpAbrechnungDruck.
+' aus der Abfrage Zusammenfassung (Setup.Update_6_0_29.vb) über tmpAbrechnungDruck.
 Public Class ReportZusammenfassung
     Inherits AbfrageBericht
 

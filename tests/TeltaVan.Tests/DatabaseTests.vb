@@ -94,7 +94,7 @@ Public Class DatabaseTests
         Program.Query(Db, "INSERT INTO Einstellungen (Einstellung, Wert) VALUES ('FirmendatenFirma', 'Muster GmbH'), ('LetzterMonat', '03.2024')")
         Dim export As String = Folder & "\System\Export.rkn"
         Directory.CreateDirectory(Folder & "/System")
-        ' Form1.11: a new file, filled by make-table queries into it
+        ' Form1.EinstellungenExport: a new file, filled by make-table queries into it
         Assert.True(ReiseExportFTP.createNewDatabase(export))
         Assert.True(Import.sqlExecute("SELECT * INTO Einstellungen IN '" & export & "' FROM Einstellungen WHERE Einstellung Like 'Firmendaten%' or Einstellung like 'Version%' OR Einstellung Like 'Benutzersystem%' OR Einstellung Like 'RKAntragsverfahren%'", Daten.ConnReisen))
         Assert.True(Import.sqlExecute("SELECT * INTO Belegarten IN '" & export & "' FROM Belegarten", Daten.ConnReisen))

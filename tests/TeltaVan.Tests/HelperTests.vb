@@ -33,7 +33,7 @@ Public Class HelperTests
         Assert.Equal("08:30", GetTime(30600))
         Assert.Equal("17:05", GetTime(New Date(1899, 12, 30, 17, 5, 0)))
         Assert.Equal("00:00", GetTime(DBNull.Value))
-        ' Form1.7: date and time joined into the trip's beginning; Berechnungen: hours of a day
+        ' Form1.Reiseliste: date and time joined into the trip's beginning; Berechnungen: hours of a day
         Assert.Equal(New Date(2024, 3, 15, 8, 30, 0), CDate(New Date(2024, 3, 15) & " " & GetTime(30600)))
         Assert.Equal(8.5, SetTime(GetTime(30600)) / 60 / 60)
         ' RefreshLänderListe builds its key date as German text
@@ -49,7 +49,7 @@ Public Class HelperTests
         Assert.Equal(code, ReiseCode(closed.AddSeconds(40)))
         Assert.NotEqual(code, ReiseCode(closed.AddMinutes(1)))
         Assert.NotEqual(code, ReiseCode(closed.AddDays(1)))
-        ' Reisen.12 compares the typed code as CInt(toDec(text))
+        ' Reisen.WaehrungAuszahlung compares the typed code as CInt(toDec(text))
         Assert.Equal(code, CInt(toDec(code.ToString)))
     End Sub
 
@@ -86,7 +86,7 @@ Public Class HelperTests
         Directory.CreateDirectory(root & "/Daten/System")
         File.WriteAllText(root & "/Daten/Muster.rkdb", "Firma")
         File.WriteAllText(root & "/Daten/System/Setup.txt", "Ä")
-        ' Form1.16 packs the data folder, a backup packs the company file (callers give Windows paths)
+        ' Form1.Datenaustausch packs the data folder, a backup packs the company file (callers give Windows paths)
         Assert.True(ZipLib.CreateArchive(root & "\Daten.zip", root & "\Daten"))
         Assert.True(ZipLib.CreateArchive(root & "/Muster.zip", root & "/Daten/Muster.rkdb"))
         Assert.True(ZipLib.ExtractArchive(root & "/Daten.zip", root & "/Neu"))
