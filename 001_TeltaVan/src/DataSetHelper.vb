@@ -1,4 +1,4 @@
-' Klasse DataSetHelper (fehlt im ersten Commit): Tabelle der verschiedenen Werte einer Spalte (für Auswahllisten)
+' Klasse DataSetHelper: Tabelle der verschiedenen Werte einer Spalte (für Auswahllisten)
 Public Class DataSetHelper
 
     ' Neue Tabelle mit der Spalte feld, jeder Wert (ohne Null) einmal, aufsteigend sortiert

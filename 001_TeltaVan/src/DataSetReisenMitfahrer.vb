@@ -1,4 +1,4 @@
-' Klasse DataSetReisenMitfahrer (fehlt im ersten Commit): typisiertes DataSet von ReportAbrechnung, Tabelle ReisenMitfahrer mit den gebundenen Spalten
+' Klasse DataSetReisenMitfahrer: typisiertes DataSet von ReportAbrechnung, Tabelle ReisenMitfahrer mit den gebundenen Spalten
 Public Class DataSetReisenMitfahrer
     Inherits DataSet
 

@@ -1,4 +1,4 @@
-' Modul PrintPreview (fehlt im ersten Commit): bereitet das Vorschaufenster eines Berichts vor (Titel, Symbol, Größe, keine Randwarnung)
+' Modul PrintPreview: bereitet das Vorschaufenster eines Berichts vor (Titel, Symbol, Größe, keine Randwarnung)
 Public Module PrintPreview
 
     Public Sub SetPrintPreview(ByVal ps As Object)

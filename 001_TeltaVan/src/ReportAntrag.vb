@@ -1,4 +1,4 @@
-' Im ersten Commit fehlende Berichtsklasse: Reiseantrag (Drucklayout), ohne Datenquelle; ReiseAntrag.DruckenGenehmigen.vb füllt
+' Berichtsklasse: Reiseantrag (Drucklayout), ohne Datenquelle; ReiseAntrag.DruckenGenehmigen.vb füllt
 ' die Felder über FindControl, ReportGesamtausdruckAntrag druckt ihn als Unterbericht.
 Public Class ReportAntrag
     Inherits DevExpress.XtraReports.UI.XtraReport

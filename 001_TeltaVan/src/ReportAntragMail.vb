@@ -1,4 +1,4 @@
-' Im ersten Commit fehlende Berichtsklasse: Reiseantrag für die Mail, das Drucklayout von ReportAntrag
+' Berichtsklasse: Reiseantrag für die Mail, das Drucklayout von ReportAntrag
 ' (dieselben Feldnamen, die ReiseAntrag.DruckenGenehmigen.vb braucht) ohne Unterschriften.
 Public Class ReportAntragMail
     Inherits ReportAntrag

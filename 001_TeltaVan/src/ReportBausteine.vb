@@ -1,4 +1,4 @@
-' Bausteine der im ersten Commit fehlenden Berichtsklassen (ReportAntrag, ReportEinzelaufstellung,
+' Bausteine der Berichtsklassen (ReportAntrag, ReportEinzelaufstellung,
 ' ReportLohnsteuerbericht, ReportTätigkeitsbericht, ReportZusammenfassung), im Layout von ReportAbrechnung.
 Friend Module ReportBausteine
 
@@ -63,7 +63,7 @@ Friend Module ReportBausteine
 End Module
 
 ' Basis der Berichte, die eine Abfrage lesen (ReportEinzelaufstellung, ReportLohnsteuerbericht, ReportTätigkeitsbericht,
-' ReportZusammenfassung): Verbindung, Abfrage und Adapter wie im Designer-Code der Berichte des ersten Commits.
+' ReportZusammenfassung): Verbindung, Abfrage und Adapter wie im Designer-Code der übrigen Berichte.
 Public Class AbfrageBericht
     Inherits DevExpress.XtraReports.UI.XtraReport
 

@@ -1,4 +1,4 @@
-' Im ersten Commit fehlende Berichtsklasse: Einzeldarstellung einer Reise, die Zeilen, die Reisen.ReiseDrucken.vb in
+' Berichtsklasse: Einzeldarstellung einer Reise, die Zeilen, die Reisen.ReiseDrucken.vb in
 ' tmpAbrechnungDruck schreibt, gelesen über die Abfrage Einzelaufstellung (wie ReportEinzelaufstellungAnlagen).
 Public Class ReportEinzelaufstellung
     Inherits AbfrageBericht

@@ -1,4 +1,4 @@
-' Im ersten Commit fehlende Berichtsklasse: Lohnsteuerbericht einer Reise, die Zeilen, die Reisen.ReiseDrucken.vb in
+' Berichtsklasse: Lohnsteuerbericht einer Reise, die Zeilen, die Reisen.ReiseDrucken.vb in
 ' tmpLohnsteuerDruck schreibt, gelesen über die Abfrage Lohnsteuerbericht in DataSetLohnsteuerbericht.
 Public Class ReportLohnsteuerbericht
     Inherits AbfrageBericht

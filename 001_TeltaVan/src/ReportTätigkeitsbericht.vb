@@ -1,4 +1,4 @@
-' Im ersten Commit fehlende Berichtsklasse: Tätigkeitsbericht einer Reise aus der Abfrage tätigkeitsbericht
+' Berichtsklasse: Tätigkeitsbericht einer Reise aus der Abfrage tätigkeitsbericht
 ' (Reisen.ReiseDrucken.vb setzt OleDbSelectCommand1 auf die Zeilen der Reise, sortiert nach Datum, von, bis).
 Public Class ReportTätigkeitsbericht
     Inherits AbfrageBericht

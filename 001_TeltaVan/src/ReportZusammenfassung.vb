@@ -1,4 +1,4 @@
-' Im ersten Commit fehlende Berichtsklasse: Zusammenfassung der Reisekosten nach Kostenart, Vorsteuersatz und Konto
+' Berichtsklasse: Zusammenfassung der Reisekosten nach Kostenart, Vorsteuersatz und Konto
 ' aus der Abfrage Zusammenfassung (Setup.Update_6_0_29.vb) über tmpAbrechnungDruck.
 Public Class ReportZusammenfassung
     Inherits AbfrageBericht
