@@ -49,6 +49,11 @@ Module Driver
     End Sub
 
     Private Sub Act(ByVal sender As Object, ByVal e As EventArgs)
+        ' a job that pumps messages while it runs (DoEvents, as under a progress window) has not ended: the user waits for it
+        For Each frame As StackFrame In New StackTrace().GetFrames()
+            If frame.GetMethod().Name = "RunLoop" Then Exit For
+            If frame.GetMethod().Name = "DoEvents" Then Return
+        Next
         Dim forms As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList()
         Dim box As Form = forms.FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.Visible)
         If box IsNot Nothing Then
