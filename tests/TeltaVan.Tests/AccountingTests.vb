@@ -41,7 +41,7 @@ Public Class AccountingTests
         Dim tv As Program = WithAccounts("INSERT INTO Reisen (ReiseID, Reisender, ReisenderArt, Art, BeginnDatum, BeginnUhrzeit, EndeDatum, EndeUhrzeit, TaetBeginn, Zielort, x_status) VALUES " &
             "(1, 'Hans', 1, 1, '2026-03-02', 28800, '2026-03-04', 64800, '2026-03-02', 'Berlin', 'abgeschlossen'), (2, 'Hans', 1, 1, '2026-03-10', 28800, '2026-03-10', 61200, '2026-03-10', 'Berlin', 'abgeschlossen'), " &
             "(3, 'Hans', 1, 1, '2026-03-20', 28800, '2026-03-20', 64800, '2025-11-01', 'Berlin', 'abgeschlossen'), (4, 'Hans', 1, 1, '2026-03-25', 21600, '2026-03-25', 36000, '2026-03-25', 'Berlin', 'abgeschlossen'), " &
-            "(5, 'Hans', 1, 1, '2026-03-25', 43200, '2026-03-25', 64800, '2026-03-25', 'Berlin', 'abgeschlossen')")
+            "(5, 'Hans', 1, 1, '2026-03-25', 43200, '2026-03-25', 64800, '2026-03-25', 'Berlin', 'abgeschlossen'), (6, 'Hans', 1, 1, '2026-03-16', 36000, '2026-03-18', 25200, '2026-03-16', 'Berlin', 'abgeschlossen')")
         Dim file As String = Path.Combine(tv.Folder, "vma.csv")
         Dim rc As Integer
         Dim seen As String = tv.Run("TeltaVan.exe", "click:bbiExportVMA,set:DateEdit1=31.03.2026,set:DateEdit2=01.03.2026,click:btnExport," &
@@ -49,8 +49,10 @@ Public Class AccountingTests
         Assert.Contains("MSG|Export VMA|Wählen Sie einen gültigen Zeitraum aus!", seen)
         Assert.Contains("MSG|Export VMA|Export erfolgreich abgeschlossen!", seen)
         ' 08:00 to 18:00 two days later: two days of 14 hours and one of 24; one day of 9 hours; none after three months
-        ' at the same place; two trips of one day (4 + 6 hours) count once, with the one that ends later
+        ' at the same place; two trips of one day (4 + 6 hours) count once, with the one that ends later; a last day
+        ' under 8 hours adds no day and keeps the days before it
         Assert.Equal({"Hans;02.03.2026;04.03.2026;0;2;1;58;Deutschland;56,00", "Hans;10.03.2026;10.03.2026;1;;;9;Deutschland;14,00",
+                      "Hans;16.03.2026;18.03.2026;0;1;1;45;Deutschland;42,00",
                       "Hans;20.03.2026;20.03.2026;0;0;0;10;Deutschland;Dreimonatsfrist erreicht", "Hans;25.03.2026;25.03.2026;0;;;4;Deutschland;0,00",
                       "Hans;25.03.2026;25.03.2026;1;;;6;Deutschland;14,00"}, IO.File.ReadAllLines(file).Skip(1))
     End Sub
