@@ -43,6 +43,11 @@ Public Class MasterDataTests
         ' company km rate of the first vehicle kind, company lodging rate of the first country
         Assert.Equal("Fahrrad|1|0", Program.Query(Company, "SELECT Fahrzeugart, kmPauschale, AufschlagProMitgenommenerPerson FROM FahrtkostenpauschalenFI WHERE gültigAb LIKE '2020-01-01%'"))
         Assert.Equal("1|80", Program.Query(Company, "SELECT LandID, Übernachtungspauschale FROM ÜbernachtungFI WHERE gültigAb LIKE '2020-01-01%'"))
+        ' a destination in a country without allowances (not in the short country list) stays when the list is closed
+        Program.Query(Program.Data & "/Templates/Pauschalen.rkdb", "INSERT INTO Länder (LandID, Name, WaeISOCode, Waehrung, LandISO2) VALUES (999, 'Atlantis', 'EUR', 'Euro', 'AX')")
+        Program.Query(Company, "INSERT INTO Zielorte (Zielort, LandID) VALUES ('Poseidonia', 999)")
+        tv.Run("TeltaVan.exe", "click:BarButton_stamm_zielorte,click:BarSchließen,exit", rc)
+        Assert.Equal("Paris|58,Poseidonia|999", Program.Query(Company, "SELECT group_concat(Zielort || '|' || LandID) FROM Zielorte"))
     End Sub
 
     <Fact>
