@@ -338,11 +338,6 @@ Namespace Global.System.Data.OleDb
         Friend Sub New(conn As OleDbConnection, tx As SqliteTransaction)
             _conn = conn : _tx = tx
         End Sub
-        Public Shadows ReadOnly Property Connection As OleDbConnection
-            Get
-                Return _conn
-            End Get
-        End Property
         Protected Overrides ReadOnly Property DbConnection As DbConnection
             Get
                 Return _conn
