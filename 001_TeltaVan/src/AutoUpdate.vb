@@ -311,14 +311,14 @@ Public Module AutoUpdate
 
                     End Try
                     If bUpgrade Then
-                        oWeb.DownloadFile(dPath & VersData(2), strSetupPfad & "\" & Replace(VersData(2), "../", "", 1, -1, CompareMethod.Binary))
+                        oWeb.DownloadFile(dPath & VersData(2), strSetupPfad & "\" & IO.Path.GetFileName(Replace(VersData(2), "\", "/")))
                         System.Threading.Thread.Sleep(50)
 
-                        If System.IO.File.Exists(strSetupPfad & "\" & Replace(VersData(2), "../", "", 1, -1, CompareMethod.Binary)) AndAlso _
-                             LCase(strSetupPfad & "\" & Replace(VersData(2), "../", "", 1, -1, CompareMethod.Binary)).EndsWith(".zip") Then
-                            ExtractUpdate(strSetupPfad & "\" & Replace(VersData(2), "../", "", 1, -1, CompareMethod.Binary), strSetupPfad)
+                        If System.IO.File.Exists(strSetupPfad & "\" & IO.Path.GetFileName(Replace(VersData(2), "\", "/"))) AndAlso _
+                             LCase(strSetupPfad & "\" & IO.Path.GetFileName(Replace(VersData(2), "\", "/"))).EndsWith(".zip") Then
+                            ExtractUpdate(strSetupPfad & "\" & IO.Path.GetFileName(Replace(VersData(2), "\", "/")), strSetupPfad)
                         End If
-                        strInstallDatei = strSetupPfad & "\" & Replace(VersData(3), "../", "", 1, -1, CompareMethod.Binary)
+                        strInstallDatei = strSetupPfad & "\" & IO.Path.GetFileName(Replace(VersData(3), "\", "/"))
                     End If   ' end IF bupgrad
 
                     Try

@@ -304,17 +304,17 @@ Public Module AutoUpdate
                 tt.Priority = ThreadPriority.Lowest
                 tt.Start()
                 If Newversion Then
-                    dl.DownloadFile(RemoteFilePath + LinkArr(2), TargetPath & "\" & Replace(LinkArr(2), "../", ""))
+                    dl.DownloadFile(RemoteFilePath + LinkArr(2), TargetPath & "\" & IO.Path.GetFileName(Replace(LinkArr(2), "\", "/")))
                     Thread.Sleep(50)
                 End If
                 Try
                     tt.Abort()
                 Catch
                 End Try
-                If Newversion Then MessageBox.Show("Der Download wurde gespeichert: " & vbCrLf & TargetPath & "\" & Replace(LinkArr(2), "../", ""))
+                If Newversion Then MessageBox.Show("Der Download wurde gespeichert: " & vbCrLf & TargetPath & "\" & IO.Path.GetFileName(Replace(LinkArr(2), "\", "/")))
             Next
             If install Then
-                Installieren(TargetPath & "\" & Replace(LinkArr(3), "../", ""))
+                Installieren(TargetPath & "\" & IO.Path.GetFileName(Replace(LinkArr(3), "\", "/")))
             End If
             UpdateFiles = True
         Catch ex As Exception
