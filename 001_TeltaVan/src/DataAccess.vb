@@ -217,6 +217,7 @@ Public Class DataAccess
                   _dbName = _strz & ".rkdb"
                   Variablen._RKDB = _strz
                   _AdminPath = Left(_str.ToString, Len(_str.ToString) - (Len(_strz.ToString) + 1))
+                  _connL = _AdminPath.ToString
                Else
                   File.Copy(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\JalsaVel\Reisekosten\Templates\Reisekosten_tmp.rkdb", _AdminPath & "\" & "Neu.rkdb", True)
                   _dbName = "Neu.rkdb"

@@ -73,6 +73,14 @@ Public Class ExchangeTests
         Assert.Equal(netz, New TeltaVan.crypto().Decrypt(tv.RegistryValue("LanPath")))
         Assert.Equal("1", New TeltaVan.crypto().Decrypt(tv.RegistryValue("AppVers")))
         Assert.Equal(netz & "\Muster", tv.RegistryValue("Recent1"))
+        ' a workstation whose data path points elsewhere opens the last company from that company's folder
+        Program.Query(Company, "UPDATE Einstellungen SET Wert='Alt GmbH' WHERE Einstellung='FirmendatenFirma'")
+        Dim reg As String = Directory.GetFiles(tv.Home, "values.xml", SearchOption.AllDirectories).First(Function(f) File.ReadAllText(f).Contains("""Recent1"""))
+        Dim x As XDocument = XDocument.Load(reg)
+        x.Descendants("value").First(Function(v) v.@name = "Recent1").Value = Program.Data & "\Muster"
+        x.Save(reg)
+        seen = tv.Run("TeltaVan.exe", Quit, rc)
+        Assert.Contains(" - [Alt GmbH]", seen)
     End Sub
 
     <Fact>
