@@ -72,6 +72,7 @@ Public Class ReiseExportFTP
                     tic = 0
                     Me.PG1.EditValue = tic
                     System.Windows.Forms.Application.DoEvents()
+                    Exit For
                 End If
             Next
         Else
@@ -432,7 +433,9 @@ Public Class ReiseExportFTP
             End If
 
 
-            Import.sqlExecute("UPDATE Reisen SET exportiert=True WHERE " & strWhere, ConnReisen)
+            If Me.exportierteMarkieren.Checked = True Then
+                Import.sqlExecute("UPDATE Reisen SET exportiert=True WHERE " & strWhere, ConnReisen)
+            End If
             If Me.exportierteSperren.Checked = True Then
                 If Not Me.Monat.Text.ToString = "" Then
                     Dim _Einstell As String = "AbgeschlossenBis"
