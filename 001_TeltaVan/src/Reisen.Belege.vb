@@ -36,9 +36,8 @@ Partial Public Class Reisen
                     VorsteuerProzent.Visible = True
                     BelegSpeichernSchließen.Enabled = btn_belege_neu.Enabled
 
-                    ' A missing Kurs makes CDec throw. The fields are then left partly filled and
-                    ' the outer Catch only resets the flag.
-                    Dim decKurs As Decimal = CDec(.GetRowCellValue(.FocusedRowHandle, "Kurs"))
+                    ' A missing or zero Kurs counts as 1, as in GetKurs.
+                    Dim decKurs As Decimal = GetKurs()
                     Belegnummer.Text = .GetRowCellValue(.FocusedRowHandle, "Belegnummer").ToString
                     ' A receipt without a date is shown with today's date.
                     Belegdatum.EditValue = IIf(.GetRowCellValue(.FocusedRowHandle, "Datum").ToString = "", Date.Today, .GetRowCellValue(.FocusedRowHandle, "Datum"))
@@ -178,10 +177,10 @@ Partial Public Class Reisen
             If Belegfelder.Visible Then
                 With BelegeGridView
                     If Not Brutto.Text = .GetRowCellValue(.FocusedRowHandle, "BetragBrutto").ToString Then
-                        .SetRowCellValue(.FocusedRowHandle, "BruttoBetrag", CDec(Brutto.EditValue))
+                        .SetRowCellValue(.FocusedRowHandle, "BetragBrutto", CDec(Brutto.EditValue))
                     End If
                     If Not BruttoW.Text = .GetRowCellValue(.FocusedRowHandle, "BetragBruttoW").ToString Then
-                        .SetRowCellValue(.FocusedRowHandle, "BruttoBetragW", CDec(BruttoW.EditValue))
+                        .SetRowCellValue(.FocusedRowHandle, "BetragBruttoW", CDec(BruttoW.EditValue))
                     End If
 
                     Zwischensumme.EditValue = CDbl(BruttoW.EditValue) - CDbl(AbzugFrühstückW.EditValue) - CDbl(AbzugSonstigesW.EditValue)
@@ -322,7 +321,7 @@ Partial Public Class Reisen
                         Exit Sub
                     End Try
                     ' The row is written only when the amount actually changed.
-                    If CDec(.GetRowCellValue(.FocusedRowHandle, "BetragBrutto")) <> CDec(Brutto.Text) Then
+                    If toDec(.GetRowCellValue(.FocusedRowHandle, "BetragBrutto")) <> CDec(Brutto.Text) Then
                         .SetRowCellValue(.FocusedRowHandle, "BetragBrutto", CDec(Brutto.Text))
                     End If
                 End With

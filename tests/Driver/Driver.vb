@@ -174,6 +174,8 @@ Module Driver
                                             End Sub))
                 Return
             End If
+            ' a grid is clicked where its user clicks it: on its rows
+            If target.GetType().Name = "GridControl" Then target = DirectCast(target, Control).Controls.OfType(Of DataGridView)().First()
             Dim click As MethodInfo = target.GetType().GetMethod("PerformClick", Type.EmptyTypes)
             ' after this tick has ended, so that a window the click opens finds the timer running
             f.BeginInvoke(New MethodInvoker(Sub()

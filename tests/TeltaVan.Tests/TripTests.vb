@@ -22,6 +22,11 @@ Public Class TripTests
         Assert.Equal("Max Muster|Berlin|56|40|119|215", Program.Query(db, "SELECT Reisender, Zielort, Verpflegung, Übernachtung, Belege, Verpflegung + Übernachtung + Belege FROM Reisen"))
         Assert.Equal("R1|Bewirtung|119|19|Bar", Program.Query(db, "SELECT Belegnummer, Art, BetragBrutto, Vorsteuer, Zahlung FROM ReisenBelege"))
         Assert.Equal("3|3", Program.Query(db, "SELECT (SELECT Count(*) FROM ReisenPauschalen), (SELECT Count(*) FROM ReisenBeköstigung)"))
+        ' a receipt without a rate (as older data has it) shows in its fields at the rate 1
+        Program.Query(db, "UPDATE ReisenBelege SET Kurs = NULL")
+        seen = tv.Run("TeltaVan.exe", "click:BarLargeButton_Open2,click:Weiter,click:btn_fahtkosten,click:btn_ok_pauschalen,click:btn_ok_beköst,click:BelegeGrid,show:Belegnummer,show:BruttoW,exit", rc)
+        Assert.Contains("SHOW|Belegnummer|R1", seen)
+        Assert.Contains("SHOW|BruttoW|119,00", seen)
 
         seen = tv.Run("TeltaVan.exe", "click:BarLargeButton_delete2,OK,exit", rc)
         Assert.Contains("Möchten Sie die ausgewählte Reise wirklich löschen?", seen)
