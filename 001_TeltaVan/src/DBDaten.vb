@@ -2447,10 +2447,10 @@ Module DBDaten
         Dim cTypeName As String        'Typname ohne Laden des eigentlichen Wertes
 
         ' Only builds the statement text and executes nothing. Int16, Int32 and Int64 all become
-        ' INTEGER, String becomes VARCHAR of Laenge, and every type not listed becomes
-        ' DOUBLE(Laenge,Dezimalstellen). Example: a Decimal column Betrag on table T with Laenge
-        ' 10 and Dezimalstellen 2 gives "ALTER TABLE T ADD COLUMN Betrag DOUBLE(10,2) " followed
-        ' by the default clause.
+        ' INTEGER, String becomes VARCHAR of Laenge, Boolean BIT, Decimal
+        ' DECIMAL(Laenge,Dezimalstellen), and every type not listed DOUBLE. Example: a Decimal
+        ' column Betrag on table T with Laenge 10 and Dezimalstellen 2 gives "ALTER TABLE T ADD
+        ' COLUMN Betrag DECIMAL(10,2) " followed by the default clause, if the column has one.
         cTypeName = Spalte.DataType.Name
 
         Select Case cTypeName
@@ -2464,11 +2464,15 @@ Module DBDaten
                 bQuoted = True
             Case "DateTime"
                 [cType] = "DATETIME"
+            Case "Boolean"
+                [cType] = "BIT"
+            Case "Decimal"
+                [cType] = "DECIMAL(" & Laenge.ToString & "," & Dezimalstellen.ToString & ")"
             Case Else
-                [cType] = "DOUBLE(" & Laenge.ToString & "," & Dezimalstellen.ToString & ")"
+                [cType] = "DOUBLE"
         End Select
 
-        If Not IsNothing(Spalte.DefaultValue) Then
+        If Not IsNothing(Spalte.DefaultValue) AndAlso Not IsDBNull(Spalte.DefaultValue) Then
             cDefault = " NOT NULL DEFAULT "
             If bQuoted Then
                 ' Text defaults go into single quotes: a DefaultValue of EUR gives NOT NULL

@@ -87,6 +87,13 @@ Public Class DatabaseTests
         Dim bek As DataTable = DBDaten.CreateDS(Daten.ConnReisen, "SELECT [frühstück], zuschuss FROM reisenbeköstigung").Tables(0)
         Assert.Equal(GetType(Decimal), bek.Columns("zuschuss").DataType)
         Assert.Equal("Frühstück", bek.Columns(0).ColumnName)
+        ' a column added as Setup adds one keeps its type, and gets a default only when it has one
+        Assert.True(Import.sqlExecute(DBDaten.AlterTableAddStr("Reisen", New DataColumn("Erstattet", GetType(Boolean)), 0, 0), Daten.ConnReisen))
+        Assert.True(Import.sqlExecute(DBDaten.AlterTableAddStr("Reisen", New DataColumn("Satz", GetType(Decimal)), 10, 2), Daten.ConnReisen))
+        Dim neu As DataTable = DBDaten.CreateDS(Daten.ConnReisen, "SELECT Erstattet, Satz FROM Reisen WHERE ReiseID = 2").Tables(0)
+        Assert.Equal(GetType(Boolean), neu.Columns("Erstattet").DataType)
+        Assert.Equal(GetType(Decimal), neu.Columns("Satz").DataType)
+        Assert.True(IsDBNull(neu.Rows(0)("Erstattet")) AndAlso IsDBNull(neu.Rows(0)("Satz")))
     End Sub
 
     <Fact>
