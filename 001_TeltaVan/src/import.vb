@@ -203,8 +203,8 @@ Module Import
             Finally
                 DBConnection.Close()
             End Try
-            ' The DSReisen check decides between the queried maximum and 0. On any error the
-            ' function returns 0.
+            ' The DSReisen check decides between the queried maximum and 0. An error other than
+            ' a concurrency conflict is shown and passed on, so the import stops.
             If MaxIDDS.Tables(0).Rows.Count > 0 Then
                 If DBDaten.DSReisen.Tables(0).Rows.Count > 0 Then
                     Return MaxIDDS.Tables(0).Rows(0).Item("MaxReiseID")
@@ -223,6 +223,7 @@ Module Import
             Exit Function
         Catch ex As Exception
             XtraMessageBox.Show(ex.ToString, ex.Source)
+            Throw
         End Try
     End Function
     Function sqlExecute(ByVal sqlString As String, ByVal db As String) As Boolean
