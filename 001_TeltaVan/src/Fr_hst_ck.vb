@@ -122,9 +122,7 @@ Public Class Frühstück
             ' If departure is unset, the receipt date is used. If the cell cannot be read, the
             ' trip end is used.
             Try : Abreise.EditValue = IIf(CDate(Gridview.GetRowCellValue(Gridview.FocusedRowHandle, "Abreise")) < Date.FromOADate(2.0#), ReiseForm.Belegdatum.EditValue, CDate(Gridview.GetRowCellValue(Gridview.FocusedRowHandle, "Abreise"))) : Catch : Abreise.EditValue = CDate(ReiseForm.EndeDatum.EditValue) : End Try
-            AbzugFrühstück.EditValue = CDbl(IIf(Gridview.GetRowCellValue(Gridview.FocusedRowHandle, "AbzugFrühstück").ToString() = "", 0, Gridview.GetRowCellValue(Gridview.FocusedRowHandle, "AbzugFrühstück")))
             LandID = IIf(Gridview.GetRowCellValue(Gridview.FocusedRowHandle, "LandID").ToString() = "", 1, Gridview.GetRowCellValue(Gridview.FocusedRowHandle, "LandID"))
-            Gridview = Nothing
             ' The data source is set before the value so the lookup can resolve the ID.
             AuswahlLand.Properties.DataSource = DSPauschalen.Tables("LND")
             AuswahlLand.EditValue = LandID
@@ -141,6 +139,10 @@ Public Class Frühstück
                 Next
                 AuswahlLand.EditValue = LandID
             End If
+            ' A manual amount is read last: setting the country above recalculates it, which
+            ' resets it to 0 while the flat rate is off.
+            If AbzugJaNein.Checked = False Then AbzugFrühstück.EditValue = CDbl(IIf(Gridview.GetRowCellValue(Gridview.FocusedRowHandle, "AbzugFrühstück").ToString() = "", 0, Gridview.GetRowCellValue(Gridview.FocusedRowHandle, "AbzugFrühstück")))
+            Gridview = Nothing
 
         Catch ex As Exception
             XtraMessageBox.Show(Me, ex.ToString, ex.Source)
