@@ -1,6 +1,6 @@
 ' Test helpers: a program of the build, run by the test driver (tests/Driver) as its user would run it,
 ' in a folder of its own with its own registry (HOME), and the local HTTP server that stands for the
-' update server updates.example (mapped to 127.0.0.1 in /etc/hosts by tests/run.sh).
+' update server updates.example (mapped to 127.0.0.1 in /etc/hosts by tests/run.sh), over TLS.
 Public Class Program
 
     Public ReadOnly Folder As String
@@ -108,21 +108,33 @@ Public Class UpdateServer
 
     Public ReadOnly Downloads As String
     Private ReadOnly server As Process
+    Private ReadOnly cert As String
 
     Public Sub New()
         Dim root As String = Path.Combine(Path.GetTempPath(), "srv-" & Guid.NewGuid().ToString("N"))
         Downloads = Path.Combine(root, "downloads")
         Directory.CreateDirectory(Downloads)
-        server = Process.Start(New ProcessStartInfo("python3", "-m http.server 80 --bind 127.0.0.1 --directory " & root) With {.UseShellExecute = False, .RedirectStandardError = True})
+        cert = Path.Combine(root, "cert.pem")
+        Dim key As String = Path.Combine(root, "key.pem")
+        Process.Start("openssl", "req -x509 -newkey rsa:2048 -nodes -days 2 -subj /CN=updates.example -addext subjectAltName=DNS:updates.example -keyout " & key & " -out " & cert).WaitForExit()
+        server = Process.Start(New ProcessStartInfo("python3", "-c ""import sys,ssl,functools,http.server as h;s=h.ThreadingHTTPServer(('127.0.0.1',443),functools.partial(h.SimpleHTTPRequestHandler,directory=sys.argv[1]));" &
+                               "c=ssl.SSLContext(ssl.PROTOCOL_TLS_SERVER);c.load_cert_chain(sys.argv[2],sys.argv[3]);s.socket=c.wrap_socket(s.socket,server_side=True);s.serve_forever()"" " & root & " " & cert & " " & key) With {.UseShellExecute = False, .RedirectStandardError = True})
         For i As Integer = 1 To 50
             Try
-                Using c As New System.Net.Sockets.TcpClient("127.0.0.1", 80)
+                Using c As New System.Net.Sockets.TcpClient("127.0.0.1", 443)
                     Exit For
                 End Using
             Catch
                 Threading.Thread.Sleep(100)
             End Try
         Next
+    End Sub
+
+    ' Mono trusts the server's certificate for the user whose HOME this is.
+    Public Sub Trust(ByVal home As String)
+        Dim sync As New ProcessStartInfo("cert-sync", "--user --quiet " & cert) With {.UseShellExecute = False}
+        sync.EnvironmentVariables("HOME") = home
+        Process.Start(sync).WaitForExit()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

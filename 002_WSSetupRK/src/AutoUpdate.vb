@@ -129,7 +129,7 @@ Public Module AutoUpdate
         Dim DeleteFileExt As String = ".ToDelete"
 
         If RemotePath = "" Then
-            RemotePath = "http://updates.example/downloads/"
+            RemotePath = "https://updates.example/downloads/"
         End If
         RemoteFilePath = RemotePath
 
@@ -351,7 +351,7 @@ Public Module AutoUpdate
         End Try
     End Sub
 
-    Private m_RemotePath As String = "http://updates.example/downloads/"
+    Private m_RemotePath As String = "https://updates.example/downloads/"
     Public Property RemotePath() As String
         Get
             Return m_RemotePath

@@ -13,7 +13,9 @@ Public Class WSSetupTests
     End Sub
 
     Private Function NewClient() As Program
-        Return New Program("WSSetupRK.exe")
+        Dim client As New Program("WSSetupRK.exe")
+        server.Trust(client.Home)
+        Return client
     End Function
 
     <Fact>
@@ -48,6 +50,7 @@ Public Class WSSetupTests
     <Fact>
     Public Sub WorkstationUpdateOfTeltaVanRunsWSSetupRKToFetchTheSetup()
         Dim tv As Program = Program.Installed()
+        server.Trust(tv.Home)
         File.WriteAllText(Program.Data & "/System/" & Setup, "alt")
         File.WriteAllText(Program.Data & "/System/WSUpdateVers.xml", "<NewDataSet><Table1><Version>6.1.9</Version></Table1></NewDataSet>")
         ' WSSetupRK, started by TeltaVan and not driven, is ended once it has the setup (it then shows where it saved it)
